@@ -1,0 +1,57 @@
+Partial Class EditCustomer1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label19 As Label
+    Friend WithEvents Label18 As Label
+    Friend WithEvents ddlGroup As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents txtFileNo As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtPhone0CepTelefonu As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Label3 As Label
+    Friend WithEvents txtName0 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Label4 As Label
+    Friend WithEvents txtPhone3YakiniTel1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtName3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Label9 As Label
+    Friend WithEvents txtPhone5YakiniTel3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtName5 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Label15 As Label
+    Friend WithEvents txtPhone4YakiniTel2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Label11 As Label
+    Friend WithEvents Label23 As Label
+    Friend WithEvents txtName4 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Label24 As Label
+    Friend WithEvents txtFileType As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtFileAccount As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtNote As DevExpress.XtraEditors.MemoEdit
+    Friend WithEvents txtPhone2EvTelefonu As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Label12 As Label
+    Friend WithEvents txtPhone1IsTelefonu As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Label8 As Label
+    Friend WithEvents pnlControl As CustomPanel
+    Friend WithEvents btnCancel As CustomButton
+    Friend WithEvents btnSms0 As CustomButton
+    Friend WithEvents btnCall0 As CustomButton
+    Friend WithEvents btnCall2 As CustomButton
+    Friend WithEvents btnCall1 As CustomButton
+    Friend WithEvents btnCall3 As CustomButton
+    Friend WithEvents btnCall5 As CustomButton
+    Friend WithEvents btnCall4 As CustomButton
+    Friend WithEvents btnAddNote As CustomButton
+    Friend WithEvents Label29 As Label
+    Friend WithEvents Label32 As Label
+    Friend WithEvents Label33 As Label
+    Friend WithEvents pnlLeft As CustomPanel
+    Friend WithEvents pnlRigth As CustomPanel
+    Friend WithEvents txtAgent As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtPromiseValue As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Label36 As Label
+    Friend WithEvents Label35 As Label
+    Friend WithEvents Label37 As Label
+    Friend WithEvents txtTotal As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Label42 As Label
+    Friend WithEvents Label41 As Label
+    Friend WithEvents Label40 As Label
+    Friend WithEvents Label39 As Label
+    Friend WithEvents btnSave As CustomButton
+    Friend WithEvents btnAddPromise As CustomButton
+End Class

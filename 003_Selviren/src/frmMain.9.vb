@@ -1,0 +1,309 @@
+Option Compare Text
+
+Imports System.IO
+Imports System.Net
+Imports System.Xml
+Imports MySql.Data.MySqlClient
+
+Partial Public Class frmMain
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Private WithEvents dg118 As DevExpress.XtraGrid.GridControl
+    Friend WithEvents lblTcknStatus As Label
+
+    Private Sub DoTckn()
+        Try
+            Dim row As DataRow
+            Dim counter As Integer = 0
+            For Each row In dTckn.Rows
+                counter += 1
+                UpdateTcknLabel("Gönderiliyor " & counter & "/" & dTckn.Rows.Count)
+                Application.DoEvents()
+                If publicItems.TcknProviderId = 1 Then
+                    ' BARABUT OLAN YENİİİİ SERVİSİİİİİ.
+                    Dim stcknMessageTurkcell = ""
+                    If publicItems.TcknTurkcellHeader <> "" Then
+
+                        Dim stcknsms12 As String = String.Empty
+                        stcknsms12 += ("<Submit xmlns:i=""http://www.w3.org/2001/XMLSchema-instance"" xmlns=""TckApi"">")
+                        stcknsms12 += ("<Credential>")
+                        stcknsms12 = stcknsms12 & "<Password>" & publicItems.TcknSmsPassword & "</Password>"
+                        stcknsms12 = stcknsms12 & "<Username>" & publicItems.TcknSmsUserName & "</Username>"
+                        stcknsms12 += ("</Credential>")
+                        stcknsms12 = stcknsms12 & "<From>" & Security.SecurityElement.Escape(publicItems.TcknTurkcellHeader) & "</From>"
+                        stcknsms12 = stcknsms12 & "<Message>" & Security.SecurityElement.Escape(CStr(row("Message"))) & "</Message>"
+                        stcknsms12 += ("<Note></Note>")
+                        stcknsms12 += ("<Operator>Turkcell</Operator>")
+                        stcknsms12 += ("<ScheduledDeliveryTime i:nil=""true"" />")
+                        stcknsms12 += ("<To xmlns:d2p1=""http://schemas.microsoft.com/2003/10/Serialization/Arrays"">")
+                        stcknsms12 = stcknsms12 & "<d2p1:string>" & Security.SecurityElement.Escape(CStr(row("TcNo"))) & "</d2p1:string>"
+                        stcknsms12 += ("</To>")
+                        stcknsms12 += ("</Submit>")
+                        Dim sXmlRetun As String = ""
+                        Dim tcknrequest = CType(WebRequest.Create("http://tckn.barabut.com/xml/syncreply/Submit"), HttpWebRequest)
+                        tcknrequest.Method = "POST"
+                        tcknrequest.ContentType = "application/xml"
+                        Dim tw = New StreamWriter(tcknrequest.GetRequestStream())
+                        tw.Write(stcknsms12)
+                        tw.Flush()
+                        tw.Close()
+                        Dim tresponse As HttpWebResponse = CType(tcknrequest.GetResponse(), HttpWebResponse)
+                        Dim tr = New StreamReader(tresponse.GetResponseStream())
+                        sXmlRetun += tr.ReadToEnd()
+                        sXmlRetun = sXmlRetun.Replace(" xmlns:i=""http://www.w3.org/2001/XMLSchema-instance"" xmlns=""TckApi""", "")
+                        Dim TXmlRetunXmlDocument As New XmlDocument()
+                        TXmlRetunXmlDocument.InnerXml = sXmlRetun
+                        Dim tXmlRetunStatusNode As XmlNode = TXmlRetunXmlDocument.SelectSingleNode("//Status/Description")
+                        If tXmlRetunStatusNode.InnerText = "OK" Then
+                            stcknMessageTurkcell = TXmlRetunXmlDocument.SelectSingleNode("//Response/MessageId").InnerText
+                        Else
+                            If tXmlRetunStatusNode.InnerText.Contains("Payment Required") Then
+                                UpdateTcknLabel("Yetersiz Kredi.")
+                                Exit Sub
+                            End If
+                        End If
+                    End If
+                    Dim stcknMessageVodafone = ""
+                    If publicItems.TcknVodafoneHeader <> "" Then
+
+                        Dim stcknsms12v As String = String.Empty
+                        stcknsms12v += ("<Submit xmlns:i=""http://www.w3.org/2001/XMLSchema-instance"" xmlns=""TckApi"">")
+                        stcknsms12v += ("<Credential>")
+                        stcknsms12v = stcknsms12v & "<Password>" & publicItems.TcknSmsPassword & "</Password>"
+                        stcknsms12v = stcknsms12v & "<Username>" & publicItems.TcknSmsUserName & "</Username>"
+                        stcknsms12v += ("</Credential>")
+                        stcknsms12v = stcknsms12v & "<From>" & Security.SecurityElement.Escape(publicItems.TcknVodafoneHeader) & "</From>"
+                        stcknsms12v = stcknsms12v & "<Message>" & Security.SecurityElement.Escape(CStr(row("Message"))) & "</Message>"
+                        stcknsms12v += ("<Note></Note>")
+                        stcknsms12v += ("<Operator>Vodafone</Operator>")
+                        stcknsms12v += ("<ScheduledDeliveryTime i:nil=""true"" />")
+                        stcknsms12v += ("<To xmlns:d2p1=""http://schemas.microsoft.com/2003/10/Serialization/Arrays"">")
+                        stcknsms12v = stcknsms12v & "<d2p1:string>" & Security.SecurityElement.Escape(CStr(row("TcNo"))) & "</d2p1:string>"
+                        stcknsms12v += ("</To>")
+                        stcknsms12v += ("</Submit>")
+                        Dim sXmlRetun As String = ""
+                        Dim tcknrequest = CType(WebRequest.Create("http://tckn.barabut.com/xml/syncreply/Submit"), HttpWebRequest)
+                        tcknrequest.Method = "POST"
+                        tcknrequest.ContentType = "application/xml"
+                        Dim tw = New StreamWriter(tcknrequest.GetRequestStream())
+                        tw.Write(stcknsms12v)
+                        tw.Flush()
+                        tw.Close()
+                        Dim tresponse As HttpWebResponse = CType(tcknrequest.GetResponse(), HttpWebResponse)
+                        Dim tr = New StreamReader(tresponse.GetResponseStream())
+                        sXmlRetun += tr.ReadToEnd()
+                        sXmlRetun = sXmlRetun.Replace(" xmlns:i=""http://www.w3.org/2001/XMLSchema-instance"" xmlns=""TckApi""", "")
+                        Dim TXmlRetunXmlDocument As New XmlDocument()
+                        TXmlRetunXmlDocument.InnerXml = sXmlRetun
+                        Dim tXmlRetunStatusNode As XmlNode = TXmlRetunXmlDocument.SelectSingleNode("//Status/Description")
+                        If tXmlRetunStatusNode.InnerText = "OK" Then
+                            stcknMessageVodafone = TXmlRetunXmlDocument.SelectSingleNode("//Response/MessageId").InnerText
+                        Else
+
+                            If tXmlRetunStatusNode.InnerText.Contains("Payment Required") Then
+                                UpdateTcknLabel("Yetersiz Kredi.")
+                                Exit Sub
+                            End If
+                        End If
+                    End If
+
+                    Dim stcknMessageAvea = ""
+                    If publicItems.TcknAveaHeader <> "" Then
+
+                        Dim stcknsms12a As String = String.Empty
+                        stcknsms12a += ("<Submit xmlns:i=""http://www.w3.org/2001/XMLSchema-instance"" xmlns=""TckApi"">")
+                        stcknsms12a += ("<Credential>")
+                        stcknsms12a = stcknsms12a & "<Password>" & publicItems.TcknSmsPassword & "</Password>"
+                        stcknsms12a = stcknsms12a & "<Username>" & publicItems.TcknSmsUserName & "</Username>"
+                        stcknsms12a += ("</Credential>")
+                        stcknsms12a = stcknsms12a & "<From>" & Security.SecurityElement.Escape(publicItems.TcknAveaHeader) & "</From>"
+                        stcknsms12a = stcknsms12a & "<Message>" & Security.SecurityElement.Escape(CStr(row("Message"))) & "</Message>"
+                        stcknsms12a += ("<Note></Note>")
+                        stcknsms12a += ("<Operator>Avea</Operator>")
+                        stcknsms12a += ("<ScheduledDeliveryTime i:nil=""true"" />")
+                        stcknsms12a += ("<To xmlns:d2p1=""http://schemas.microsoft.com/2003/10/Serialization/Arrays"">")
+                        stcknsms12a = stcknsms12a & "<d2p1:string>" & Security.SecurityElement.Escape(CStr(row("TcNo"))) & "</d2p1:string>"
+                        stcknsms12a += ("</To>")
+                        stcknsms12a += ("</Submit>")
+                        Dim sXmlRetun As String = ""
+                        Dim tcknrequest = CType(WebRequest.Create("http://tckn.barabut.com/xml/syncreply/Submit"), HttpWebRequest)
+                        tcknrequest.Method = "POST"
+                        tcknrequest.ContentType = "application/xml"
+                        Dim tw = New StreamWriter(tcknrequest.GetRequestStream())
+                        tw.Write(stcknsms12a)
+                        tw.Flush()
+                        tw.Close()
+                        Dim tresponse As HttpWebResponse = CType(tcknrequest.GetResponse(), HttpWebResponse)
+                        Dim tr = New StreamReader(tresponse.GetResponseStream())
+                        sXmlRetun += tr.ReadToEnd()
+                        sXmlRetun = sXmlRetun.Replace(" xmlns:i=""http://www.w3.org/2001/XMLSchema-instance"" xmlns=""TckApi""", "")
+                        Dim TXmlRetunXmlDocument As New XmlDocument()
+                        TXmlRetunXmlDocument.InnerXml = sXmlRetun
+                        Dim tXmlRetunStatusNode As XmlNode = TXmlRetunXmlDocument.SelectSingleNode("//Status/Description")
+                        If tXmlRetunStatusNode.InnerText = "OK" Then
+                            stcknMessageAvea = TXmlRetunXmlDocument.SelectSingleNode("//Response/MessageId").InnerText
+                        Else
+
+                            If tXmlRetunStatusNode.InnerText.Contains("Payment Required") Then
+                                UpdateTcknLabel("Yetersiz Kredi.")
+                                Exit Sub
+                            End If
+                        End If
+                    End If
+                    If stcknMessageTurkcell <> "" Or stcknMessageVodafone <> "" Or stcknMessageAvea <> "" Then
+                        'noteleri ekle.
+                        Dim uygulamaAyar = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
+                        Dim mysqlconnection2 = New MySqlConnection("server=" & uygulamaAyar.ServerIp & ";user=asistan;database=phonebook;port=" & uygulamaAyar.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
+                        Dim mySqlCommand22 = New MySqlCommand("INSERT INTO CustomerNotes(CustomerId,FileAccount,Agent,AgentNumber,Note,Phone,IsPhoneCall,NoteType,TmsgId,VmsgId,AmsgId,TProviderId) Values(@CustomerId,@FileAccount,@Agent,@AgentNumber,@Note,@Phone,1,3,@TmsgId,@VmsgId,@AmsgId,@TProviderId)", mysqlconnection2)
+                        mySqlCommand22.Parameters.AddWithValue("@CustomerId", row("RecId"))
+                        mySqlCommand22.Parameters.AddWithValue("@FileAccount", row("FileAccount"))
+                        mySqlCommand22.Parameters.AddWithValue("@Agent", publicItems.AgentName)
+                        mySqlCommand22.Parameters.AddWithValue("@AgentNumber", publicItems.AgentNumber)
+                        mySqlCommand22.Parameters.AddWithValue("@Note", "SMS Gönderildi - TCKN : " & row("TcNo") & " " & vbNewLine & row("Message"))
+                        mySqlCommand22.Parameters.AddWithValue("@Phone", row("TcNo"))
+                        mySqlCommand22.Parameters.AddWithValue("@TmsgId", stcknMessageTurkcell)
+                        mySqlCommand22.Parameters.AddWithValue("@VmsgId", stcknMessageVodafone)
+                        mySqlCommand22.Parameters.AddWithValue("@AmsgId", stcknMessageAvea)
+                        mySqlCommand22.Parameters.AddWithValue("@TProviderId", publicItems.TcknProviderId)
+                        Serilog.Log.Information("Tckn Sms gönderildi not ekleniyor  3009 {CustomerId} {FileAccount} {Agent} {AgentNumber} {Note} {Phone} {TmsgId} {VmsgId} {AmsgId} {TProviderId}", row("RecId"), row("FileAccount"), publicItems.AgentName, publicItems.AgentNumber, "SMS Gönderildi - TCKN : " & row("TcNo") & " " & vbNewLine & row("Message"), row("TcNo"), stcknMessageTurkcell, stcknMessageVodafone, stcknMessageAvea, publicItems.TcknProviderId)
+                        mysqlconnection2.Open()
+                        mySqlCommand22.ExecuteNonQuery()
+                        mysqlconnection2.Close()
+                        Serilog.Log.Information("Tckn Sms gönderildi not eklendi  3009 {CustomerId} {FileAccount} {Agent} {AgentNumber} {Note} {Phone} {TmsgId} {VmsgId} {AmsgId} {TProviderId}", row("RecId"), row("FileAccount"), publicItems.AgentName, publicItems.AgentNumber, "SMS Gönderildi - TCKN : " & row("TcNo") & " " & vbNewLine & row("Message"), row("TcNo"), stcknMessageTurkcell, stcknMessageVodafone, stcknMessageAvea, publicItems.TcknProviderId)
+
+                        Dim mySqlCommandUpdate = "Update Customers Set LastTcknSmsDate=NOW() Where RecId=@RecId"
+                        Dim mySqlCommand22U = New MySqlCommand(mySqlCommandUpdate, mysqlconnection2)
+                        mySqlCommand22U.Parameters.AddWithValue("@RecId", row("RecId"))
+                        mysqlconnection2.Open()
+                        mySqlCommand22U.ExecuteNonQuery()
+                        mysqlconnection2.Close()
+                    End If
+                Else
+                    Dim ws As New Selviren.TcSms.ServiceSoapClient("ServiceSoap", "http://api2.smartmessage-engage.com/Service.asmx")
+                    Dim stcknMessageId = ""
+                    If publicItems.TcknTurkcellJid <> "" Then
+
+
+                        Dim stcknsms As String = "<SENDTCKNSMS><VERSION/><USR>" & publicItems.TcknSmsUserName & "</USR><PWD>" & publicItems.TcknSmsPassword & "</PWD><MSG></MSG><TID xmlns:p2=""http://www.w3.org/2001/XMLSchema-instance"" p2:nil=""true""/><JID>" & publicItems.TcknTurkcellJid & "</JID><CG>Standart</CG><RCPT_LIST><RCPT><MSG>" & Security.SecurityElement.Escape(Convert.ToString(row("Message"))) & "</MSG><TID xmlns:p4=""http://www.w3.org/2001/XMLSchema-instance"" p4:nil=""true""/><TA>" & Security.SecurityElement.Escape(Convert.ToString(row("TcNo"))) & "</TA><EID/><CG/><VAR/><PDATE/></RCPT></RCPT_LIST></SENDTCKNSMS>"
+                        Dim smsSonuc As String = ws.SENDTCKNSMS(stcknsms)
+                        Dim TXmlRetunXmlDocument As New XmlDocument()
+                        TXmlRetunXmlDocument.InnerXml = smsSonuc
+                        Dim tXmlRetunStatusNode As XmlNode = TXmlRetunXmlDocument.SelectSingleNode("//EXP")
+                        If tXmlRetunStatusNode.InnerText = "OK" Then
+                            stcknMessageId = TXmlRetunXmlDocument.SelectSingleNode("//MSGID").InnerText
+                        End If
+                    End If
+                    Dim stcknMessageIdv = ""
+                    If publicItems.TcknVodafoneJid <> "" Then
+
+                        Dim stcknsmsv As String = "<SENDTCKNSMS><VERSION/><USR>" & publicItems.TcknSmsUserName & "</USR><PWD>" & publicItems.TcknSmsPassword & "</PWD><MSG></MSG><TID xmlns:p2=""http://www.w3.org/2001/XMLSchema-instance"" p2:nil=""true""/><JID>" & publicItems.TcknVodafoneJid & "</JID><CG>Standart</CG><RCPT_LIST><RCPT><MSG>" & Security.SecurityElement.Escape(Convert.ToString(row("Message"))) & "</MSG><TID xmlns:p4=""http://www.w3.org/2001/XMLSchema-instance"" p4:nil=""true""/><TA>" & Security.SecurityElement.Escape(Convert.ToString(row("TcNo"))) & "</TA><EID/><CG/><VAR/><PDATE/></RCPT></RCPT_LIST></SENDTCKNSMS>"
+                        Dim smsSonucv As String = ws.SENDTCKNSMS(stcknsmsv)
+                        Dim TXmlRetunXmlDocumentV As New XmlDocument()
+                        TXmlRetunXmlDocumentV.InnerXml = smsSonucv
+                        Dim tXmlRetunStatusNodeV As XmlNode = TXmlRetunXmlDocumentV.SelectSingleNode("//EXP")
+                        If tXmlRetunStatusNodeV.InnerText = "OK" Then
+                            stcknMessageIdv = TXmlRetunXmlDocumentV.SelectSingleNode("//MSGID").InnerText
+                        End If
+                    End If
+                    Dim stcknMessageIda = ""
+
+
+                    If publicItems.TcknAveaJid <> "" Then
+
+                        Dim stcknsmsa As String = "<SENDTCKNSMS><VERSION/><USR>" & publicItems.TcknSmsUserName & "</USR><PWD>" & publicItems.TcknSmsPassword & "</PWD><MSG></MSG><TID xmlns:p2=""http://www.w3.org/2001/XMLSchema-instance"" p2:nil=""true""/><JID>" & publicItems.TcknAveaJid & "</JID><CG>Standart</CG><RCPT_LIST><RCPT><MSG>" & Security.SecurityElement.Escape(Convert.ToString(row("Message"))) & "</MSG><TID xmlns:p4=""http://www.w3.org/2001/XMLSchema-instance"" p4:nil=""true""/><TA>" & Security.SecurityElement.Escape(Convert.ToString(row("TcNo"))) & "</TA><EID/><CG/><VAR/><PDATE/></RCPT></RCPT_LIST></SENDTCKNSMS>"
+                        Dim smsSonuca As String = ws.SENDTCKNSMS(stcknsmsa)
+                        Dim TXmlRetunXmlDocumentA As New XmlDocument()
+                        TXmlRetunXmlDocumentA.InnerXml = smsSonuca
+                        Dim tXmlRetunStatusNodeA As XmlNode = TXmlRetunXmlDocumentA.SelectSingleNode("//EXP")
+                        If tXmlRetunStatusNodeA.InnerText = "OK" Then
+                            stcknMessageIda = TXmlRetunXmlDocumentA.SelectSingleNode("//MSGID").InnerText
+                        End If
+                    End If
+                    If stcknMessageId <> "" Or stcknMessageIdv <> "" Or stcknMessageIda <> "" Then
+                        'noteleri ekle.
+                        Dim uygulamaAyar = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
+                        Dim mysqlconnection2 = New MySqlConnection("server=" & uygulamaAyar.ServerIp & ";user=asistan;database=phonebook;port=" & uygulamaAyar.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
+                        Dim mySqlCommand22 = New MySqlCommand("INSERT INTO CustomerNotes(CustomerId,FileAccount,Agent,AgentNumber,Note,Phone,IsPhoneCall,NoteType,TmsgId,VmsgId,AmsgId) Values(@CustomerId,@FileAccount,@Agent,@AgentNumber,@Note,@Phone,1,3,@TmsgId,@VmsgId,@AmsgId)", mysqlconnection2)
+                        mySqlCommand22.Parameters.AddWithValue("@CustomerId", row("RecId"))
+                        mySqlCommand22.Parameters.AddWithValue("@FileAccount", row("FileAccount"))
+                        mySqlCommand22.Parameters.AddWithValue("@Agent", publicItems.AgentName)
+                        mySqlCommand22.Parameters.AddWithValue("@AgentNumber", publicItems.AgentNumber)
+                        mySqlCommand22.Parameters.AddWithValue("@Note", "SMS Gönderildi - TCKN : " & row("TcNo") & " " & vbNewLine & row("Message"))
+                        mySqlCommand22.Parameters.AddWithValue("@Phone", row("TcNo"))
+                        mySqlCommand22.Parameters.AddWithValue("@TmsgId", stcknMessageId)
+                        mySqlCommand22.Parameters.AddWithValue("@VmsgId", stcknMessageIdv)
+                        mySqlCommand22.Parameters.AddWithValue("@AmsgId", stcknMessageIda)
+                        Serilog.Log.Information("Tckn Sms gönderildi not ekleniyor  3078 {CustomerId} {FileAccount} {Agent} {AgentNumber} {Note} {Phone} {TmsgId} {VmsgId} {AmsgId}", row("RecId"), row("FileAccount"), publicItems.AgentName, publicItems.AgentNumber, "SMS Gönderildi - TCKN : " & row("TcNo") & " " & vbNewLine & row("Message"), row("TcNo"), stcknMessageId, stcknMessageIdv, stcknMessageIda)
+
+                        mysqlconnection2.Open()
+                        mySqlCommand22.ExecuteNonQuery()
+                        mysqlconnection2.Close()
+                        Serilog.Log.Information("Tckn Sms gönderildi not eklendi  3078 {CustomerId} {FileAccount} {Agent} {AgentNumber} {Note} {Phone} {TmsgId} {VmsgId} {AmsgId}", row("RecId"), row("FileAccount"), publicItems.AgentName, publicItems.AgentNumber, "SMS Gönderildi - TCKN : " & row("TcNo") & " " & vbNewLine & row("Message"), row("TcNo"), stcknMessageId, stcknMessageIdv, stcknMessageIda)
+                        Dim mySqlCommandUpdate = "Update Customers Set LastTcknSmsDate=NOW() Where RecId=@RecId"
+                        Dim mySqlCommand22U = New MySqlCommand(mySqlCommandUpdate, mysqlconnection2)
+                        mySqlCommand22U.Parameters.AddWithValue("@RecId", row("RecId"))
+                        mysqlconnection2.Open()
+                        mySqlCommand22U.ExecuteNonQuery()
+                        mysqlconnection2.Close()
+                    End If
+                End If
+            Next
+            dTckn.Clear()
+            UpdateTcknLabel("Tckn Sms Gönderimi Bitti ")
+            Application.DoEvents()
+        Catch ex As Exception
+            UpdateTcknLabel("Bağlantı Hatası")
+            Application.DoEvents()
+            log.WriteLog("DoTckn", "", ex.ToString())
+
+        End Try
+    End Sub
+    Private Sub UpdateTcknLabel(message As String)
+        If InvokeRequired Then
+            Invoke(New UpdateLabelDelegate(AddressOf UpdateTcknLabel), New Object() {message})
+            Return
+        End If
+        lblTcknStatus.Text = message
+    End Sub
+
+    Private Sub btnRefresh118_Click(sender As Object, e As EventArgs) Handles btnRefresh118.Click
+        Fill118Customers()
+    End Sub
+
+    Private Sub Fill118Customers()
+        Try
+            Dim mysqlconnection = New MySqlConnection("server=" & Model.Servis.AyarServis.SelvirenAyarlarınıOku().ServerIp & ";user=asistan;database=phonebook;port=" & Model.Servis.AyarServis.SelvirenAyarlarınıOku().SqlServerPort & ";Connection Timeout=60000;password=YOUR_DB_PASSWORD;Character Set=latin5")
+            Dim myDbCommand As String = "SELECT Customers.RecId,Customers.GroupId,Customers.FileNo,Customers.FileAccount,Customers.FileDate,Customers.FileType,Customers.FileStatus,Customers.FileStatus2,Customers.FileCloseDate,Customers.Phone0,Customers.Phone1,Customers.Phone2,Customers.Name0,Customers.SentSms,Customers.Phone3,Customers.Name3,Customers.Phone4,Customers.Name4,Customers.Phone5,Customers.Name5,Customers.CreatedDate,Customers.NextCallDate,Customers.LastCallDate,Customers.LastCallExt,Customers.Note,Customers.Note2,Customers.MessageCount,Customers.CallCount,Customers.PromiseDate,Customers.PromiseValue,Customers.PromiseAgent,Customers.Agent,Customers.Ssk,Customers.Total,Customers.City,Customers.Phone0Checked,Customers.UyapChecked,Customers.EsasNo,Customers.IcraDairesi,Customers.UyapCheckResult,Customers.UyapCheckedDate,Groups.GroupName,Customers.TcNo,Customers.BirthDate,Customers.FatherName,Customers.MotherName,Customers.AracAktif ,Customers.SgkAktif ,Customers.BagKurAktif ,Customers.EmekliAktif ,Customers.KamuSgkAktif,Customers.RotatedDate,LastQueryDate,TebligatDurumu,TebligatTarihi,EkAlan1,EkAlan2,EkAlan3,FileCompany    FROM Customers Left Join Groups on Customers.GroupId=Groups.GroupId  where IFNULL(City,'')<>'' "
+            Dim myDbDataAdapter As New MySqlDataAdapter(myDbCommand, mysqlconnection)
+            myDbDataAdapter.SelectCommand.CommandTimeout = ("6000")
+            Dim ds As New DataSet
+            myDbDataAdapter.Fill(ds)
+            dg118.DataSource = ds.Tables(0)
+            If dg118.Views(0).RowCount > 0 Then
+                btnDo118.Enabled = True
+            Else
+                btnDo118.Enabled = False
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.ToString, "Mesaj")
+        End Try
+    End Sub
+    Private Sub btn118Setting_Click(sender As Object, e As EventArgs) Handles btn118Setting.Click
+        Dim frmAyar = New Edit118Settings
+        frmAyar.ShowDialog()
+        publicItems.LoadSettings()
+    End Sub
+
+    Private Sub btnGet118Balance_Click(sender As Object, e As EventArgs) Handles btnGet118Balance.Click
+        Try
+            Dim ws = New Selviren.SorguService.SorguService2SoapClient("SorguService2Soap", "http://api.callturk.com.tr/Service.asmx")
+            Dim kalanKredi As String = ws.GetBalance(publicItems.UserName118, publicItems.Password118)
+            MessageBox.Show("Kalan Kredi : " & kalanKredi, "Bilgi", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Catch ex As Exception
+            MessageBox.Show("Hata : " & ex.ToString, "Hata", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+
+    End Sub
+
+End Class
