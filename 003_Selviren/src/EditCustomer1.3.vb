@@ -22,7 +22,7 @@ Partial Public Class EditCustomer1
             Dim ayar As Model.Dto.Config.UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
             ' Character Set=latin5 selects the Turkish single-byte code page for the session,
             ' which covers letters such as ğ, ş and ı.
-            Dim conn3 As New MySqlConnection("server=" & ayar.ServerIp & ";user=asistan;database=phonebook;port=" & ayar.SqlServerPort & ";Connection Timeout=60;password=<db-password>;Character Set=latin5")
+            Dim conn3 As New MySqlConnection("server=" & ayar.ServerIp & ";user=asistan;database=phonebook;port=" & ayar.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
             Dim sql = "Select GroupId, GroupName FROM Groups"
             Dim command3 As MySqlCommand = New MySqlCommand(sql, conn3)
             conn3.Open()
@@ -230,7 +230,7 @@ Partial Public Class EditCustomer1
                 End If
 
 
-                Dim conn3 As New MySqlConnection("server=" & ayar.ServerIp & ";user=asistan;database=phonebook;port=" & ayar.SqlServerPort & ";Connection Timeout=60;password=<db-password>;Character Set=latin5")
+                Dim conn3 As New MySqlConnection("server=" & ayar.ServerIp & ";user=asistan;database=phonebook;port=" & ayar.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
                 Dim sql = "Select * from Customers Where RecId=@RecId"
                 Dim command3 As MySqlCommand = New MySqlCommand(sql, conn3)
                 command3.Parameters.AddWithValue("@RecId", Id)

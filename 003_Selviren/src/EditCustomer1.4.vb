@@ -15,7 +15,7 @@ Partial Public Class EditCustomer1
             If Id > 0 Then
                 Dim config As Model.Dto.Config.UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
                 Dim cnn As MySqlConnection
-                cnn = New MySqlConnection("server=" + config.ServerIp + ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=DB_PASSWORD;Character Set=latin5")
+                cnn = New MySqlConnection("server=" + config.ServerIp + ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
                 Dim sqlQuery As String = ""
                 ' The IN list is built from fixed literals only, each followed by a comma.
                 If chkShowNotes0.Checked Then
@@ -65,7 +65,7 @@ Partial Public Class EditCustomer1
             If Id > 0 Then
 
                 Dim config As Model.Dto.Config.UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-                Dim cnn = New MySqlConnection("server=" + config.ServerIp + ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=DB_PASSWORD;Character Set=latin5")
+                Dim cnn = New MySqlConnection("server=" + config.ServerIp + ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
 
                 Dim sqlQuery As String = "Select * from CustomerPromises Where CustomerId=@RecId Order by CreatedDate Desc"
                 Dim adapter As New MySqlDataAdapter(sqlQuery, cnn)

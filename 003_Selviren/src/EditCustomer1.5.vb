@@ -25,7 +25,7 @@ Partial Public Class EditCustomer1
             ' inserts a new row.
             If Id > 0 Then
                 Dim appConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-                Dim mc123 = New MySqlConnection("server=" & appConfig.ServerIp & ";user=asistan;database=phonebook;port=" & appConfig.SqlServerPort & ";Connection Timeout=60;password=<DB_PASSWORD>;Character Set=latin5")
+                Dim mc123 = New MySqlConnection("server=" & appConfig.ServerIp & ";user=asistan;database=phonebook;port=" & appConfig.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
                 ' CreatedDate=CreatedDate leaves the column unchanged. It keeps the SET clause
                 ' non-empty even when nothing changed, so every fragment after it can start with a
                 ' comma.
@@ -301,7 +301,7 @@ Partial Public Class EditCustomer1
 
             Else
                 Dim appConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-                Dim mc12 = New MySqlConnection("server=" & appConfig.ServerIp & ";user=asistan;database=phonebook;port=" & appConfig.SqlServerPort & ";Connection Timeout=60;password=<DB_PASSWORD>;Character Set=latin5")
+                Dim mc12 = New MySqlConnection("server=" & appConfig.ServerIp & ";user=asistan;database=phonebook;port=" & appConfig.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
                 ' The second statement returns the generated key. ExecuteScalar reads the first
                 ' column of the first row, which comes from the SELECT because the INSERT returns
                 ' no rows.

@@ -7,7 +7,7 @@ Partial Public Class EditCustomer1
     Private Sub BindGsmByTc()
         Try
             Dim ConfigAs34 = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-            Dim con As New MySqlConnection($"server={ConfigAs34.ServerIp};user=asistan;database=phonebook;port={ConfigAs34.SqlServerPort};Connection Timeout=60;password=<password>;Character Set=latin5")
+            Dim con As New MySqlConnection($"server={ConfigAs34.ServerIp};user=asistan;database=phonebook;port={ConfigAs34.SqlServerPort};Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
             ' Status codes 0 to 4 become readable labels in Status2, and any other code gives NULL
             ' there. The newest rows come first.
             Dim Sql As String = "Select *,Case When Status=0 Then 'Görüşülmedi'  When Status=1 Then 'Kendisi'  When Status=2 Then 'İsim Benzerliği' When Status=3 Then 'Aranmayacak' When Status=4 Then 'Yakını' End as Status2 from CustomersGsmByTc Where CustomerId=@RecId Order by CreatedDate Desc"
@@ -41,7 +41,7 @@ Partial Public Class EditCustomer1
         If Phones1.Length > 0 Then
             For Each item In Phones1
                 Dim ConfigAs34 = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-                Dim con As New MySqlConnection("server=" & ConfigAs34.ServerIp & ";user=asistan;database=phonebook;port=" & ConfigAs34.SqlServerPort & ";Connection Timeout=60;password=<password>;Character Set=latin5")
+                Dim con As New MySqlConnection("server=" & ConfigAs34.ServerIp & ";user=asistan;database=phonebook;port=" & ConfigAs34.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
                 ' NOT EXISTS skips a phone this customer already has, so the row count is 0 and
                 ' Count stays the same. New rows always start with Status 0.
                 Dim Sql As String = "INSERT INTO CustomersGsmByTc(CustomerId,Phone,Operator,Agent,AgentNumber,Status) Select @CustomerId,@Phone,@Operator,@Agent,@AgentNumber,0 From DUAL Where NOT EXISTS(SELECT CustomerId FROM CustomersGsmByTc WHERE CustomerId=@CustomerId and Phone=@Phone) Limit 1"
@@ -74,7 +74,7 @@ Partial Public Class EditCustomer1
             If MessageBox.Show("Bu kaydı silmek istediğinizden eminmisiniz.?", "Silme Onayı", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
 
                 Dim ConfigAs34 = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-                Dim Con As New MySqlConnection("server=" & ConfigAs34.ServerIp & ";user=asistan;database=phonebook;port=" & ConfigAs34.SqlServerPort & ";Connection Timeout=60;password=<password>;Character Set=latin5")
+                Dim Con As New MySqlConnection("server=" & ConfigAs34.ServerIp & ";user=asistan;database=phonebook;port=" & ConfigAs34.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
                 Dim Sql As String = "Delete from CustomersGsmByTc Where RecId=@RecId"
                 Dim Cmd As New MySqlCommand(Sql, Con)
                 Cmd.Parameters.AddWithValue("@RecId", RecId)

@@ -26,7 +26,7 @@ Partial Public Class EditExtension
                                                     "database=asterisk;" &
                                                     "port=" & cfg.SqlServerPort & ";" &
                                                     "Connection Timeout=60;" &
-                                                    "password=CHANGE_ME;Character Set=latin5")
+                                                    "password=YOUR_DB_PASSWORD;Character Set=latin5")
                 ' sip is joined twice, once per keyword, so each alias supplies one value. Because
                 ' the WHERE filters on both keywords, an extension missing either sip row returns
                 ' no row at all. CRM columns such as Password and the limits come from cu.*.
@@ -226,7 +226,7 @@ Partial Public Class EditExtension
                                                         "database=phonebook;" &
                                                         "port=" & cfg.SqlServerPort & ";" &
                                                         "Connection Timeout=60;" &
-                                                        "password=CHANGE_ME;Character Set=latin5")
+                                                        "password=YOUR_DB_PASSWORD;Character Set=latin5")
                     ' Global CRM settings live in the single row RecId=1. Per-user flags such as
                     ' IsAdmin, IsEditor, CanSpy, AutoFilter and ShowOnList are not taken from it.
                     Dim sql = "Select * from CrmSettings Where RecId=1"

@@ -30,7 +30,7 @@ Public Class EditSms
         Dim config As Model.Dto.Config.UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
         ' The connection uses the latin5 character set, so text outside that set does not
         ' round-trip through the database.
-        Dim strConnection As String = "server=" & config.ServerIp & ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=<DB_PASSWORD>;Character Set=latin5"
+        Dim strConnection As String = "server=" & config.ServerIp & ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5"
         Dim myConn As New MySqlConnection(strConnection)
         ' Only the settings row with RecId 1 supplies the headers.
         Dim StrSql As String = "Select * from CrmSettings Where RecId=1"
@@ -63,7 +63,7 @@ Public Class EditSms
     Private Sub bind()
         If Id > 0 Then
             Dim config As Model.Dto.Config.UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-            Dim strConnection As String = "server=" & config.ServerIp & ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=<DB_PASSWORD>;Character Set=latin5"
+            Dim strConnection As String = "server=" & config.ServerIp & ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5"
             Dim myConn As New MySqlConnection(strConnection)
             Dim StrSql As String = "Select * from SmsMessages Where RecId=@RecId"
             Dim myCmd As New MySqlCommand(StrSql, myConn)
@@ -102,7 +102,7 @@ Public Class EditSms
         ' closed dialog.
         If Id > 0 Then
             Dim config As Model.Dto.Config.UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-            Dim strConnection As String = "server=" & config.ServerIp & ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=<DB_PASSWORD>;Character Set=latin5"
+            Dim strConnection As String = "server=" & config.ServerIp & ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5"
             Dim myConn As New MySqlConnection(strConnection)
             Dim StrSql As String = "Update SmsMessages set name=@name,fixed=@fixed,message=@message,header=@header Where RecId=@RecId "
             Dim myCmd As New MySqlCommand(StrSql, myConn)
@@ -122,7 +122,7 @@ Public Class EditSms
 
         Else
             Dim config As Model.Dto.Config.UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-            Dim strConnection As String = "server=" & config.ServerIp & ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=<DB_PASSWORD>;Character Set=latin5"
+            Dim strConnection As String = "server=" & config.ServerIp & ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5"
             Dim myConn As New MySqlConnection(strConnection)
             Dim StrSql As String = "INSERT INTO SmsMessages(fixed,name,message,header) Values(@fixed,@name,@message,@header)"
             Dim myCmd As New MySqlCommand(StrSql, myConn)

@@ -20,7 +20,7 @@ Public Class EditSmsSettings
     Private Sub bind()
 
         Dim UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-        Dim dbConnection As New MySqlConnection("server=" & UygulamaConfig.ServerIp & ";user=asistan;database=phonebook;port=" & UygulamaConfig.SqlServerPort & ";Connection Timeout=60;password=<DB_PASSWORD>;Character Set=latin5")
+        Dim dbConnection As New MySqlConnection("server=" & UygulamaConfig.ServerIp & ";user=asistan;database=phonebook;port=" & UygulamaConfig.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
         Dim strSQL As String = "Select * from CrmSettings Where RecId=1"
         Dim komut As New MySqlCommand(strSQL, dbConnection)
         dbConnection.Open()
@@ -49,7 +49,7 @@ Public Class EditSmsSettings
 
     Private Sub btnOk_Click(sender As Object, e As EventArgs) Handles btnOk.Click
         Dim UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-        Dim dbConnection As New MySqlConnection("server=" & UygulamaConfig.ServerIp & ";user=asistan;database=phonebook;port=" & UygulamaConfig.SqlServerPort & ";Connection Timeout=60;password=<DB_PASSWORD>;Character Set=latin5")
+        Dim dbConnection As New MySqlConnection("server=" & UygulamaConfig.ServerIp & ";user=asistan;database=phonebook;port=" & UygulamaConfig.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
         ' This writes only the RecId=1 row, so nothing is saved when that row is absent.
         Dim strSQL As String = "Update CrmSettings set SmsHeader=@SmsHeader,SmsHeader2=@SmsHeader2,SmsHeader3=@SmsHeader3,SmsPassword=@SmsPassword,SmsUserName=@SmsUserName,SmsEncoding=@SmsEncoding Where RecId=1 "
         Dim komut As New MySqlCommand(strSQL, dbConnection)

@@ -30,7 +30,7 @@ Public Class EditTcknSms
     Private Sub bind()
         If Id > 0 Then
             Dim cfg = AyarServis.SelvirenAyarlarınıOku()
-            Dim mySqlConnection As New MySqlConnection("server=" & cfg.ServerIp & ";user=asistan;database=phonebook;port=" & cfg.SqlServerPort & ";Connection Timeout=60;password=<DB_PASSWORD>;Character Set=latin5")
+            Dim mySqlConnection As New MySqlConnection("server=" & cfg.ServerIp & ";user=asistan;database=phonebook;port=" & cfg.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
             Dim sqlKomut As String = "Select * from TcknSmsMessages Where RecId=@RecId"
             Dim sqlCmd As New MySqlCommand(sqlKomut, mySqlConnection)
 
@@ -62,7 +62,7 @@ Public Class EditTcknSms
         ' An Id with no matching row updates nothing, yet the dialog still returns OK.
         If Id > 0 Then
             Dim cfg = AyarServis.SelvirenAyarlarınıOku()
-            Dim mySqlConnection As New MySqlConnection("server=" & cfg.ServerIp & ";user=asistan;database=phonebook;port=" & cfg.SqlServerPort & ";Connection Timeout=60;password=<DB_PASSWORD>;Character Set=latin5")
+            Dim mySqlConnection As New MySqlConnection("server=" & cfg.ServerIp & ";user=asistan;database=phonebook;port=" & cfg.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
             Dim sqlKomut As String = "Update TcknSmsMessages set name=@name,fixed=@fixed,message=@message Where RecId=@RecId "
             Dim sqlCmd As New MySqlCommand(sqlKomut, mySqlConnection)
 
@@ -78,7 +78,7 @@ Public Class EditTcknSms
             Me.Close()
         Else
             Dim cfg = AyarServis.SelvirenAyarlarınıOku()
-            Dim mySqlConnection As New MySqlConnection("server=" & cfg.ServerIp & ";user=asistan;database=phonebook;port=" & cfg.SqlServerPort & ";Connection Timeout=60;password=<DB_PASSWORD>;Character Set=latin5")
+            Dim mySqlConnection As New MySqlConnection("server=" & cfg.ServerIp & ";user=asistan;database=phonebook;port=" & cfg.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
             Dim sqlKomut As String = "INSERT INTO TcknSmsMessages(fixed,name,message) Values(@fixed,@name,@message)"
             Dim sqlCmd As New MySqlCommand(sqlKomut, mySqlConnection)
             sqlCmd.Parameters.AddWithValue("@fixed", ddlfixed.SelectedItem.Value)

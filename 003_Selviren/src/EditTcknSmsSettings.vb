@@ -14,7 +14,7 @@ Public Class EditTcknSmsSettings
     Private Sub bind()
         Dim _ayar As Dto.Config.UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
         With _ayar
-            Dim cnx As New MySqlConnection("server=" & _ayar.ServerIp & ";user=asistan;database=phonebook;port=" & _ayar.SqlServerPort & ";Connection Timeout=60;password=<DB_PASSWORD>;Character Set=latin5")
+            Dim cnx As New MySqlConnection("server=" & _ayar.ServerIp & ";user=asistan;database=phonebook;port=" & _ayar.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
 
             Dim Sql As String = "Select * from CrmSettings Where RecId=1"
             Dim cmd As New MySqlCommand(Sql, cnx)
@@ -100,7 +100,7 @@ Public Class EditTcknSmsSettings
     Private Sub btnOk2_Click(sender As Object, e As EventArgs) Handles btnOk2.Click
         Dim _ayar As Dto.Config.UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
         With _ayar
-            Dim cnx As New MySqlConnection("server=" & _ayar.ServerIp & ";user=asistan;database=phonebook;port=" & _ayar.SqlServerPort & ";Connection Timeout=60;password=<DB_PASSWORD>;Character Set=latin5")
+            Dim cnx As New MySqlConnection("server=" & _ayar.ServerIp & ";user=asistan;database=phonebook;port=" & _ayar.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
 
             Dim Sql = "Update CrmSettings set TcknProviderId=@TcknProviderId,TcknSmsUserName=@TcknSmsUserName,TcknSmsPassword=@TcknSmsPassword,TcknTurkcellHeader=@TcknTurkcellHeader,TcknVodafoneHeader=@TcknVodafoneHeader,TcknAveaHeader=@TcknAveaHeader  Where RecId=1 "
             Dim cmd As New MySqlCommand(Sql, cnx)
@@ -158,7 +158,7 @@ Public Class EditTcknSmsSettings
 
                 Dim _ayar As Dto.Config.UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
                 With _ayar
-                    Dim cnx As New MySqlConnection("server=" & _ayar.ServerIp & ";user=asistan;database=phonebook;port=" & _ayar.SqlServerPort & ";Connection Timeout=60;password=<DB_PASSWORD>;Character Set=latin5")
+                    Dim cnx As New MySqlConnection("server=" & _ayar.ServerIp & ";user=asistan;database=phonebook;port=" & _ayar.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
 
                     Dim Sql = "Update CrmSettings set TcknTurkcellCid=@TcknTurkcellCid,TcknTurkcellJid=@TcknTurkcellJid  Where RecId=1 "
                     Dim cmd As New MySqlCommand(Sql, cnx)
@@ -226,7 +226,7 @@ Public Class EditTcknSmsSettings
 
                 Dim _ayar As Dto.Config.UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
                 With _ayar
-                    Dim cnx As New MySqlConnection("server=" & _ayar.ServerIp & ";user=asistan;database=phonebook;port=" & _ayar.SqlServerPort & ";Connection Timeout=60;password=<DB_PASSWORD>;Character Set=latin5")
+                    Dim cnx As New MySqlConnection("server=" & _ayar.ServerIp & ";user=asistan;database=phonebook;port=" & _ayar.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
 
                     Dim Sql = "Update CrmSettings set TcknVodafoneCid=@TcknVodafoneCid,TcknVodafoneJid=@TcknVodafoneJid  Where RecId=1 "
                     Dim cmd As New MySqlCommand(Sql, cnx)
@@ -294,7 +294,7 @@ Public Class EditTcknSmsSettings
 
                 Dim _ayar As Dto.Config.UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
                 With _ayar
-                    Dim cnx As New MySqlConnection("server=" & _ayar.ServerIp & ";user=asistan;database=phonebook;port=" & _ayar.SqlServerPort & ";Connection Timeout=60;password=<DB_PASSWORD>;Character Set=latin5")
+                    Dim cnx As New MySqlConnection("server=" & _ayar.ServerIp & ";user=asistan;database=phonebook;port=" & _ayar.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
 
                     Dim Sql = "Update CrmSettings set TcknAveaCid=@TcknAveaCid,TcknAveaJid=@TcknAveaJid  Where RecId=1 "
                     Dim cmd As New MySqlCommand(Sql, cnx)

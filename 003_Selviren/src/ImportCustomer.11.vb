@@ -109,7 +109,7 @@ Partial Public Class ImportCustomer
                                     ' Each row opens and closes its own connection. A failure on
                                     ' one row lands in the row-level Catch and does not end the
                                     ' run.
-                                    Dim Con As New MySqlConnection("server=" & appSettings.ServerIp & ";user=asistan;database=phonebook;port=" & appSettings.SqlServerPort & ";Connection Timeout=60;password=<password>;")
+                                    Dim Con As New MySqlConnection("server=" & appSettings.ServerIp & ";user=asistan;database=phonebook;port=" & appSettings.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;")
                                     Dim Sorgu As String = "Update Customers set Total=@Total,FileStatus=@FileStatus,IcraDairesi=@IcraDairesi,EsasNo=@EsasNo,FileCloseDate=@FileCloseDate"
                                     Sorgu += " Where RecId=@RecId "
                                     Dim Command As New MySqlCommand(Sorgu, Con)
@@ -197,7 +197,7 @@ Partial Public Class ImportCustomer
                                     silinen += 1
                                 Else
                                     Console.WriteLine("insert")
-                                    Dim Con As New MySqlConnection("server=" & appSettings.ServerIp & ";user=asistan;database=phonebook;port=" & appSettings.SqlServerPort & ";Connection Timeout=60;password=<password>;")
+                                    Dim Con As New MySqlConnection("server=" & appSettings.ServerIp & ";user=asistan;database=phonebook;port=" & appSettings.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;")
                                     Dim Sorgu As String = "INSERT INTO Customers(FileNo,GroupId,Total,IcraDairesi,EsasNo,FileDate,FileType,FileStatus,FileCloseDate,TcNo,FileAccount,Name0,FileCompany,BirthDate,FatherName,MotherName,Phone0,Phone1,Phone2,Phone3,Phone4,Phone5,City,Note,Agent,TebligatDurumu,TebligatTarihi)"
                                     Sorgu += " Values(@FileNo,@GroupId,@Total,@IcraDairesi,@EsasNo,@FileDate,@FileType,@FileStatus,@FileCloseDate,@TcNo,@FileAccount,@Name0,@FileCompany,@BirthDate,@FatherName,@MotherName,@Phone0,@Phone1,@Phone2,@Phone3,@Phone4,@Phone5,@City,@Note,@Agent,@TebligatDurumu,@TebligatTarihi)"
                                     Dim Command As New MySqlCommand(Sorgu, Con)

@@ -102,7 +102,7 @@ Partial Public Class ImportCustomer
                     ' and is updated. Otherwise a new customer is inserted.
                     Dim kyt_recid As Integer = GetRecordId(selectedGroup, dr("servis_dosya_id"))
                     If kyt_recid > 0 Then
-                        Dim con As New MySqlConnection("server=" & ayar.ServerIp & ";user=asistan;database=phonebook;port=" & ayar.SqlServerPort & ";Connection Timeout=60;password=DB_PASSWORD_PLACEHOLDER;")
+                        Dim con As New MySqlConnection("server=" & ayar.ServerIp & ";user=asistan;database=phonebook;port=" & ayar.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;")
                         ' Known files get only balance, status, office, file number and close date
                         ' refreshed. Name, phones and address notes are left as stored.
                         Dim query As String = "Update Customers set Total=@Total,FileStatus=@FileStatus,IcraDairesi=@IcraDairesi,EsasNo=@EsasNo,FileCloseDate=@FileCloseDate"
@@ -137,7 +137,7 @@ Partial Public Class ImportCustomer
                         Log.Information("btnOkYts5_Click not eklendi CustomerId : {CustomerId} Agent : {Agent} AgentNumber : {AgentNumber} Note : {Note} NoteType : {NoteType}", kyt_recid, AgentName, AgentNumber, "Güncelleme : Excel Toplu Güncelleme", 2)
                         record_updated = record_updated + 1
                     Else
-                        Dim con As New MySqlConnection("server=" & ayar.ServerIp & ";user=asistan;database=phonebook;port=" & ayar.SqlServerPort & ";Connection Timeout=60;password=DB_PASSWORD_PLACEHOLDER;")
+                        Dim con As New MySqlConnection("server=" & ayar.ServerIp & ";user=asistan;database=phonebook;port=" & ayar.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;")
                         Dim query As String = "INSERT INTO Customers(FileNo,GroupId,Total,IcraDairesi,EsasNo,FileDate,FileType,FileStatus,FileCloseDate,TcNo,FileAccount,Name0,FileCompany,BirthDate,FatherName,MotherName,Phone0,Phone1,Phone2,Phone3,Phone4,Phone5,City,Note,Agent,TebligatDurumu,TebligatTarihi) Values(@FileNo,@GroupId,@Total,@IcraDairesi,@EsasNo,@FileDate,@FileType,@FileStatus,@FileCloseDate,@TcNo,@FileAccount,@Name0,@FileCompany,@BirthDate,@FatherName,@MotherName,@Phone0,@Phone1,@Phone2,@Phone3,@Phone4,@Phone5,@City,@Note,@Agent,@TebligatDurumu,@TebligatTarihi)"
                         Dim cmd As New MySqlCommand(query, con)
                         cmd.Parameters.AddWithValue("@FileNo", ChkNothing(dr("servis_dosya_id"), ""))

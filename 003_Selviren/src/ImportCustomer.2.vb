@@ -44,7 +44,7 @@ Partial Public Class ImportCustomer
             ' latin5 is MySQL's Turkish character set, so Turkish letters in group names are read
             ' correctly. With the 60-second timeout, an unreachable server can hold up the form's
             ' loading for up to a minute before the message appears.
-            Dim baglanti As New MySql.Data.MySqlClient.MySqlConnection("server=" & config.ServerIp & ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=DB_PASSWORD_PLACEHOLDER;Character Set=latin5")
+            Dim baglanti As New MySql.Data.MySqlClient.MySqlConnection("server=" & config.ServerIp & ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
             Dim query As String
             Dim komut As MySqlCommand
 

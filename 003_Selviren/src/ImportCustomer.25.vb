@@ -100,7 +100,7 @@ Partial Public Class ImportCustomer
                     ' the selected group.
                     Dim RecId As Integer = GetRecordId(selectedGroup, rowD("Servis Dosya ID"))
                     If RecId > 0 Then
-                        Dim conn As New MySqlConnection("server=" & AppCfg.ServerIp & ";user=asistan;database=phonebook;port=" & AppCfg.SqlServerPort & ";Connection Timeout=60;password=CHANGE_ME;")
+                        Dim conn As New MySqlConnection("server=" & AppCfg.ServerIp & ";user=asistan;database=phonebook;port=" & AppCfg.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;")
                         Dim cmd As MySqlCommand
                         Dim sql As String
                         sql = ""
@@ -155,7 +155,7 @@ Partial Public Class ImportCustomer
 
                         updated = updated + 1
                     Else
-                        Dim conn As New MySqlConnection("server=" & AppCfg.ServerIp & ";user=asistan;database=phonebook;port=" & AppCfg.SqlServerPort & ";Connection Timeout=60;password=CHANGE_ME;")
+                        Dim conn As New MySqlConnection("server=" & AppCfg.ServerIp & ";user=asistan;database=phonebook;port=" & AppCfg.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;")
                         Dim cmd As MySqlCommand
                         Dim sql As String
                         sql = ""

@@ -102,7 +102,7 @@ Partial Public Class ImportCustomer
 						Dim id As Integer = GetRecordId(GroupId, dr("Takip ID"))
 
 						If id > 0 Then
-							Dim Conn As New MySql.Data.MySqlClient.MySqlConnection("server=" & ayar.ServerIp & ";user=asistan;database=phonebook;port=" & ayar.SqlServerPort & ";Connection Timeout=60;password=DB_PASSWORD;")
+							Dim Conn As New MySql.Data.MySqlClient.MySqlConnection("server=" & ayar.ServerIp & ";user=asistan;database=phonebook;port=" & ayar.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;")
 							Dim cmdString As String = "Update Customers set Total=@Total,FileStatus=@FileStatus,IcraDairesi=@IcraDairesi,EsasNo=@EsasNo,FileCloseDate=@FileCloseDate"
 							cmdString += " Where RecId=@RecId "
 							Dim cmd As New MySql.Data.MySqlClient.MySqlCommand(cmdString, Conn)
@@ -143,7 +143,7 @@ Partial Public Class ImportCustomer
 							Log.Information("btnOkTurkcell_Click log eklendi CustomerId : {CustomerId} Agent : {Agent} AgentNumber : {AgentNumber} Note : {Note} NoteType : {NoteType}", id, AgentName, AgentNumber, "Güncelleme : Excel Topu Güncelleme", 2)
 							dbUpdate = dbUpdate + 1
 						Else
-							Dim Conn As New MySql.Data.MySqlClient.MySqlConnection("server=" & ayar.ServerIp & ";user=asistan;database=phonebook;port=" & ayar.SqlServerPort & ";Connection Timeout=60;password=DB_PASSWORD;")
+							Dim Conn As New MySql.Data.MySqlClient.MySqlConnection("server=" & ayar.ServerIp & ";user=asistan;database=phonebook;port=" & ayar.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;")
 							Dim cmdString As String = "INSERT INTO Customers(FileNo,GroupId,Total,IcraDairesi,EsasNo,FileDate,FileType,FileStatus,FileCloseDate,TcNo,FileAccount,Name0,FileCompany,BirthDate,FatherName,MotherName,Phone0,Phone1,Phone2,Phone3,Phone4,Phone5,City,Note,Agent,TebligatDurumu,TebligatTarihi) Values(@FileNo,@GroupId,@Total,@IcraDairesi,@EsasNo,@FileDate,@FileType,@FileStatus,@FileCloseDate,@TcNo,@FileAccount,@Name0,@FileCompany,@BirthDate,@FatherName,@MotherName,@Phone0,@Phone1,@Phone2,@Phone3,@Phone4,@Phone5,@City,@Note,@Agent,@TebligatDurumu,@TebligatTarihi)"
 							Dim cmd As New MySql.Data.MySqlClient.MySqlCommand(cmdString, Conn)
 							cmd.Parameters.AddWithValue("@FileNo", ChkNothing(dr("Takip ID"), ""))

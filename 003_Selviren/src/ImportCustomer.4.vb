@@ -115,7 +115,7 @@ Partial Public Class ImportCustomer
                         If gridRow > 0 Then
                             ' A new connection is built for each row and opened only around each
                             ' command.
-                            Dim mySqlConnectionStr As String = "server=" & config_.ServerIp & ";user=asistan;database=phonebook;port=" & config_.SqlServerPort & ";Connection Timeout=60;password=<DB_PASSWORD>;"
+                            Dim mySqlConnectionStr As String = "server=" & config_.ServerIp & ";user=asistan;database=phonebook;port=" & config_.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;"
                             Dim sqlConnection As New MySqlConnection(mySqlConnectionStr)
                             ' The dependent tables are cleared before the Customers row itself.
                             ' The five statements run in one command with no transaction, so a
@@ -140,7 +140,7 @@ Partial Public Class ImportCustomer
                     ' A positive id means a matching record exists and is updated. Zero or a
                     ' negative value falls through to an insert.
                     If gridRow > 0 Then
-                        Dim mySqlConnectionStr As String = "server=" & config_.ServerIp & ";user=asistan;database=phonebook;port=" & config_.SqlServerPort & ";Connection Timeout=60;password=<DB_PASSWORD>;"
+                        Dim mySqlConnectionStr As String = "server=" & config_.ServerIp & ";user=asistan;database=phonebook;port=" & config_.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;"
                         Dim sqlConnection As New MySqlConnection(mySqlConnectionStr)
                         ' FileNo and GroupId are always rewritten. Every other column is set only
                         ' when its item is ticked in the dialog, so unticked columns keep their
@@ -338,7 +338,7 @@ Partial Public Class ImportCustomer
                         Log.Information("Not Eklendi içeri aktarırken {CustomerId} : {Agent} : {AgentNumber} : {Note} : {NoteType}", gridRow, publicitems.AgentName, publicitems.AgentNumber, "Güncelleme : Excel Toplu Güncelleme", 2)
                         UpdatedRow += 1
                     Else
-                        Dim mySqlConnectionStr As String = "server=" & config_.ServerIp & ";user=asistan;database=phonebook;port=" & config_.SqlServerPort & ";Connection Timeout=60;password=<DB_PASSWORD>;"
+                        Dim mySqlConnectionStr As String = "server=" & config_.ServerIp & ";user=asistan;database=phonebook;port=" & config_.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;"
                         Dim sqlConnection As New MySqlConnection(mySqlConnectionStr)
                         Dim commandText As String = "INSERT INTO Customers" _
                             & "(FileNo,TcNo,BirthDate,FatherName,MotherName,GroupId,EsasNo,IcraDairesi,UyapChecked,FileAccount" _

@@ -94,7 +94,7 @@ Partial Public Class ImportCustomer
                     ' updated, otherwise it is inserted.
                     Dim RecId As Integer = GetRecordId(GroupId, row("BuroFoyNo"))
                     If RecId > 0 Then
-                        Dim conStrDest As New MySqlConnection("server=" & uyg.ServerIp & ";user=asistan;database=phonebook;port=" & uyg.SqlServerPort & ";Connection Timeout=60;password=<DB_PASSWORD>;")
+                        Dim conStrDest As New MySqlConnection("server=" & uyg.ServerIp & ";user=asistan;database=phonebook;port=" & uyg.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;")
                         ' Existing cases only get these five columns refreshed. Contact details,
                         ' group and file number are left as stored.
                         Dim sqlComDest0 As String = "Update Customers set Total=@Total,FileStatus=@FileStatus,IcraDairesi=@IcraDairesi,EsasNo=@EsasNo,FileCloseDate=@FileCloseDate"
@@ -138,7 +138,7 @@ Partial Public Class ImportCustomer
                     Else
                         'Kayıt Yoksa ekleniyor
 
-                        Dim conStrDest As New MySqlConnection("server=" & uyg.ServerIp & ";user=asistan;database=phonebook;port=" & uyg.SqlServerPort & ";Connection Timeout=60;password=<DB_PASSWORD>;")
+                        Dim conStrDest As New MySqlConnection("server=" & uyg.ServerIp & ";user=asistan;database=phonebook;port=" & uyg.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;")
                         Dim sqlComDest0 As String = "INSERT INTO Customers(FileNo,GroupId,Total,IcraDairesi,EsasNo,FileDate,FileType,FileStatus,FileCloseDate,TcNo,FileAccount,Name0,FileCompany,BirthDate,FatherName,MotherName,Phone0,Phone1,Phone2,Phone3,Phone4,Phone5,City,Note,Agent,TebligatDurumu) Values(@FileNo,@GroupId,@Total,@IcraDairesi,@EsasNo,@FileDate,@FileType,@FileStatus,@FileCloseDate,@TcNo,@FileAccount,@Name0,@FileCompany,@BirthDate,@FatherName,@MotherName,@Phone0,@Phone1,@Phone2,@Phone3,@Phone4,@Phone5,@City,@Note,@Agent,@TebligatDurumu)"
                         Dim sqlCmdDest0 As New MySqlCommand(sqlComDest0, conStrDest)
                         sqlCmdDest0.Parameters.AddWithValue("@FileNo", ChkNothing(row("BuroFoyNo"), ""))

@@ -140,7 +140,7 @@ Partial Public Class ImportCustomer
         & "user=asistan;database=phonebook;" _
         & "port=" & ayarlar.SqlServerPort & ";" _
         & "Connection Timeout=60;" _
-        & "password=<password>;")
+        & "password=YOUR_DB_PASSWORD;")
 
 
                         Dim updateSql = ""
@@ -215,7 +215,7 @@ Partial Public Class ImportCustomer
                 & "user=asistan;database=phonebook;" _
                 & "port=" & ayarlar.SqlServerPort & ";" _
                 & "Connection Timeout=60;" _
-                & "password=<password>;")
+                & "password=YOUR_DB_PASSWORD;")
 
                         Dim sqlAdd = ""
                         ' The closing date alone decides the new file's status: "İnfaz" with one,

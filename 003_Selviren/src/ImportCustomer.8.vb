@@ -132,7 +132,7 @@ Partial Public Class ImportCustomer
                     ' result above zero updates that record; anything else inserts a new debtor.
                     Dim c As Integer = GetRecordId(GroupId, CStr(row(0)))
                     If c > 0 Then
-                        Dim strConnectionPhone As String = "server=" & ayar.ServerIp & ";user=asistan;database=phonebook;port=" & ayar.SqlServerPort & ";Connection Timeout=60;password=<DB_PASSWORD>;"
+                        Dim strConnectionPhone As String = "server=" & ayar.ServerIp & ";user=asistan;database=phonebook;port=" & ayar.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;"
                         Dim ConnectionPhone As New MySqlConnection(strConnectionPhone)
                         Dim MysqlCommandPhone As MySqlCommand
                         Dim strSqlPhone = "Update Customers set Total=@Total,FileStatus=@FileStatus,IcraDairesi=@IcraDairesi,EsasNo=@EsasNo,FileCloseDate=@FileCloseDate"
@@ -171,7 +171,7 @@ Partial Public Class ImportCustomer
 
                         Updatecount += 1
                     Else
-                        Dim strConnectionPhone As String = "server=" & ayar.ServerIp & ";user=asistan;database=phonebook;port=" & ayar.SqlServerPort & ";Connection Timeout=60;password=<DB_PASSWORD>;"
+                        Dim strConnectionPhone As String = "server=" & ayar.ServerIp & ";user=asistan;database=phonebook;port=" & ayar.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;"
                         Dim ConnectionPhone As New MySqlConnection(strConnectionPhone)
 
                         Dim MysqlCommandPhone As MySqlCommand

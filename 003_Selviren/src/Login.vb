@@ -65,7 +65,7 @@ Public Class Login
         If txtName.Text.Trim <> "" And txtPassword.Text <> "" Then
             Try
                 Dim ayarlar = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-                Dim conn As New MySqlConnection("server=" & ayarlar.ServerIp & ";user=asistan;database=phonebook;port=" & ayarlar.SqlServerPort & ";Connection Timeout=60;password=<DB_PASSWORD>;Character Set=latin5")
+                Dim conn As New MySqlConnection("server=" & ayarlar.ServerIp & ";user=asistan;database=phonebook;port=" & ayarlar.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
 
                 Dim cmdSela As New MySqlCommand("SELECT UserId FROM CrmUsers where Password=@Password and UserId=@UserId and IsAdmin='True'", conn)
                 cmdSela.Parameters.AddWithValue("@UserId", txtName.Text)

@@ -33,7 +33,7 @@ Public Class ReportTcByGsm
         Try
 
             Dim c As UygulamaConfig = AyarServis.SelvirenAyarlarınıOku()
-            Dim myConn As MySqlConnection = New MySqlConnection($"server={c.ServerIp};user=asistan;database=phonebook;port={c.SqlServerPort};Connection Timeout=60;password=<db-password>;Character Set=latin5")
+            Dim myConn As MySqlConnection = New MySqlConnection($"server={c.ServerIp};user=asistan;database=phonebook;port={c.SqlServerPort};Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
             ' The inner join drops customers with no CustomersGsmByTc row and repeats a customer
             ' once per phone row. The left join keeps customers without a group, leaving GroupName
             ' empty. Null or empty TcNo rows are excluded.

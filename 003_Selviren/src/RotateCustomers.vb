@@ -29,7 +29,7 @@ Public Class RotateCustomers
     Private Sub FillExtensions()
         Try
             Dim Config As UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku
-            Dim sConnectionString As String = "server=" & Config.ServerIp & ";user=asistan;database=asterisk;port=" & Config.SqlServerPort & ";Connection Timeout=60;password=DB_PASSWORD_PLACEHOLDER;Character Set=latin5"
+            Dim sConnectionString As String = "server=" & Config.ServerIp & ";user=asistan;database=asterisk;port=" & Config.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5"
             Dim DX As New MySqlConnection(sConnectionString)
 
             Dim sqlSelect As String = "Select extension,CONCAT(extension,'-',name) as name " & _
@@ -116,7 +116,7 @@ Public Class RotateCustomers
                             For Each foundRow As DataRow In foundRows
                                 ' Each row is written on its own connection with no transaction.
                                 ' If a call fails, rows already written stay written.
-                                Dim ConSource As New MySqlConnection("server=" & Config.ServerIp & ";user=asistan;database=phonebook;port=" & Config.SqlServerPort & ";Connection Timeout=60;password=DB_PASSWORD_PLACEHOLDER;Character Set=latin5")
+                                Dim ConSource As New MySqlConnection("server=" & Config.ServerIp & ";user=asistan;database=phonebook;port=" & Config.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
                                 Dim MySelect As String
                                 MySelect = "Update Customers Set Agent=@Agent,RotatedDate=Now() Where RecId=@RecId "
                                 Dim DA As New MySqlCommand(MySelect, ConSource)
@@ -132,7 +132,7 @@ Public Class RotateCustomers
                             Dim foundRows As DataRow() = SearchTable.Select("FileAccount = '" & Replace(dgt.Rows(i)("FileAccount").ToString, "'", "''") & "'")
 
                             For Each foundRow As DataRow In foundRows
-                                Dim ConSource As New MySqlConnection("server=" & Config.ServerIp & ";user=asistan;database=phonebook;port=" & Config.SqlServerPort & ";Connection Timeout=60;password=DB_PASSWORD_PLACEHOLDER;Character Set=latin5")
+                                Dim ConSource As New MySqlConnection("server=" & Config.ServerIp & ";user=asistan;database=phonebook;port=" & Config.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
                                 Dim MySelect As String
                                 MySelect = "Update Customers Set Agent=@Agent,RotatedDate=Now() Where RecId=@RecId "
                                 Dim DA As New MySqlCommand(MySelect, ConSource)
@@ -144,7 +144,7 @@ Public Class RotateCustomers
                                 dgt.Rows.Find(foundRow("RecId"))("Agent") = RandomAgentList(AgentIndex)
                             Next
                         Else
-                            Dim ConSource As New MySqlConnection("server=" & Config.ServerIp & ";user=asistan;database=phonebook;port=" & Config.SqlServerPort & ";Connection Timeout=60;password=DB_PASSWORD_PLACEHOLDER;Character Set=latin5")
+                            Dim ConSource As New MySqlConnection("server=" & Config.ServerIp & ";user=asistan;database=phonebook;port=" & Config.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
                             Dim MySelect As String
                             MySelect = "Update Customers Set Agent=@Agent,RotatedDate=Now() Where RecId=@RecId "
                             Dim DA As New MySqlCommand(MySelect, ConSource)
@@ -208,7 +208,7 @@ Public Class RotateCustomers
                 LogDb("Föy Atama", "Föy Ataması Yapıldı Atanacak Föy Filitresi : " & ActiveFilter & " Toplam Kayıt : " & dgt.Rows.Count & " Atanacak Agentlar : " & txtAgent.Text)
 
                 For i As Integer = 0 To dgt.Rows.Count - 1
-                    Dim ConSource As New MySqlConnection("server=" & Config.ServerIp & ";user=asistan;database=phonebook;port=" & Config.SqlServerPort & ";Connection Timeout=60;password=DB_PASSWORD_PLACEHOLDER;Character Set=latin5")
+                    Dim ConSource As New MySqlConnection("server=" & Config.ServerIp & ";user=asistan;database=phonebook;port=" & Config.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
                     Dim MySelect As String
                     MySelect = "Update Customers Set Agent=@Agent,RotatedDate=Now() Where RecId=@RecId "
                     Dim DA As New MySqlCommand(MySelect, ConSource)

@@ -43,7 +43,7 @@ Public Class SelectCustomers
             Dim config = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
 
             ' latin5 is MySQL's name for the Turkish ISO 8859-9 character set.
-            Dim MySqlConnection = New MySql.Data.MySqlClient.MySqlConnection("server=" & config.ServerIp & ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=<DB_PASSWORD>;Character Set=latin5")
+            Dim MySqlConnection = New MySql.Data.MySqlClient.MySqlConnection("server=" & config.ServerIp & ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
 
             Dim Sqldep As String
 

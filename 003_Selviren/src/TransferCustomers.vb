@@ -14,7 +14,7 @@ Public Class TransferCustomers
 
     Private Sub FillGroups()
         Dim config = AyarServis.SelvirenAyarlarınıOku()
-        Dim connAs = New MySql.Data.MySqlClient.MySqlConnection("server=" & config.ServerIp & ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=<DB_PASSWORD>;Character Set=latin5")
+        Dim connAs = New MySql.Data.MySqlClient.MySqlConnection("server=" & config.ServerIp & ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
         connAs.Open()
         Dim squery_get As String = "Select * From Groups Order By GroupName"
         Dim cm As MySql.Data.MySqlClient.MySqlDataReader = New MySql.Data.MySqlClient.MySqlCommand(squery_get, connAs).ExecuteReader()
@@ -35,7 +35,7 @@ Public Class TransferCustomers
         Try
             Dim config = AyarServis.SelvirenAyarlarınıOku()
 
-            Dim connAs = New MySql.Data.MySqlClient.MySqlConnection("server=" & config.ServerIp & ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=<DB_PASSWORD>;Character Set=latin5")
+            Dim connAs = New MySql.Data.MySqlClient.MySqlConnection("server=" & config.ServerIp & ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
             ' The left join keeps files whose GroupId has no matching group. Their GroupName comes
             ' back empty.
             Dim squery As String = "SELECT Customers.RecId,Customers.GroupId,Customers.FileNo,Customers.FileAccount,Customers.FileDate,Customers.FileType,Customers.FileStatus,Customers.FileStatus2,Customers.FileCloseDate,Customers.Phone0,Customers.Phone1,Customers.Phone2,Customers.Name0,Customers.SentSms,Customers.Phone3,Customers.Name3,Customers.Phone4,Customers.Name4,Customers.Phone5,Customers.Name5,Customers.CreatedDate,Customers.NextCallDate,Customers.LastCallDate,Customers.LastCallExt,Customers.Note,Customers.Note2,Customers.MessageCount,Customers.CallCount,Customers.PromiseDate,Customers.PromiseValue,Customers.PromiseAgent,Customers.Agent,Customers.Ssk,Customers.Total,Customers.City,Customers.Phone0Checked,Customers.UyapChecked,Customers.EsasNo,Customers.IcraDairesi,Customers.UyapCheckResult,Customers.UyapCheckedDate,Groups.GroupName,Customers.TcNo,Customers.BirthDate,Customers.FatherName,Customers.MotherName,Customers.AracAktif ,Customers.SgkAktif ,Customers.BagKurAktif ,Customers.EmekliAktif ,Customers.KamuSgkAktif,TebligatDurumu,TebligatTarihi,EkAlan1,EkAlan2,EkAlan3,FileCompany    FROM Customers Left Join Groups on Customers.GroupId=Groups.GroupId "
@@ -106,7 +106,7 @@ Public Class TransferCustomers
 
                             Dim squery_clos As String = "Update Customers Set GroupId=@GroupId Where RecId=@RecId;"
                             ' Each row opens and closes its own connection.
-                            Dim cmd = New MySql.Data.MySqlClient.MySqlCommand(squery_clos, New MySql.Data.MySqlClient.MySqlConnection("server=" & config.ServerIp & ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=<DB_PASSWORD>;Character Set=latin5"))
+                            Dim cmd = New MySql.Data.MySqlClient.MySqlCommand(squery_clos, New MySql.Data.MySqlClient.MySqlConnection("server=" & config.ServerIp & ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5"))
                             cmd.Parameters.AddWithValue("@RecId", dgvCustomers.GetRowCellValue(index, "RecId"))
                             cmd.Parameters.AddWithValue("@GroupId", ddlGroup.SelectedItem.Value)
                             cmd.Connection.Open()

@@ -169,7 +169,7 @@ Partial Public Class frmMain
                 ' LastQueryDate is stamped only for rows that got a non-error answer, including
                 ' answers with no numbers. Rows skipped by Continue For keep their old date.
                 Dim s As Model.Dto.Config.UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-                Dim Constr As String = "server=" & s.ServerIp & ";user=asistan;database=phonebook;port=" & s.SqlServerPort & ";Connection Timeout=60;password=<password>;Character Set=latin5"
+                Dim Constr As String = "server=" & s.ServerIp & ";user=asistan;database=phonebook;port=" & s.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5"
 
                 Dim Con As New MySqlConnection(Constr)
                 Dim SqlCom As String = "Update Customers Set LastQueryDate=NOW() Where RecId=@RecId"
@@ -207,7 +207,7 @@ Partial Public Class frmMain
                 End If
                 Dim s As Model.Dto.Config.UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
 
-                Dim Constr As String = "server=" & s.ServerIp & ";user=asistan;database=phonebook;port=" & s.SqlServerPort & ";Connection Timeout=60;password=<password>;Character Set=latin5"
+                Dim Constr As String = "server=" & s.ServerIp & ";user=asistan;database=phonebook;port=" & s.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5"
                 Dim Con As New MySqlConnection(Constr)
                 ' The NOT EXISTS guard makes re-running a lookup harmless. A (CustomerId, Phone)
                 ' pair already stored is not inserted again, ExecuteNonQuery returns 0 and the row
@@ -513,7 +513,7 @@ Partial Public Class frmMain
         Try
             Dim s As Model.Dto.Config.UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
 
-            Dim Constr As String = "server=" & s.ServerIp & ";user=asistan;database=phonebook;port=" & s.SqlServerPort & ";Connection Timeout=60000;password=<password>;Character Set=latin5"
+            Dim Constr As String = "server=" & s.ServerIp & ";user=asistan;database=phonebook;port=" & s.SqlServerPort & ";Connection Timeout=60000;password=YOUR_DB_PASSWORD;Character Set=latin5"
             Dim Con As New MySqlConnection(Constr)
             Dim Sql As String = "SELECT Customers.RecId,Customers.GroupId,Customers.FileNo,Customers.FileAccount,Customers.FileDate,Customers.FileType,Customers.FileStatus," &
             "Customers.FileStatus2,Customers.FileCloseDate,Customers.Phone0,Customers.Phone1,Customers.Phone2,Customers.Name0,Customers.SentSms,Customers.Phone3,Customers.Name3," &

@@ -234,7 +234,7 @@ Partial Public Class frmMain
                     End If
                 End If
                 Dim ayar = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-                Dim sConn As New MySqlConnection("server=" & ayar.ServerIp & ";user=" & "asistan" & ";database=" & "phonebook" & ";port=" & ayar.SqlServerPort & ";Connection Timeout=60;password=" & "<db-password>" & ";Character Set=" & "latin5")
+                Dim sConn As New MySqlConnection("server=" & ayar.ServerIp & ";user=" & "asistan" & ";database=" & "phonebook" & ";port=" & ayar.SqlServerPort & ";Connection Timeout=60;password=" & "YOUR_DB_PASSWORD" & ";Character Set=" & "latin5")
                 ' This is reached only after every enabled operator for the row has finished
                 ' without an early exit. If all three flags were unchecked, every row is stamped
                 ' without any query.
@@ -266,7 +266,7 @@ Partial Public Class frmMain
         If phoneNumbers.Length > 0 Then
             For Each number In phoneNumbers
                 Dim ayar = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-                Dim sConn As New MySqlConnection("server=" & ayar.ServerIp & ";user=" & "asistan" & ";database=" & "phonebook" & ";port=" & ayar.SqlServerPort & ";Connection Timeout=60;password=" & "<db-password>" & ";Character Set=" & "latin5")
+                Dim sConn As New MySqlConnection("server=" & ayar.ServerIp & ";user=" & "asistan" & ";database=" & "phonebook" & ";port=" & ayar.SqlServerPort & ";Connection Timeout=60;password=" & "YOUR_DB_PASSWORD" & ";Character Set=" & "latin5")
                 ' NOT EXISTS keeps one row per CustomerId and Phone whatever the Operator. If two
                 ' operators return the same number, it is stored once, with the operator that came
                 ' first.
@@ -383,7 +383,7 @@ Partial Public Class frmMain
     Private Sub FillIvrs()
         Try
             Dim ayar = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-            Dim sConn As New MySqlConnection("server=" & ayar.ServerIp & ";user=" & "asistan" & ";database=" & "phonebook" & ";port=" & ayar.SqlServerPort & ";Connection Timeout=60;password=" & "<db-password>" & ";Character Set=" & "latin5")
+            Dim sConn As New MySqlConnection("server=" & ayar.ServerIp & ";user=" & "asistan" & ";database=" & "phonebook" & ";port=" & ayar.SqlServerPort & ";Connection Timeout=60;password=" & "YOUR_DB_PASSWORD" & ";Character Set=" & "latin5")
             ' Status 0 and 1 both show WorkingNow as 'Bekliyor'. Order by Status resolves to the
             ' text alias in MySQL, so rows sort alphabetically by label: Aktif, Pasif, Tamamlandı.
             ' Only the signed-in agent's campaigns are listed.
@@ -423,7 +423,7 @@ Partial Public Class frmMain
             Try
 
                 Dim ayar = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-                Dim sConn As New MySqlConnection("server=" & ayar.ServerIp & ";user=" & "asistan" & ";database=" & "phonebook" & ";port=" & ayar.SqlServerPort & ";Connection Timeout=60;password=" & "<db-password>" & ";Character Set=" & "latin5")
+                Dim sConn As New MySqlConnection("server=" & ayar.ServerIp & ";user=" & "asistan" & ";database=" & "phonebook" & ";port=" & ayar.SqlServerPort & ";Connection Timeout=60;password=" & "YOUR_DB_PASSWORD" & ";Character Set=" & "latin5")
                 Dim sSql As String = "Select MCampainId From MCampains Where UserId=@UserId and MCampainId=@MCampainId and Status=2"
                 Dim cmd As New MySqlCommand(sSql, sConn)
                 cmd.Parameters.AddWithValue("@MCampainId", sender.EditValue)
@@ -486,7 +486,7 @@ Partial Public Class frmMain
     Private Sub FillOtoCalls()
         Try
             Dim ayar = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-            Dim sConn As New MySqlConnection("server=" & ayar.ServerIp & ";user=" & "asistan" & ";database=" & "phonebook" & ";port=" & ayar.SqlServerPort & ";Connection Timeout=60;password=" & "<db-password>" & ";Character Set=" & "latin5")
+            Dim sConn As New MySqlConnection("server=" & ayar.ServerIp & ";user=" & "asistan" & ";database=" & "phonebook" & ";port=" & ayar.SqlServerPort & ";Connection Timeout=60;password=" & "YOUR_DB_PASSWORD" & ";Character Set=" & "latin5")
             ' Same status labels and ordering as FillIvrs, plus CallParents.
             Dim sSql As String = "Select OCampainId,CASE Status WHEN 1 THEN 'Bekliyor' WHEN 0 THEN 'Bekliyor' WHEN 2 THEN 'Bitti' END WorkingNow,CASE Status WHEN 1 THEN 'Aktif' WHEN 0 THEN 'Pasif' WHEN 2 THEN 'Tamamlandı' END Status,CampainName,StartDate,StartHour,EndDate,EndHour,Trunk,Queue,QueueName,MaxChannel,MaxRetry,RecordCount,DialedCount,CallParents from OCampains Where UserId=@UserId Order by Status,StartDate,StartHour"
             Dim da As New MySqlDataAdapter(sSql, sConn)

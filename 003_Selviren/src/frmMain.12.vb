@@ -30,7 +30,7 @@ Partial Public Class frmMain
                 Dim config As Model.Dto.Config.UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
                 ' latin5 is MySQL's Turkish character set. Text read and written over this
                 ' connection uses it.
-                Dim mysqlconn_Test As New MySql.Data.MySqlClient.MySqlConnection("server=" & config.ServerIp & ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=DB_PASSWORD_PLACEHOLDER;Character Set=latin5")
+                Dim mysqlconn_Test As New MySql.Data.MySqlClient.MySqlConnection("server=" & config.ServerIp & ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
 
                 ' A row is found only when the campaign belongs to this agent and has Status 2.
                 ' ChkNullToNumber maps "no row" to 0, which sends the flow to the message telling
@@ -157,7 +157,7 @@ Partial Public Class frmMain
                     dt.Columns.Add("paymentperf", Type.GetType("System.Decimal"))
                     dt.Columns.Add("paymentperft", Type.GetType("System.Decimal"))
                     Dim config As Model.Dto.Config.UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-                    Dim mysqlconn_Test2 As New MySql.Data.MySqlClient.MySqlConnection("server=" & config.ServerIp & ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=3000;password=DB_PASSWORD_PLACEHOLDER;Character Set=latin5")
+                    Dim mysqlconn_Test2 As New MySql.Data.MySqlClient.MySqlConnection("server=" & config.ServerIp & ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=3000;password=YOUR_DB_PASSWORD;Character Set=latin5")
                     ' Percentages are computed in SQL. paymentperf is kept promises over due
                     ' promises, e.g. 3 kept and 1 missed gives 75. paymentperft divides the kept
                     ' amount by the amount promised. The kept amount filters on PromiseDate but

@@ -24,7 +24,7 @@ Partial Public Class frmMain
                 Try
                     Dim conf As Model.Dto.Config.UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
                     ' Both the connection timeout and the command timeout are in seconds.
-                    Dim sqlConnection1 As New MySqlConnection("server=" & conf.ServerIp & ";user=asistan;database=phonebook;port=" & conf.SqlServerPort & ";Connection Timeout=60000;password=<password>;Character Set=latin5")
+                    Dim sqlConnection1 As New MySqlConnection("server=" & conf.ServerIp & ";user=asistan;database=phonebook;port=" & conf.SqlServerPort & ";Connection Timeout=60000;password=YOUR_DB_PASSWORD;Character Set=latin5")
 
                     ' Each customer counts once, under the status and agent of their latest
                     ' NoteType=0 note (highest RecId), and only if that note falls in the range.
@@ -133,7 +133,7 @@ Partial Public Class frmMain
                     dtc.Columns.Add("inouttotalsum", System.Type.GetType("System.String"))
 
                     Dim conf As Model.Dto.Config.UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-                    Dim sqlConnection1 As New MySqlConnection("server=" & conf.ServerIp & ";user=asistan;database=phonebook;port=" & conf.SqlServerPort & ";Connection Timeout=3000;password=<password>;Character Set=latin5")
+                    Dim sqlConnection1 As New MySqlConnection("server=" & conf.ServerIp & ";user=asistan;database=phonebook;port=" & conf.SqlServerPort & ";Connection Timeout=3000;password=YOUR_DB_PASSWORD;Character Set=latin5")
 
                     ' Every user with an extension of three or more characters is a starting row,
                     ' and all figures come from left joins. Counterparts longer than six
@@ -260,7 +260,7 @@ Partial Public Class frmMain
                     dtc.Columns.Add("outavg", System.Type.GetType("System.String"))
 
                     Dim conf As Model.Dto.Config.UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-                    Dim sqlConnection1 As New MySqlConnection("server=" & conf.ServerIp & ";user=asistan;database=phonebook;port=" & conf.SqlServerPort & ";Connection Timeout=3000;password=<password>;Character Set=latin5")
+                    Dim sqlConnection1 As New MySqlConnection("server=" & conf.ServerIp & ";user=asistan;database=phonebook;port=" & conf.SqlServerPort & ";Connection Timeout=3000;password=YOUR_DB_PASSWORD;Character Set=latin5")
                     ' Each trunk is the text "tech/channelid", which is matched below as a channel
                     ' name prefix.
                     Dim sString As String = "select CONCAT(t.tech,'/',t.channelid) Trunk from asterisk.trunks t"
@@ -278,7 +278,7 @@ Partial Public Class frmMain
                         Dim inavg As String = ""
                         ' While the outer reader is open, its connection cannot run another
                         ' command. Each per-trunk query therefore opens its own connection.
-                        Dim sqlConnectionin As New MySqlConnection("server=" & conf.ServerIp & ";user=asistan;database=phonebook;port=" & conf.SqlServerPort & ";Connection Timeout=3000;password=<password>;Character Set=latin5")
+                        Dim sqlConnectionin As New MySqlConnection("server=" & conf.ServerIp & ";user=asistan;database=phonebook;port=" & conf.SqlServerPort & ";Connection Timeout=3000;password=YOUR_DB_PASSWORD;Character Set=latin5")
                         ' Incoming calls are the legs whose channel equals, except for the last
                         ' character, the destination channel of a call that arrived on the trunk.
                         ' Only the arriving call's date is range-checked, and only answered Dial
@@ -314,7 +314,7 @@ Partial Public Class frmMain
                         Dim outtmp As Integer
                         Dim outsum As String = ""
                         Dim outavg As String = ""
-                        Dim sqlConnectionout As New MySqlConnection("server=" & conf.ServerIp & ";user=asistan;database=phonebook;port=" & conf.SqlServerPort & ";Connection Timeout=3000;password=<password>;Character Set=latin5")
+                        Dim sqlConnectionout As New MySqlConnection("server=" & conf.ServerIp & ";user=asistan;database=phonebook;port=" & conf.SqlServerPort & ";Connection Timeout=3000;password=YOUR_DB_PASSWORD;Character Set=latin5")
                         ' Outgoing calls are any answered record whose destination channel starts
                         ' with the trunk, whatever the last application was.
                         Dim sStringout As String = "select count(*) outcount,sum(billsec) outsum,avg(billsec) outavg " &

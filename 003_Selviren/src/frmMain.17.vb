@@ -42,7 +42,7 @@ Partial Public Class frmMain
             Application.DoEvents()
             Try
                 Dim config = AyarServis.SelvirenAyarlarınıOku()
-                Dim con As New MySql.Data.MySqlClient.MySqlConnection("server=" & config.ServerIp & ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=DB_PASSWORD;Character Set=latin5")
+                Dim con As New MySql.Data.MySqlClient.MySqlConnection("server=" & config.ServerIp & ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
                 ' userfield<>'' also drops NULL rows in MySQL, so the export can call Replace on
                 ' userfield without a null check. BUSY and FAILED both show as 'Başarısız'.
                 Dim Sqlstr As String = "select calldate,src,dst,channel,accountcode,dstchannel,billsec,userfield,CASE disposition WHEN 'ANSWERED' THEN 'Başarılı' WHEN 'NO ANSWER' THEN 'Cevap Yok' WHEN 'FAILED' THEN 'Başarısız' WHEN 'BUSY' THEN 'Başarısız' ELSE 'UNKNOWN' END AS disposition from asteriskcdrdb.cdr where  userfield<>'' and calldate >= @StartDate and calldate <= @EndDate "
@@ -283,7 +283,7 @@ Partial Public Class frmMain
         If txtStartDateLog.Text <> "" And txtEndDateLog.Text <> "" Then
             Try
                 Dim config = AyarServis.SelvirenAyarlarınıOku()
-                Dim con As New MySql.Data.MySqlClient.MySqlConnection("server=" & config.ServerIp & ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=DB_PASSWORD;Character Set=latin5")
+                Dim con As New MySql.Data.MySqlClient.MySqlConnection("server=" & config.ServerIp & ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
                 Dim Sqlstr As String = "Select * from phonebook.Log where  LogDate >= @StartDate and LogDate <= @EndDate "
                 Dim adapter As New MySql.Data.MySqlClient.MySqlDataAdapter(Sqlstr, con)
                 adapter.SelectCommand.Parameters.AddWithValue("@StartDate", txtStartDateLog.DateTime.ToString("yyyy-MM-dd 00:00:00"))

@@ -230,7 +230,7 @@ Partial Public Class frmMain
         Try
             If CampainType = "M" Then
                 Dim ayar As UygulamaConfig = AyarServis.SelvirenAyarlarınıOku()
-                Dim myconnection As New MySql.Data.MySqlClient.MySqlConnection("server=" & ayar.ServerIp & ";user=asistan;database=phonebook;port=" & ayar.SqlServerPort & ";Connection Timeout=60;password=<db-password>;Character Set=latin5")
+                Dim myconnection As New MySql.Data.MySqlClient.MySqlConnection("server=" & ayar.ServerIp & ";user=asistan;database=phonebook;port=" & ayar.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
                 myconnection.Open()
                 Dim sqlStr As String = "Update MCampainItems Set Result=@Result,Duration=@Duration,CallCount" & CallLists & "=(CallCount" & CallLists & "+1),CallDate=@CallDate Where MCampainItemId=@RecordId;"
                 If Result = "Başarılı" Then
@@ -260,7 +260,7 @@ Partial Public Class frmMain
         Try
             If CampainType = "O" Then
                 Dim ayar As UygulamaConfig = AyarServis.SelvirenAyarlarınıOku()
-                Dim myconnection As New MySql.Data.MySqlClient.MySqlConnection("server=" & ayar.ServerIp & ";user=asistan;database=phonebook;port=" & ayar.SqlServerPort & ";Connection Timeout=60;password=<db-password>;Character Set=latin5")
+                Dim myconnection As New MySql.Data.MySqlClient.MySqlConnection("server=" & ayar.ServerIp & ";user=asistan;database=phonebook;port=" & ayar.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
                 myconnection.Open()
                 Dim sqlStr As String = "Update OCampainItems Set Result=@Result,Duration=@Duration,CallCount" & CallLists & "=(CallCount" & CallLists & "+1),CallDate=@CallDate Where OCampainItemId=@RecordId;"
                 If Result = "Başarılı" Then
@@ -300,7 +300,7 @@ Partial Public Class frmMain
             iDialers.Clear()
         End If
         Dim ayar As UygulamaConfig = AyarServis.SelvirenAyarlarınıOku()
-        Dim myconnection As New MySql.Data.MySqlClient.MySqlConnection("server=" & ayar.ServerIp & ";user=asistan;database=phonebook;port=" & ayar.SqlServerPort & ";Connection Timeout=60;password=<db-password>;Character Set=latin5")
+        Dim myconnection As New MySql.Data.MySqlClient.MySqlConnection("server=" & ayar.ServerIp & ";user=asistan;database=phonebook;port=" & ayar.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
         myconnection.Open()
         ' Hours are compared as "HHmm" strings, so 09:05 is "0905". The window is inclusive at
         ' both ends. A window crossing midnight, such as StartHour 2200 and EndHour 0200, never

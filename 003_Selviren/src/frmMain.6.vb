@@ -31,7 +31,7 @@ Partial Public Class frmMain
 
         Dim sorgu_ As String = ""
 
-        Dim conn_ As MySql.Data.MySqlClient.MySqlConnection = New MySql.Data.MySqlClient.MySqlConnection("server=" & c_.ServerIp & ";user=asistan;database=phonebook;port=" & c_.SqlServerPort & ";Connection Timeout=60;password=<db-password>;Character Set=latin5")
+        Dim conn_ As MySql.Data.MySqlClient.MySqlConnection = New MySql.Data.MySqlClient.MySqlConnection("server=" & c_.ServerIp & ";user=asistan;database=phonebook;port=" & c_.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
         conn_.Open()
         ' Hours are compared as zero-padded four-digit HHmm text. For example, at 14:05 the value
         ' "1405" falls between "0930" and "1800".
@@ -120,7 +120,7 @@ devam_:
         Try
             Dim c_ = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
 
-            Dim conn_ As MySql.Data.MySqlClient.MySqlConnection = New MySql.Data.MySqlClient.MySqlConnection("server=" & c_.ServerIp & ";user=asistan;database=asterisk;port=" & c_.SqlServerPort & ";Connection Timeout=60;password=<db-password>;Character Set=latin5")
+            Dim conn_ As MySql.Data.MySqlClient.MySqlConnection = New MySql.Data.MySqlClient.MySqlConnection("server=" & c_.ServerIp & ";user=asistan;database=asterisk;port=" & c_.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
 
             ' Extensions with no CrmUsers row get null for IsEditor and IsAdmin. Single-character
             ' extensions are excluded.
@@ -200,7 +200,7 @@ devam_:
                 Try
                     If (MessageBox.Show("Bu kaydı silmek istediğinizden eminmisiniz.?", "Silme Onayı", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes) Then
                         Dim c_ = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-                        Dim conn_ As MySql.Data.MySqlClient.MySqlConnection = New MySql.Data.MySqlClient.MySqlConnection("server=" & c_.ServerIp & ";user=asistan;database=asterisk;port=" & c_.SqlServerPort & ";Connection Timeout=60;password=<db-password>;Character Set=latin5")
+                        Dim conn_ As MySql.Data.MySqlClient.MySqlConnection = New MySql.Data.MySqlClient.MySqlConnection("server=" & c_.ServerIp & ";user=asistan;database=asterisk;port=" & c_.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
                         ' One command runs both statements, removing the extension from the
                         ' telephony users table and its CRM user row in the phonebook database.
                         Dim sorgu_ As String = "Delete from asterisk.users Where extension=@extension; Delete from phonebook.CrmUsers Where UserId=@extension;"
@@ -230,7 +230,7 @@ devam_:
                 If deleted Then
                     Try
                         Dim c_ = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-                        Dim conn_ As MySql.Data.MySqlClient.MySqlConnection = New MySql.Data.MySqlClient.MySqlConnection("server=" & c_.ServerIp & ";user=asistan;database=asterisk;port=" & c_.SqlServerPort & ";Connection Timeout=60;password=<db-password>;Character Set=latin5")
+                        Dim conn_ As MySql.Data.MySqlClient.MySqlConnection = New MySql.Data.MySqlClient.MySqlConnection("server=" & c_.ServerIp & ";user=asistan;database=asterisk;port=" & c_.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
                         Dim sorgu_ As String
 
                         conn_.Open()
@@ -245,7 +245,7 @@ devam_:
                                 ' A second connection is opened for each delete because conn_ is
                                 ' still busy with the open reader, and a MySQL connection serves
                                 ' only one active reader at a time.
-                                Dim conn1_ As MySql.Data.MySqlClient.MySqlConnection = New MySql.Data.MySqlClient.MySqlConnection("server=" & c_.ServerIp & ";user=asistan;database=asterisk;port=" & c_.SqlServerPort & ";Connection Timeout=60;password=<db-password>;Character Set=latin5")
+                                Dim conn1_ As MySql.Data.MySqlClient.MySqlConnection = New MySql.Data.MySqlClient.MySqlConnection("server=" & c_.ServerIp & ";user=asistan;database=asterisk;port=" & c_.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
                                 Dim comm1_ As MySql.Data.MySqlClient.MySqlCommand = New MySql.Data.MySqlClient.MySqlCommand("Delete From dynroute_dests Where dynroute_id=@dynroute_id and selection=@selection;", conn1_)
                                 comm1_.Parameters.AddWithValue("@dynroute_id", reader("dynroute_id"))
                                 comm1_.Parameters.AddWithValue("@selection", extension)
@@ -282,7 +282,7 @@ devam_:
         Dim queueId As String = ""
         Try
             Dim c_ = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-            Dim conn_ As MySql.Data.MySqlClient.MySqlConnection = New MySql.Data.MySqlClient.MySqlConnection("server=" & c_.ServerIp & ";user=asistan;database=asterisk;port=" & c_.SqlServerPort & ";Connection Timeout=60;password=<db-password>;Character Set=latin5")
+            Dim conn_ As MySql.Data.MySqlClient.MySqlConnection = New MySql.Data.MySqlClient.MySqlConnection("server=" & c_.ServerIp & ";user=asistan;database=asterisk;port=" & c_.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
             ' LIKE with % on both sides matches the extension as a substring of the member data,
             ' so "10" also matches an entry containing "1001".
             Dim sorgu_ As String = "Select id from asterisk.queues_details Where keyword='member' and data like CONCAT('%' , @extension , '%')  Limit 1;"
@@ -304,7 +304,7 @@ devam_:
         Dim fileNumber As String = ""
         Try
             Dim c_ = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-            Dim conn_ As MySql.Data.MySqlClient.MySqlConnection = New MySql.Data.MySqlClient.MySqlConnection("server=" & c_.ServerIp & ";user=asistan;database=asterisk;port=" & c_.SqlServerPort & ";Connection Timeout=60;password=<db-password>;Character Set=latin5")
+            Dim conn_ As MySql.Data.MySqlClient.MySqlConnection = New MySql.Data.MySqlClient.MySqlConnection("server=" & c_.ServerIp & ";user=asistan;database=asterisk;port=" & c_.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
             ' The table is qualified with phonebook because this connection's default database is
             ' asterisk. Only the first matching RecId is needed to block the deletion.
             Dim sorgu_ As String = "Select RecId from phonebook.Customers Where Agent=@extension Limit 1;"
@@ -331,7 +331,7 @@ devam_:
         Try
             Dim c_ = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
 
-            Dim conn_ As MySql.Data.MySqlClient.MySqlConnection = New MySql.Data.MySqlClient.MySqlConnection("server=" & c_.ServerIp & ";user=asistan;database=phonebook;port=" & c_.SqlServerPort & ";Connection Timeout=60;password=<db-password>;Character Set=latin5")
+            Dim conn_ As MySql.Data.MySqlClient.MySqlConnection = New MySql.Data.MySqlClient.MySqlConnection("server=" & c_.ServerIp & ";user=asistan;database=phonebook;port=" & c_.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
 
             ' The LEFT JOIN with Count(RecId) lists groups that have no customers with a
             ' GroupCount of 0.
@@ -408,7 +408,7 @@ devam_:
             ' The count shown comes from the grid as last filled, not from a fresh query.
             If (MessageBox.Show("Bu kaydı silmek istediğinizden eminmisiniz.? Buna kayda bağlı tüm Föyler ve Notlar silinecek! Silinecek Föy Sayısı : " & dgvGroups.GetRowCellValue(dgvGroups.FocusedRowHandle, "GroupCount"), "Silme Onayı", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes) Then
                 Dim c_ = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-                Dim conn_ As MySql.Data.MySqlClient.MySqlConnection = New MySql.Data.MySqlClient.MySqlConnection("server=" & c_.ServerIp & ";user=asistan;database=phonebook;port=" & c_.SqlServerPort & ";Connection Timeout=60;password=<db-password>;Character Set=latin5")
+                Dim conn_ As MySql.Data.MySqlClient.MySqlConnection = New MySql.Data.MySqlClient.MySqlConnection("server=" & c_.ServerIp & ";user=asistan;database=phonebook;port=" & c_.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
 
                 ' Child rows are deleted before Customers because they are found through
                 ' Customers.GroupId. Deleting Customers first would leave them unreachable. Groups
@@ -470,7 +470,7 @@ devam_:
 
             ' Connection Timeout is given in seconds, so 60000 here is far above the 60 used
             ' elsewhere.
-            Dim conn_ As New MySql.Data.MySqlClient.MySqlConnection("server=" & c_.ServerIp & ";user=asistan;database=phonebook;port=" & c_.SqlServerPort & ";Connection Timeout=60000;password=<db-password>;Character Set=latin5")
+            Dim conn_ As New MySql.Data.MySqlClient.MySqlConnection("server=" & c_.ServerIp & ";user=asistan;database=phonebook;port=" & c_.SqlServerPort & ";Connection Timeout=60000;password=YOUR_DB_PASSWORD;Character Set=latin5")
 
             Dim sorgu_ As String = "SELECT Customers.RecId,Customers.GroupId,Customers.FileNo,Customers.FileAccount,Customers.FileDate,Customers.FileType,Customers.FileStatus,Customers.FileStatus2,Customers.FileCloseDate,Customers.Phone0,Customers.Phone1,Customers.Phone2,Customers.Name0,Customers.SentSms,Customers.Phone3,Customers.Name3,Customers.Phone4,Customers.Name4,Customers.Phone5,Customers.Name5,Customers.CreatedDate,Customers.NextCallDate,Customers.LastCallDate,Customers.LastCallExt,Customers.Note,Customers.Note2,Customers.MessageCount,Customers.CallCount,Customers.PromiseDate,Customers.PromiseValue,Customers.PromiseAgent,Customers.Agent,Customers.Ssk,Customers.Total,Customers.City,Customers.Phone0Checked,Customers.UyapChecked,Customers.EsasNo,Customers.IcraDairesi,Customers.UyapCheckResult,Customers.UyapCheckedDate,Groups.GroupName,Customers.TcNo,Customers.BirthDate,Customers.FatherName,Customers.MotherName,Customers.AracAktif ,Customers.SgkAktif ,Customers.BagKurAktif ,Customers.EmekliAktif ,Customers.KamuSgkAktif,Customers.RotatedDate,Barkod,TebligatDurumu,TebligatTarihi,EkAlan1,EkAlan2,EkAlan3,FileCompany  " &
                 " FROM Customers Left Join Groups on Customers.GroupId=Groups.GroupId "

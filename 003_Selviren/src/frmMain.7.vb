@@ -157,7 +157,7 @@ Partial Public Class frmMain
         Try
             If MessageBox.Show("Bu kaydı silmek istediğinizden eminmisiniz.?", "Silme Onayı", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                 Dim uygulamaConfig = AyarServis.SelvirenAyarlarınıOku()
-                Dim conn As New MySqlConnection("server=" & uygulamaConfig.ServerIp & ";user=asistan;database=phonebook;port=" & uygulamaConfig.SqlServerPort & ";Connection Timeout=60;password=DB_PASSWORD;Character Set=latin5")
+                Dim conn As New MySqlConnection("server=" & uygulamaConfig.ServerIp & ";user=asistan;database=phonebook;port=" & uygulamaConfig.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
                 Dim sql As String = "Delete from Customers Where RecId=@RecId; Delete from CustomerNotes Where CustomerId=@RecId;"
                 Dim command As MySqlCommand = New MySqlCommand(sql, conn)
                 command.Parameters.AddWithValue("@RecId", id)
@@ -213,7 +213,7 @@ Partial Public Class frmMain
     Private Sub FillSmsCustomers()
         Try
             Dim uygulamaConfig = AyarServis.SelvirenAyarlarınıOku()
-            Dim conn As New MySqlConnection("server=" & uygulamaConfig.ServerIp & ";user=asistan;database=phonebook;port=" & uygulamaConfig.SqlServerPort & ";Connection Timeout=60000;password=DB_PASSWORD;Character Set=latin5")
+            Dim conn As New MySqlConnection("server=" & uygulamaConfig.ServerIp & ";user=asistan;database=phonebook;port=" & uygulamaConfig.SqlServerPort & ";Connection Timeout=60000;password=YOUR_DB_PASSWORD;Character Set=latin5")
             Dim sql As String = "SELECT Customers.RecId,Customers.GroupId,Customers.FileNo,Customers.FileAccount,Customers.FileDate,Customers.FileType,Customers.FileStatus,Customers.FileStatus2,Customers.FileCloseDate,Customers.Phone0,Customers.Phone1,Customers.Phone2,Customers.Name0,Customers.SentSms,Customers.Phone3,Customers.Name3,Customers.Phone4,Customers.Name4,Customers.Phone5,Customers.Name5,Customers.CreatedDate,Customers.NextCallDate,Customers.LastCallDate,Customers.LastCallExt,Customers.Note,Customers.Note2,Customers.MessageCount,Customers.CallCount,Customers.PromiseDate,Customers.PromiseValue,Customers.PromiseAgent,Customers.Agent,Customers.Ssk,Customers.Total,Customers.City,Customers.Phone0Checked,Customers.UyapChecked,Customers.EsasNo,Customers.IcraDairesi,Customers.UyapCheckResult,Customers.UyapCheckedDate,Groups.GroupName,Customers.TcNo,Customers.BirthDate,Customers.FatherName,Customers.MotherName,Customers.AracAktif ,Customers.SgkAktif ,Customers.BagKurAktif ,Customers.EmekliAktif ,Customers.KamuSgkAktif,Customers.RotatedDate,TebligatDurumu,TebligatTarihi,EkAlan1,EkAlan2,EkAlan3,FileCompany    FROM Customers Left Join Groups on Customers.GroupId=Groups.GroupId  where Phone0 like '05%' "
             Dim dataAdapter As New MySqlDataAdapter(sql, conn)
             dataAdapter.SelectCommand.CommandTimeout = 6000
@@ -272,7 +272,7 @@ Partial Public Class frmMain
                             Try
                                 Dim RecId As String = CType(dgvSms.GetRowCellValue(i, "RecId"), String)
                                 Dim uygulamaConfig = AyarServis.SelvirenAyarlarınıOku()
-                                Dim conn As New MySqlConnection("server=" & uygulamaConfig.ServerIp & ";user=asistan;database=phonebook;port=" & uygulamaConfig.SqlServerPort & ";Connection Timeout=60;password=DB_PASSWORD;Character Set=latin5")
+                                Dim conn As New MySqlConnection("server=" & uygulamaConfig.ServerIp & ";user=asistan;database=phonebook;port=" & uygulamaConfig.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
                                 Dim sql As String = "Update Customers set SentSms=1 Where RecId=@RecId"
                                 Dim command As MySqlCommand = New MySqlCommand(sql, conn)
                                 command.Parameters.AddWithValue("@RecId", RecId)
@@ -286,7 +286,7 @@ Partial Public Class frmMain
                                 Dim name As String = ChkNullString(dgvSms.GetRowCellValue(i, "Name0"), "")
                                 Dim phone As String = ChkNullString(dgvSms.GetRowCellValue(i, "Phone0"), "")
                                 Dim message As String = Replace(Replace(frm.txtMessage.Text, "[FileNo]", fileNo), "[Name]", name)
-                                Dim conn2 As New MySqlConnection("server=" & uygulamaConfig.ServerIp & ";user=asistan;database=phonebook;port=" & uygulamaConfig.SqlServerPort & ";Connection Timeout=60;password=DB_PASSWORD;Character Set=latin5")
+                                Dim conn2 As New MySqlConnection("server=" & uygulamaConfig.ServerIp & ";user=asistan;database=phonebook;port=" & uygulamaConfig.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
                                 Dim sql2 As String = "INSERT INTO CustomerNotes(CustomerId,FileAccount,Agent,AgentNumber,Note,Phone,IsPhoneCall,NoteType) Values(@CustomerId,@FileAccount,@Agent,@AgentNumber,@Note,@Phone,1,3)"
                                 Dim command2 As MySqlCommand = New MySqlCommand(sql2, conn2)
                                 command2.Parameters.AddWithValue("@CustomerId", RecId)

@@ -121,7 +121,7 @@ oDialStart:
             End If
             DialerStatus = "Çalışıyor"
             Dim dsdata As New DataSet
-            Dim msqlconD = New MySql.Data.MySqlClient.MySqlConnection("server=" & AyarDb.ServerIp & ";user=asistan;database=phonebook;port=" & AyarDb.SqlServerPort & ";Connection Timeout=60;password=DB_PASSWORD;Character Set=latin5")
+            Dim msqlconD = New MySql.Data.MySqlClient.MySqlConnection("server=" & AyarDb.ServerIp & ";user=asistan;database=phonebook;port=" & AyarDb.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
             Dim strSQLD As String
             ' With CallOwnList set, only that list is dialed, plus lists 3 to 5 if CallParentList
             ' allows and the index reaches them. Without it, lists 0 to 2 are dialed, then 3 to 5.
@@ -360,7 +360,7 @@ Finished:
     Private Sub ErrorRecordO(ByVal CampainType As String, ByVal CallLists As Integer, ByVal RecordId As Integer, Result As String, Duration As Integer, Agent As Integer)
         Try
             Dim AyarDb = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-            Dim msqlcon = New MySql.Data.MySqlClient.MySqlConnection("server=" & AyarDb.ServerIp & ";user=asistan;database=phonebook;port=" & AyarDb.SqlServerPort & ";Connection Timeout=60;password=DB_PASSWORD;Character Set=latin5")
+            Dim msqlcon = New MySql.Data.MySqlClient.MySqlConnection("server=" & AyarDb.ServerIp & ";user=asistan;database=phonebook;port=" & AyarDb.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
             msqlcon.Open()
             Dim sqlinsert As String = "Update OCampainItems Set Result=@Result,Duration=@Duration,CallDate=@CallDate Where OCampainItemId=@RecordId;"
             Dim mycommand As New MySql.Data.MySqlClient.MySqlCommand(sqlinsert, msqlcon)
@@ -383,7 +383,7 @@ Finished:
     Private Sub CampainFinished(ByVal CampainId As String)
         Try
             Dim AyarDb = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-            Dim msqlcon = New MySql.Data.MySqlClient.MySqlConnection("server=" & AyarDb.ServerIp & ";user=asistan;database=phonebook;port=" & AyarDb.SqlServerPort & ";Connection Timeout=60;password=DB_PASSWORD;Character Set=latin5")
+            Dim msqlcon = New MySql.Data.MySqlClient.MySqlConnection("server=" & AyarDb.ServerIp & ";user=asistan;database=phonebook;port=" & AyarDb.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
             msqlcon.Open()
             Dim sqlinsert As String = "Update OCampains Set Status=2 Where UserId=@UserId and OCampainId=@OCampainId"
             Dim mycommand As New MySql.Data.MySqlClient.MySqlCommand(sqlinsert, msqlcon)

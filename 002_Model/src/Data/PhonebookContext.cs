@@ -52,7 +52,7 @@ namespace Model.Data
                 // up to a minute before it fails. ServerIp and SqlServerPort are inserted as they
                 // stand, with no checks.
                 string connectionString =
-                    $"server={uygulamaConfig.ServerIp};user=asistan;database=phonebook;port={uygulamaConfig.SqlServerPort};Connection Timeout=60;password=<db-password>;";
+                    $"server={uygulamaConfig.ServerIp};user=asistan;database=phonebook;port={uygulamaConfig.SqlServerPort};Connection Timeout=60;password=YOUR_DB_PASSWORD;";
                 // AutoDetect opens a real connection to ask the server for its version.
                 // Configuring therefore needs the server to be reachable, and an unreachable
                 // server throws here.
