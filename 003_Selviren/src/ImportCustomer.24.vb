@@ -51,15 +51,15 @@ Partial Public Class ImportCustomer
             Dim YtsGroupId As Integer = ddlGroupTaltenex.SelectedItem.Value
 
             'Excel Kolonları Kontrol Et
-            If Not IsExcelFormatOkTaltenex1(dtRecords1.Tables(0)) Then
+            If Not IsExcelFormatOkIhope1(dtRecords1.Tables(0)) Then
                 Exit Sub
             End If
 
-            If Not IsExcelFormatOkTaltenex2(dtRecords2.Tables(0)) Then
+            If Not IsExcelFormatOkIhope2(dtRecords2.Tables(0)) Then
                 Exit Sub
             End If
 
-            If Not IsExcelFormatOkTaltenex3(dtRecords3.Tables(0)) Then
+            If Not IsExcelFormatOkIhope3(dtRecords3.Tables(0)) Then
                 Exit Sub
             End If
 

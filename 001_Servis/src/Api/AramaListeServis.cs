@@ -88,15 +88,15 @@ namespace Servis.Api
                 KisiyeTelefonEkle(ikinciYakiniTelefon, 5, kisi);
                 KisiyeTelefonEkle(ucuncuYakiniTelefon, 6, kisi);
             }
-            if(aranacakNumara == AranacakNumara.Cep)
+            if(aranacakNumara == AranacakNumara.CepTelefonu)
             {
                 KisiyeTelefonEkle(cepTelefonu, 1, kisi);
             }
-            if(aranacakNumara == AranacakNumara.Is)
+            if(aranacakNumara == AranacakNumara.IsTelefonu)
             {
                 KisiyeTelefonEkle(isTelefonu, 1, kisi);
             }
-            if(aranacakNumara == AranacakNumara.Ev)
+            if(aranacakNumara == AranacakNumara.EvTelefonu)
             {
                 KisiyeTelefonEkle(evTelefonu, 1, kisi);
             }

@@ -7,8 +7,6 @@ using Model.Data;
 namespace Model.Data.Migrations
 {
     /// <inheritdoc />
-    [DbContext(typeof(PhonebookContext))]
-    [Migration("20250115180532_ApiKampanyaEklendi")]
     public partial class ApiKampanyaEklendi : Migration
     {
     }

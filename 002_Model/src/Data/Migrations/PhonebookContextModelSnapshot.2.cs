@@ -5,7 +5,6 @@ using Microsoft.EntityFrameworkCore.Storage.ValueConversion;
 
 namespace Model.Data.Migrations
 {
-    [DbContext(typeof(PhonebookContext))]
     partial class PhonebookContextModelSnapshot : ModelSnapshot
     {
     }
