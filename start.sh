@@ -9,4 +9,7 @@ exe=003_Selviren/src/bin/Release/Selviren.exe
 x=()
 [ -n "${DISPLAY:-}" ] || x=(xvfb-run -a)
 cd "$(dirname "$exe")"
+# Mono finds a program started by bare name (sound\ffmpeg.exe, convert.bat) in the current folder or on PATH,
+# not in the WorkingDirectory the code gives it.
+export PATH="$PWD/sound:$PATH"
 MONO_IOMAP=all exec "${x[@]}" mono Selviren.exe "$@"

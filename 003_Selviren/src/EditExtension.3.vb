@@ -171,7 +171,7 @@ Partial Public Class EditExtension
                     ' number with no matching box, is ignored.
                     If Not ChkNullString(reader("AdminTabs"), "") = "" Then
                         Dim tabs = ChkNullString(reader("AdminTabs"), "").Split(",")
-                        For Each tab In tabs
+                        For Each tab As String In tabs
                             If tab = "0" Then chkTab0.Checked = True
                             If tab = "1" Then chkTab1.Checked = True
                             If tab = "2" Then chkTab2.Checked = True
@@ -294,7 +294,7 @@ Partial Public Class EditExtension
                         ' inherits the global tab rights.
                         If Not ChkNullString(reader("AdminTabs"), "") = "" Then
                             Dim tabs = ChkNullString(reader("AdminTabs"), "").Split(",")
-                            For Each tab In tabs
+                            For Each tab As String In tabs
                                 If tab = "0" Then chkTab0.Checked = True
                                 If tab = "1" Then chkTab1.Checked = True
                                 If tab = "2" Then chkTab2.Checked = True

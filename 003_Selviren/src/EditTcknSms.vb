@@ -53,7 +53,7 @@ Public Class EditTcknSms
             End If
             mySqlConnection.Close()
         Else
-            ddlfixed.SelectedItem = "true"
+            ddlfixed.SelectedIndex = 0
         End If
 
     End Sub

@@ -108,7 +108,7 @@ Partial Public Class ImportCustomer
                         command.Parameters.AddWithValue("@RecId", RecordId)
                         ' String.Replace removes every ".İcra" and then trims. For example
                         ' "İstanbul 5.İcra Dairesi" becomes "İstanbul 5 Dairesi".
-                        command.Parameters.AddWithValue("@IcraDairesi", ChkNothing(dr("İcra Dairesi"), "").ToString().Replace(".İcra", "").Trim())
+                        command.Parameters.AddWithValue("@IcraDairesi", ChkNothing(dr("İCRA DAİRESİ"), "").ToString().Replace(".İcra", "").Trim())
                         Dim DosyaNoEsas As String = ChkNothing(dr("DOSYA NUMARASI"), "")
                         ' Dashes become slashes, so "2023-1234" is stored as "2023/1234".
                         DosyaNoEsas = DosyaNoEsas.Replace("-", "/")
@@ -153,7 +153,7 @@ Partial Public Class ImportCustomer
                         Dim command As MySqlCommand = New MySqlCommand(query, connection)
                         command.Parameters.AddWithValue("@FileNo", ChkNothing(dr("Dosya No"), ""))
                         command.Parameters.AddWithValue("@GroupId", GroupId)
-                        command.Parameters.AddWithValue("@IcraDairesi", ChkNothing(dr("İcra Dairesi"), "").ToString().Replace(".İcra", "").Trim())
+                        command.Parameters.AddWithValue("@IcraDairesi", ChkNothing(dr("İCRA DAİRESİ"), "").ToString().Replace(".İcra", "").Trim())
                         Dim DosyaNoEsas As String = ChkNothing(dr("DOSYA NUMARASI"), "")
                         DosyaNoEsas = DosyaNoEsas.Replace("-", "/")
                         command.Parameters.AddWithValue("@EsasNo", DosyaNoEsas)

@@ -11,7 +11,6 @@ Partial Public Class ImportCustomer
 
     Inherits DevExpress.XtraEditors.XtraForm
     Private Imported As Boolean = False
-    Private Property ExcelAktar As New ExcelAktarServis()
 
 
 

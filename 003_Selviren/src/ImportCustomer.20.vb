@@ -33,7 +33,7 @@ Partial Public Class ImportCustomer
                 Return False
             End If
 
-            If dt.Columns("Bakiye Toplam?") Is Nothing Then
+            If dt.Columns("Bakiye Toplamı") Is Nothing Then
                 MessageBox.Show("Adres Dosya formatı geçersiz. 'Güncel Bakiye' kolonu bulunamadı. Lütfen dosya formatını kontrol ediniz.", "Hata", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Return False
             End If
@@ -157,7 +157,7 @@ Partial Public Class ImportCustomer
                         If dsAdress.Tables(0).DefaultView.Count > 0 Then
                             ' Only the first matching address row supplies the balance. With no
                             ' address rows, Total stays an empty string.
-                            Total = ChkNothing(dsAdress.Tables(0).DefaultView(0)("Bakiye Toplam?"), 0)
+                            Total = ChkNothing(dsAdress.Tables(0).DefaultView(0)("Bakiye Toplamı"), 0)
                         End If
                         Dim conn As New MySqlConnection($"server={_ayar.ServerIp};user=asistan;database=phonebook;port={_ayar.SqlServerPort};Connection Timeout=60;password=YOUR_DB_PASSWORD;")
 
@@ -253,7 +253,7 @@ Partial Public Class ImportCustomer
                                 ' Only the first row of the sorted view sets Total and
                                 ' FileAccount, so each parameter is added once.
                                 If counter2 = 0 Then
-                                    sqlcmdinsert.Parameters.AddWithValue("@Total", ChkNothing(row("Bakiye Toplam?"), DBNull.Value))
+                                    sqlcmdinsert.Parameters.AddWithValue("@Total", ChkNothing(row("Bakiye Toplamı"), DBNull.Value))
                                     sqlcmdinsert.Parameters.AddWithValue("@FileAccount", ChkNothing(row("Müşteri Nosu"), DBNull.Value))
                                 End If
                                 counter2 += 1
@@ -321,15 +321,15 @@ Partial Public Class ImportCustomer
         x.Start()
     End Sub
 
-    Private Sub txtFilePath1Bravifen_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtFilePath1Bravifen.ButtonClick
+    Private Sub txtFilePath1Bravifen_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtFilePath1Turkaset.ButtonClick
         If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
-            txtFilePath1Bravifen.Text = OpenFileDialog1.FileName
+            txtFilePath1Turkaset.Text = OpenFileDialog1.FileName
         End If
     End Sub
 
-    Private Sub txtFilePath2Bravifen_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtFilePath2Bravifen.ButtonClick
+    Private Sub txtFilePath2Bravifen_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtFilePath2Turkaset.ButtonClick
         If OpenFileDialog2.ShowDialog = Windows.Forms.DialogResult.OK Then
-            txtFilePath2Bravifen.Text = OpenFileDialog2.FileName
+            txtFilePath2Turkaset.Text = OpenFileDialog2.FileName
         End If
     End Sub
 

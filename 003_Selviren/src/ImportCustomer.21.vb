@@ -47,19 +47,19 @@ Partial Public Class ImportCustomer
     End Function
 
 
-    Private Sub btnOkBravifen_Click(sender As Object, e As EventArgs) Handles btnOkBravifen.Click
-        If txtFilePath1Bravifen.Text = "" Then
+    Private Sub btnOkBravifen_Click(sender As Object, e As EventArgs) Handles btnOkTurkaset.Click
+        If txtFilePath1Turkaset.Text = "" Then
             MessageBox.Show("Derdest Dosya Yolu Seçmelisiniz")
             Return
         End If
 
-        If txtFilePath2Bravifen.Text = "" Then
+        If txtFilePath2Turkaset.Text = "" Then
             MessageBox.Show("Adres Dosya Yolu Seçmelisiniz")
             Return
         End If
 
 
-        If ddlGroupBravifen.SelectedItem.Value = "" Then
+        If ddlGroupTurkaset.SelectedItem.Value = "" Then
             MessageBox.Show("Kurum Seçmelisiniz")
             Return
         End If
@@ -68,30 +68,30 @@ Partial Public Class ImportCustomer
             ' Both buttons stay disabled while rows are processed, because DoEvents below would
             ' otherwise let a second click start another import. Every exit path has to enable
             ' them again.
-            btnOkBravifen.Enabled = False
+            btnOkTurkaset.Enabled = False
             btnCancel.Enabled = False
-            Dim ds = ReadBigExcel(txtFilePath1Bravifen.Text, 1, "", "MusteriNo")
-            Dim ds2 = ReadBigExcel(txtFilePath2Bravifen.Text, 1, "", "MusteriNo")
+            Dim ds = ReadBigExcel(txtFilePath1Turkaset.Text, 1, "", "MusteriNo")
+            Dim ds2 = ReadBigExcel(txtFilePath2Turkaset.Text, 1, "", "MusteriNo")
 
             ' If either workbook gives no table, the import stops with no message.
             If ds.Tables.Count = 0 Or ds2.Tables.Count = 0 Then
-                btnOkBravifen.Enabled = True
+                btnOkTurkaset.Enabled = True
                 btnCancel.Enabled = True
                 Exit Sub
             End If
 
-            Dim GroupId As Integer = ddlGroupBravifen.SelectedItem.Value
+            Dim GroupId As Integer = ddlGroupTurkaset.SelectedItem.Value
 
             ' The case sheet is checked before the phone sheet, and either failure stops the run
             ' before any backup, copy or write.
             If IsExcelFormatOkBravifen1(ds.Tables(0)) = False Then
-                btnOkBravifen.Enabled = True
+                btnOkTurkaset.Enabled = True
                 btnCancel.Enabled = True
                 Exit Sub
             End If
 
             If IsExcelFormatOkBravifen2(ds2.Tables(0)) = False Then
-                btnOkBravifen.Enabled = True
+                btnOkTurkaset.Enabled = True
                 btnCancel.Enabled = True
                 Exit Sub
             End If
@@ -112,20 +112,20 @@ Partial Public Class ImportCustomer
             ' import in the same second throws. The outer handler then ends the run before any row
             ' is written. The log folder must already exist under the startup path.
             KopyaPath = System.Windows.Forms.Application.StartupPath & "\log\Import" & Now.ToString("dd-MM-yyyy HH-mm-ss") & "-Kopya.xlsx"
-            File.Copy(txtFilePath1Bravifen.Text, KopyaPath)
+            File.Copy(txtFilePath1Turkaset.Text, KopyaPath)
 
             KopyaPath2 = System.Windows.Forms.Application.StartupPath & "\log\Import Adres" & Now.ToString("dd-MM-yyyy HH-mm-ss") & "-Kopya.xlsx"
-            File.Copy(txtFilePath2Bravifen.Text, KopyaPath2)
+            File.Copy(txtFilePath2Turkaset.Text, KopyaPath2)
 
             '' log
             Dim Logger = New Logger()
-            Logger.WriteLog("Excel Import(Bravifen)", "", "Excel Dosyası Import Edildi:" & txtFilePath1Bravifen.Text & " Kopyası : " & KopyaPath)
+            Logger.WriteLog("Excel Import(Bravifen)", "", "Excel Dosyası Import Edildi:" & txtFilePath1Turkaset.Text & " Kopyası : " & KopyaPath)
             Dim numAdded As Integer = 0
             Dim numDeleted As Integer = 0
             Dim numUpdated As Integer = 0
             Dim numWrong As Integer = 0
 
-            publicitems.LogDb("Excel Import(Bravifen)", "Excel Dosyası Import Ediliyor : " & txtFilePath1Bravifen.Text & " Kopyası : " & KopyaPath & " Toplam Kayıt : " & ds.Tables(0).Rows.Count)
+            publicitems.LogDb("Excel Import(Bravifen)", "Excel Dosyası Import Ediliyor : " & txtFilePath1Turkaset.Text & " Kopyası : " & KopyaPath & " Toplam Kayıt : " & ds.Tables(0).Rows.Count)
 
 
             Dim i = 0
@@ -142,15 +142,15 @@ Partial Public Class ImportCustomer
                     i = i + 1
                     ' This is set as soon as any row is attempted, even one that later fails.
                     Imported = True
-                    lblRecordsBravifen.Text = "Kayıtlar Aktarılıyor : " & i & "/" & ds.Tables(0).Rows.Count
+                    lblRecordsTurkaset.Text = "Kayıtlar Aktarılıyor : " & i & "/" & ds.Tables(0).Rows.Count
 
                     ' A row without a customer number goes to the error file. Exit Try skips the
                     ' database work but still reaches the totals label below.
                     If publicitems.ChkNothing(row("MusteriNo"), "") = "" Then
                         WriteExcelRow(row, "Zorunlu Alanlar Yok")
                         numWrong = numWrong + 1
-                        lnkErrorsBravifen.Text = "Hatalı Kayıtlar : " & numWrong
-                        lnkErrorsBravifen.Visible = True
+                        lnkErrorsTurkaset.Text = "Hatalı Kayıtlar : " & numWrong
+                        lnkErrorsTurkaset.Visible = True
                         Exit Try
                         '' Zorunlu alanlar yok
                     End If
@@ -292,32 +292,32 @@ Partial Public Class ImportCustomer
                     Try
                         WriteExcelRow(row, ex.ToString)
                         numWrong = numWrong + 1
-                        lnkErrorsBravifen.Text = "Hatalı Kayıtlar : " & numWrong
-                        lnkErrorsBravifen.Visible = True
+                        lnkErrorsTurkaset.Text = "Hatalı Kayıtlar : " & numWrong
+                        lnkErrorsTurkaset.Visible = True
                     Catch
 
                     End Try
 
                 End Try
                 ' Totals are refreshed after every row, whether it succeeded or failed.
-                lblRecordsBravifenInfo.Text = "Eklenen Kayıt : " & numAdded & " Güncellenen Kayıt : " & numUpdated & " Silinen Kayıt : " & numDeleted & " Hatalı Kayıt : " & numWrong & " Toplam Kayıt : " & ds.Tables(0).Rows.Count
+                lblRecordsTurkasetInfo.Text = "Eklenen Kayıt : " & numAdded & " Güncellenen Kayıt : " & numUpdated & " Silinen Kayıt : " & numDeleted & " Hatalı Kayıt : " & numWrong & " Toplam Kayıt : " & ds.Tables(0).Rows.Count
             Next
 
             publicitems.LogDb("Excel Import(Bravifen)", "Excel Dosyası Import Edildi Eklenen Kayıt : " & numAdded & " Güncellenen Kayıt : " & numUpdated & " Silinen Kayıt : " & numDeleted & " Hatalı Kayıt : " & numWrong & " Toplam Kayıt : " & ds.Tables(0).Rows.Count)
 
 
-            btnOkBravifen.Enabled = True
+            btnOkTurkaset.Enabled = True
             btnCancel.Enabled = True
         Catch ex As Exception
             MessageBox.Show(ex.ToString, "Hata", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            btnOkBravifen.Enabled = True
+            btnOkTurkaset.Enabled = True
             btnCancel.Enabled = True
         End Try
 
 
     End Sub
 
-    Private Sub lnkErrorsBravifen_OpenLink(sender As Object, e As DevExpress.XtraEditors.Controls.OpenLinkEventArgs) Handles lnkErrorsBravifen.OpenLink
+    Private Sub lnkErrorsBravifen_OpenLink(sender As Object, e As DevExpress.XtraEditors.Controls.OpenLinkEventArgs) Handles lnkErrorsTurkaset.OpenLink
         Dim proc As New Process
         ' This opens the error workbook in the data folder with whatever program Windows has set
         ' for .xlsx files.
@@ -328,17 +328,17 @@ Partial Public Class ImportCustomer
     ''' <summary>
     ''' This only sets the path text. Nothing is read until an import starts.
     ''' </summary>
-    Private Sub txtFilePath1RalmeriaBank_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtFilePath1RalmeriaBank.ButtonClick
+    Private Sub txtFilePath1RalmeriaBank_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtFilePath1OdeaBank.ButtonClick
         '' Ralmeria bank excel dosyasını seç
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
-            txtFilePath1RalmeriaBank.Text = OpenFileDialog1.FileName
+            txtFilePath1OdeaBank.Text = OpenFileDialog1.FileName
         End If
     End Sub
 
-    Private Sub txtFilePath2RalmeriaBank_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtFilePath2RalmeriaBank.ButtonClick
+    Private Sub txtFilePath2RalmeriaBank_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtFilePath2OdeaBank.ButtonClick
         '' Ralmeria bank excel dosyasını seç
         If OpenFileDialog2.ShowDialog() = DialogResult.OK Then
-            txtFilePath2RalmeriaBank.Text = OpenFileDialog2.FileName
+            txtFilePath2OdeaBank.Text = OpenFileDialog2.FileName
         End If
     End Sub
     ''' <summary>

@@ -88,17 +88,17 @@ Partial Public Class ImportCustomer
     ''' either updates an existing case or adds a new one. Failed rows go to the error workbook
     ''' instead of stopping the import.
     ''' </summary>
-    Private Sub btnOkRalmeriaBank_Click(sender As Object, e As EventArgs) Handles btnOkRalmeriaBank.Click
-        If txtFilePath1RalmeriaBank.Text = "" Then
+    Private Sub btnOkRalmeriaBank_Click(sender As Object, e As EventArgs) Handles btnOkOdeaBank.Click
+        If txtFilePath1OdeaBank.Text = "" Then
             MessageBox.Show("Risk Raporu Dosya Yolu Seçmelisiniz")
             Exit Sub
         End If
-        If txtFilePath2RalmeriaBank.Text = "" Then
+        If txtFilePath2OdeaBank.Text = "" Then
             MessageBox.Show("Adres Bilgileri Dosya Yolu Seçmelisiniz")
             Exit Sub
         End If
         ' The comparison is case-insensitive because of Option Compare Text.
-        If ddlGroupRalmeriaBank.SelectedItem.Value = "" Then
+        If ddlGroupOdeaBank.SelectedItem.Value = "" Then
             MessageBox.Show("Kurum Seçmelisiniz")
             Exit Sub
         End If
@@ -107,16 +107,16 @@ Partial Public Class ImportCustomer
             ' Both buttons stay disabled for the whole run. The DoEvents call in the loop handles
             ' clicks, so an enabled button could start a second import. The Finally block turns
             ' them back on on every exit path, including the early Exit Sub calls.
-            btnOkRalmeriaBank.Enabled = False
+            btnOkOdeaBank.Enabled = False
             btnCancel.Enabled = False
             Dim ds As DataSet
             Dim ds2 As DataSet
-            ds = ReadBigExcel(txtFilePath1RalmeriaBank.Text, 1, "", "")
-            ds2 = ReadBigExcel(txtFilePath2RalmeriaBank.Text, 1, "", "")
+            ds = ReadBigExcel(txtFilePath1OdeaBank.Text, 1, "", "")
+            ds2 = ReadBigExcel(txtFilePath2OdeaBank.Text, 1, "", "")
             ' These Exit Sub calls are inside the Try, so the Finally block still re-enables the
             ' buttons.
             If ds.Tables.Count = 0 Or ds2.Tables.Count = 0 Then Exit Sub
-            Dim GroupId As Integer = ddlGroupRalmeriaBank.SelectedItem.Value
+            Dim GroupId As Integer = ddlGroupOdeaBank.SelectedItem.Value
             ' Both column checks run before the backups and the log entries. A file with a bad
             ' format is therefore neither copied nor logged as imported.
             If IsExcelFormatOkRalmeriaBank1(ds.Tables(0)) = False Then Exit Sub
@@ -132,19 +132,19 @@ Partial Public Class ImportCustomer
             ' if the name already exists, and it also throws if the log folder is missing. Either
             ' failure stops the import before any row is processed.
             Dim BackupFile As String = Application.StartupPath & "\log\Import" & Now.ToString("dd-MM-yyyy HH-mm-ss") & "-Kopya.xlsx"
-            File.Copy(txtFilePath1RalmeriaBank.Text, BackupFile)
+            File.Copy(txtFilePath1OdeaBank.Text, BackupFile)
             Dim BackupFile2 As String = Application.StartupPath & "\log\Import Adres" & Now.ToString("dd-MM-yyyy HH-mm-ss") & "-Kopya.xlsx"
-            File.Copy(txtFilePath2RalmeriaBank.Text, BackupFile2)
+            File.Copy(txtFilePath2OdeaBank.Text, BackupFile2)
 
             Dim gg As New Logger
-            gg.WriteLog("Excel Import(RalmeriaBank)", "", "Excel Dosyası Import Edildi:" & txtFilePath1RalmeriaBank.Text & " Kopyası : " & BackupFile)
+            gg.WriteLog("Excel Import(RalmeriaBank)", "", "Excel Dosyası Import Edildi:" & txtFilePath1OdeaBank.Text & " Kopyası : " & BackupFile)
 
             Dim Added As Integer = 0
             Dim Deleted As Integer = 0
             Dim Updated As Integer = 0
             Dim ErrorCount As Integer = 0
 
-            PublicItems.LogDb("Excel Import(RalmeriaBank)", "Excel Dosyası Import Ediliyor : " & txtFilePath1RalmeriaBank.Text & " Kopyası : " & BackupFile & " Toplam Kayıt : " & ds.Tables(0).Rows.Count)
+            PublicItems.LogDb("Excel Import(RalmeriaBank)", "Excel Dosyası Import Ediliyor : " & txtFilePath1OdeaBank.Text & " Kopyası : " & BackupFile & " Toplam Kayıt : " & ds.Tables(0).Rows.Count)
             Dim intCount As Integer = 0
             For Each dr As DataRow In ds.Tables(0).Rows
                 Try
@@ -155,7 +155,7 @@ Partial Public Class ImportCustomer
                     ' This is set as soon as the loop reaches any row, including rows that end up
                     ' failing.
                     Imported = True
-                    lblRecordsRalmeriaBank.Text = "Kayıtlar Aktarılıyor : " & intCount & "/" & ds.Tables(0).Rows.Count
+                    lblRecordsOdeaBank.Text = "Kayıtlar Aktarılıyor : " & intCount & "/" & ds.Tables(0).Rows.Count
 
 
                     ' A row without ENTRY ID cannot be matched or inserted. It is written to the
@@ -164,8 +164,8 @@ Partial Public Class ImportCustomer
                     If PublicItems.ChkNothing(dr("ENTRY ID"), "") = "" Then
                         WriteExcelRow(dr, "Zorunlu Alanlar Yok")
                         ErrorCount = ErrorCount + 1
-                        lnkErrorsRalmeriaBank.Text = "Hatalı Kayıtlar : " & ErrorCount
-                        lnkErrorsRalmeriaBank.Visible = True
+                        lnkErrorsOdeaBank.Text = "Hatalı Kayıtlar : " & ErrorCount
+                        lnkErrorsOdeaBank.Visible = True
                         Exit Try
                     End If
                     ' A positive id means this ENTRY ID already exists in the selected group. That
@@ -297,24 +297,24 @@ Partial Public Class ImportCustomer
                         ' not stop the loop. The record is then dropped without being counted.
                         WriteExcelRow(dr, ex.ToString)
                         ErrorCount = ErrorCount + 1
-                        lnkErrorsRalmeriaBank.Text = "Hatalı Kayıtlar : " & ErrorCount
-                        lnkErrorsRalmeriaBank.Visible = True
+                        lnkErrorsOdeaBank.Text = "Hatalı Kayıtlar : " & ErrorCount
+                        lnkErrorsOdeaBank.Visible = True
                     Catch
 
                     End Try
                 End Try
                 ' The totals are refreshed after every row, whether it succeeded or failed.
-                lblRecordsRalmeriaBankInfo.Text = "Eklenen Kayıt : " & Added & " Güncellenen Kayıt : " & Updated & " Silinen Kayıt : " & Deleted & " Hatalı Kayıt : " & ErrorCount & " Toplam Kayıt : " & ds.Tables(0).Rows.Count
+                lblRecordsOdeaBankInfo.Text = "Eklenen Kayıt : " & Added & " Güncellenen Kayıt : " & Updated & " Silinen Kayıt : " & Deleted & " Hatalı Kayıt : " & ErrorCount & " Toplam Kayıt : " & ds.Tables(0).Rows.Count
             Next
             PublicItems.LogDb("Excel Import(RalmeriaBank)", "Excel Dosyası Import Edildi " & "Eklenen Kayıt : " & Added & " Güncellenen Kayıt : " & Updated & " Silinen Kayıt : " & Deleted & " Hatalı Kayıt : " & ErrorCount & " Toplam Kayıt : " & ds.Tables(0).Rows.Count)
-            btnOkRalmeriaBank.Enabled = True
+            btnOkOdeaBank.Enabled = True
             btnCancel.Enabled = True
         Catch ex As Exception
             MessageBox.Show(ex.ToString, "Hata", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            btnOkRalmeriaBank.Enabled = True
+            btnOkOdeaBank.Enabled = True
             btnCancel.Enabled = True
         Finally
-            btnOkRalmeriaBank.Enabled = True
+            btnOkOdeaBank.Enabled = True
             btnCancel.Enabled = True
         End Try
 
@@ -324,28 +324,28 @@ Partial Public Class ImportCustomer
     ''' Opens the error workbook with the program associated with .xlsx files. The path is fixed, so
     ''' this shows whatever that file currently contains.
     ''' </summary>
-    Private Sub lnkErrorsRalmeriaBank_OpenLink(sender As Object, e As OpenLinkEventArgs) Handles lnkErrorsRalmeriaBank.OpenLink
+    Private Sub lnkErrorsRalmeriaBank_OpenLink(sender As Object, e As OpenLinkEventArgs) Handles lnkErrorsOdeaBank.OpenLink
         Dim p As New Process()
         Dim psi As New ProcessStartInfo(Application.StartupPath & "\data\hatalı kayıtlar.xlsx")
         p.StartInfo = psi
         p.Start()
     End Sub
 
-    Private Sub txtFilePathTaltenex1_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles txtFilePath1Taltenex.ButtonClick
+    Private Sub txtFilePathTaltenex1_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles txtFilePath1Ihope.ButtonClick
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
-            txtFilePath1Taltenex.Text = OpenFileDialog1.FileName
+            txtFilePath1Ihope.Text = OpenFileDialog1.FileName
         End If
     End Sub
 
-    Private Sub txtFilePathTaltenex2_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles txtFilePath2Taltenex.ButtonClick
+    Private Sub txtFilePathTaltenex2_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles txtFilePath2Ihope.ButtonClick
         If OpenFileDialog2.ShowDialog() = DialogResult.OK Then
-            txtFilePath2Taltenex.Text = OpenFileDialog2.FileName
+            txtFilePath2Ihope.Text = OpenFileDialog2.FileName
         End If
     End Sub
 
-    Private Sub txtFilePathTaltenex3_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles txtFilePath3Taltenex.ButtonClick
+    Private Sub txtFilePathTaltenex3_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles txtFilePath3Ihope.ButtonClick
         If OpenFileDialog3.ShowDialog() = DialogResult.OK Then
-            txtFilePath3Taltenex.Text = OpenFileDialog3.FileName
+            txtFilePath3Ihope.Text = OpenFileDialog3.FileName
         End If
     End Sub
 

@@ -9,32 +9,32 @@ Partial Public Class ImportCustomer
     Friend WithEvents lnkErrorsTaltenex As DevExpress.XtraEditors.HyperLinkEdit
     Friend WithEvents btnOkTaltenex As DevExpress.XtraEditors.SimpleButton
 
-    Private Sub btnOkTaltenex_Click(sender As Object, e As EventArgs) Handles btnOkTaltenex.Click
-        If txtFilePath1Taltenex.Text = "" Then
+    Private Sub btnOkTaltenex_Click(sender As Object, e As EventArgs) Handles btnOkIhope.Click
+        If txtFilePath1Ihope.Text = "" Then
             MessageBox.Show("Dosya Listesi Raporu Dosya Yolu Seçmelisiniz")
             Exit Sub
         End If
-        If txtFilePath2Taltenex.Text = "" Then
+        If txtFilePath2Ihope.Text = "" Then
             MessageBox.Show("İletişim Bilgileri Raporu Dosya Yolu Seçmelisiniz")
             Exit Sub
         End If
-        If txtFilePath3Taltenex.Text = "" Then
+        If txtFilePath3Ihope.Text = "" Then
             MessageBox.Show("Kimlik Bilgileri Raporu Dosya Yolu Seçmelisiniz")
             Exit Sub
         End If
 
-        If ddlGroupTaltenex.SelectedItem.Value = "" Then
+        If ddlGroupIhope.SelectedItem.Value = "" Then
             MessageBox.Show("Kurum Seçmelisiniz")
             Exit Sub
         End If
 
         Try
-            btnOkTaltenex.Enabled = False
+            btnOkIhope.Enabled = False
             btnCancel.Enabled = False
             'Excel Dosyasını Oku
-            Dim dtRecords1 As DataSet = ReadBigExcel(txtFilePath1Taltenex.Text, 3, "", "") '3 Satır Ek Bilgi Var Silindi
-            Dim dtRecords2 As DataSet = ReadBigExcel(txtFilePath2Taltenex.Text, 3, "", "") '3 Satır Ek Bilgi Var Silindi
-            Dim dtRecords3 As DataSet = ReadBigExcel(txtFilePath3Taltenex.Text, 3, "", "") '3 Satır Ek Bilgi Var Silindi
+            Dim dtRecords1 As DataSet = ReadBigExcel(txtFilePath1Ihope.Text, 3, "", "") '3 Satır Ek Bilgi Var Silindi
+            Dim dtRecords2 As DataSet = ReadBigExcel(txtFilePath2Ihope.Text, 3, "", "") '3 Satır Ek Bilgi Var Silindi
+            Dim dtRecords3 As DataSet = ReadBigExcel(txtFilePath3Ihope.Text, 3, "", "") '3 Satır Ek Bilgi Var Silindi
             ' If any report yields no table, the import stops without a message. The Finally block
             ' still re-enables the buttons.
             If dtRecords1.Tables.Count = 0 Or dtRecords2.Tables.Count = 0 Or dtRecords3.Tables.Count = 0 Then _
@@ -48,7 +48,7 @@ Partial Public Class ImportCustomer
             End If
             '********* Tekrar Eden Kolon İsimlerini Farklılaştır *********
 
-            Dim YtsGroupId As Integer = ddlGroupTaltenex.SelectedItem.Value
+            Dim YtsGroupId As Integer = ddlGroupIhope.SelectedItem.Value
 
             'Excel Kolonları Kontrol Et
             If Not IsExcelFormatOkIhope1(dtRecords1.Tables(0)) Then
@@ -78,23 +78,23 @@ Partial Public Class ImportCustomer
             ' The copies are taken before any database write, so a failed copy aborts the import
             ' with nothing written. File.Copy throws if the target already exists, so two imports
             ' in the same second with the same prefix would fail here.
-            System.IO.File.Copy(txtFilePath1Taltenex.Text, copyFileName)
+            System.IO.File.Copy(txtFilePath1Ihope.Text, copyFileName)
 
             Dim copyFileNameIletisim As String = Application.StartupPath & "\log\Import İletişim" & Now.ToString("dd-MM-yyyy HH-mm-ss") & "-Kopya.xlsx"
-            System.IO.File.Copy(txtFilePath2Taltenex.Text, copyFileNameIletisim)
+            System.IO.File.Copy(txtFilePath2Ihope.Text, copyFileNameIletisim)
 
             Dim copyFileNameAdres As String = Application.StartupPath & "\log\Import Adres" & Now.ToString("dd-MM-yyyy HH-mm-ss") & "-Kopya.xlsx"
-            System.IO.File.Copy(txtFilePath3Taltenex.Text, copyFileNameAdres)
+            System.IO.File.Copy(txtFilePath3Ihope.Text, copyFileNameAdres)
 
             Dim lgs As New Logger
-            lgs.WriteLog("Excel Import(Taltenex)", "", "Excel Dosyası Import Edildi:" & txtFilePath1Taltenex.Text & " Kopyası : " & copyFileName)
+            lgs.WriteLog("Excel Import(Taltenex)", "", "Excel Dosyası Import Edildi:" & txtFilePath1Ihope.Text & " Kopyası : " & copyFileName)
 
             Dim RecordAdded As Integer = 0
             Dim RecordDeleted As Integer = 0
             Dim RecordUpdated As Integer = 0
             Dim RecordError As Integer = 0
 
-            LogDb("Excel Import(Taltenex)", "Excel Dosyası Import Ediliyor : " & txtFilePath1Taltenex.Text & " Kopyası : " & copyFileName & " Toplam Kayıt : " & dtRecords1.Tables(0).Rows.Count)
+            LogDb("Excel Import(Taltenex)", "Excel Dosyası Import Ediliyor : " & txtFilePath1Ihope.Text & " Kopyası : " & copyFileName & " Toplam Kayıt : " & dtRecords1.Tables(0).Rows.Count)
 
             Dim RecordNumber As Integer = 0
 
@@ -107,7 +107,7 @@ Partial Public Class ImportCustomer
                     Application.DoEvents()
                     RecordNumber += 1
                     Imported = True
-                    lblRecordsTaltenex.Text = "Kayıtlar Aktarılıyor : " & RecordNumber & "/" & dtRecords1.Tables(0).Rows.Count
+                    lblRecordsIhope.Text = "Kayıtlar Aktarılıyor : " & RecordNumber & "/" & dtRecords1.Tables(0).Rows.Count
 
                     ' Rows without Dosya No cannot be matched or inserted. They are counted as
                     ' errors and skipped.
@@ -115,8 +115,8 @@ Partial Public Class ImportCustomer
                         'Borçlu Adı Ve Dosya No Yoksa Hatalı Kayıt Olarak Bir Excel Dosyasına Kaydet.
                         WriteExcelRow(row, "Zorunlu Alanlar Yok")
                         RecordError += 1
-                        lnkErrorsTaltenex.Text = "Hatalı Kayıtlar : " & RecordError
-                        lnkErrorsTaltenex.Visible = True
+                        lnkErrorsIhope.Text = "Hatalı Kayıtlar : " & RecordError
+                        lnkErrorsIhope.Visible = True
                         Exit Try
                     End If
 
@@ -270,8 +270,8 @@ Partial Public Class ImportCustomer
 
                         RecordError += 1
 
-                        lnkErrorsTaltenex.Text = "Hatalı Kayıtlar : " & RecordError
-                        lnkErrorsTaltenex.Visible = True
+                        lnkErrorsIhope.Text = "Hatalı Kayıtlar : " & RecordError
+                        lnkErrorsIhope.Visible = True
                     Catch
 
                     End Try
@@ -279,25 +279,25 @@ Partial Public Class ImportCustomer
 
                 End Try
 
-                lblRecordsTaltenexInfo.Text = "Eklenen Kayıt : " & RecordAdded & " Güncellenen Kayıt : " & RecordUpdated & " Silinen Kayıt : " & RecordDeleted & " Hatalı Kayıt : " & RecordError & " Toplam Kayıt : " & dtRecords1.Tables(0).Rows.Count
+                lblRecordsIhopeInfo.Text = "Eklenen Kayıt : " & RecordAdded & " Güncellenen Kayıt : " & RecordUpdated & " Silinen Kayıt : " & RecordDeleted & " Hatalı Kayıt : " & RecordError & " Toplam Kayıt : " & dtRecords1.Tables(0).Rows.Count
 
             Next
 
             LogDb("Excel Import(YTS-Welveto)", "Excel Dosyası Import Edildi Eklenen Kayıt : " & RecordAdded & " Güncellenen Kayıt : " & RecordUpdated & " Silinen Kayıt : " & RecordDeleted & " Hatalı Kayıt : " & RecordError & " Toplam Kayıt : " & dtRecords1.Tables(0).Rows.Count)
-            btnOkTaltenex.Enabled = True
+            btnOkIhope.Enabled = True
             btnCancel.Enabled = True
 
         Catch ex As Exception
             MessageBox.Show(ex.ToString, "Hata", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            btnOkTaltenex.Enabled = True
+            btnOkIhope.Enabled = True
             btnCancel.Enabled = True
         Finally
-            btnOkTaltenex.Enabled = True
+            btnOkIhope.Enabled = True
             btnCancel.Enabled = True
         End Try
     End Sub
 
-    Private Sub lnkErrorsTaltenex_OpenLinkTaltenex(sender As Object, e As DevExpress.XtraEditors.Controls.OpenLinkEventArgs) Handles lnkErrorsTaltenex.OpenLink
+    Private Sub lnkErrorsTaltenex_OpenLinkTaltenex(sender As Object, e As DevExpress.XtraEditors.Controls.OpenLinkEventArgs) Handles lnkErrorsIhope.OpenLink
         Dim Proc As New System.Diagnostics.Process()
         ' The error file is opened with whatever program Windows associates with .xlsx files.
         Proc.StartInfo.FileName = Application.StartupPath & "\data\hatalı kayıtlar.xlsx"

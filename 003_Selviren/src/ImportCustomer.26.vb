@@ -67,17 +67,17 @@ Partial Public Class ImportCustomer
 			' The timestamp gives each run its own file name. File.Copy without overwrite throws
 			' if two runs fall in the same second.
 			Dim backup As String = System.Windows.Forms.Application.StartupPath + "\log\Import" + Now.ToString("dd-MM-yyyy HH-mm-ss") + "-Kopya.xlsx"
-			System.IO.File.Copy(txtFilePath1Yts6.Text, backup)
+			System.IO.File.Copy(txtFilePathTurkcell1.Text, backup)
 
 			Dim backup2 As String = System.Windows.Forms.Application.StartupPath + "\log\Import Adres" + Now.ToString("dd-MM-yyyy HH-mm-ss") + "-Kopya.xlsx"
-			System.IO.File.Copy(txtFilePath2Yts6.Text, backup2)
+			System.IO.File.Copy(txtFilePathTurkcell2.Text, backup2)
 			Dim importLogger As New Logger
-			importLogger.WriteLog("Excel Import(Themis-Turkcell)", "", "Excel Dosyası Import Edildi:" & txtFilePath1Yts6.Text & " Kopyası : " & backup)
+			importLogger.WriteLog("Excel Import(Themis-Turkcell)", "", "Excel Dosyası Import Edildi:" & txtFilePathTurkcell1.Text & " Kopyası : " & backup)
 			Dim dbAdd As Integer = 0
 			Dim dbUpdate As Integer = 0
 			Dim dbDel As Integer = 0
 			Dim ImportError As Integer = 0
-			LogDb("Excel Import(Themis-Turkcell)", "Excel Dosyası Import Ediliyor : " & txtFilePath1Yts6.Text & " Kopyası : " & backup & " Toplam Kayıt : " & ds.Tables(0).Rows.Count)
+			LogDb("Excel Import(Themis-Turkcell)", "Excel Dosyası Import Ediliyor : " & txtFilePathTurkcell1.Text & " Kopyası : " & backup & " Toplam Kayıt : " & ds.Tables(0).Rows.Count)
 			Dim Kayit As Integer = 0
 			For Each dr As DataRow In ds.Tables(0).Rows
 				' Each row has its own Try. A failing row is written to the error sheet and the
@@ -272,6 +272,33 @@ Partial Public Class ImportCustomer
 			btnOkTurkcell.Enabled = True
 			btnCancel.Enabled = True
 		End Try
+	End Sub
+
+	Private Sub txtFilePathTurkcell1_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtFilePathTurkcell1.ButtonClick
+		If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
+			txtFilePathTurkcell1.Text = OpenFileDialog1.FileName
+		End If
+	End Sub
+	Private Sub txtFilePathTurkcell2_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtFilePathTurkcell2.ButtonClick
+		If OpenFileDialog2.ShowDialog() = Windows.Forms.DialogResult.OK Then
+			txtFilePathTurkcell2.Text = OpenFileDialog2.FileName
+		End If
+	End Sub
+	Private Sub txtFilePathTurkcell3_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtFilePathTurkcell3.ButtonClick
+		If OpenFileDialog3.ShowDialog() = Windows.Forms.DialogResult.OK Then
+			txtFilePathTurkcell3.Text = OpenFileDialog3.FileName
+		End If
+	End Sub
+	Private Sub txtFilePathTurkcell4_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtFilePathTurkcell4.ButtonClick
+		If OpenFileDialog4.ShowDialog() = Windows.Forms.DialogResult.OK Then
+			txtFilePathTurkcell4.Text = OpenFileDialog4.FileName
+		End If
+	End Sub
+
+	Private Sub lnkTurkcellErrors_OpenLink(sender As Object, e As DevExpress.XtraEditors.Controls.OpenLinkEventArgs) Handles lnkTurkcellErrors.OpenLink
+		Dim oPro As New Process()
+		oPro.StartInfo.FileName = Application.StartupPath + "\data\hatalı kayıtlar.xlsx"
+		oPro.Start()
 	End Sub
 
 	Private Sub ExcelAktar_DosyaGuncellemeDurumuEventHandler(ByVal sender As Object, ByVal e As ExcelAktarEventArgs) Handles ExcelAktar.DosyaGuncellemeDurumuEventHandler

@@ -24,6 +24,8 @@ Partial Public Class ImportCustomer
             Dim dsExcel As DataSet = ReadBigExcel(txtFilePath.Text, 1, "", "")
             If dsExcel.Tables.Count = 0 Then Exit Sub
             If Not IsExcelFormatOk(dsExcel.Tables(0)) Then
+                btnOk.Enabled = True
+                btnCancel.Enabled = True
                 Exit Sub
             End If
 
@@ -32,6 +34,7 @@ Partial Public Class ImportCustomer
 
             If dlg.ShowDialog() <> DialogResult.OK Then
                 btnOk.Enabled = True
+                btnCancel.Enabled = True
                 Exit Sub
             End If
             Application.DoEvents()

@@ -213,17 +213,17 @@ Partial Public Class ImportCustomer
         p.Start()
     End Sub
 
-    Private Sub txtFilePathAys1_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles txtFilePathDaltazaRiskRaporu.ButtonClick
+    Private Sub txtFilePathAys1_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles txtFilePathHsbcRiskRaporu.ButtonClick
         If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
-            txtFilePathDaltazaRiskRaporu.Text = OpenFileDialog1.FileName
+            txtFilePathHsbcRiskRaporu.Text = OpenFileDialog1.FileName
         Else
             Exit Sub
         End If
     End Sub
 
-    Private Sub txtFilePathAys3_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles txtFilePathDaltazaAdres.ButtonClick
+    Private Sub txtFilePathAys3_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles txtFilePathHsbcAdres.ButtonClick
         If OpenFileDialog3.ShowDialog = Windows.Forms.DialogResult.OK Then
-            txtFilePathDaltazaAdres.Text = OpenFileDialog3.FileName
+            txtFilePathHsbcAdres.Text = OpenFileDialog3.FileName
         Else
             Exit Sub
         End If
@@ -233,7 +233,7 @@ Partial Public Class ImportCustomer
     ''' Every listed column is required. The first missing one is reported and the check fails.
     ''' </summary>
     Private Function IsExcelFormatOkAys1(ByVal dt As DataTable) As Boolean
-        Dim c = New List(Of String) From {"Müşteri No", "Ad Soyad", "Ürün Tipi", "Dosya No", "ENFORCEMENT_OFFICE_CODE", "FILE_NUMBER", "PROSECUTION_ACCOUNT_CREDIT_MAX_DATE", "DOSYA DURUMU", "GÜNCEL BAKİYE TOPLAMI", "BİRİME ATAMA VEYA DEVIR TARİHİ"}
+        Dim c = New List(Of String) From {"Müşteri No", "Ad Soyad", "ÜRÜN TİPİ", "Dosya No", "ENFORCEMENT_OFFICE_CODE", "FILE_NUMBER", "PROSECUTION_ACCOUNT_CREDIT_MAX_DATE", "DOSYA DURUMU", "GÜNCEL BAKİYE TOPLAMI", "BİRİME ATAMA VEYA DEVIR TARİHİ"}
         Try
             For Each ci As String In c
                 If dt.Columns(ci) Is Nothing Then

@@ -48,18 +48,18 @@ Partial Public Class ImportCustomer
         Return IsExcelFormatOkYts
     End Function
 
-    Private Sub btnOkAys_Click(sender As Object, e As EventArgs) Handles btnOkDaltaza.Click
-        If txtFilePathDaltazaRiskRaporu.Text = "" Then
+    Private Sub btnOkAys_Click(sender As Object, e As EventArgs) Handles btnOkHsbc.Click
+        If txtFilePathHsbcRiskRaporu.Text = "" Then
             MessageBox.Show("Risk Raporu Dosya Yolu Seçmelisiniz")
             Exit Sub
         End If
 
-        If txtFilePathDaltazaAdres.Text = "" Then
+        If txtFilePathHsbcAdres.Text = "" Then
             MessageBox.Show("Adres Raporu Dosya Yolu Seçmelisiniz")
             Exit Sub
         End If
 
-        If ddlGroupDaltaza.SelectedItem.Value = "" Then
+        If ddlGroupHsbc.SelectedItem.Value = "" Then
             MessageBox.Show("Kurum Seçmelisiniz")
             Exit Sub
         End If
@@ -67,13 +67,13 @@ Partial Public Class ImportCustomer
         Try
             ' The buttons are disabled before reading because DoEvents in the row loop processes
             ' clicks, and an enabled button would start a second import inside this one.
-            btnOkDaltaza.Enabled = False
+            btnOkHsbc.Enabled = False
             btnCancel.Enabled = False
-            Dim ds As DataSet = ReadBigExcel(txtFilePathDaltazaRiskRaporu.Text, 1, "", "")
-            Dim ds2 As DataSet = ReadBigExcel(txtFilePathDaltazaAdres.Text, 1, "", "")
+            Dim ds As DataSet = ReadBigExcel(txtFilePathHsbcRiskRaporu.Text, 1, "", "")
+            Dim ds2 As DataSet = ReadBigExcel(txtFilePathHsbcAdres.Text, 1, "", "")
             If ds.Tables.Count = 0 Or ds2.Tables.Count = 0 Then Exit Sub
 
-            Dim GroupId As Integer = ddlGroupDaltaza.SelectedItem.Value
+            Dim GroupId As Integer = ddlGroupHsbc.SelectedItem.Value
 
             ' Both files are checked before the backup, the copies and LogDb run, so a rejected
             ' file is neither copied nor logged.
@@ -95,20 +95,20 @@ Partial Public Class ImportCustomer
             ' same second throw here, and the outer Catch ends the import before any row is
             ' written. The log folder under the startup path must already exist.
             Dim s As String = Application.StartupPath() & "\log\Import" & Date.Now.ToString("dd-MM-yyyy HH-mm-ss") & "-Kopya.xlsx"
-            File.Copy(txtFilePathDaltazaRiskRaporu.Text, s)
+            File.Copy(txtFilePathHsbcRiskRaporu.Text, s)
             Dim s2 As String = Application.StartupPath() & "\log\Import Adres" & Date.Now.ToString("dd-MM-yyyy HH-mm-ss") & "-Kopya.xlsx"
-            File.Copy(txtFilePathDaltazaAdres.Text, s2)
+            File.Copy(txtFilePathHsbcAdres.Text, s2)
 
 
             Dim fileLog As New Logger
-            fileLog.WriteLog("Excel Import(DALTAZA)", "", "Excel Dosyası Import Edildi:" & txtFilePathDaltazaRiskRaporu.Text & " Kopyası : " & s)
+            fileLog.WriteLog("Excel Import(DALTAZA)", "", "Excel Dosyası Import Edildi:" & txtFilePathHsbcRiskRaporu.Text & " Kopyası : " & s)
 
             Dim CountAdd As Integer = 0
             Dim CountDelete As Integer = 0
             Dim CountUpdate As Integer = 0
             Dim CountErrors As Integer = 0
 
-            LogDb("Excel Import(DALTAZA)", "Excel Dosyası Import Ediliyor : " & txtFilePathDaltazaRiskRaporu.Text & " Kopyası : " & s & " Toplam Kayıt : " & ds.Tables(0).Rows.Count)
+            LogDb("Excel Import(DALTAZA)", "Excel Dosyası Import Ediliyor : " & txtFilePathHsbcRiskRaporu.Text & " Kopyası : " & s & " Toplam Kayıt : " & ds.Tables(0).Rows.Count)
 
             Dim i As Integer = 0
             For Each dr As DataRow In ds.Tables(0).Rows
@@ -341,8 +341,8 @@ Partial Public Class ImportCustomer
                     Try
                         WriteExcelRow(dr, ex.ToString)
                         CountErrors += 1
-                        lnkErrorsyts2.Text = "Hatalı Kayıtlar : " & CountErrors
-                        lnkErrorsyts2.Visible = True
+                        lnkErrorsAys.Text = "Hatalı Kayıtlar : " & CountErrors
+                        lnkErrorsAys.Visible = True
                     Catch
                     End Try
 
@@ -357,13 +357,13 @@ NextRecord:
             ' this summary.
             LogDb("Excel Import(DALTAZA)", "Excel Dosyası Import Edildi Eklenen Kayıt : " & CountAdd & " Güncellenen Kayıt : " & CountUpdate & " Silinen Kayıt : " & CountDelete & " Hatalı Kayıt : " & CountErrors & " Toplam Kayıt : " & ds.Tables(0).Rows.Count)
 
-            btnOkDaltaza.Enabled = True
+            btnOkHsbc.Enabled = True
             btnCancel.Enabled = True
 
         Catch ex As Exception
             MessageBox.Show(ex.ToString,
                             "Hata", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-            btnOkDaltaza.Enabled = True
+            btnOkHsbc.Enabled = True
             btnCancel.Enabled = True
         End Try
 

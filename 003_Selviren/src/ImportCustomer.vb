@@ -46,6 +46,6 @@ Partial Class ImportCustomer
     ''' instance moves every Handles-bound handler from the old object to the new one, and setting
     ''' it to Nothing detaches them.
     ''' </summary>
-    Dim WithEvents ExcelAktar As Servis.ExcelAktarServis
+    Dim WithEvents ExcelAktar As New Servis.ExcelAktarServis()
 
 End Class

@@ -71,8 +71,8 @@ Partial Public Class ImportPayment
                 ddlGroupYts8.Properties.Items.Add(New CmbItem2(reader("GroupName"), reader("GroupId")))
                 ddlGroupYts8.SelectedIndex = 0
 
-                ddlGroupBravifen.Properties.Items.Add(New CmbItem2(reader("GroupName"), reader("GroupId")))
-                ddlGroupBravifen.SelectedIndex = 0
+                ddlGroupTurkaset.Properties.Items.Add(New CmbItem2(reader("GroupName"), reader("GroupId")))
+                ddlGroupTurkaset.SelectedIndex = 0
 
             End While
             con.Close()

@@ -73,5 +73,5 @@ Partial Class ImportPayment
     Friend WithEvents Label24 As Label
     Friend WithEvents XtraTabPage10 As DevExpress.XtraTab.XtraTabPage
     Friend WithEvents GroupControl11 As DevExpress.XtraEditors.GroupControl
-    Friend WithEvents txtFilePath2Bravifen As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtFilePath2Turkaset As DevExpress.XtraEditors.ButtonEdit
 End Class

@@ -101,7 +101,7 @@ Partial Public Class ImportPayment
                         End If
                         Dim CustomerId As Integer = 0
                         Dim NewAgent As Integer = 0
-                        Dim cfg = Servis.AyarServis.SelvirenAyarlarınıOku()
+                        Dim cfg = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
                         Dim Areader As MySqlDataReader
                         Dim AConn As New MySqlConnection("server=" & cfg.ServerIp & ";user=asistan;database=phonebook;port=" & cfg.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
                         Dim ACommand As MySqlCommand

@@ -5,14 +5,14 @@ Partial Public Class ImportPayment
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents lblRecordsBravifenInfo As System.Windows.Forms.Label
-    Friend WithEvents ddlGroupBravifen As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lblRecordsTurkasetInfo As System.Windows.Forms.Label
+    Friend WithEvents ddlGroupTurkaset As DevExpress.XtraEditors.ComboBoxEdit
     Friend WithEvents Label52 As System.Windows.Forms.Label
-    Friend WithEvents lblRecordsBravifen As System.Windows.Forms.Label
-    Friend WithEvents lnkErrorsBravifen As DevExpress.XtraEditors.HyperLinkEdit
+    Friend WithEvents lblRecordsTurkaset As System.Windows.Forms.Label
+    Friend WithEvents lnkErrorsTurkaset As DevExpress.XtraEditors.HyperLinkEdit
     Friend WithEvents Label54 As System.Windows.Forms.Label
-    Friend WithEvents txtFilePath1Bravifen As DevExpress.XtraEditors.ButtonEdit
-    Friend WithEvents btnOkBravifen As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents txtFilePath1Turkaset As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents btnOkTurkaset As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents Label55 As System.Windows.Forms.Label
     Friend WithEvents Label56 As System.Windows.Forms.Label
     Friend WithEvents Label57 As System.Windows.Forms.Label

@@ -41,14 +41,14 @@ Public Class PlayRecord
         Try
             FileName = FileName.Replace("audio:", "")
             Dim conf As Model.Dto.Config.UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-            Dim transfer As New SshTransfer("root", "<SSH_PASSWORD>", conf.ServerIp)
+            Dim transfer As New SshTransfer("root", "SSH_ROOT_PASSWORD", conf.ServerIp)
             If transfer.Connect() Then
 
-                If IO.File.Exists(Application.StartupPath & "\sound\" & FileName) Then
-                    IO.File.Delete(Application.StartupPath & "\sound\" & FileName)
+                If IO.File.Exists(Application.StartupPath & "\sound\" & FileName.Replace("/", "-")) Then
+                    IO.File.Delete(Application.StartupPath & "\sound\" & FileName.Replace("/", "-"))
                 End If
                 If Not FileName.EndsWith(".wav") Then
-                    If IO.File.Exists(Application.StartupPath & "\sound\" & FileName.Replace(".gsm", ".wav").Replace(".g729", ".wav")) Then IO.File.Delete(Application.StartupPath & "\sound\" & FileName.Replace(".gsm", ".wav").Replace(".g729", ".wav"))
+                    If IO.File.Exists(Application.StartupPath & "\sound\" & FileName.Replace("/", "-").Replace(".gsm", ".wav").Replace(".g729", ".wav")) Then IO.File.Delete(Application.StartupPath & "\sound\" & FileName.Replace("/", "-").Replace(".gsm", ".wav").Replace(".g729", ".wav"))
                 End If
 
                 Try
@@ -67,7 +67,7 @@ Public Class PlayRecord
                             ' Only .gsm and .g729 are swapped for .wav, and ffmpeg picks the
                             ' output format from that extension.
                             Dim wav_dosya_adi As String = FileName.Replace(".gsm", ".wav").Replace(".g729", ".wav")
-                            cevir.StartInfo.WorkingDirectory = Application.StartupPath & "\sound\"
+                            cevir.StartInfo.WorkingDirectory = IO.Path.Combine(Application.StartupPath, "sound")
                             cevir.StartInfo.FileName = "ffmpeg.exe"
                             cevir.StartInfo.Arguments = "-i """ & dosya_adi & """ """ & wav_dosya_adi & """"
                             cevir.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
@@ -106,6 +106,7 @@ Public Class PlayRecord
 
                 Catch ex As Exception
                     MessageBox.Show(ex.ToString, "Dosya okunamadı")
+                    sonuc = False
                 Finally
                     transfer.DisconnectScp()
                 End Try
@@ -131,6 +132,7 @@ Public Class PlayRecord
     Private Sub BuildPlayerControls()
         Me.seekBar = New System.Windows.Forms.TrackBar() With {
             .Location = New System.Drawing.Point(8, 6),
+            .AutoSize = False,
             .Size = New System.Drawing.Size(421, 30),
             .TickStyle = System.Windows.Forms.TickStyle.None,
             .Minimum = 0,

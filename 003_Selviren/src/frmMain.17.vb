@@ -114,7 +114,7 @@ Partial Public Class frmMain
             oneForm.FileName = sender.EditValue
             oneForm.ShowDialog()
         Catch ex As Exception
-            Log.Error(ex, "Ses dosyası oynatılırken hata oluştu")
+            Serilog.Log.Error(ex, "Ses dosyası oynatılırken hata oluştu")
             MessageBox.Show("Ses dosyası oynatılırken hata oluştu", "Zaman Aşımı")
         End Try
 
@@ -423,13 +423,13 @@ Partial Public Class frmMain
                 Try
                     dgvCustomers.RestoreLayoutFromXml(Application.StartupPath & "\layout\" & publicitems._Version & "\Musteri\Son Görünüm.xml")
                 Catch ex As Exception
-                    Log.Error(ex, "Son görünüm restore yapılırken hata oluştu")
+                    Serilog.Log.Error(ex, "Son görünüm restore yapılırken hata oluştu")
                     MessageBox.Show("Son görünüm eski haline getirilirken hata oluştu", "Excele Aktar", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
                 dgvCustomers.ActiveFilterString = filterTemp
             End If
         Catch ex As Exception
-            Log.Error(ex, "Orjinal Format Excele aktarılırken hata oluştu")
+            Serilog.Log.Error(ex, "Orjinal Format Excele aktarılırken hata oluştu")
             MessageBox.Show("Orjinal Format Excele aktarılırken hata oluştu", "Excele Aktar", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub

@@ -27,12 +27,6 @@ Partial Public Class frmMain
     Friend WithEvents btnImportPayments As DevExpress.XtraEditors.SimpleButton
 
     Dim log As New Logger
-    Private Property dgvIvr As GridView
-    Private Property dgvCustomers As GridView
-    Private Property dgvOto As GridView
-    Private Property dgvSms As GridView
-    Private Property dgvTcknSms As GridView
-    Private Property dgv118 As GridView
     Public iDialers As New List(Of iDialer)
     Public oDialers As New List(Of oDialer)
     Sub CopyAppSettings()
@@ -82,6 +76,7 @@ Partial Public Class frmMain
         ' Registered only at the end of the constructor, so earlier exceptions do not reach this
         ' handler.
         AddHandler Application.ThreadException, AddressOf Form1_UIThreadException
+        AddHandler AppDomain.CurrentDomain.UnhandledException, AddressOf CurrentDomain_UnhandledException
 
         Me.Text = "Selviren Yönetim s" & publicitems._Version & " (" & publicitems.AgentNumber & ")"
     End Sub

@@ -218,8 +218,8 @@ devam_:
                         Dim deleteext_ = "https://" & c_.ServerIp & "/deleteextention.php?extension=" & extension
                         Dim applyconfig_ = "https://" & c_.ServerIp & "/admin/config.php?handler=reload"
 
-                        ReadWebPage(deleteext_, "admin", "<pbx-admin-password>")
-                        ReadWebPage(applyconfig_, "admin", "<pbx-admin-password>")
+                        ReadWebPage(deleteext_, "admin", "YOUR_ADMIN_PASSWORD")
+                        ReadWebPage(applyconfig_, "admin", "YOUR_ADMIN_PASSWORD")
                         LogDb("Kayıt Silme", "Dahili Silindi : " & extension)
                         FillExtensions()
                     End If

@@ -161,11 +161,11 @@ Partial Public Class frmMain
                 Dim sql As String = "Delete from Customers Where RecId=@RecId; Delete from CustomerNotes Where CustomerId=@RecId;"
                 Dim command As MySqlCommand = New MySqlCommand(sql, conn)
                 command.Parameters.AddWithValue("@RecId", id)
-                Log.Information("DeleteCustomer notlar siliniyor {Sql} {RecId} ", sql, id)
+                Serilog.Log.Information("DeleteCustomer notlar siliniyor {Sql} {RecId} ", sql, id)
                 conn.Open()
                 command.ExecuteNonQuery()
                 conn.Close()
-                Log.Information("DeleteCustomer silindi {Sql} {RecId} ", sql, id)
+                Serilog.Log.Information("DeleteCustomer silindi {Sql} {RecId} ", sql, id)
                 FillCustomers()
             End If
         Catch ex As Exception
@@ -260,13 +260,13 @@ Partial Public Class frmMain
                             customers.Add(phone)
                             messages.Add(message)
                         Catch ex As Exception
-                            Log.Error(ex, "Gönderilecek sms hazırlanırken hata oluştu")
+                            Serilog.Log.Error(ex, "Gönderilecek sms hazırlanırken hata oluştu")
                         End Try
                     Next
                     Dim smsClient As New SmsService.SmsService2SoapClient("SmsService2Soap", "http://api.dranetra.com.tr/SmsService2.asmx")
                     smsClient.ChannelFactory.Endpoint.Binding.SendTimeout = TimeSpan.FromMinutes(10)
                     Dim result As String = smsClient.SendSmsOneToOne(SmsUserName, SmsPassword, frm.txtHeader.Text, customers, messages, "Yönetim")
-                    Log.Information("Smsler apiye aktarıldı")
+                    Serilog.Log.Information("Smsler apiye aktarıldı")
                     If result.Contains("OK") Then
                         For i As Integer = 0 To dgvSms.RowCount - 1
                             Try
@@ -295,13 +295,13 @@ Partial Public Class frmMain
                                 command2.Parameters.AddWithValue("@AgentNumber", AgentNumber)
                                 command2.Parameters.AddWithValue("@Note", "SMS Gönderildi - " & phone & " " & vbCrLf & message)
                                 command2.Parameters.AddWithValue("@Phone", phone)
-                                Log.Information("Sms gönderildi not ekleniyor  2484 {Sql} {CustomerId} {FileAccount} {Agent} {AgentNumber} {Note} {Phone} ", sql2, RecId, fileAccount, AgentName, AgentNumber, "SMS Gönderildi - " & phone & " " & vbCrLf & message, phone)
+                                Serilog.Log.Information("Sms gönderildi not ekleniyor  2484 {Sql} {CustomerId} {FileAccount} {Agent} {AgentNumber} {Note} {Phone} ", sql2, RecId, fileAccount, AgentName, AgentNumber, "SMS Gönderildi - " & phone & " " & vbCrLf & message, phone)
                                 conn2.Open()
                                 command2.ExecuteNonQuery()
                                 conn2.Close()
-                                Log.Information("Sms gönderildi not eklendi  2484 {Sql} {CustomerId} {FileAccount} {Agent} {AgentNumber} {Note} {Phone} ", sql2, RecId, fileAccount, AgentName, AgentNumber, "SMS Gönderildi - " & phone & " " & vbCrLf & message, phone)
+                                Serilog.Log.Information("Sms gönderildi not eklendi  2484 {Sql} {CustomerId} {FileAccount} {Agent} {AgentNumber} {Note} {Phone} ", sql2, RecId, fileAccount, AgentName, AgentNumber, "SMS Gönderildi - " & phone & " " & vbCrLf & message, phone)
                             Catch ex As Exception
-                                Log.Error(ex, "Gönderilen sms veritabanına kaydedilirken hata oluştu")
+                                Serilog.Log.Error(ex, "Gönderilen sms veritabanına kaydedilirken hata oluştu")
                             End Try
 
 
@@ -321,7 +321,7 @@ Partial Public Class frmMain
             End If
         Catch ex As Exception
             LogDb("Sms gönderilirken hata oluştu", ex.ToString)
-            Log.Error(ex, "Sms gönderilirken hata oluştu")
+            Serilog.Log.Error(ex, "Sms gönderilirken hata oluştu")
             MessageBox.Show("Mesaj gönderilirken hata oluştu", "Sms Gönder", MessageBoxButtons.OK)
         End Try
 

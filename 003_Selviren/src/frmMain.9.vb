@@ -30,13 +30,13 @@ Partial Public Class frmMain
                         stcknsms12 = stcknsms12 & "<Password>" & publicItems.TcknSmsPassword & "</Password>"
                         stcknsms12 = stcknsms12 & "<Username>" & publicItems.TcknSmsUserName & "</Username>"
                         stcknsms12 += ("</Credential>")
-                        stcknsms12 = stcknsms12 & "<From>" & Security.SecurityElement.Escape(publicItems.TcknTurkcellHeader) & "</From>"
-                        stcknsms12 = stcknsms12 & "<Message>" & Security.SecurityElement.Escape(CStr(row("Message"))) & "</Message>"
+                        stcknsms12 = stcknsms12 & "<From>" & System.Security.SecurityElement.Escape(publicItems.TcknTurkcellHeader) & "</From>"
+                        stcknsms12 = stcknsms12 & "<Message>" & System.Security.SecurityElement.Escape(CStr(row("Message"))) & "</Message>"
                         stcknsms12 += ("<Note></Note>")
                         stcknsms12 += ("<Operator>Turkcell</Operator>")
                         stcknsms12 += ("<ScheduledDeliveryTime i:nil=""true"" />")
                         stcknsms12 += ("<To xmlns:d2p1=""http://schemas.microsoft.com/2003/10/Serialization/Arrays"">")
-                        stcknsms12 = stcknsms12 & "<d2p1:string>" & Security.SecurityElement.Escape(CStr(row("TcNo"))) & "</d2p1:string>"
+                        stcknsms12 = stcknsms12 & "<d2p1:string>" & System.Security.SecurityElement.Escape(CStr(row("TcNo"))) & "</d2p1:string>"
                         stcknsms12 += ("</To>")
                         stcknsms12 += ("</Submit>")
                         Dim sXmlRetun As String = ""
@@ -72,13 +72,13 @@ Partial Public Class frmMain
                         stcknsms12v = stcknsms12v & "<Password>" & publicItems.TcknSmsPassword & "</Password>"
                         stcknsms12v = stcknsms12v & "<Username>" & publicItems.TcknSmsUserName & "</Username>"
                         stcknsms12v += ("</Credential>")
-                        stcknsms12v = stcknsms12v & "<From>" & Security.SecurityElement.Escape(publicItems.TcknVodafoneHeader) & "</From>"
-                        stcknsms12v = stcknsms12v & "<Message>" & Security.SecurityElement.Escape(CStr(row("Message"))) & "</Message>"
+                        stcknsms12v = stcknsms12v & "<From>" & System.Security.SecurityElement.Escape(publicItems.TcknVodafoneHeader) & "</From>"
+                        stcknsms12v = stcknsms12v & "<Message>" & System.Security.SecurityElement.Escape(CStr(row("Message"))) & "</Message>"
                         stcknsms12v += ("<Note></Note>")
                         stcknsms12v += ("<Operator>Vodafone</Operator>")
                         stcknsms12v += ("<ScheduledDeliveryTime i:nil=""true"" />")
                         stcknsms12v += ("<To xmlns:d2p1=""http://schemas.microsoft.com/2003/10/Serialization/Arrays"">")
-                        stcknsms12v = stcknsms12v & "<d2p1:string>" & Security.SecurityElement.Escape(CStr(row("TcNo"))) & "</d2p1:string>"
+                        stcknsms12v = stcknsms12v & "<d2p1:string>" & System.Security.SecurityElement.Escape(CStr(row("TcNo"))) & "</d2p1:string>"
                         stcknsms12v += ("</To>")
                         stcknsms12v += ("</Submit>")
                         Dim sXmlRetun As String = ""
@@ -116,13 +116,13 @@ Partial Public Class frmMain
                         stcknsms12a = stcknsms12a & "<Password>" & publicItems.TcknSmsPassword & "</Password>"
                         stcknsms12a = stcknsms12a & "<Username>" & publicItems.TcknSmsUserName & "</Username>"
                         stcknsms12a += ("</Credential>")
-                        stcknsms12a = stcknsms12a & "<From>" & Security.SecurityElement.Escape(publicItems.TcknAveaHeader) & "</From>"
-                        stcknsms12a = stcknsms12a & "<Message>" & Security.SecurityElement.Escape(CStr(row("Message"))) & "</Message>"
+                        stcknsms12a = stcknsms12a & "<From>" & System.Security.SecurityElement.Escape(publicItems.TcknAveaHeader) & "</From>"
+                        stcknsms12a = stcknsms12a & "<Message>" & System.Security.SecurityElement.Escape(CStr(row("Message"))) & "</Message>"
                         stcknsms12a += ("<Note></Note>")
                         stcknsms12a += ("<Operator>Avea</Operator>")
                         stcknsms12a += ("<ScheduledDeliveryTime i:nil=""true"" />")
                         stcknsms12a += ("<To xmlns:d2p1=""http://schemas.microsoft.com/2003/10/Serialization/Arrays"">")
-                        stcknsms12a = stcknsms12a & "<d2p1:string>" & Security.SecurityElement.Escape(CStr(row("TcNo"))) & "</d2p1:string>"
+                        stcknsms12a = stcknsms12a & "<d2p1:string>" & System.Security.SecurityElement.Escape(CStr(row("TcNo"))) & "</d2p1:string>"
                         stcknsms12a += ("</To>")
                         stcknsms12a += ("</Submit>")
                         Dim sXmlRetun As String = ""
@@ -184,7 +184,7 @@ Partial Public Class frmMain
                     If publicItems.TcknTurkcellJid <> "" Then
 
 
-                        Dim stcknsms As String = "<SENDTCKNSMS><VERSION/><USR>" & publicItems.TcknSmsUserName & "</USR><PWD>" & publicItems.TcknSmsPassword & "</PWD><MSG></MSG><TID xmlns:p2=""http://www.w3.org/2001/XMLSchema-instance"" p2:nil=""true""/><JID>" & publicItems.TcknTurkcellJid & "</JID><CG>Standart</CG><RCPT_LIST><RCPT><MSG>" & Security.SecurityElement.Escape(Convert.ToString(row("Message"))) & "</MSG><TID xmlns:p4=""http://www.w3.org/2001/XMLSchema-instance"" p4:nil=""true""/><TA>" & Security.SecurityElement.Escape(Convert.ToString(row("TcNo"))) & "</TA><EID/><CG/><VAR/><PDATE/></RCPT></RCPT_LIST></SENDTCKNSMS>"
+                        Dim stcknsms As String = "<SENDTCKNSMS><VERSION/><USR>" & publicItems.TcknSmsUserName & "</USR><PWD>" & publicItems.TcknSmsPassword & "</PWD><MSG></MSG><TID xmlns:p2=""http://www.w3.org/2001/XMLSchema-instance"" p2:nil=""true""/><JID>" & publicItems.TcknTurkcellJid & "</JID><CG>Standart</CG><RCPT_LIST><RCPT><MSG>" & System.Security.SecurityElement.Escape(Convert.ToString(row("Message"))) & "</MSG><TID xmlns:p4=""http://www.w3.org/2001/XMLSchema-instance"" p4:nil=""true""/><TA>" & System.Security.SecurityElement.Escape(Convert.ToString(row("TcNo"))) & "</TA><EID/><CG/><VAR/><PDATE/></RCPT></RCPT_LIST></SENDTCKNSMS>"
                         Dim smsSonuc As String = ws.SENDTCKNSMS(stcknsms)
                         Dim TXmlRetunXmlDocument As New XmlDocument()
                         TXmlRetunXmlDocument.InnerXml = smsSonuc
@@ -196,7 +196,7 @@ Partial Public Class frmMain
                     Dim stcknMessageIdv = ""
                     If publicItems.TcknVodafoneJid <> "" Then
 
-                        Dim stcknsmsv As String = "<SENDTCKNSMS><VERSION/><USR>" & publicItems.TcknSmsUserName & "</USR><PWD>" & publicItems.TcknSmsPassword & "</PWD><MSG></MSG><TID xmlns:p2=""http://www.w3.org/2001/XMLSchema-instance"" p2:nil=""true""/><JID>" & publicItems.TcknVodafoneJid & "</JID><CG>Standart</CG><RCPT_LIST><RCPT><MSG>" & Security.SecurityElement.Escape(Convert.ToString(row("Message"))) & "</MSG><TID xmlns:p4=""http://www.w3.org/2001/XMLSchema-instance"" p4:nil=""true""/><TA>" & Security.SecurityElement.Escape(Convert.ToString(row("TcNo"))) & "</TA><EID/><CG/><VAR/><PDATE/></RCPT></RCPT_LIST></SENDTCKNSMS>"
+                        Dim stcknsmsv As String = "<SENDTCKNSMS><VERSION/><USR>" & publicItems.TcknSmsUserName & "</USR><PWD>" & publicItems.TcknSmsPassword & "</PWD><MSG></MSG><TID xmlns:p2=""http://www.w3.org/2001/XMLSchema-instance"" p2:nil=""true""/><JID>" & publicItems.TcknVodafoneJid & "</JID><CG>Standart</CG><RCPT_LIST><RCPT><MSG>" & System.Security.SecurityElement.Escape(Convert.ToString(row("Message"))) & "</MSG><TID xmlns:p4=""http://www.w3.org/2001/XMLSchema-instance"" p4:nil=""true""/><TA>" & System.Security.SecurityElement.Escape(Convert.ToString(row("TcNo"))) & "</TA><EID/><CG/><VAR/><PDATE/></RCPT></RCPT_LIST></SENDTCKNSMS>"
                         Dim smsSonucv As String = ws.SENDTCKNSMS(stcknsmsv)
                         Dim TXmlRetunXmlDocumentV As New XmlDocument()
                         TXmlRetunXmlDocumentV.InnerXml = smsSonucv
@@ -210,7 +210,7 @@ Partial Public Class frmMain
 
                     If publicItems.TcknAveaJid <> "" Then
 
-                        Dim stcknsmsa As String = "<SENDTCKNSMS><VERSION/><USR>" & publicItems.TcknSmsUserName & "</USR><PWD>" & publicItems.TcknSmsPassword & "</PWD><MSG></MSG><TID xmlns:p2=""http://www.w3.org/2001/XMLSchema-instance"" p2:nil=""true""/><JID>" & publicItems.TcknAveaJid & "</JID><CG>Standart</CG><RCPT_LIST><RCPT><MSG>" & Security.SecurityElement.Escape(Convert.ToString(row("Message"))) & "</MSG><TID xmlns:p4=""http://www.w3.org/2001/XMLSchema-instance"" p4:nil=""true""/><TA>" & Security.SecurityElement.Escape(Convert.ToString(row("TcNo"))) & "</TA><EID/><CG/><VAR/><PDATE/></RCPT></RCPT_LIST></SENDTCKNSMS>"
+                        Dim stcknsmsa As String = "<SENDTCKNSMS><VERSION/><USR>" & publicItems.TcknSmsUserName & "</USR><PWD>" & publicItems.TcknSmsPassword & "</PWD><MSG></MSG><TID xmlns:p2=""http://www.w3.org/2001/XMLSchema-instance"" p2:nil=""true""/><JID>" & publicItems.TcknAveaJid & "</JID><CG>Standart</CG><RCPT_LIST><RCPT><MSG>" & System.Security.SecurityElement.Escape(Convert.ToString(row("Message"))) & "</MSG><TID xmlns:p4=""http://www.w3.org/2001/XMLSchema-instance"" p4:nil=""true""/><TA>" & System.Security.SecurityElement.Escape(Convert.ToString(row("TcNo"))) & "</TA><EID/><CG/><VAR/><PDATE/></RCPT></RCPT_LIST></SENDTCKNSMS>"
                         Dim smsSonuca As String = ws.SENDTCKNSMS(stcknsmsa)
                         Dim TXmlRetunXmlDocumentA As New XmlDocument()
                         TXmlRetunXmlDocumentA.InnerXml = smsSonuca

@@ -115,6 +115,7 @@ oDialStart:
             ' Polling starts only when the setting is the string "True" and QueueType is "queue";
             ' otherwise nothing holds calls back.
             If AyarDb.CheckQueueOnDialer = "True" And QueueType = "queue" Then
+                RemoveHandler QueTimer.Elapsed, AddressOf QueTimer_Tick
                 AddHandler QueTimer.Elapsed, AddressOf QueTimer_Tick
                 QueTimer.Interval = 3000
                 QueTimer.Enabled = True

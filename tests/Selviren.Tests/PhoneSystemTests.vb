@@ -1,0 +1,130 @@
+Imports System.Reflection
+Imports MySql.Data.MySqlClient
+
+''' <summary>
+''' Dahililer (Tab0): EditExtension'ın kaydı ve frmMain'in dahili silme kuralları, PBX stand-in'ine
+''' (stubs/Pbx, HTTPS 127.0.0.1) ve veritabanına karşı. Test dahilileri 7851-7855, kuyruk 7990.
+''' </summary>
+Public Class PhoneSystemTests
+    Implements IDisposable
+
+    Const Cs As String = "server=127.0.0.1;user=asistan;port=3306;password=YOUR_DB_PASSWORD;Character Set=latin5"
+    Const Temizle As String = "DELETE FROM asterisk.users WHERE extension BETWEEN '7851' AND '7855'; DELETE FROM asterisk.sip WHERE id BETWEEN '7851' AND '7855'; " &
+        "DELETE FROM asterisk.findmefollow WHERE grpnum BETWEEN '7851' AND '7855'; DELETE FROM phonebook.CrmUsers WHERE UserId BETWEEN 7851 AND 7855; " &
+        "DELETE FROM asterisk.queues_details WHERE id='7990'; DELETE FROM asterisk.dynroute_dests WHERE dynroute_id=7990 OR selection BETWEEN '7851' AND '7855'; DELETE FROM asterisk.dynroute WHERE dynroute_id=7990; " &
+        "DELETE FROM phonebook.Customers WHERE FileNo='PHST1';"
+    Private ReadOnly Mesajlar As New List(Of String)
+
+    Sub New()
+        GetType(EditExtension).Assembly.GetType("Selviren.publicitems").GetField("AgentNumber").SetValue(Nothing, "100")
+        Sql(Temizle)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Sql(Temizle)
+    End Sub
+
+    <Fact>
+    Sub EditExtension_YeniDahiliyiEklerSonraDuzenler()
+        ' Yeni dahili: form gizli anahtarı kendisi üretir, parola düğmeyle üretilir.
+        Using frm As New EditExtension()
+            frm.Show()
+            Ctl(frm, "txtExtension").Text = "7851"
+            Ctl(frm, "txtName").Text = "Test Dahili"
+            Ctl(frm, "chkTab0").Checked = True
+            Tikla(frm, "btnChangePass_Click")
+            Dim gizli = Ctl(frm, "txtSecret").Text, parola = Ctl(frm, "txtPassword").Text
+            Assert.Equal(12, gizli.Length)
+            Assert.Matches("^[a-zA-Z0-9]{12}$", parola)
+            Tikla(frm, "btnOk_Click")
+            Assert.Equal(DialogResult.OK, frm.DialogResult)
+            Assert.Equal("Test Dahili|out=Always|in=Always", Sql("SELECT CONCAT(name,'|',recording) FROM asterisk.users WHERE extension='7851'"))
+            Assert.Equal(gizli, Sql("SELECT data FROM asterisk.sip WHERE id='7851' AND keyword='secret'"))
+            Assert.Equal(parola & "|0,", Sql("SELECT CONCAT(Password,'|',AdminTabs) FROM phonebook.CrmUsers WHERE UserId=7851"))
+        End Using
+
+        ' Düzenleme: form kaydı yükler; ad, kayıt ayarı ve yönlendirme değişir.
+        Using frm As New EditExtension()
+            frm.extension = "7851"
+            frm.Show()
+            Assert.Equal("Test Dahili", Ctl(frm, "txtName").Text)
+            Ctl(frm, "txtName").Text = "Yeni Ad"
+            Ctl(frm, "ddlRecord").SelectedIndex = 1
+            Ctl(frm, "txtFollowme").Text = "7852"
+            Tikla(frm, "btnOk_Click")
+            Assert.Equal(DialogResult.OK, frm.DialogResult)
+        End Using
+        Assert.Equal("Yeni Ad|out=Adhoc|in=Adhoc", Sql("SELECT CONCAT(name,'|',recording) FROM asterisk.users WHERE extension='7851'"))
+        Assert.Equal("from-did-direct,7852,1", Sql("SELECT postdest FROM asterisk.findmefollow WHERE grpnum='7851'"))
+    End Sub
+
+    <Fact>
+    Sub DahiliSilme_KuyruktaYaDaFoyuVarsaReddedilir()
+        DahiliEkle("7853")
+        DahiliEkle("7854")
+        Sql("INSERT INTO asterisk.queues_details(id,keyword,data) VALUES('7990','member','Local/7853@from-queue/n,0');" &
+            "INSERT INTO phonebook.Customers(GroupId,FileNo,Name0,Agent) VALUES(1,'PHST1','Test Borclu',7854);")
+        Sil("7853")
+        Sil("7854")
+        Assert.Equal({"7853 Numaralı dahili bir kuyruğa kayıtlı.(Kuyruk 7990)", "7854 Numaralı dahiliye atanmış föyler var."}, Mesajlar.ToArray())
+        Assert.Equal(2L, Sql("SELECT COUNT(*) FROM asterisk.users WHERE extension IN ('7853','7854')"))
+    End Sub
+
+    <Fact>
+    Sub DahiliSilme_PbxVeCrmKayitlariniSiler()
+        DahiliEkle("7855")
+        Sql("INSERT INTO asterisk.dynroute(dynroute_id,name) VALUES(7990,'Test');" &
+            "INSERT INTO asterisk.dynroute_dests(dynroute_id,selection,dest) VALUES(7990,'7855','from-did-direct,7855,1');")
+        Sil("7855")
+        Assert.Equal({"Bu kaydı silmek istediğinizden eminmisiniz.?"}, Mesajlar.ToArray())
+        Assert.Equal(0L, Sql("SELECT (SELECT COUNT(*) FROM asterisk.users WHERE extension='7855') + (SELECT COUNT(*) FROM asterisk.sip WHERE id='7855') + " &
+                             "(SELECT COUNT(*) FROM phonebook.CrmUsers WHERE UserId=7855) + (SELECT COUNT(*) FROM asterisk.dynroute_dests WHERE selection='7855')"))
+    End Sub
+
+    ''' <summary>Dahiliyi EditExtension ile ekler (PBX'in users ve sip satırları, CrmUsers).</summary>
+    Private Sub DahiliEkle(no As String)
+        Using frm As New EditExtension()
+            frm.Show()
+            Ctl(frm, "txtExtension").Text = no
+            Tikla(frm, "btnOk_Click")
+        End Using
+        Assert.Equal(1L, Sql("SELECT COUNT(*) FROM phonebook.CrmUsers WHERE UserId=" & no))
+    End Sub
+
+    ''' <summary>
+    ''' frmMain'in dahili listesindeki sil düğmesi; açılan mesaj kutularının metnini toplar, silme
+    ''' onayına Evet der.
+    ''' </summary>
+    Private Sub Sil(no As String)
+        Dim frm As New frmMain()
+        Dim zamanlayici As New Timer With {.Interval = 200}
+        AddHandler zamanlayici.Tick, Sub()
+                                         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                             If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
+                                                 Dim metin = CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
+                                                 Mesajlar.Add(metin)
+                                                 f.DialogResult = If(metin.StartsWith("Bu kaydı silmek"), DialogResult.Yes, DialogResult.OK)
+                                             End If
+                                         Next
+                                     End Sub
+        zamanlayici.Start()
+        Dim dugme As New DevExpress.XtraEditors.TextEdit With {.EditValue = no}
+        frm.GetType().GetMethod("btnDeleteExtension_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {dugme, EventArgs.Empty})
+        zamanlayici.Stop()
+    End Sub
+
+    Private Shared Function Ctl(f As Form, ad As String) As Object
+        Return f.Controls.Find(ad, True)(0)
+    End Function
+
+    Private Shared Sub Tikla(f As Form, isleyici As String)
+        f.GetType().GetMethod(isleyici, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(f, {f, EventArgs.Empty})
+    End Sub
+
+    Private Shared Function Sql(komut As String) As Object
+        Using con As New MySqlConnection(Cs)
+            con.Open()
+            Return New MySqlCommand(komut, con).ExecuteScalar()
+        End Using
+    End Function
+End Class
