@@ -89,6 +89,7 @@ Partial Public Class EditCustomer1
         ' in the other branch.
         If (txtLastNumber.Text <> "" Or txtNotes.Text <> "") And ForceNotes Then
             btnCancel.DialogResult = DialogResult.Retry
+            Me.DialogResult = DialogResult.None
         Else
             btnCancel.DialogResult = DialogResult.Cancel
             Me.DialogResult = DialogResult.Cancel

@@ -102,7 +102,7 @@ Partial Class EditIvrCampain
         '
         'btnSelectCustomers
         '
-        Me.btnSelectCustomers.Location = New System.Drawing.Point(6, 189)
+        Me.btnSelectCustomers.Location = New System.Drawing.Point(6, 204)
         Me.btnSelectCustomers.Name = "btnSelectCustomers"
         Me.btnSelectCustomers.Size = New System.Drawing.Size(100, 23)
         Me.btnSelectCustomers.TabIndex = 3
@@ -111,7 +111,7 @@ Partial Class EditIvrCampain
         'lblRecordCount
         '
         Me.lblRecordCount.AutoSize = True
-        Me.lblRecordCount.Location = New System.Drawing.Point(120, 194)
+        Me.lblRecordCount.Location = New System.Drawing.Point(120, 209)
         Me.lblRecordCount.Name = "lblRecordCount"
         Me.lblRecordCount.Size = New System.Drawing.Size(85, 13)
         Me.lblRecordCount.TabIndex = 4
@@ -143,7 +143,7 @@ Partial Class EditIvrCampain
         Me.GroupControl1.Controls.Add(Me.ddlCallOwnList)
         Me.GroupControl1.Location = New System.Drawing.Point(3, 3)
         Me.GroupControl1.Name = "GroupControl1"
-        Me.GroupControl1.Size = New System.Drawing.Size(894, 180)
+        Me.GroupControl1.Size = New System.Drawing.Size(894, 195)
         Me.GroupControl1.TabIndex = 0
         Me.GroupControl1.Text = "Kampanya Bilgileri"
         '
@@ -365,10 +365,10 @@ Partial Class EditIvrCampain
         Me.XtraTabControl1.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.XtraTabControl1.Location = New System.Drawing.Point(3, 218)
+        Me.XtraTabControl1.Location = New System.Drawing.Point(3, 233)
         Me.XtraTabControl1.Name = "XtraTabControl1"
         Me.XtraTabControl1.SelectedTabPage = Me.XtraTabPage1
-        Me.XtraTabControl1.Size = New System.Drawing.Size(894, 382)
+        Me.XtraTabControl1.Size = New System.Drawing.Size(894, 367)
         Me.XtraTabControl1.TabIndex = 5
         Me.XtraTabControl1.TabPages.AddRange(New DevExpress.XtraTab.XtraTabPage() {Me.XtraTabPage1})
         '
@@ -376,7 +376,7 @@ Partial Class EditIvrCampain
         '
         Me.XtraTabPage1.Controls.Add(Me.dgCampainItems)
         Me.XtraTabPage1.Name = "XtraTabPage1"
-        Me.XtraTabPage1.Size = New System.Drawing.Size(892, 357)
+        Me.XtraTabPage1.Size = New System.Drawing.Size(892, 342)
         Me.XtraTabPage1.Text = "Kampanyadaki Föyler"
         '
         'dgCampainItems
@@ -386,7 +386,7 @@ Partial Class EditIvrCampain
         Me.dgCampainItems.Location = New System.Drawing.Point(0, 0)
         Me.dgCampainItems.MainView = Me.dgvCampainItems
         Me.dgCampainItems.Name = "dgCampainItems"
-        Me.dgCampainItems.Size = New System.Drawing.Size(892, 357)
+        Me.dgCampainItems.Size = New System.Drawing.Size(892, 342)
         Me.dgCampainItems.TabIndex = 9
         Me.dgCampainItems.ViewCollection.AddRange(New DevExpress.XtraGrid.Views.Base.BaseView() {Me.dgvCampainItems})
         '

@@ -114,7 +114,7 @@ Partial Class EditOtoCampain
         '
         'btnSelectCustomers
         '
-        Me.btnSelectCustomers.Location = New System.Drawing.Point(6, 209)
+        Me.btnSelectCustomers.Location = New System.Drawing.Point(6, 224)
         Me.btnSelectCustomers.Name = "btnSelectCustomers"
         Me.btnSelectCustomers.Size = New System.Drawing.Size(100, 23)
         Me.btnSelectCustomers.TabIndex = 3
@@ -123,7 +123,7 @@ Partial Class EditOtoCampain
         'lblRecordCount
         '
         Me.lblRecordCount.AutoSize = True
-        Me.lblRecordCount.Location = New System.Drawing.Point(120, 214)
+        Me.lblRecordCount.Location = New System.Drawing.Point(120, 229)
         Me.lblRecordCount.Name = "lblRecordCount"
         Me.lblRecordCount.Size = New System.Drawing.Size(85, 13)
         Me.lblRecordCount.TabIndex = 4
@@ -158,7 +158,7 @@ Partial Class EditOtoCampain
         Me.GroupControl1.Controls.Add(Me.chkTransferToAgent)
         Me.GroupControl1.Location = New System.Drawing.Point(3, 3)
         Me.GroupControl1.Name = "GroupControl1"
-        Me.GroupControl1.Size = New System.Drawing.Size(894, 200)
+        Me.GroupControl1.Size = New System.Drawing.Size(894, 215)
         Me.GroupControl1.TabIndex = 0
         Me.GroupControl1.Text = "Kampanya Bilgileri"
         '
@@ -404,10 +404,10 @@ Partial Class EditOtoCampain
         Me.XtraTabControl1.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.XtraTabControl1.Location = New System.Drawing.Point(3, 238)
+        Me.XtraTabControl1.Location = New System.Drawing.Point(3, 253)
         Me.XtraTabControl1.Name = "XtraTabControl1"
         Me.XtraTabControl1.SelectedTabPage = Me.XtraTabPage1
-        Me.XtraTabControl1.Size = New System.Drawing.Size(894, 362)
+        Me.XtraTabControl1.Size = New System.Drawing.Size(894, 347)
         Me.XtraTabControl1.TabIndex = 5
         Me.XtraTabControl1.TabPages.AddRange(New DevExpress.XtraTab.XtraTabPage() {Me.XtraTabPage1})
         '
@@ -415,7 +415,7 @@ Partial Class EditOtoCampain
         '
         Me.XtraTabPage1.Controls.Add(Me.dgCampainItems)
         Me.XtraTabPage1.Name = "XtraTabPage1"
-        Me.XtraTabPage1.Size = New System.Drawing.Size(892, 337)
+        Me.XtraTabPage1.Size = New System.Drawing.Size(892, 322)
         Me.XtraTabPage1.Text = "Kampanyadaki Föyler"
         '
         'dgCampainItems
@@ -425,7 +425,7 @@ Partial Class EditOtoCampain
         Me.dgCampainItems.Location = New System.Drawing.Point(0, 0)
         Me.dgCampainItems.MainView = Me.dgvCampainItems
         Me.dgCampainItems.Name = "dgCampainItems"
-        Me.dgCampainItems.Size = New System.Drawing.Size(892, 337)
+        Me.dgCampainItems.Size = New System.Drawing.Size(892, 322)
         Me.dgCampainItems.TabIndex = 9
         Me.dgCampainItems.ViewCollection.AddRange(New DevExpress.XtraGrid.Views.Base.BaseView() {Me.dgvCampainItems})
         '

@@ -42,7 +42,7 @@ Partial Class ImportCustomer
     Friend WithEvents Label92 As Label
 
     ''' <summary>
-    ''' This field holds Nothing until it is assigned. Because it is WithEvents, assigning a new
+    ''' Created with the form. Because it is WithEvents, assigning a new
     ''' instance moves every Handles-bound handler from the old object to the new one, and setting
     ''' it to Nothing detaches them.
     ''' </summary>

@@ -446,7 +446,7 @@ Public Class CustomTabControl
         ' always scaled to 16x16 at 3,2 inside the tab.
         If TabPages(index).ImageIndex > -1 AndAlso ImageList IsNot Nothing Then
             image = ImageList.Images(TabPages(index).ImageIndex)
-        ElseIf TabPages(index).ImageKey.Trim().Length > 0 AndAlso ImageList IsNot Nothing Then
+        ElseIf ImageList IsNot Nothing AndAlso TabPages(index).ImageKey.Trim().Length > 0 Then
             image = ImageList.Images(TabPages(index).ImageKey)
         End If
         If image IsNot Nothing Then
@@ -462,7 +462,7 @@ Public Class CustomTabControl
             ' for an image.
             If TabPages(index).ImageIndex > -1 AndAlso ImageList IsNot Nothing Then
                 image = ImageList.Images(TabPages(index).ImageIndex)
-            ElseIf TabPages(index).ImageKey.Trim().Length > 0 AndAlso ImageList IsNot Nothing Then
+            ElseIf ImageList IsNot Nothing AndAlso TabPages(index).ImageKey.Trim().Length > 0 Then
                 image = ImageList.Images(TabPages(index).ImageKey)
             End If
             Dim tabRect As Rectangle = GetTabRect(index)

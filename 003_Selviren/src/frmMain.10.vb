@@ -482,12 +482,12 @@ Partial Public Class frmMain
             frm.Icon = Me.Icon
             frm.LoadCustomer()
 
-            ' After a save, FillTcknSmsCustomers reloads behind a wait form.
+            ' After a save, Fill118Customers reloads behind a wait form.
             If frm.ShowDialog = DialogResult.OK Then
                 Dim wf As New WaitForm
                 wf.Show()
                 wf.lblmsg.Text = "Müşteriler Yükleniyor."
-                FillTcknSmsCustomers()
+                Fill118Customers()
                 wf.Close()
             End If
         End If

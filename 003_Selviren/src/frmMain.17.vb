@@ -205,7 +205,6 @@ Partial Public Class frmMain
             tabMenu.Focus()
         Else
             MessageBox.Show("Ses Kaydı bulunamadı.", "Ses Kaydı", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            FillSmsCustomers()
         End If
     End Sub
 

@@ -153,6 +153,7 @@ Module publicitems
                 TcknAveaHeader = ChkNullString(dt("TcknAveaHeader"))
                 GsmByTcPassword = ChkNullString(dt("GsmByTcPassword"))
                 GsmByTcUserName = ChkNullString(dt("GsmByTcUserName"))
+                ForceNotes = ChkNullString(dt("ForceNotes"), "False")
             End If
             cnnDataBase.Close()
         Catch ex As Exception

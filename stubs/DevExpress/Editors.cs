@@ -428,12 +428,7 @@ namespace DevExpress.XtraEditors
         public int SelectedIndex
         {
             get => Properties.Items.IndexOf(EditValue) >= 0 ? Properties.Items.IndexOf(EditValue) : IndexByText();
-            set
-            {
-                object old = EditValue;
-                EditValue = value >= 0 && value < Properties.Items.Count ? Properties.Items[value] : null;
-                if (!Equals(old, EditValue)) { SelectedIndexChanged?.Invoke(this, EventArgs.Empty); SelectedValueChanged?.Invoke(this, EventArgs.Empty); Properties.RaiseSelectedIndexChanged(this); }
-            }
+            set => EditValue = value >= 0 && value < Properties.Items.Count ? Properties.Items[value] : null;
         }
         int IndexByText()
         {
@@ -449,7 +444,7 @@ namespace DevExpress.XtraEditors
             {
                 int before = SelectedIndexSafe();
                 base.EditValue = value;
-                if (SelectedIndexSafe() != before && !syncing) { SelectedIndexChanged?.Invoke(this, EventArgs.Empty); Properties.RaiseSelectedIndexChanged(this); }
+                if (SelectedIndexSafe() != before && !syncing) { SelectedIndexChanged?.Invoke(this, EventArgs.Empty); SelectedValueChanged?.Invoke(this, EventArgs.Empty); Properties.RaiseSelectedIndexChanged(this); }
             }
         }
         int SelectedIndexSafe() => Properties == null ? -1 : Properties.Items.IndexOf(base.EditValue);
@@ -541,7 +536,13 @@ namespace DevExpress.XtraEditors
         bool hooked;
         protected override void ApplyProperties()
         {
-            if (!hooked) { hooked = true; Picker.ValueChanged += (s, e) => { if (!updating) { SetValueFromInner(Picker.Value); Picker.CustomFormat = Pattern(); } }; }
+            if (!hooked)
+            {
+                hooked = true;
+                Picker.ValueChanged += (s, e) => { if (!updating) { SetValueFromInner(Picker.Value); Picker.CustomFormat = Pattern(); } };
+                // Picking the date the empty editor already points at is a choice too.
+                Picker.CloseUp += (s, e) => { if (base.EditValue == null) { SetValueFromInner(Picker.Value); Picker.CustomFormat = Pattern(); } };
+            }
             base.ApplyProperties();
             Picker.Enabled = Enabled && !Properties.ReadOnly;
             Picker.CustomFormat = base.EditValue == null ? " " : Pattern();
@@ -684,8 +685,9 @@ namespace DevExpress.XtraEditors
         public SelectionMode SelectionMode { get; set; } = SelectionMode.One;
         public AppearanceObject Appearance { get; } = new AppearanceObject();
         public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
-        public string DisplayMember { get; set; } = "";
-        public string ValueMember { get; set; } = "";
+        string displayMember = "", valueMember = "";
+        public string DisplayMember { get => displayMember; set { displayMember = value ?? ""; if (dataSource != null) FillFromDataSource(); } }
+        public string ValueMember { get => valueMember; set { valueMember = value ?? ""; } }
         object dataSource;
         public object DataSource { get => dataSource; set { dataSource = value; FillFromDataSource(); } }
         void FillFromDataSource()

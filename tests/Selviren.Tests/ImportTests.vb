@@ -15,6 +15,7 @@ Public Class ImportTests
     ReadOnly GroupName As String = IO.Path.GetFileName(Dir)
     ReadOnly GroupId As Integer
     ReadOnly E1 As Integer
+    ReadOnly Culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
 
     Sub New()
         ' frmMain runs the program in tr-TR; header lookups (İ/i) and dates depend on it.
@@ -31,6 +32,7 @@ Public Class ImportTests
             "Delete p From CustomerPromises p Join Customers c On c.RecId=p.CustomerId Where c.GroupId=@p0;" &
             "Delete From Customers Where GroupId=@p0; Delete From `Groups` Where GroupId=@p0", GroupId)
         IO.Directory.Delete(Dir, True)
+        Threading.Thread.CurrentThread.CurrentCulture = Culture
     End Sub
 
     Private Shared Function Sql(text As String, ParamArray values() As Object) As Object
@@ -59,7 +61,14 @@ Public Class ImportTests
             For r = 0 To rows.Length - 1
                 For Each pair In rows(r).Split(";"c)
                     Dim kv = pair.Split(New Char() {"="c}, 2)
-                    ws.Cells(titleRows + 2 + r, cols.IndexOf(kv(0)) + 1).Value = kv(1)
+                    Dim cell = ws.Cells(titleRows + 2 + r, cols.IndexOf(kv(0)) + 1)
+                    If kv(1).StartsWith("#") Then
+                        ' "#2020-03-05": a real date cell, as the reports have them.
+                        cell.Value = Date.Parse(kv(1).Substring(1), Globalization.CultureInfo.InvariantCulture)
+                        cell.Style.Numberformat.Format = "dd.mm.yyyy"
+                    Else
+                        cell.Value = kv(1)
+                    End If
                 Next
             Next
             p.SaveAs(New IO.FileInfo(path))
@@ -393,6 +402,24 @@ Public Class ImportTests
         Assert.Equal(1L, Sql("Select Count(*) From Customers Where GroupId=@p0 And FileNo='N1'", GroupId))
         Assert.Equal(1, Sql("Select Total From Customers Where RecId=@p0", E1))
         Assert.True(frm.lnkErrorsDalnoLor.Visible)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Sub ImportPayment_YtsMarksTheDaysPromisePaidAddsAPaidOneAndRejectsAnUnknownCase()
+        Dim promise = Sql("Insert Into CustomerPromises(CustomerId,Agent,PromiseDate,PromiseValue) Values(@p0,'100','2020-03-05',200); Select LAST_INSERT_ID()", E1)
+        Sql("Update Customers Set Agent=105 Where RecId=@p0", E1)
+        Dim frm As New ImportPayment
+        frm.Show()
+        frm.XtraTabPages1.SelectedTabPage = frm.XtraTabPage2
+        frm.txtFilePathYts.Text = Xlsx("tahsilat", "Takip ID|Tahsilat Tarihi|Tahsilat Tutarı",
+            {"Takip ID=E1;Tahsilat Tarihi=#2020-03-05;Tahsilat Tutarı=150", "Takip ID=E1;Tahsilat Tarihi=#2020-03-06;Tahsilat Tutarı=80", "Takip ID=Z9;Tahsilat Tarihi=#2020-03-06;Tahsilat Tutarı=10"})
+        Kurum(frm.ddlGroupYts)
+        Assert.Empty(Press(frm.btnOkYts))
+        Assert.Equal("1|150", Sql("Select Concat(IsPayed,'|',PayedValue) From CustomerPromises Where RecId=@p0", promise))
+        Assert.Equal("Import|105|1|80|80", Sql("Select Concat(Agent,'|',AgentNumber,'|',IsPayed,'|',PromiseValue,'|',PayedValue) From CustomerPromises Where CustomerId=@p0 And PromiseDate='2020-03-06'", E1))
+        Assert.Equal("Hatalı Kayıtlar : 1", frm.lnkErrorsyts.Text)
+        Assert.True(IO.File.Exists(Application.StartupPath & "/data/Ödeme Sözü Hatalı Kayıtlar.xlsx"))
         frm.Close()
     End Sub
 

@@ -106,7 +106,8 @@ Public Class ProvidersTests
 
     ''' <summary>Keeps only the test customer in a frmMain grid after its list was filled.</summary>
     Private Shared Sub OnlyTestRows(f As Form, grid As String)
-        Dim dt As DataTable = CType(Ctl(f, grid), DevExpress.XtraGrid.GridControl).DataSource
+        Dim g = f.GetType().GetProperty(grid, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(f)
+        Dim dt As DataTable = CType(g, DevExpress.XtraGrid.GridControl).DataSource
         For Each r In dt.Select("FileNo Is Null Or FileNo <> 'PRVT1'")
             r.Delete()
         Next
@@ -358,6 +359,7 @@ Public Class ProvidersTests
     <Fact>
     Public Sub CardLookups_118AndGsmByTckn_StoreResults()
         Dim f As New EditCustomer1 With {.Id = RecId}
+        f.LoadCustomer()
         f.Show()
         Ctl(f, "txtName").Text = "Ayşe"
         Ctl(f, "txtSurname").Text = "Yılmaz"
