@@ -561,9 +561,10 @@ Module publicitems
         Try
             Dim request As HttpWebRequest = DirectCast(WebRequest.Create(url), HttpWebRequest)
 
-            Dim response As HttpWebResponse = DirectCast(request.GetResponse(), HttpWebResponse)
+            Using response As HttpWebResponse = DirectCast(request.GetResponse(), HttpWebResponse)
             Dim sr As StreamReader = New StreamReader(response.GetResponseStream())
             Return sr.ReadToEnd()
+            End Using
         Catch ex As Exception
             ' Any failure gives "", whereas the overload with credentials returns "error".
             Return ""
@@ -582,12 +583,13 @@ Module publicitems
             ' waiting for a 401 challenge, as request.Credentials would.
             SetBasicAuthHeader(request, username, password)
 
-            Dim response As HttpWebResponse = DirectCast(request.GetResponse(), HttpWebResponse)
+            Using response As HttpWebResponse = DirectCast(request.GetResponse(), HttpWebResponse)
             Dim sr As StreamReader = New StreamReader(response.GetResponseStream())
             Dim cevap = sr.ReadToEnd()
             ' The full response body is logged.
             Log.Information("ReadWebPage {url} {cevap}", url, cevap)
             Return cevap
+            End Using
         Catch ex As Exception
             Log.Error(ex, "ReadWebPage")
             Return "error"

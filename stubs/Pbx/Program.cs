@@ -41,9 +41,6 @@ builder.WebHost.ConfigureKestrel(k =>
     k.Listen(ip, int.Parse(Env("PBX_HTTPS_PORT", "443")), o => o.UseHttps(cert));
 });
 var app = builder.Build();
-// Each reply closes its connection, as the PBX's web server is set up to: the program reads the replies
-// but never closes them, so kept-alive connections would use up its two connections to the host.
-app.Use((ctx, next) => { ctx.Response.Headers.Connection = "close"; return next(ctx); });
 
 // The FreePBX scripts the program calls with its admin account.
 bool Authorized(HttpContext ctx)

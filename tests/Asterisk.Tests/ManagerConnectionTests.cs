@@ -30,8 +30,8 @@ public class ManagerConnectionTests
                 CallerId = "77|O0|0|TEST<05550001122>", Timeout = 30000, Async = true, Account = account,
             };
             Assert.True(manager.SendAction(action, action.Timeout).IsSuccess());
-            // The stand-in answers calls in turn, so within four calls this account's call reaches queue 400.
-            for (int i = 0; i < 3 && !arrived.Wait(25000); i++)
+            // The stand-in answers every other call (others may be dialling too), so one of these reaches queue 400.
+            for (int i = 0; i < 5 && !arrived.Wait(25000); i++)
                 Assert.True(manager.SendAction(action, action.Timeout).IsSuccess());
             Assert.True(arrived.Wait(25000), "no Cdr event for the answered call");
             Assert.Equal("ANSWERED", got.Disposition);

@@ -12,7 +12,7 @@ Public Class PhoneSystemTests
     Const Temizle As String = "DELETE FROM asterisk.users WHERE extension BETWEEN '7851' AND '7855'; DELETE FROM asterisk.sip WHERE id BETWEEN '7851' AND '7855'; " &
         "DELETE FROM asterisk.findmefollow WHERE grpnum BETWEEN '7851' AND '7855'; DELETE FROM phonebook.CrmUsers WHERE UserId BETWEEN 7851 AND 7855; " &
         "DELETE FROM asterisk.queues_details WHERE id='7990'; DELETE FROM asterisk.dynroute_dests WHERE dynroute_id=7990 OR selection BETWEEN '7851' AND '7855'; DELETE FROM asterisk.dynroute WHERE dynroute_id=7990; " &
-        "DELETE FROM phonebook.Customers WHERE FileNo='PHST1';"
+        "DELETE FROM phonebook.Customers WHERE FileNo='PHST1'; DELETE FROM phonebook.Log WHERE LogUser=100 AND LogDetails REGEXP 'Dahili [A-Za-zü]+ : 785[1-5]$';"
     Private ReadOnly Mesajlar As New List(Of String)
 
     Sub New()
@@ -96,7 +96,6 @@ Public Class PhoneSystemTests
     ''' onayına Evet der.
     ''' </summary>
     Private Sub Sil(no As String)
-        Dim frm As New frmMain()
         Dim zamanlayici As New Timer With {.Interval = 200}
         AddHandler zamanlayici.Tick, Sub()
                                          For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
@@ -108,10 +107,15 @@ Public Class PhoneSystemTests
                                          Next
                                      End Sub
         zamanlayici.Start()
+        If AnaForm Is Nothing Then
+            AnaForm = New frmMain()
+            Mesajlar.Clear()
+        End If
         Dim dugme As New DevExpress.XtraEditors.TextEdit With {.EditValue = no}
-        frm.GetType().GetMethod("btnDeleteExtension_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {dugme, EventArgs.Empty})
+        AnaForm.GetType().GetMethod("btnDeleteExtension_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(AnaForm, {dugme, EventArgs.Empty})
         zamanlayici.Stop()
     End Sub
+    Private AnaForm As frmMain
 
     Private Shared Function Ctl(f As Form, ad As String) As Object
         Return f.Controls.Find(ad, True)(0)

@@ -104,10 +104,14 @@ Public Class ProvidersTests
         Return Main
     End Function
 
+    ''' <summary>A WithEvents member of the form (some of frmMain's are on no tab).</summary>
+    Private Shared Function Member(f As Form, name As String) As Object
+        Return f.GetType().GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(f)
+    End Function
+
     ''' <summary>Keeps only the test customer in a frmMain grid after its list was filled.</summary>
     Private Shared Sub OnlyTestRows(f As Form, grid As String)
-        Dim g = f.GetType().GetProperty(grid, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(f)
-        Dim dt As DataTable = CType(g, DevExpress.XtraGrid.GridControl).DataSource
+        Dim dt As DataTable = CType(Member(f, grid), DevExpress.XtraGrid.GridControl).DataSource
         For Each r In dt.Select("FileNo Is Null Or FileNo <> 'PRVT1'")
             r.Delete()
         Next
@@ -147,13 +151,13 @@ Public Class ProvidersTests
     End Sub
 
     ''' <summary>Pumps messages until cond holds (a worker thread reports through Invoke).</summary>
-    Private Shared Sub WaitFor(cond As Func(Of Boolean))
+    Private Shared Sub WaitFor(cond As Func(Of Boolean), status As Control)
         Dim until = Now.AddSeconds(30)
         While Not cond() AndAlso Now < until
             Application.DoEvents()
             Threading.Thread.Sleep(50)
         End While
-        Assert.True(cond(), "zaman aşımı")
+        Assert.True(cond(), "zaman aşımı: " & status.Text)
     End Sub
 
     Private Shared Function SmsBalance() As Integer
@@ -310,7 +314,7 @@ Public Class ProvidersTests
                 End Sub)
         Click(m, "btnSendTcknSms_Click")
         Assert.Null(Failure)
-        WaitFor(Function() V("Select Count(*) From CustomerNotes Where CustomerId=@p0 And TmsgId<>''", RecId) = "1")
+        WaitFor(Function() V("Select Count(*) From CustomerNotes Where CustomerId=@p0 And TmsgId<>''", RecId) = "1", Member(m, "lblTcknStatus"))
         Assert.NotEqual("", V("Select LastTcknSmsDate From Customers Where RecId=@p0", RecId))
     End Sub
 
@@ -373,6 +377,7 @@ Public Class ProvidersTests
         Ctl(f, "chkTurkcell").Checked = True
         Ctl(f, "chkVodafone").Checked = True
         Click(f, "btnOk3_Click")
+        Assert.Empty(Messages)
         Assert.Equal("3 Sonuç Bulundu 3 Kayıt Eklendi", Ctl(f, "lblResult3").Text)
         Assert.Equal("Turkcell,Vodafone,Vodafone", V("Select Group_Concat(Operator Order By Operator) From CustomersGsmByTc Where CustomerId=@p0", RecId))
         Assert.Equal("1", V("Select GsmByTcknCount From CrmUsers Where UserId=@p0", Agent))
@@ -386,7 +391,7 @@ Public Class ProvidersTests
         OnShown(Function(f) TypeOf f Is Send118, Sub(f) Click(f, "btnOk_Click"))
         Click(m, "btnDo118_Click")
         Assert.Null(Failure)
-        WaitFor(Function() V("Select LastQueryDate From Customers Where RecId=@p0", RecId) <> "")
+        WaitFor(Function() V("Select LastQueryDate From Customers Where RecId=@p0", RecId) <> "", Member(m, "lbl118Status"))
         Assert.Equal("Ayşe Yılmaz|05511032242|Yönetici", V("Select Concat(Name,'|',Phone,'|',Agent) From Customers118 Where CustomerId=@p0", RecId))
         ' The 118 results report lists it.
         Dim rep As New Report118
@@ -407,7 +412,7 @@ Public Class ProvidersTests
                 End Sub)
         Click(m, "btnDoGsmByTc_Click")
         Assert.Null(Failure)
-        WaitFor(Function() V("Select LastGsmByTcQueryDate From Customers Where RecId=@p0", RecId) <> "")
+        WaitFor(Function() V("Select LastGsmByTcQueryDate From Customers Where RecId=@p0", RecId) <> "", Member(m, "lblGsmByTcStatus"))
         Assert.Equal("05352008627|Turkcell|Yönetici", V("Select Concat('0',Phone,'|',Operator,'|',Agent) From CustomersGsmByTc Where CustomerId=@p0", RecId))
         ' The GSM-by-TCKN report lists it.
         Dim rep As New ReportTcByGsm
