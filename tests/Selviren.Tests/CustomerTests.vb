@@ -40,6 +40,10 @@ Public Class CustomerTests
         For Each t In Pending
             t.Stop()
         Next
+        ' Forms a failed test left open; the main form's FormClosed would end the process.
+        For Each f In Application.OpenForms.Cast(Of Form).ToList
+            If TypeOf f Is frmMain Then f.Hide() Else f.Close()
+        Next
         SetItem("IsEditor", "True")
         SetItem("ForceNotes", "False")
         Sql("Delete x From CustomerNotes x Join Customers c On c.RecId=x.CustomerId Join `Groups` g On g.GroupId=c.GroupId Where g.GroupName Like 'custtest-%';" &
@@ -353,7 +357,7 @@ Public Class CustomerTests
         Assert.Equal("03121234567|Kendisi", Rows(frm.dg118).Select(Function(r) r("Phone") & "|" & r("Status2")).Single)
         frm.tabMenu.SelectedIndex = 3
         Assert.Equal("05551234567|Yakını", Rows(frm.dgGsmByTc).Select(Function(r) r("Phone") & "|" & r("Status2")).Single)
-        Assert.StartsWith("03.02.2024", frm.txtMernisDate.Text)
+        Assert.StartsWith(#2/3/2024 10:00:00 AM#.ToString, frm.txtMernisDate.Text)
         frm.Close()
     End Sub
 
