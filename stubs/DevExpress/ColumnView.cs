@@ -23,18 +23,14 @@ using NPOI.XSSF.UserModel;
 
 namespace DevExpress.XtraGrid.Views.Base
 {
-    public enum ShowFilterPanelMode { Default, ShowAlways, Never }
-
     public class ColumnView : BaseView
     {
         IList list;
         IBindingList bindingList;
         PropertyDescriptorCollection props;
         List<object> rows = new List<object>();
-        Dictionary<object, int> sourceIndex;
         bool dirty = true, filterEnabled = true, refreshQueued;
         internal DataGridView Attached;
-        readonly List<int> selection = new List<int>();
         readonly Dictionary<string, Dictionary<object, object>> unboundValues = new Dictionary<string, Dictionary<object, object>>();
 
         public ColumnView()
@@ -45,11 +41,6 @@ namespace DevExpress.XtraGrid.Views.Base
         public GridColumnCollection Columns { get; }
         public ViewFilter ActiveFilter { get; }
         public event CustomColumnDisplayTextEventHandler CustomColumnDisplayText;
-        public event FocusedRowChangedEventHandler FocusedRowChanged;
-        public event CellValueChangedEventHandler CellValueChanged;
-        public event EventHandler ColumnFilterChanged;
-        public event EventHandler SelectionChanged;
-        public event EventHandler DataSourceChanged;
 
         DevExpress.XtraGrid.Views.Grid.GridView Grid => this as DevExpress.XtraGrid.Views.Grid.GridView;
 
@@ -62,10 +53,9 @@ namespace DevExpress.XtraGrid.Views.Base
             if (bindingList != null) bindingList.ListChanged += OnListChanged;
             props = list == null ? new PropertyDescriptorCollection(null) : ListBindingHelper.GetListItemProperties(list);
             unboundValues.Clear();
-            if (Columns.Count == 0 && list != null && (Grid?.OptionsBehavior.AutoPopulateColumns ?? true)) PopulateColumns();
+            if (Columns.Count == 0 && list != null) PopulateColumns();
             dirty = true;
             RefreshGrid(resetFocus: true);
-            DataSourceChanged?.Invoke(this, EventArgs.Empty);
         }
 
         void OnListChanged(object sender, ListChangedEventArgs e)
@@ -82,7 +72,7 @@ namespace DevExpress.XtraGrid.Views.Base
         }
 
         /// <summary>Creates a visible column for every field of the bound rows.</summary>
-        public void PopulateColumns()
+        void PopulateColumns()
         {
             Columns.Clear();
             if (props == null) return;
@@ -94,7 +84,6 @@ namespace DevExpress.XtraGrid.Views.Base
                 c.VisibleIndex = i++;
             }
         }
-        public void PopulateColumns(object dataSource) => PopulateColumns();
 
         void EnsureRows()
         {
@@ -102,8 +91,6 @@ namespace DevExpress.XtraGrid.Views.Base
             dirty = false;
             var all = new List<object>();
             if (list != null) foreach (var r in list) all.Add(r);
-            sourceIndex = new Dictionary<object, int>(all.Count, ReferenceEqualityComparer.Instance);
-            for (int i = 0; i < all.Count; i++) if (!sourceIndex.ContainsKey(all[i])) sourceIndex[all[i]] = i;
             IEnumerable<object> q = all;
             var crit = filterEnabled ? ActiveFilter.Criteria : null;
             if (!ReferenceEquals(crit, null)) q = q.Where(r => crit.Fit(name => FieldValue(r, name)));
@@ -164,13 +151,10 @@ namespace DevExpress.XtraGrid.Views.Base
         public object DataSource => list;
         public override int RowCount { get { EnsureRows(); return rows.Count; } }
         public int DataRowCount => RowCount;
-        public bool IsEmpty => RowCount == 0;
 
         public object GetRow(int rowHandle) { EnsureRows(); return rowHandle >= 0 && rowHandle < rows.Count ? rows[rowHandle] : null; }
-        public DataRow GetDataRow(int rowHandle) => (GetRow(rowHandle) as DataRowView)?.Row;
-        public object GetFocusedRow() => GetRow(FocusedRowHandle);
-        public DataRow GetFocusedDataRow() => GetDataRow(FocusedRowHandle);
-        public int GetDataSourceRowIndex(int rowHandle) { var r = GetRow(rowHandle); return r != null && sourceIndex.TryGetValue(r, out var i) ? i : -1; }
+
+        /// <summary>The row handle of a row of the bound list, or InvalidRowHandle when the filter hides it.</summary>
         public int GetRowHandle(int dataSourceIndex)
         {
             EnsureRows();
@@ -187,11 +171,8 @@ namespace DevExpress.XtraGrid.Views.Base
             var c = Columns.ColumnByFieldName(fieldName);
             return c != null ? CellValue(r, c) : FieldValue(r, fieldName);
         }
-        public object GetFocusedRowCellValue(GridColumn column) => GetRowCellValue(FocusedRowHandle, column);
-        public object GetFocusedRowCellValue(string fieldName) => GetRowCellValue(FocusedRowHandle, fieldName);
-        public object GetListSourceRowCellValue(int listSourceRowIndex, string fieldName) => list == null || listSourceRowIndex < 0 || listSourceRowIndex >= list.Count ? null : FieldValue(list[listSourceRowIndex], fieldName);
 
-        public void SetRowCellValue(int rowHandle, GridColumn column, object value)
+        void SetRowCellValue(int rowHandle, GridColumn column, object value)
         {
             var r = GetRow(rowHandle);
             if (r == null || column == null) return;
@@ -202,20 +183,9 @@ namespace DevExpress.XtraGrid.Views.Base
             }
             else if (r is DataRowView rv) rv[column.FieldName] = value ?? DBNull.Value;
             else props?.Find(column.FieldName, true)?.SetValue(r, value);
-            CellValueChanged?.Invoke(this, new CellValueChangedEventArgs(rowHandle, column, value));
             Attached?.InvalidateRow(rowHandle);
         }
-        public void SetRowCellValue(int rowHandle, string fieldName, object value) => SetRowCellValue(rowHandle, Columns.ColumnByFieldName(fieldName), value);
-        public void SetFocusedRowCellValue(string fieldName, object value) => SetRowCellValue(FocusedRowHandle, fieldName, value);
-
-        /// <summary>The text a cell shows: the column's format, its editor's text, then CustomColumnDisplayText.</summary>
-        public string GetRowCellDisplayText(int rowHandle, GridColumn column)
-        {
-            var r = GetRow(rowHandle);
-            if (r == null || column == null) return "";
-            return DisplayText(rowHandle, r, column, CellValue(r, column));
-        }
-        public string GetRowCellDisplayText(int rowHandle, string fieldName) => GetRowCellDisplayText(rowHandle, Columns.ColumnByFieldName(fieldName));
+        // The text a cell shows: the column's format, its editor's text, then CustomColumnDisplayText.
         string DisplayText(int rowHandle, object row, GridColumn column, object value)
         {
             string text;
@@ -224,8 +194,7 @@ namespace DevExpress.XtraGrid.Views.Base
             var h = CustomColumnDisplayText;
             if (h != null)
             {
-                int src = sourceIndex != null && row != null && sourceIndex.TryGetValue(row, out var i) ? i : -1;
-                var e = new CustomColumnDisplayTextEventArgs(column, value, text, rowHandle, src);
+                var e = new CustomColumnDisplayTextEventArgs(column, value, text);
                 h(this, e);
                 text = e.DisplayText;
             }
@@ -252,39 +221,14 @@ namespace DevExpress.XtraGrid.Views.Base
         }
         void SetFocus(int handle, bool fromGrid)
         {
-            int prev = focused;
             focused = handle;
-            if (!MultiSelect || !fromGrid) { selection.Clear(); if (handle >= 0) selection.Add(handle); }
             if (!fromGrid && Attached != null && handle >= 0 && handle < Attached.RowCount)
             {
                 var col = Attached.CurrentCell?.ColumnIndex ?? FirstVisibleGridColumn();
                 if (col >= 0) { syncing = true; try { Attached.CurrentCell = Attached.Rows[handle].Cells[col]; } catch (InvalidOperationException) { } finally { syncing = false; } }
             }
-            if (prev != handle) FocusedRowChanged?.Invoke(this, new FocusedRowChangedEventArgs(prev, handle));
         }
         int FirstVisibleGridColumn() { if (Attached == null) return -1; foreach (DataGridViewColumn c in Attached.Columns) if (c.Visible) return c.Index; return -1; }
-        bool MultiSelect => Grid?.OptionsSelection.MultiSelect ?? false;
-        public GridColumn FocusedColumn
-        {
-            get { var c = Attached?.CurrentCell; return c == null ? null : ColumnAt(c.ColumnIndex); }
-            set { if (Attached != null && value != null && focused >= 0) { int i = GridIndexOf(value); if (i >= 0) Attached.CurrentCell = Attached.Rows[focused].Cells[i]; } }
-        }
-        public int[] GetSelectedRows()
-        {
-            EnsureRows();
-            if (Attached != null && MultiSelect) return Attached.SelectedRows.Cast<DataGridViewRow>().Select(r => r.Index).OrderBy(i => i).ToArray();
-            var h = FocusedRowHandle;
-            return h >= 0 ? new[] { h } : new int[0];
-        }
-        public int SelectedRowsCount => GetSelectedRows().Length;
-        public void SelectRow(int rowHandle) { if (Attached != null && rowHandle >= 0 && rowHandle < Attached.RowCount) Attached.Rows[rowHandle].Selected = true; }
-        public void UnselectRow(int rowHandle) { if (Attached != null && rowHandle >= 0 && rowHandle < Attached.RowCount) Attached.Rows[rowHandle].Selected = false; }
-        public void SelectAll() => Attached?.SelectAll();
-        public void ClearSelection() => Attached?.ClearSelection();
-        public void MoveFirst() => FocusedRowHandle = 0;
-        public void MoveLast() => FocusedRowHandle = RowCount - 1;
-        public void MoveNext() { if (FocusedRowHandle < RowCount - 1) FocusedRowHandle = FocusedRowHandle + 1; }
-        public void MovePrev() { if (FocusedRowHandle > 0) FocusedRowHandle = FocusedRowHandle - 1; }
 
         // ---------- filter and sorting ----------
         public string ActiveFilterString
@@ -292,25 +236,16 @@ namespace DevExpress.XtraGrid.Views.Base
             get => ActiveFilter.Expression;
             set => ActiveFilter.SetCriteria(CriteriaOperator.Parse(value));
         }
-        public CriteriaOperator ActiveFilterCriteria
-        {
-            get => ActiveFilter.Criteria;
-            set => ActiveFilter.SetCriteria(value);
-        }
-        public bool ActiveFilterEnabled { get => filterEnabled; set { if (filterEnabled == value) return; filterEnabled = value; OnFilterChanged(); } }
-        public void ClearColumnsFilter() => ActiveFilter.Clear();
+        // The filter panel's check box turns the filter off and on without losing it.
+        bool ActiveFilterEnabled { set { if (filterEnabled == value) return; filterEnabled = value; OnFilterChanged(); } }
         public void ClearSorting() { foreach (GridColumn c in Columns) { c.SortIndex = -1; } foreach (GridColumn c in Columns) if (c.SortOrder != ColumnSortOrder.None) c.SortOrder = ColumnSortOrder.None; }
         internal void OnFilterChanged()
         {
             dirty = true;
             RefreshGrid(resetFocus: true);
-            ColumnFilterChanged?.Invoke(this, EventArgs.Empty);
         }
         internal void OnSortChanged() { dirty = true; RefreshGrid(resetFocus: false); }
         public override void RefreshData() { dirty = true; RefreshGrid(resetFocus: false); }
-        public void RefreshRow(int rowHandle) => Attached?.InvalidateRow(rowHandle);
-        public void LayoutChanged() => RefreshGrid(resetFocus: false);
-        public void SortInfoClear() => ClearSorting();
 
         // ---------- the DataGridView ----------
         bool syncing, columnsDirty = true;
@@ -325,15 +260,11 @@ namespace DevExpress.XtraGrid.Views.Base
             g.CurrentCellChanged += OnCurrentCellChanged;
             g.CellContentClick += OnCellContentClick;
             g.DoubleClick += OnGridDoubleClick;
-            g.Click += OnGridClick;
-            g.KeyDown += OnGridKeyDown;
             g.MouseDown += OnGridMouseDown;
             g.MouseUp += OnGridMouseUp;
             g.ColumnHeaderMouseClick += OnHeaderClick;
             g.CellPainting += OnCellPainting;
             g.ColumnWidthChanged += OnColumnWidthChanged;
-            g.SelectionChanged += OnSelectionChanged;
-            g.CellFormatting += OnCellFormatting;
             var gc = GridControl;
             gc.FilterClearButton.Click += OnFilterClear;
             gc.FilterEnabledBox.CheckedChanged += OnFilterEnabledBox;
@@ -349,15 +280,11 @@ namespace DevExpress.XtraGrid.Views.Base
             g.CurrentCellChanged -= OnCurrentCellChanged;
             g.CellContentClick -= OnCellContentClick;
             g.DoubleClick -= OnGridDoubleClick;
-            g.Click -= OnGridClick;
-            g.KeyDown -= OnGridKeyDown;
             g.MouseDown -= OnGridMouseDown;
             g.MouseUp -= OnGridMouseUp;
             g.ColumnHeaderMouseClick -= OnHeaderClick;
             g.CellPainting -= OnCellPainting;
             g.ColumnWidthChanged -= OnColumnWidthChanged;
-            g.SelectionChanged -= OnSelectionChanged;
-            g.CellFormatting -= OnCellFormatting;
             GridControl.FilterClearButton.Click -= OnFilterClear;
             GridControl.FilterEnabledBox.CheckedChanged -= OnFilterEnabledBox;
             Attached = null;
@@ -390,7 +317,7 @@ namespace DevExpress.XtraGrid.Views.Base
                     else dc = new DataGridViewTextBoxColumn();
                     dc.HeaderText = c.GetCaption();
                     dc.Name = string.IsNullOrEmpty(c.Name) ? c.FieldName : c.Name;
-                    dc.Width = Math.Max(c.MinWidth, c.Width);
+                    dc.Width = Math.Max(20, c.Width);
                     dc.Tag = c;
                     dc.SortMode = DataGridViewColumnSortMode.Programmatic;
                     dc.ReadOnly = !CanEdit(c);
@@ -401,10 +328,7 @@ namespace DevExpress.XtraGrid.Views.Base
                 var gv = Grid;
                 if (gv != null)
                 {
-                    g.MultiSelect = gv.OptionsSelection.MultiSelect;
                     g.ReadOnly = !gv.OptionsBehavior.Editable || gv.OptionsBehavior.ReadOnly;
-                    g.ColumnHeadersVisible = gv.OptionsView.ShowColumnHeaders;
-                    g.RowHeadersVisible = gv.OptionsView.ShowIndicator;
                     if (gv.OptionsView.EnableAppearanceOddRow || gv.OptionsView.EnableAppearanceEvenRow) g.AlternatingRowsDefaultCellStyle.BackColor = Color.FromArgb(242, 245, 250);
                 }
                 SortGlyphs();
@@ -429,7 +353,6 @@ namespace DevExpress.XtraGrid.Views.Base
             }
         }
         internal GridColumn ColumnAt(int gridColumnIndex) => Attached != null && gridColumnIndex >= 0 && gridColumnIndex < Attached.Columns.Count ? Attached.Columns[gridColumnIndex].Tag as GridColumn : null;
-        int GridIndexOf(GridColumn c) { if (Attached == null) return -1; foreach (DataGridViewColumn dc in Attached.Columns) if (dc.Tag == c) return dc.Index; return -1; }
 
         void RefreshGrid(bool resetFocus)
         {
@@ -449,8 +372,7 @@ namespace DevExpress.XtraGrid.Views.Base
                 }
                 g.Invalidate();
                 var gc = GridControl;
-                bool showPanel = !ActiveFilter.IsEmpty && (Grid?.OptionsView.ShowFilterPanelMode ?? ShowFilterPanelMode.Default) != ShowFilterPanelMode.Never;
-                gc.FilterPanel.Visible = showPanel;
+                gc.FilterPanel.Visible = !ActiveFilter.IsEmpty;
                 gc.FilterLabel.Text = ActiveFilter.Expression;
                 gc.FilterEnabledBox.Checked = filterEnabled;
             }
@@ -475,7 +397,6 @@ namespace DevExpress.XtraGrid.Views.Base
             }
             e.Value = DisplayText(e.RowIndex, r, c, v);
         }
-        void OnCellFormatting(object sender, DataGridViewCellFormattingEventArgs e) { }
         void OnCellValuePushed(object sender, DataGridViewCellValueEventArgs e)
         {
             var c = ColumnAt(e.ColumnIndex);
@@ -495,7 +416,6 @@ namespace DevExpress.XtraGrid.Views.Base
             var cc = Attached.CurrentCell;
             if (cc != null && cc.RowIndex != focused) SetFocus(cc.RowIndex, fromGrid: true);
         }
-        void OnSelectionChanged(object sender, EventArgs e) { if (!syncing) SelectionChanged?.Invoke(this, EventArgs.Empty); }
         void OnCellContentClick(object sender, DataGridViewCellEventArgs e)
         {
             var c = ColumnAt(e.ColumnIndex);
@@ -522,16 +442,13 @@ namespace DevExpress.XtraGrid.Views.Base
             if (c.ColumnEdit is RepositoryItemCheckEdit && CanEdit(c)) Attached.CommitEdit(DataGridViewDataErrorContexts.Commit);
         }
         void OnGridDoubleClick(object sender, EventArgs e) => RaiseDoubleClick();
-        void OnGridClick(object sender, EventArgs e) => RaiseClick();
-        void OnGridKeyDown(object sender, KeyEventArgs e) => RaiseKeyDown(e);
         void OnGridMouseDown(object sender, MouseEventArgs e)
         {
             if (e.Button == MouseButtons.Right)
             {
                 var h = Attached.HitTest(e.X, e.Y);
-                if (h.Type == DataGridViewHitTestType.Cell && h.RowIndex >= 0 && h.RowIndex != focused && !MultiSelect) SetFocus(h.RowIndex, fromGrid: false);
+                if (h.Type == DataGridViewHitTestType.Cell && h.RowIndex >= 0 && h.RowIndex != focused) SetFocus(h.RowIndex, fromGrid: false);
             }
-            RaiseMouseDown(e);
         }
         void OnGridMouseUp(object sender, MouseEventArgs e)
         {
@@ -601,7 +518,6 @@ namespace DevExpress.XtraGrid.Views.Base
             foreach (var r in src)
             {
                 var v = CellValue(r, c);
-                if (v is DateTime d && c.OptionsFilter.FilterPopupMode == FilterPopupMode.CheckedList && d.TimeOfDay != TimeSpan.Zero) { }
                 var key = v == null ? "\0null" : v.GetType().Name + ":" + Convert.ToString(v, CultureInfo.InvariantCulture);
                 if (seen.Add(key)) vals.Add(v);
             }
@@ -609,8 +525,8 @@ namespace DevExpress.XtraGrid.Views.Base
             return vals;
         }
 
-        /// <summary>Sets a column's filter to the values chosen (all chosen clears it).</summary>
-        public void ApplyColumnValuesFilter(GridColumn c, IList<object> chosen, int total)
+        // Sets a column's filter to the values chosen (all chosen clears it).</summary>
+        void ApplyColumnValuesFilter(GridColumn c, IList<object> chosen, int total)
         {
             if (chosen.Count == total) { c.ClearFilter(); return; }
             var prop = new OperandProperty(c.FieldName);
@@ -672,7 +588,7 @@ namespace DevExpress.XtraGrid.Views.Base
         // ---------- layouts ----------
         public void SaveLayoutToXml(string path) { using (var fs = File.Create(path)) SaveLayoutToStream(fs); }
         public void RestoreLayoutFromXml(string path) { using (var fs = File.OpenRead(path)) RestoreLayoutFromStream(fs); }
-        public void SaveLayoutToStream(Stream stream)
+        void SaveLayoutToStream(Stream stream)
         {
             SyncFromGrid();
             var doc = new XmlDocument();
@@ -701,7 +617,7 @@ namespace DevExpress.XtraGrid.Views.Base
             en.InnerText = filterEnabled ? "true" : "false";
             doc.Save(stream);
         }
-        public void RestoreLayoutFromStream(Stream stream)
+        void RestoreLayoutFromStream(Stream stream)
         {
             var doc = new XmlDocument();
             doc.Load(stream);
@@ -783,15 +699,14 @@ namespace DevExpress.XtraGrid.Views.Base
         }
 
         // ---------- export ----------
-        public void ExportToXlsx(string path) => ExportToXlsx(path, new DevExpress.XtraPrinting.XlsxExportOptions());
         /// <summary>Writes the visible columns' captions and the visible (filtered, sorted) rows to an .xlsx file.</summary>
-        public void ExportToXlsx(string path, DevExpress.XtraPrinting.XlsxExportOptions options)
+        public void ExportToXlsx(string path)
         {
             EnsureRows();
-            bool dataAware = ExportSettings.DefaultExportType == ExportType.DataAware && (options == null || options.TextExportMode == DevExpress.XtraPrinting.TextExportMode.Value);
+            bool dataAware = ExportSettings.DefaultExportType == ExportType.DataAware;
             var cols = Columns.Cast<GridColumn>().Where(c => c.Visible).OrderBy(c => c.VisibleIndex).ThenBy(c => Columns.IndexOf(c)).ToList();
             var wb = new XSSFWorkbook();
-            var sheet = wb.CreateSheet(string.IsNullOrEmpty(options?.SheetName) ? "Sheet" : options.SheetName);
+            var sheet = wb.CreateSheet("Sheet");
             var bold = wb.CreateFont(); bold.IsBold = true;
             var head = wb.CreateCellStyle(); head.SetFont(bold);
             var fmt = wb.CreateDataFormat();
@@ -825,6 +740,5 @@ namespace DevExpress.XtraGrid.Views.Base
             for (int i = 0; i < cols.Count; i++) sheet.SetColumnWidth(i, Math.Min(255 * 256, Math.Max(8, cols[i].Width / 7) * 256));
             using (var fs = File.Create(path)) wb.Write(fs, false);
         }
-        public void ExportToXls(string path) => ExportToXlsx(path);
     }
 }

@@ -9,29 +9,27 @@ using System.Text;
 
 namespace DevExpress.Data.Filtering
 {
-    public enum BinaryOperatorType { Equal, NotEqual, Greater, Less, LessOrEqual, GreaterOrEqual, Like, Plus, Minus, Multiply, Divide }
-    public enum GroupOperatorType { And, Or }
-    public enum UnaryOperatorType { Not, IsNull, Minus }
+    enum BinaryOperatorType { Equal, NotEqual, Greater, Less, LessOrEqual, GreaterOrEqual, Like, Plus, Minus, Multiply, Divide }
+    enum GroupOperatorType { And, Or }
+    enum UnaryOperatorType { Not, IsNull, Minus }
 
     public abstract class CriteriaOperator
     {
-        public static CriteriaOperator Parse(string criteria)
+        internal static CriteriaOperator Parse(string criteria)
         {
             if (string.IsNullOrWhiteSpace(criteria)) return null;
             return new CriteriaParser(criteria).ParseAll();
         }
         public static implicit operator CriteriaOperator(string criteria) => Parse(criteria);
-        public static string ToString(CriteriaOperator op) => ReferenceEquals(op, null) ? "" : op.ToString();
-        public static CriteriaOperator And(params CriteriaOperator[] ops) => GroupOperator.Combine(GroupOperatorType.And, ops);
-        public static CriteriaOperator Or(params CriteriaOperator[] ops) => GroupOperator.Combine(GroupOperatorType.Or, ops);
+        internal static string ToString(CriteriaOperator op) => ReferenceEquals(op, null) ? "" : op.ToString();
 
         /// <summary>Value of the criteria for one row; the getter returns a field's value.</summary>
-        public abstract object Evaluate(Func<string, object> field);
+        internal abstract object Evaluate(Func<string, object> field);
         internal abstract string Write(bool dataSet);
         internal abstract void CollectProperties(ICollection<string> names);
         public override string ToString() => Write(false);
 
-        public bool Fit(Func<string, object> field)
+        internal bool Fit(Func<string, object> field)
         {
             var v = Evaluate(field);
             return v is bool b && b;
@@ -77,32 +75,31 @@ namespace DevExpress.Data.Filtering
         internal static bool IsNumber(object o) => o is int || o is long || o is short || o is byte || o is decimal || o is double || o is float || o is uint || o is ulong || o is ushort || o is sbyte;
     }
 
-    public class OperandProperty : CriteriaOperator
+    class OperandProperty : CriteriaOperator
     {
         public OperandProperty(string name) { PropertyName = name; }
         public string PropertyName { get; set; }
-        public override object Evaluate(Func<string, object> field) { var v = field(PropertyName); return v == DBNull.Value ? null : v; }
+        internal override object Evaluate(Func<string, object> field) { var v = field(PropertyName); return v == DBNull.Value ? null : v; }
         internal override string Write(bool dataSet) => "[" + PropertyName + "]";
         internal override void CollectProperties(ICollection<string> names) => names.Add(PropertyName);
     }
 
-    public class OperandValue : CriteriaOperator
+    class OperandValue : CriteriaOperator
     {
         public OperandValue(object value) { Value = value; }
         public object Value { get; set; }
-        public override object Evaluate(Func<string, object> field) => Value;
+        internal override object Evaluate(Func<string, object> field) => Value;
         internal override string Write(bool dataSet) => Literal(Value, dataSet);
         internal override void CollectProperties(ICollection<string> names) { }
     }
 
-    public class BinaryOperator : CriteriaOperator
+    class BinaryOperator : CriteriaOperator
     {
         public BinaryOperator(CriteriaOperator left, CriteriaOperator right, BinaryOperatorType type) { LeftOperand = left; RightOperand = right; OperatorType = type; }
-        public BinaryOperator(string property, object value) : this(new OperandProperty(property), new OperandValue(value), BinaryOperatorType.Equal) { }
         public CriteriaOperator LeftOperand { get; set; }
         public CriteriaOperator RightOperand { get; set; }
         public BinaryOperatorType OperatorType { get; set; }
-        public override object Evaluate(Func<string, object> field)
+        internal override object Evaluate(Func<string, object> field)
         {
             var l = LeftOperand.Evaluate(field);
             var r = RightOperand.Evaluate(field);
@@ -164,7 +161,7 @@ namespace DevExpress.Data.Filtering
         internal override void CollectProperties(ICollection<string> names) { LeftOperand.CollectProperties(names); RightOperand.CollectProperties(names); }
     }
 
-    public class GroupOperator : CriteriaOperator
+    class GroupOperator : CriteriaOperator
     {
         public GroupOperator(GroupOperatorType type, params CriteriaOperator[] operands) { OperatorType = type; Operands.AddRange(operands.Where(o => !ReferenceEquals(o, null))); }
         public GroupOperatorType OperatorType { get; set; }
@@ -176,7 +173,7 @@ namespace DevExpress.Data.Filtering
             if (list.Count == 1) return list[0];
             return new GroupOperator(type, list.ToArray());
         }
-        public override object Evaluate(Func<string, object> field)
+        internal override object Evaluate(Func<string, object> field)
         {
             if (OperatorType == GroupOperatorType.And) { foreach (var o in Operands) if (!o.Fit(field)) return false; return true; }
             foreach (var o in Operands) if (o.Fit(field)) return true;
@@ -190,12 +187,12 @@ namespace DevExpress.Data.Filtering
         internal override void CollectProperties(ICollection<string> names) { foreach (var o in Operands) o.CollectProperties(names); }
     }
 
-    public class UnaryOperator : CriteriaOperator
+    class UnaryOperator : CriteriaOperator
     {
         public UnaryOperator(UnaryOperatorType type, CriteriaOperator operand) { OperatorType = type; Operand = operand; }
         public UnaryOperatorType OperatorType { get; set; }
         public CriteriaOperator Operand { get; set; }
-        public override object Evaluate(Func<string, object> field)
+        internal override object Evaluate(Func<string, object> field)
         {
             var v = Operand.Evaluate(field);
             switch (OperatorType)
@@ -219,13 +216,12 @@ namespace DevExpress.Data.Filtering
         internal override void CollectProperties(ICollection<string> names) => Operand.CollectProperties(names);
     }
 
-    public class InOperator : CriteriaOperator
+    class InOperator : CriteriaOperator
     {
         public InOperator(CriteriaOperator left, IEnumerable<CriteriaOperator> values) { LeftOperand = left; Operands.AddRange(values); }
-        public InOperator(string property, System.Collections.IEnumerable values) { LeftOperand = new OperandProperty(property); foreach (var v in values) Operands.Add(new OperandValue(v)); }
         public CriteriaOperator LeftOperand { get; set; }
         public List<CriteriaOperator> Operands { get; } = new List<CriteriaOperator>();
-        public override object Evaluate(Func<string, object> field)
+        internal override object Evaluate(Func<string, object> field)
         {
             var l = LeftOperand.Evaluate(field);
             foreach (var o in Operands)
@@ -247,13 +243,13 @@ namespace DevExpress.Data.Filtering
         internal override void CollectProperties(ICollection<string> names) { LeftOperand.CollectProperties(names); foreach (var o in Operands) o.CollectProperties(names); }
     }
 
-    public class BetweenOperator : CriteriaOperator
+    class BetweenOperator : CriteriaOperator
     {
         public BetweenOperator(CriteriaOperator test, CriteriaOperator begin, CriteriaOperator end) { TestExpression = test; BeginExpression = begin; EndExpression = end; }
         public CriteriaOperator TestExpression { get; set; }
         public CriteriaOperator BeginExpression { get; set; }
         public CriteriaOperator EndExpression { get; set; }
-        public override object Evaluate(Func<string, object> field)
+        internal override object Evaluate(Func<string, object> field)
         {
             var v = TestExpression.Evaluate(field);
             if (v == null) return false;
@@ -265,13 +261,13 @@ namespace DevExpress.Data.Filtering
         internal override void CollectProperties(ICollection<string> names) { TestExpression.CollectProperties(names); BeginExpression.CollectProperties(names); EndExpression.CollectProperties(names); }
     }
 
-    public class FunctionOperator : CriteriaOperator
+    class FunctionOperator : CriteriaOperator
     {
         public FunctionOperator(string name, params CriteriaOperator[] operands) { Name = name; Operands.AddRange(operands); }
         public string Name { get; set; }
         public List<CriteriaOperator> Operands { get; } = new List<CriteriaOperator>();
         string Arg(Func<string, object> field, int i) { var v = Operands[i].Evaluate(field); return v == null ? null : Convert.ToString(v, CultureInfo.CurrentCulture); }
-        public override object Evaluate(Func<string, object> field)
+        internal override object Evaluate(Func<string, object> field)
         {
             var cmp = StringComparison.CurrentCultureIgnoreCase;
             switch (Name.ToLowerInvariant())

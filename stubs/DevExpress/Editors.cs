@@ -16,9 +16,6 @@ namespace DevExpress.XtraEditors
 {
     public class XtraForm : Form
     {
-        public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
-        public AppearanceObject Appearance { get; } = new AppearanceObject();
-        public FormBorderEffect FormBorderEffect { get; set; }
         public FormIconOptions IconOptions { get; }
         public XtraForm() { IconOptions = new FormIconOptions(this); }
     }
@@ -27,26 +24,13 @@ namespace DevExpress.XtraEditors
         readonly Form form;
         internal FormIconOptions(Form form) { this.form = form; }
         public Icon Icon { get => form.Icon; set => form.Icon = value; }
-        public Image Image { get; set; }
-        public bool ShowIcon { get => form.ShowIcon; set => form.ShowIcon = value; }
-    }
-    public enum FormBorderEffect { Default, None, Shadow, Glow }
-
-    public class XtraUserControl : UserControl
-    {
-        public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
     }
 
     public class StyleController : Component, ISupportInitialize
     {
-        public StyleController() { }
         public StyleController(IContainer container) { container?.Add(this); }
         public AppearanceObject Appearance { get; } = new AppearanceObject();
-        public AppearanceObject AppearanceFocused { get; } = new AppearanceObject();
-        public AppearanceObject AppearanceDisabled { get; } = new AppearanceObject();
-        public AppearanceObject AppearanceDropDown { get; } = new AppearanceObject();
         public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
-        public BorderStyles BorderStyle { get; set; }
         public void BeginInit() { }
         public void EndInit() { }
     }
@@ -62,7 +46,6 @@ namespace DevExpress.XtraEditors
         }
         public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
         public AppearanceObject Appearance { get; } = new AppearanceObject();
-        public bool AutoSizeInLayoutControl { get; set; }
         public void BeginInit() { }
         public void EndInit() { }
     }
@@ -76,11 +59,9 @@ namespace DevExpress.XtraEditors
             SetStyle(ControlStyles.ResizeRedraw | ControlStyles.OptimizedDoubleBuffer | ControlStyles.AllPaintingInWmPaint, true);
         }
         public AppearanceObject AppearanceCaption { get; } = new AppearanceObject();
-        public bool ShowCaption { get; set; } = true;
-        public HorzAlignment CaptionLocation { get; set; }
         public override Rectangle DisplayRectangle
         {
-            get { var r = ClientRectangle; int top = ShowCaption ? CaptionHeight : 1; return new Rectangle(r.X + 2 + Padding.Left, r.Y + top + Padding.Top, Math.Max(0, r.Width - 4 - Padding.Horizontal), Math.Max(0, r.Height - top - 2 - Padding.Vertical)); }
+            get { var r = ClientRectangle; int top = CaptionHeight; return new Rectangle(r.X + 2 + Padding.Left, r.Y + top + Padding.Top, Math.Max(0, r.Width - 4 - Padding.Horizontal), Math.Max(0, r.Height - top - 2 - Padding.Vertical)); }
         }
         protected override void OnTextChanged(EventArgs e) { base.OnTextChanged(e); Invalidate(); }
         protected override void OnPaint(PaintEventArgs e)
@@ -88,7 +69,6 @@ namespace DevExpress.XtraEditors
             base.OnPaint(e);
             var r = ClientRectangle;
             using (var pen = new Pen(SystemColors.ControlDark)) e.Graphics.DrawRectangle(pen, 0, 0, r.Width - 1, r.Height - 1);
-            if (!ShowCaption) return;
             var cap = new Rectangle(1, 1, r.Width - 2, CaptionHeight - 2);
             using (var b = new SolidBrush(SystemColors.ControlLight)) e.Graphics.FillRectangle(b, cap);
             var font = AppearanceCaption.Font ?? new Font(Font, FontStyle.Bold);
@@ -96,31 +76,13 @@ namespace DevExpress.XtraEditors
         }
     }
 
-    public class LabelControl : Label
-    {
-        public AppearanceObject Appearance { get; } = new AppearanceObject();
-        public LabelAutoSizeMode AutoSizeMode { get; set; }
-    }
-    public enum LabelAutoSizeMode { Default, None, Horizontal, Vertical }
-
-    public class SimpleButtonImageOptions
-    {
-        public Image Image { get; set; }
-        public ImageLocation Location { get; set; }
-    }
-
     public class SimpleButton : Button
     {
         public AppearanceObject Appearance { get; } = new AppearanceObject();
         public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
-        public SimpleButtonImageOptions ImageOptions { get; } = new SimpleButtonImageOptions();
-        public ImageLocation ImageLocation { get; set; }
-        public bool AllowFocus { get; set; } = true;
         readonly ToolTip tip = new ToolTip();
         string toolTip = "";
         public string ToolTip { get => toolTip; set { toolTip = value ?? ""; tip.SetToolTip(this, toolTip); } }
-        public BorderStyles ButtonStyle { get; set; }
-        public new Image Image { get => base.Image; set { base.Image = value; ImageOptions.Image = value; } }
 
         // Painted here so the caption shows on buttons as low as the designers make them (20 px).
         bool pressed, hot;
@@ -134,7 +96,7 @@ namespace DevExpress.XtraEditors
             var r = ClientRectangle;
             using (var b = new SolidBrush(Appearance.Options.UseBackColor && !Appearance.BackColor.IsEmpty ? Appearance.BackColor : hot ? ControlPaint.Light(BackColor) : BackColor)) g.FillRectangle(b, r);
             ControlPaint.DrawBorder3D(g, r, pressed ? Border3DStyle.SunkenOuter : Border3DStyle.RaisedInner);
-            var img = ImageOptions.Image ?? base.Image;
+            var img = Image;
             var text = r;
             text.Inflate(-2, 0);
             if (img != null)
@@ -147,8 +109,17 @@ namespace DevExpress.XtraEditors
             }
             if (pressed) text.Offset(1, 1);
             var font = Appearance.Options.UseFont && Appearance.Font != null ? Appearance.Font : Font;
-            var color = !Enabled ? SystemColors.GrayText : Appearance.Options.UseForeColor && !Appearance.ForeColor.IsEmpty ? Appearance.ForeColor : ForeColor;
+            // Captions sized for the designers' font are drawn a little smaller when they would not fit.
+            Font smaller = null;
+            for (float size = font.Size - 0.5f; size >= 6f && TextRenderer.MeasureText(g, Text, smaller ?? font, Size.Empty, TextFormatFlags.NoPadding).Width > text.Width; size -= 0.5f)
+            {
+                smaller?.Dispose();
+                smaller = new Font(font.FontFamily, size, font.Style);
+            }
+            if (smaller != null) font = smaller;
+            var color = !Enabled ? SystemColors.GrayText : ForeColor;
             TextRenderer.DrawText(g, Text, font, text, color, TextFormatFlags.HorizontalCenter | TextFormatFlags.VerticalCenter | TextFormatFlags.SingleLine | TextFormatFlags.EndEllipsis | TextFormatFlags.NoPadding);
+            smaller?.Dispose();
             if (Focused && ShowFocusCues) { var f = r; f.Inflate(-3, -3); ControlPaint.DrawFocusRectangle(g, f); }
         }
     }
@@ -157,13 +128,9 @@ namespace DevExpress.XtraEditors
     public abstract class BaseEdit : Control, ISupportInitialize
     {
         protected BaseEdit() { Size = new Size(100, 20); }
-        public abstract RepositoryItem PropertiesBase { get; }
+        internal abstract RepositoryItem PropertiesBase { get; }
         public event EventHandler EditValueChanged;
-        public event ChangingEventHandler EditValueChanging;
         public StyleController StyleController { get; set; }
-        public UserLookAndFeel LookAndFeel => PropertiesBase.LookAndFeel;
-        public string ErrorText { get; set; } = "";
-        public bool IsModified { get; set; }
         object editValue;
         protected bool updating;
         public virtual object EditValue
@@ -172,10 +139,7 @@ namespace DevExpress.XtraEditors
             set
             {
                 if (Equals(editValue, value)) return;
-                var ch = new ChangingEventArgs(editValue, value);
-                EditValueChanging?.Invoke(this, ch);
-                if (ch.Cancel) return;
-                editValue = ch.NewValue;
+                editValue = value;
                 updating = true;
                 try { ShowValue(editValue); } finally { updating = false; }
                 OnEditValueChanged();
@@ -186,7 +150,6 @@ namespace DevExpress.XtraEditors
         {
             if (updating || Equals(editValue, value)) return;
             editValue = value;
-            IsModified = true;
             OnEditValueChanged();
         }
         protected virtual void OnEditValueChanged()
@@ -195,7 +158,6 @@ namespace DevExpress.XtraEditors
             PropertiesBase.RaiseEditValueChanged(this);
         }
         protected abstract void ShowValue(object value);
-        public virtual void SelectAll() { }
         public void BeginInit() { }
         public void EndInit() { }
 
@@ -233,7 +195,7 @@ namespace DevExpress.XtraEditors
         protected virtual RepositoryItemTextEdit CreateProperties() => new RepositoryItemTextEdit();
         protected virtual Control CreateInner() => new TextBox { BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle };
         public RepositoryItemTextEdit Properties => props;
-        public override RepositoryItem PropertiesBase => props;
+        internal override RepositoryItem PropertiesBase => props;
         protected TextBox Box => inner as TextBox;
 
         protected virtual void ApplyProperties()
@@ -242,7 +204,6 @@ namespace DevExpress.XtraEditors
             Box.ReadOnly = props.ReadOnly;
             Box.MaxLength = props.MaxLength > 0 ? props.MaxLength : 32767;
             Box.PasswordChar = props.PasswordChar;
-            Box.UseSystemPasswordChar = props.UseSystemPasswordChar;
         }
         protected virtual void OnInnerTextChanged() => SetValueFromInner(inner.Text);
         protected override void ShowValue(object value) => inner.Text = FormatValue(value);
@@ -257,11 +218,6 @@ namespace DevExpress.XtraEditors
             set { if (inner == null) base.Text = value; else EditValue = value; }
         }
         public bool ReadOnly { get => props.ReadOnly; set => props.ReadOnly = value; }
-        public override void SelectAll() => Box?.SelectAll();
-        public int SelectionStart { get => Box?.SelectionStart ?? 0; set { if (Box != null) Box.SelectionStart = value; } }
-        public int SelectionLength { get => Box?.SelectionLength ?? 0; set { if (Box != null) Box.SelectionLength = value; } }
-        public string SelectedText { get => Box?.SelectedText ?? ""; set { if (Box != null) Box.SelectedText = value; } }
-        public void DeselectAll() => Box?.DeselectAll();
         protected override void OnGotFocus(EventArgs e) { base.OnGotFocus(e); if (!inner.Focused) inner.Focus(); }
         public override bool Focused => inner.Focused || base.Focused;
         protected override void OnEnabledChanged(EventArgs e) { base.OnEnabledChanged(e); inner.Enabled = Enabled; }
@@ -280,7 +236,6 @@ namespace DevExpress.XtraEditors
             Box.ScrollBars = Properties.ScrollBars;
             Box.WordWrap = Properties.WordWrap;
         }
-        public string[] Lines { get => Box.Lines; set => Box.Lines = value; }
     }
 
     public class ButtonEdit : TextEdit
@@ -297,7 +252,6 @@ namespace DevExpress.XtraEditors
         protected override RepositoryItemTextEdit CreateProperties() => new RepositoryItemButtonEdit();
         public new RepositoryItemButtonEdit Properties => (RepositoryItemButtonEdit)base.Properties;
         public event ButtonPressedEventHandler ButtonClick;
-        public event ButtonPressedEventHandler ButtonPressed;
 
         protected override void ApplyProperties()
         {
@@ -341,7 +295,6 @@ namespace DevExpress.XtraEditors
         }
         protected virtual void OnButtonPressed(ButtonPressedEventArgs e)
         {
-            ButtonPressed?.Invoke(this, e);
             ButtonClick?.Invoke(this, e);
             Properties.RaiseButtonClick(this, e.Button);
         }
@@ -354,9 +307,8 @@ namespace DevExpress.XtraEditors
         public new RepositoryItemComboBox Properties => (RepositoryItemComboBox)base.Properties;
         ComboBox Combo => (ComboBox)inner;
         public event EventHandler SelectedIndexChanged;
-        public event EventHandler SelectedValueChanged;
         bool hooked;
-        protected override bool ShowsButton(EditorButton b) => b.Kind != ButtonPredefines.Combo && b.Kind != ButtonPredefines.DropDown;
+        protected override bool ShowsButton(EditorButton b) => b.Kind != ButtonPredefines.Combo;
 
         protected override void ApplyProperties()
         {
@@ -368,7 +320,6 @@ namespace DevExpress.XtraEditors
                     if (syncing) return;
                     SetValueFromInner(Combo.SelectedItem);
                     SelectedIndexChanged?.Invoke(this, EventArgs.Empty);
-                    SelectedValueChanged?.Invoke(this, EventArgs.Empty);
                     Properties.RaiseSelectedIndexChanged(this);
                 };
             }
@@ -444,12 +395,10 @@ namespace DevExpress.XtraEditors
             {
                 int before = SelectedIndexSafe();
                 base.EditValue = value;
-                if (SelectedIndexSafe() != before && !syncing) { SelectedIndexChanged?.Invoke(this, EventArgs.Empty); SelectedValueChanged?.Invoke(this, EventArgs.Empty); Properties.RaiseSelectedIndexChanged(this); }
+                if (SelectedIndexSafe() != before && !syncing) { SelectedIndexChanged?.Invoke(this, EventArgs.Empty); Properties.RaiseSelectedIndexChanged(this); }
             }
         }
         int SelectedIndexSafe() => Properties == null ? -1 : Properties.Items.IndexOf(base.EditValue);
-        public void ShowPopup() => Combo.DroppedDown = true;
-        public void ClosePopup() => Combo.DroppedDown = false;
     }
 
     public class CheckedComboBoxEdit : ButtonEdit
@@ -468,10 +417,10 @@ namespace DevExpress.XtraEditors
         protected override void OnButtonPressed(ButtonPressedEventArgs e)
         {
             base.OnButtonPressed(e);
-            if (e.Button != null && (e.Button.Kind == ButtonPredefines.Combo || e.Button.Kind == ButtonPredefines.DropDown)) ShowPopup();
+            if (e.Button != null && e.Button.Kind == ButtonPredefines.Combo) ShowPopup();
         }
         /// <summary>Opens the check list; the checked values become EditValue when it closes with OK.</summary>
-        public void ShowPopup()
+        void ShowPopup()
         {
             using (var f = new Form { FormBorderStyle = FormBorderStyle.SizableToolWindow, StartPosition = FormStartPosition.Manual, ShowInTaskbar = false, MinimizeBox = false, MaximizeBox = false })
             {
@@ -485,10 +434,9 @@ namespace DevExpress.XtraEditors
                 if (f.ShowDialog(FindForm()) != DialogResult.OK) return;
                 var vals = new System.Collections.Generic.List<string>();
                 for (int i = 0; i < Properties.Items.Count; i++) if (lst.GetItemChecked(i)) vals.Add(Convert.ToString(Properties.Items[i].Value));
-                EditValue = string.Join(Properties.SeparatorChar + " ", vals);
+                EditValue = string.Join(", ", vals);
             }
         }
-        public void CheckAll() { foreach (CheckedListBoxItem it in Properties.Items) it.CheckState = CheckState.Checked; EditValue = Properties.GetCheckedItems(); }
     }
 
     public class SpinEdit : ButtonEdit
@@ -506,9 +454,8 @@ namespace DevExpress.XtraEditors
             bool limits = Properties.MinValue != 0 || Properties.MaxValue != 0;
             Num.Minimum = limits ? Properties.MinValue : decimal.MinValue;
             Num.Maximum = limits ? Properties.MaxValue : decimal.MaxValue;
-            Num.Increment = Properties.Increment;
             Num.ReadOnly = Properties.ReadOnly;
-            Num.DecimalPlaces = Properties.IsFloatValue ? Math.Min(4, Decimals()) : 0;
+            Num.DecimalPlaces = Math.Min(4, Decimals());
         }
         int Decimals() { var f = Properties.DisplayFormat.FormatString ?? ""; int i = f.IndexOf('.'); return f.StartsWith("n") || f.StartsWith("N") ? (f.Length > 1 && char.IsDigit(f[1]) ? f[1] - '0' : 2) : i >= 0 ? f.Length - i - 1 : 0; }
         protected override void OnInnerTextChanged() { }
@@ -532,7 +479,7 @@ namespace DevExpress.XtraEditors
         protected override Control CreateInner() => new DateTimePicker { Format = DateTimePickerFormat.Custom, CustomFormat = " " };
         public new RepositoryItemDateEdit Properties => (RepositoryItemDateEdit)base.Properties;
         DateTimePicker Picker => (DateTimePicker)inner;
-        protected override bool ShowsButton(EditorButton b) => b.Kind != ButtonPredefines.Combo && b.Kind != ButtonPredefines.DropDown;
+        protected override bool ShowsButton(EditorButton b) => b.Kind != ButtonPredefines.Combo;
         bool hooked;
         protected override void ApplyProperties()
         {
@@ -545,6 +492,12 @@ namespace DevExpress.XtraEditors
             }
             base.ApplyProperties();
             Picker.Enabled = Enabled && !Properties.ReadOnly;
+            // MinValue keeps earlier days out of the calendar; the value shown stays as set.
+            if (Properties.MinValue > DateTimePicker.MinimumDateTime)
+            {
+                updating = true;
+                try { Picker.MinDate = Properties.MinValue.Date; } finally { updating = false; }
+            }
             Picker.CustomFormat = base.EditValue == null ? " " : Pattern();
         }
         string Pattern()
@@ -628,25 +581,22 @@ namespace DevExpress.XtraEditors
             Controls.Add(box);
             Forward(box);
             props.Changed += (s, e) => ApplyProperties();
-            box.CheckStateChanged += (s, e) => { if (updating) return; SetValueFromInner(ValueFor(box.CheckState)); CheckedChanged?.Invoke(this, EventArgs.Empty); CheckStateChanged?.Invoke(this, EventArgs.Empty); };
+            box.CheckStateChanged += (s, e) => { if (updating) return; SetValueFromInner(ValueFor(box.CheckState)); CheckedChanged?.Invoke(this, EventArgs.Empty); };
             base.EditValue = false;
             Size = new Size(75, 19);
         }
         public RepositoryItemCheckEdit Properties => props;
-        public override RepositoryItem PropertiesBase => props;
+        internal override RepositoryItem PropertiesBase => props;
         public event EventHandler CheckedChanged;
-        public event EventHandler CheckStateChanged;
         void ApplyProperties() { box.Text = props.Caption; box.Enabled = Enabled && !props.ReadOnly; }
-        object ValueFor(CheckState s) => s == CheckState.Checked ? props.ValueChecked : s == CheckState.Unchecked ? props.ValueUnchecked : props.ValueGrayed;
+        object ValueFor(CheckState s) => s == CheckState.Checked ? props.ValueChecked : props.ValueUnchecked;
         protected override void ShowValue(object value)
         {
             var old = box.CheckState;
-            if ((value == null || value == DBNull.Value) && props.AllowGrayed) box.CheckState = CheckState.Indeterminate;
-            else box.CheckState = props.IsChecked(value) ? CheckState.Checked : CheckState.Unchecked;
-            if (old != box.CheckState) { CheckedChanged?.Invoke(this, EventArgs.Empty); CheckStateChanged?.Invoke(this, EventArgs.Empty); }
+            box.CheckState = props.IsChecked(value) ? CheckState.Checked : CheckState.Unchecked;
+            if (old != box.CheckState) { CheckedChanged?.Invoke(this, EventArgs.Empty); }
         }
         public bool Checked { get => box.Checked; set => EditValue = value ? props.ValueChecked : props.ValueUnchecked; }
-        public CheckState CheckState { get => box.CheckState; set => EditValue = ValueFor(value); }
         public override string Text { get => props.Caption; set { if (props != null) props.Caption = value; } }
         protected override void OnEnabledChanged(EventArgs e) { base.OnEnabledChanged(e); if (box != null) box.Enabled = Enabled && !props.ReadOnly; }
         protected override void OnBackColorChanged(EventArgs e) { base.OnBackColorChanged(e); box.BackColor = BackColor; }
@@ -662,7 +612,7 @@ namespace DevExpress.XtraEditors
             list = new CheckedListBox { Dock = DockStyle.Fill, CheckOnClick = true, IntegralHeight = false };
             Controls.Add(list);
             Items.Changed += (s, e) => SyncList();
-            Items.ItemCheckChanged = it => { int i = Items.InnerIndexOf(it); if (i >= 0 && !syncing) { syncing = true; list.SetItemCheckState(i, it.CheckState); syncing = false; ItemCheck?.Invoke(this, new Controls.ItemCheckEventArgs(i, it.CheckState)); } };
+            Items.ItemCheckChanged = it => { int i = Items.InnerIndexOf(it); if (i >= 0 && !syncing) { syncing = true; list.SetItemCheckState(i, it.CheckState); syncing = false; ItemCheck?.Invoke(this, new Controls.ItemCheckEventArgs()); } };
             list.ItemCheck += (s, e) =>
             {
                 if (syncing) return;
@@ -672,7 +622,7 @@ namespace DevExpress.XtraEditors
                 {
                     if (idx >= Items.Count) return;
                     syncing = true; Items[idx].CheckStateNoEvent(st); syncing = false;
-                    ItemCheck?.Invoke(this, new Controls.ItemCheckEventArgs(idx, st));
+                    ItemCheck?.Invoke(this, new Controls.ItemCheckEventArgs());
                 });
             };
             Size = new Size(120, 95);
@@ -683,8 +633,6 @@ namespace DevExpress.XtraEditors
         public bool CheckOnClick { get => list.CheckOnClick; set => list.CheckOnClick = value; }
         // SelectionMode.None keeps rows from being highlighted; checking still works.
         public SelectionMode SelectionMode { get; set; } = SelectionMode.One;
-        public AppearanceObject Appearance { get; } = new AppearanceObject();
-        public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
         string displayMember = "", valueMember = "";
         public string DisplayMember { get => displayMember; set { displayMember = value ?? ""; if (dataSource != null) FillFromDataSource(); } }
         public string ValueMember { get => valueMember; set { valueMember = value ?? ""; } }
@@ -702,7 +650,7 @@ namespace DevExpress.XtraEditors
             foreach (var r in rows)
             {
                 object desc = Member(r, DisplayMember);
-                Items.Add(new CheckedListBoxItem(r, Convert.ToString(desc), CheckState.Unchecked, true));
+                Items.Add(new CheckedListBoxItem(r, Convert.ToString(desc), CheckState.Unchecked));
             }
         }
         static object Member(object row, string name)
@@ -726,19 +674,7 @@ namespace DevExpress.XtraEditors
         {
             get { var l = new ArrayList(); foreach (CheckedListBoxItem it in Items) if (it.CheckState == CheckState.Checked) l.Add(it.Value); return l; }
         }
-        public IList CheckedIndices
-        {
-            get { var l = new ArrayList(); for (int i = 0; i < Items.Count; i++) if (Items[i].CheckState == CheckState.Checked) l.Add(i); return l; }
-        }
-        public CheckState GetItemCheckState(int index) => Items[index].CheckState;
-        public bool GetItemChecked(int index) => Items[index].CheckState == CheckState.Checked;
         public void SetItemChecked(int index, bool value) => Items[index].CheckState = value ? CheckState.Checked : CheckState.Unchecked;
-        public void SetItemCheckState(int index, CheckState state) => Items[index].CheckState = state;
-        public object GetItemValue(int index) => Items[index].Value;
-        public void CheckAll() { foreach (CheckedListBoxItem it in Items) it.CheckState = CheckState.Checked; }
-        public void UnCheckAll() { foreach (CheckedListBoxItem it in Items) it.CheckState = CheckState.Unchecked; }
-        public int SelectedIndex { get => list.SelectedIndex; set => list.SelectedIndex = value; }
-        public object SelectedItem => list.SelectedIndex >= 0 ? Items[list.SelectedIndex].Value : null;
         public void BeginInit() { }
         public void EndInit() { }
     }
@@ -746,28 +682,9 @@ namespace DevExpress.XtraEditors
 
 namespace DevExpress.XtraEditors.Controls
 {
-    public static class CheckedListBoxItemExtensions
+    static class CheckedListBoxItemExtensions
     {
         internal static void CheckStateNoEvent(this CheckedListBoxItem item, CheckState state) { var o = item.Owner; item.Owner = null; item.CheckState = state; item.Owner = o; }
         internal static int InnerIndexOf(this CheckedListBoxItemCollection c, CheckedListBoxItem item) { for (int i = 0; i < c.Count; i++) if (ReferenceEquals(c[i], item)) return i; return -1; }
-    }
-}
-
-namespace DevExpress.XtraEditors.DXErrorProvider
-{
-    public enum ErrorType { None, Default, Information, Warning, Critical, User1, User2, User3, User4, User5, User6, User7, User8, User9 }
-
-    public class DXErrorProvider : Component
-    {
-        readonly ErrorProvider inner = new ErrorProvider();
-        public DXErrorProvider() { }
-        public DXErrorProvider(IContainer container) { container?.Add(this); }
-        public ContainerControl ContainerControl { get => inner.ContainerControl; set => inner.ContainerControl = value; }
-        public void SetError(Control control, string text) => inner.SetError(control, text ?? "");
-        public void SetError(Control control, string text, ErrorType type) => inner.SetError(control, text ?? "");
-        public string GetError(Control control) => inner.GetError(control);
-        public bool HasErrors { get { return false; } }
-        public void ClearErrors() => inner.Clear();
-        protected override void Dispose(bool disposing) { if (disposing) inner.Dispose(); base.Dispose(disposing); }
     }
 }

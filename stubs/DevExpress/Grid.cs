@@ -38,8 +38,6 @@ namespace DevExpress.XtraGrid
     public class GridControl : UserControl, ISupportInitialize
     {
         public const int InvalidRowHandle = int.MinValue;
-        public const int AutoFilterRowHandle = -2147483646;
-        public const int NewItemRowHandle = -2147483647;
         internal readonly DataGridView Grid;
         internal readonly Panel FilterPanel;
         internal readonly CheckBox FilterEnabledBox;
@@ -84,9 +82,6 @@ namespace DevExpress.XtraGrid
         public ViewCollection Views => ViewCollection;
         public RepositoryItemCollection RepositoryItems { get; } = new RepositoryItemCollection();
         public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
-        public bool UseEmbeddedNavigator { get; set; }
-        public bool ShowOnlyPredefinedDetails { get; set; }
-        public string DataMember { get; set; } = "";
 
         public BaseView MainView
         {
@@ -100,7 +95,6 @@ namespace DevExpress.XtraGrid
             }
         }
         public BaseView FocusedView { get => mainView; set => MainView = value; }
-        public BaseView DefaultView => mainView;
 
         /// <summary>The bound rows: a DataTable, DataView, DataSet (first table), IListSource or IList.</summary>
         public object DataSource
@@ -115,7 +109,6 @@ namespace DevExpress.XtraGrid
             if (ds == null) return null;
             if (ds is DataSet set)
             {
-                if (!string.IsNullOrEmpty(DataMember) && set.Tables.Contains(DataMember)) return set.Tables[DataMember].DefaultView;
                 return set.Tables.Count > 0 ? set.Tables[0].DefaultView : null;
             }
             if (ds is DataTable t) return t.DefaultView;
@@ -125,79 +118,38 @@ namespace DevExpress.XtraGrid
             return new[] { ds };
         }
 
-        public override ContextMenuStrip ContextMenuStrip { get => base.ContextMenuStrip; set => base.ContextMenuStrip = value; }
-
-        public void RefreshDataSource() => mainView?.OnDataSourceChanged();
-        public void ForceInitialize() { }
-        public void BeginUpdate() { Grid.SuspendLayout(); }
-        public void EndUpdate() { Grid.ResumeLayout(); mainView?.RefreshData(); }
         // While the designer builds the grid the DataGridView is left alone; EndInit builds it once.
         internal bool Initializing;
         public void BeginInit() { Initializing = true; }
         public void EndInit() { Initializing = false; mainView?.Attach(); }
-        public void ExportToXlsx(string path) => (mainView as ColumnView)?.ExportToXlsx(path);
-        public void ExportToXlsx(string path, XtraPrinting.XlsxExportOptions options) => (mainView as ColumnView)?.ExportToXlsx(path, options);
-    }
-}
-
-namespace DevExpress.XtraPrinting
-{
-    public enum TextExportMode { Value, Text }
-    public class XlsxExportOptions
-    {
-        public XlsxExportOptions() { }
-        public XlsxExportOptions(TextExportMode mode) { TextExportMode = mode; }
-        public TextExportMode TextExportMode { get; set; } = TextExportMode.Value;
-        public string SheetName { get; set; } = "Sheet";
-        public bool ShowGridLines { get; set; } = true;
-    }
-    public class XlsxExportOptionsEx : XlsxExportOptions
-    {
-        public DevExpress.Export.ExportType ExportType { get; set; }
     }
 }
 
 namespace DevExpress.XtraGrid.Columns
 {
     public enum FilterPopupMode { Default, List, CheckedList, Excel, DateSmart, Date, DateAlt, Custom }
-    public enum ColumnFilterType { None, Value, AutoFilter, Custom }
 
-    public class ColumnFilterInfo
+    // One column's filter: the criteria over that column.
+    class ColumnFilterInfo
     {
-        public static readonly ColumnFilterInfo Empty = new ColumnFilterInfo();
-        public ColumnFilterInfo() { }
-        public ColumnFilterInfo(string filterString) : this(CriteriaOperator.Parse(filterString)) { }
-        public ColumnFilterInfo(CriteriaOperator criteria) { FilterCriteria = criteria; Type = ReferenceEquals(criteria, null) ? ColumnFilterType.None : ColumnFilterType.Custom; }
-        public ColumnFilterInfo(ColumnFilterType type, CriteriaOperator criteria) { FilterCriteria = criteria; Type = type; }
+        public static readonly ColumnFilterInfo Empty = new ColumnFilterInfo(null);
+        public ColumnFilterInfo(CriteriaOperator criteria) { FilterCriteria = criteria; }
         public CriteriaOperator FilterCriteria { get; }
-        public string FilterString => CriteriaOperator.ToString(FilterCriteria);
-        public ColumnFilterType Type { get; }
-        public object Value { get; set; }
-        public override string ToString() => FilterString;
     }
 
     public class OptionsColumn
     {
         public bool AllowEdit { get; set; } = true;
         public bool ReadOnly { get; set; }
-        public bool AllowFocus { get; set; } = true;
-        public bool AllowSort { get; set; } = true;
-        public bool AllowMove { get; set; } = true;
-        public bool AllowSize { get; set; } = true;
-        public bool AllowGroup { get; set; } = true;
+        internal bool AllowSort => true;
         public bool ShowInCustomizationForm { get; set; } = true;
         public bool ShowInExpressionEditor { get; set; } = true;
-        public bool ShowCaption { get; set; } = true;
-        public bool FixedWidth { get; set; }
     }
 
     public class OptionsColumnFilter
     {
         public FilterPopupMode FilterPopupMode { get; set; }
         public bool AllowFilter { get; set; } = true;
-        public bool AllowAutoFilter { get; set; } = true;
-        public bool ImmediateUpdateAutoFilter { get; set; } = true;
-        public DefaultBoolean ShowEmptyDateFilter { get; set; }
     }
 
     public class GridColumn : Component
@@ -212,25 +164,17 @@ namespace DevExpress.XtraGrid.Columns
         public string Name { get; set; } = "";
         public string FieldName { get => fieldName; set { fieldName = value ?? ""; Changed(); } }
         public string Caption { get => caption; set { caption = value ?? ""; Changed(); } }
-        public string CustomizationCaption { get; set; } = "";
-        public string ToolTip { get; set; } = "";
         public object Tag { get; set; }
-        public int MinWidth { get; set; } = 20;
-        public int MaxWidth { get; set; }
+        const int MinWidth = 20;
         public FormatInfo DisplayFormat { get; } = new FormatInfo();
         public FormatInfo GroupFormat { get; } = new FormatInfo();
         public OptionsColumn OptionsColumn { get; } = new OptionsColumn();
         public OptionsColumnFilter OptionsFilter { get; } = new OptionsColumnFilter();
         public AppearanceObject AppearanceCell { get; } = new AppearanceObject();
-        public AppearanceObject AppearanceHeader { get; } = new AppearanceObject();
         public UnboundColumnType UnboundType { get; set; }
-        public string UnboundExpression { get; set; } = "";
         public ShowButtonModeEnum ShowButtonMode { get; set; }
-        public int GroupIndex { get; set; } = -1;
         public int SortIndex { get; set; } = -1;
-        public ColumnView View => view;
-        public int AbsoluteIndex => view == null ? -1 : view.Columns.IndexOf(this);
-        public bool IsUnbound => UnboundType != UnboundColumnType.Bound;
+        internal bool IsUnbound => UnboundType != UnboundColumnType.Bound;
 
         public bool Visible
         {
@@ -252,22 +196,19 @@ namespace DevExpress.XtraGrid.Columns
         public int Width { get => width; set { width = value; Changed(); } }
         internal void SetWidthFromGrid(int w) => width = w;
         public RepositoryItem ColumnEdit { get => columnEdit; set { columnEdit = value; Changed(); } }
-        public RepositoryItem RealColumnEdit => columnEdit;
         public ColumnSortOrder SortOrder
         {
             get => sortOrder;
             set { sortOrder = value; if (value == ColumnSortOrder.None) SortIndex = -1; else if (SortIndex < 0) SortIndex = 0; view?.OnSortChanged(); }
         }
         /// <summary>The column's filter: the part of the view's active filter that concerns this column.</summary>
-        public ColumnFilterInfo FilterInfo
+        internal ColumnFilterInfo FilterInfo
         {
             get => view?.ActiveFilter.GetColumnFilter(this) ?? ColumnFilterInfo.Empty;
             set => view?.ActiveFilter.SetColumnFilter(this, value);
         }
-        public string FilterString => FilterInfo.FilterString;
-        public void ClearFilter() => FilterInfo = ColumnFilterInfo.Empty;
-        public void BestFit() { }
-        public string GetCaption() => string.IsNullOrEmpty(caption) ? fieldName : caption;
+        internal void ClearFilter() => FilterInfo = ColumnFilterInfo.Empty;
+        internal string GetCaption() => string.IsNullOrEmpty(caption) ? fieldName : caption;
         public override string ToString() => GetCaption();
         void Changed() => view?.OnColumnsChanged();
     }
@@ -279,19 +220,15 @@ namespace DevExpress.XtraGrid.Columns
         public GridColumn this[int index] => (GridColumn)List[index];
         /// <summary>The column bound to this field name (or, failing that, with this Name).</summary>
         public GridColumn this[string fieldName] => ColumnByFieldName(fieldName) ?? ColumnByName(fieldName);
-        public GridColumn ColumnByFieldName(string fieldName)
+        internal GridColumn ColumnByFieldName(string fieldName)
         {
             foreach (GridColumn c in List) if (string.Equals(c.FieldName, fieldName, StringComparison.Ordinal)) return c;
             foreach (GridColumn c in List) if (string.Equals(c.FieldName, fieldName, StringComparison.OrdinalIgnoreCase)) return c;
             return null;
         }
-        public GridColumn ColumnByName(string name) { foreach (GridColumn c in List) if (c.Name == name) return c; return null; }
+        internal GridColumn ColumnByName(string name) { foreach (GridColumn c in List) if (c.Name == name) return c; return null; }
         public int Add(GridColumn column) { column.view = view; int i = List.Add(column); view.OnColumnsChanged(); return i; }
-        public GridColumn AddField(string fieldName) { var c = new GridColumn { FieldName = fieldName, Name = "col" + fieldName }; Add(c); return c; }
-        public GridColumn AddVisible(string fieldName) { var c = AddField(fieldName); c.Visible = true; return c; }
-        public GridColumn AddVisible(string fieldName, string caption) { var c = AddVisible(fieldName); c.Caption = caption; return c; }
         public void AddRange(GridColumn[] columns) { foreach (var c in columns) { c.view = view; List.Add(c); } view.OnColumnsChanged(); }
-        public void Remove(GridColumn column) { List.Remove(column); view.OnColumnsChanged(); }
         public int IndexOf(GridColumn column) => List.IndexOf(column);
         public bool Contains(GridColumn column) => List.Contains(column);
         protected override void OnClearComplete() { view.OnColumnsChanged(); }
@@ -305,40 +242,19 @@ namespace DevExpress.XtraGrid.Views.Base
 
     public class CustomColumnDisplayTextEventArgs : EventArgs
     {
-        public CustomColumnDisplayTextEventArgs(GridColumn column, object value, string displayText, int rowHandle, int listSourceRowIndex)
-        { Column = column; Value = value; DisplayText = displayText; RowHandle = rowHandle; ListSourceRowIndex = listSourceRowIndex; }
+        internal CustomColumnDisplayTextEventArgs(GridColumn column, object value, string displayText)
+        { Column = column; Value = value; DisplayText = displayText; }
         public GridColumn Column { get; }
         public object Value { get; }
         public string DisplayText { get; set; }
-        public int RowHandle { get; }
-        public int ListSourceRowIndex { get; }
-        public int GroupRowHandle => RowHandle;
-        public bool IsForGroupRow => false;
     }
     public delegate void CustomColumnDisplayTextEventHandler(object sender, CustomColumnDisplayTextEventArgs e);
 
-    public class FocusedRowChangedEventArgs : EventArgs
-    {
-        public FocusedRowChangedEventArgs(int prev, int focused) { PrevFocusedRowHandle = prev; FocusedRowHandle = focused; }
-        public int PrevFocusedRowHandle { get; }
-        public int FocusedRowHandle { get; }
-    }
-    public delegate void FocusedRowChangedEventHandler(object sender, FocusedRowChangedEventArgs e);
-
-    public class CellValueChangedEventArgs : EventArgs
-    {
-        public CellValueChangedEventArgs(int rowHandle, GridColumn column, object value) { RowHandle = rowHandle; Column = column; Value = value; }
-        public int RowHandle { get; }
-        public GridColumn Column { get; }
-        public object Value { get; }
-    }
-    public delegate void CellValueChangedEventHandler(object sender, CellValueChangedEventArgs e);
-
     public class ViewColumnFilterInfo
     {
-        public ViewColumnFilterInfo(GridColumn column, ColumnFilterInfo filter) { Column = column; Filter = filter; }
-        public GridColumn Column { get; }
-        public ColumnFilterInfo Filter { get; }
+        internal ViewColumnFilterInfo(GridColumn column, ColumnFilterInfo filter) { Column = column; Filter = filter; }
+        internal GridColumn Column { get; }
+        internal ColumnFilterInfo Filter { get; }
     }
 
     /// <summary>The view's active filter: one entry per filtered column (Column is Nothing for a filter over several).</summary>
@@ -348,13 +264,11 @@ namespace DevExpress.XtraGrid.Views.Base
         internal ColumnView View;
         internal ViewFilter(ColumnView view) { View = view; }
         public int Count => items.Count;
-        public bool IsEmpty => items.Count == 0;
-        public ViewColumnFilterInfo this[int index] => items[index];
-        public ViewColumnFilterInfo this[GridColumn column] => items.FirstOrDefault(i => i.Column == column);
+        internal bool IsEmpty => items.Count == 0;
         public IEnumerator GetEnumerator() => items.ToList().GetEnumerator();
         public object Clone() { var f = new ViewFilter(null); f.items.AddRange(items); return f; }
 
-        public CriteriaOperator Criteria => GroupOperator.Combine(GroupOperatorType.And, items.Select(i => i.Filter.FilterCriteria));
+        internal CriteriaOperator Criteria => GroupOperator.Combine(GroupOperatorType.And, items.Select(i => i.Filter.FilterCriteria));
         public string Expression => CriteriaOperator.ToString(Criteria);
 
         public void Add(ViewColumnFilterInfo info)
@@ -367,8 +281,6 @@ namespace DevExpress.XtraGrid.Views.Base
             items.Add(new ViewColumnFilterInfo(col, info.Filter));
             View?.OnFilterChanged();
         }
-        public void Add(GridColumn column, ColumnFilterInfo filter) => Add(new ViewColumnFilterInfo(column, filter));
-        public void Remove(GridColumn column) { if (items.RemoveAll(i => i.Column == column) > 0) View?.OnFilterChanged(); }
         public void Clear() { if (items.Count == 0) return; items.Clear(); View?.OnFilterChanged(); }
 
         internal ColumnFilterInfo GetColumnFilter(GridColumn column) => items.FirstOrDefault(i => i.Column == column)?.Filter ?? ColumnFilterInfo.Empty;
@@ -412,24 +324,14 @@ namespace DevExpress.XtraGrid.Views.Base
         }
         public abstract int RowCount { get; }
         public event EventHandler DoubleClick;
-        public event EventHandler Click;
-        public event KeyEventHandler KeyDown;
-        public event MouseEventHandler MouseDown;
         protected internal void RaiseDoubleClick() => DoubleClick?.Invoke(this, EventArgs.Empty);
-        protected internal void RaiseClick() => Click?.Invoke(this, EventArgs.Empty);
-        protected internal void RaiseKeyDown(KeyEventArgs e) => KeyDown?.Invoke(this, e);
-        protected internal void RaiseMouseDown(MouseEventArgs e) => MouseDown?.Invoke(this, e);
         internal abstract void Attach();
         internal abstract void Detach();
         internal abstract void OnDataSourceChanged();
         public abstract void RefreshData();
-        public virtual void BeginUpdate() { }
-        public virtual void EndUpdate() { }
         internal bool Initializing;
         public void BeginInit() { Initializing = true; }
         public void EndInit() { Initializing = false; if (GridControl != null && GridControl.MainView == this) Attach(); }
-        public bool IsDataRow(int rowHandle) => rowHandle >= 0 && rowHandle < RowCount;
-        public bool IsValidRowHandle(int rowHandle) => IsDataRow(rowHandle);
     }
 }
 
@@ -439,50 +341,23 @@ namespace DevExpress.XtraGrid.Views.Grid
     {
         public bool ShowFooter { get; set; }
         public bool ShowGroupPanel { get; set; } = true;
-        public bool ShowAutoFilterRow { get; set; }
-        public bool ShowIndicator { get; set; } = true;
-        public bool ShowColumnHeaders { get; set; } = true;
-        public bool ShowHorizontalLines { get; set; } = true;
-        public bool ShowVerticalLines { get; set; } = true;
         public bool EnableAppearanceEvenRow { get; set; }
         public bool EnableAppearanceOddRow { get; set; }
         public bool RowAutoHeight { get; set; }
-        public bool ColumnAutoWidth { get; set; } = true;
         public DefaultBoolean ColumnHeaderAutoHeight { get; set; }
-        public Base.ShowFilterPanelMode ShowFilterPanelMode { get; set; }
-        public string NewItemRowPosition { get; set; }
     }
     public class GridOptionsBehavior
     {
         public bool Editable { get; set; } = true;
         public bool ReadOnly { get; set; }
-        public bool AllowIncrementalSearch { get; set; }
-        public bool AutoPopulateColumns { get; set; } = true;
     }
-    public class GridOptionsSelection
-    {
-        public bool MultiSelect { get; set; }
-        public GridMultiSelectMode MultiSelectMode { get; set; }
-        public bool EnableAppearanceFocusedCell { get; set; } = true;
-        public bool EnableAppearanceFocusedRow { get; set; } = true;
-    }
-    public enum GridMultiSelectMode { RowSelect, CellSelect, CheckBoxRowSelect }
     public class GridOptionsCustomization
     {
         public bool AllowGroup { get; set; } = true;
-        public bool AllowFilter { get; set; } = true;
-        public bool AllowSort { get; set; } = true;
-        public bool AllowColumnMoving { get; set; } = true;
-        public bool AllowColumnResizing { get; set; } = true;
-        public bool AllowQuickHideColumns { get; set; } = true;
     }
     public class GridOptionsFilter
     {
         public bool ShowAllTableValuesInCheckedFilterPopup { get; set; } = true;
-        public bool AllowFilterEditor { get; set; } = true;
-        public bool AllowColumnMRUFilterList { get; set; } = true;
-        public bool AllowMRUFilterList { get; set; } = true;
-        public DefaultBoolean ColumnFilterPopupMode { get; set; }
     }
     public class GridOptionsPrint
     {
@@ -490,60 +365,31 @@ namespace DevExpress.XtraGrid.Views.Grid
         public bool AutoWidth { get; set; } = true;
         public bool UsePrintStyles { get; set; } = true;
         public bool PrintFooter { get; set; } = true;
-        public bool PrintHeader { get; set; } = true;
         public bool PrintVertLines { get; set; } = true;
         public bool PrintHorzLines { get; set; } = true;
-        public bool PrintGroupFooter { get; set; } = true;
-        public bool PrintDetails { get; set; }
     }
     public class GridOptionsMenu
     {
-        public bool EnableColumnMenu { get; set; } = true;
-        public bool EnableFooterMenu { get; set; } = true;
         public bool ShowGroupSummaryEditorItem { get; set; }
-        public bool ShowAutoFilterRowItem { get; set; } = true;
-    }
-    public class GridOptionsFind
-    {
-        public bool AlwaysVisible { get; set; }
-        public bool AllowFindPanel { get; set; } = true;
     }
     public class GridViewAppearances
     {
         public AppearanceObject HeaderPanel { get; } = new AppearanceObject();
-        public AppearanceObject Row { get; } = new AppearanceObject();
-        public AppearanceObject EvenRow { get; } = new AppearanceObject();
-        public AppearanceObject OddRow { get; } = new AppearanceObject();
-        public AppearanceObject FocusedRow { get; } = new AppearanceObject();
-        public AppearanceObject FocusedCell { get; } = new AppearanceObject();
-        public AppearanceObject SelectedRow { get; } = new AppearanceObject();
-        public AppearanceObject FooterPanel { get; } = new AppearanceObject();
-        public AppearanceObject GroupPanel { get; } = new AppearanceObject();
-        public AppearanceObject Empty { get; } = new AppearanceObject();
     }
 
     public class GridView : ColumnView
     {
         public GridView() { }
-        public GridView(GridControl grid) { GridControl = grid; }
         public GridOptionsView OptionsView { get; } = new GridOptionsView();
         public GridOptionsBehavior OptionsBehavior { get; } = new GridOptionsBehavior();
-        public GridOptionsSelection OptionsSelection { get; } = new GridOptionsSelection();
         public GridOptionsCustomization OptionsCustomization { get; } = new GridOptionsCustomization();
         public GridOptionsFilter OptionsFilter { get; } = new GridOptionsFilter();
         public GridOptionsPrint OptionsPrint { get; } = new GridOptionsPrint();
         public GridOptionsMenu OptionsMenu { get; } = new GridOptionsMenu();
-        public GridOptionsFind OptionsFind { get; } = new GridOptionsFind();
         public GridViewAppearances Appearance { get; } = new GridViewAppearances();
-        public int GroupCount => 0;
-        public string GroupPanelText { get; set; } = "";
-        public int RowHeight { get; set; } = -1;
         public Rectangle CustomizationFormBounds { get; set; }
         public void ExpandAllGroups() { }
-        public void CollapseAllGroups() { }
-        public void ClearGrouping() { foreach (GridColumn c in Columns) c.GroupIndex = -1; }
-        public void BestFitColumns() { Attached?.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.DisplayedCells); }
-        public void ShowCustomization() { }
+        public void ClearGrouping() { }
 
         /// <summary>Which part of the grid lies at a point given in the grid control's client coordinates.</summary>
         public GridHitInfo CalcHitInfo(Point pt)
@@ -553,45 +399,20 @@ namespace DevExpress.XtraGrid.Views.Grid
             if (g == null) return hi;
             var p = g.PointToClient(GridControl.PointToScreen(pt));
             var h = g.HitTest(p.X, p.Y);
-            hi.HitPoint = pt;
-            switch (h.Type)
-            {
-                case DataGridViewHitTestType.Cell:
-                    hi.HitTest = GridHitTest.RowCell; hi.RowHandle = h.RowIndex; hi.Column = ColumnAt(h.ColumnIndex); break;
-                case DataGridViewHitTestType.RowHeader:
-                    hi.HitTest = GridHitTest.RowIndicator; hi.RowHandle = h.RowIndex; break;
-                case DataGridViewHitTestType.ColumnHeader:
-                    hi.HitTest = GridHitTest.Column; hi.Column = ColumnAt(h.ColumnIndex); break;
-                default:
-                    hi.HitTest = GridHitTest.EmptyRow; break;
-            }
+            hi.HitTest = h.Type == DataGridViewHitTestType.Cell ? GridHitTest.RowCell : h.Type == DataGridViewHitTestType.RowHeader ? GridHitTest.RowIndicator : GridHitTest.None;
             return hi;
         }
-        public GridHitInfo CalcHitInfo(int x, int y) => CalcHitInfo(new Point(x, y));
     }
 }
 
 namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
 {
-    public enum GridHitTest { None, Row, RowCell, RowIndicator, Column, ColumnButton, ColumnPanel, EmptyRow, Footer, FilterPanel, GroupPanel }
+    enum GridHitTest { None, RowCell, RowIndicator }
 
     public class GridHitInfo
     {
-        public GridHitTest HitTest { get; set; }
-        public int RowHandle { get; set; } = GridControl.InvalidRowHandle;
-        public GridColumn Column { get; set; }
-        public Point HitPoint { get; set; }
-        public bool InRow => HitTest == GridHitTest.Row || HitTest == GridHitTest.RowCell || HitTest == GridHitTest.RowIndicator;
+        internal GridHitTest HitTest { get; set; }
+        public bool InRow => HitTest == GridHitTest.RowCell || HitTest == GridHitTest.RowIndicator;
         public bool InRowCell => HitTest == GridHitTest.RowCell;
-        public bool InColumn => HitTest == GridHitTest.Column;
-        public bool InColumnPanel => HitTest == GridHitTest.Column || HitTest == GridHitTest.ColumnPanel;
-        public bool InDataRow => InRow && RowHandle >= 0;
-        public bool IsValid => HitTest != GridHitTest.None;
     }
-}
-
-namespace DevExpress.XtraGrid.Views.BandedGrid
-{
-    public class BandedGridView : GridView { }
-    public class AdvBandedGridView : BandedGridView { }
 }

@@ -16,36 +16,24 @@ namespace DevExpress.XtraEditors
 
 namespace DevExpress.XtraEditors.Mask
 {
-    public enum MaskType { None, DateTime, DateTimeAdvancingCaret, Numeric, RegEx, Regular, Simple, Custom }
-
     public class MaskProperties
     {
         public string EditMask { get; set; } = "";
-        public MaskType MaskType { get; set; }
         public bool UseMaskAsDisplayFormat { get; set; }
-        public bool SaveLiteral { get; set; } = true;
-        public bool ShowPlaceHolders { get; set; } = true;
-        public char PlaceHolder { get; set; } = '_';
-        public bool IgnoreMaskBlank { get; set; } = true;
-        public System.Globalization.CultureInfo Culture { get; set; }
     }
 }
 
 namespace DevExpress.XtraEditors.Controls
 {
-    public enum ButtonPredefines { Glyph, Combo, OK, Ellipsis, Close, Delete, Plus, Minus, Search, Clear, DropDown, Left, Right, Up, Down, Undo, Redo, SpinUp, SpinDown, SpinLeft, SpinRight, Separator }
+    public enum ButtonPredefines { Glyph, Combo, OK, Ellipsis }
     public enum TextEditStyles { Standard, DisableTextEditor, HideTextEditor }
-    public enum BorderStyles { Default, NoBorder, Simple, Flat, HotFlat, UltraFlat, Style3D, Office2003 }
-    public enum StyleIndeterminate { Unchecked, Grayed, Inactive }
-    public enum CheckStyles { Standard, Radio, UserDefined, Style1 }
-    public enum ShowDropDown { SingleClick, DoubleClick, Never }
+    public enum BorderStyles { Default, NoBorder, Style3D }
+    public enum StyleIndeterminate { Grayed, Unchecked }
 
     public class EditorButtonImageOptions
     {
         public Image Image { get; set; }
         public ImageLocation Location { get; set; }
-        public ImageList Images { get; set; }
-        public int ImageIndex { get; set; } = -1;
         public bool EnableTransparency { get; set; } = true;
     }
 
@@ -58,8 +46,8 @@ namespace DevExpress.XtraEditors.Controls
             string toolTip, object tag, object superTip, bool enableImageTransparency)
             : this(kind)
         {
-            Caption = caption; Width = width; Enabled = enabled; Visible = visible; IsLeft = isLeft;
-            ImageOptions.Location = imageLocation; ImageOptions.Image = image; Shortcut = shortcut; ToolTip = toolTip; Tag = tag;
+            Caption = caption; Width = width; Enabled = enabled; Visible = visible;
+            ImageOptions.Location = imageLocation; ImageOptions.Image = image;
         }
         public EditorButton(ButtonPredefines kind, string caption, int width, bool enabled, bool visible, bool isLeft,
             ImageLocation imageLocation, Image image, KeyShortcut shortcut, AppearanceObject appearance, AppearanceObject appearanceHovered,
@@ -70,25 +58,16 @@ namespace DevExpress.XtraEditors.Controls
             AppearanceObject appearancePressed, AppearanceObject appearanceDisabled, string toolTip, object tag, object superTip, ToolTipAnchor toolTipAnchor)
             : this(kind)
         {
-            Caption = caption; Width = width; Enabled = enabled; Visible = visible; IsLeft = isLeft;
+            Caption = caption; Width = width; Enabled = enabled; Visible = visible;
             if (imageOptions != null) ImageOptions = imageOptions;
-            Shortcut = shortcut; ToolTip = toolTip; Tag = tag;
         }
 
-        public ButtonPredefines Kind { get; set; }
-        public string Caption { get; set; } = "";
-        public int Width { get; set; } = -1;
-        public bool Enabled { get; set; } = true;
-        public bool Visible { get; set; } = true;
-        public bool IsLeft { get; set; }
-        public object Tag { get; set; }
-        public string ToolTip { get; set; } = "";
-        public KeyShortcut Shortcut { get; set; }
-        public EditorButtonImageOptions ImageOptions { get; set; } = new EditorButtonImageOptions();
-        public Image Image { get => ImageOptions.Image; set => ImageOptions.Image = value; }
-        public AppearanceObject Appearance { get; } = new AppearanceObject();
-        public int Index => Collection == null ? -1 : Collection.IndexOf(this);
-        internal EditorButtonCollection Collection;
+        internal ButtonPredefines Kind { get; }
+        internal string Caption { get; } = "";
+        internal int Width { get; } = -1;
+        internal bool Enabled { get; } = true;
+        internal bool Visible { get; } = true;
+        internal EditorButtonImageOptions ImageOptions { get; } = new EditorButtonImageOptions();
 
         // Text shown on the button face.
         internal string FaceText()
@@ -96,11 +75,8 @@ namespace DevExpress.XtraEditors.Controls
             if (!string.IsNullOrEmpty(Caption)) return Caption;
             switch (Kind)
             {
-                case ButtonPredefines.Combo: case ButtonPredefines.DropDown: return "▼";
+                case ButtonPredefines.Combo: return "▼";
                 case ButtonPredefines.OK: return "OK";
-                case ButtonPredefines.Close: case ButtonPredefines.Delete: case ButtonPredefines.Clear: return "×";
-                case ButtonPredefines.Plus: case ButtonPredefines.SpinUp: return "+";
-                case ButtonPredefines.Minus: case ButtonPredefines.SpinDown: return "-";
                 case ButtonPredefines.Glyph: return "";
                 default: return "...";
             }
@@ -111,68 +87,44 @@ namespace DevExpress.XtraEditors.Controls
     {
         internal event EventHandler Changed;
         public EditorButton this[int index] => (EditorButton)List[index];
-        public int Add(EditorButton button) { button.Collection = this; int i = List.Add(button); Changed?.Invoke(this, EventArgs.Empty); return i; }
-        public void AddRange(EditorButton[] buttons) { foreach (var b in buttons) { b.Collection = this; List.Add(b); } Changed?.Invoke(this, EventArgs.Empty); }
-        public int IndexOf(EditorButton button) => List.IndexOf(button);
-        public void Remove(EditorButton button) { List.Remove(button); Changed?.Invoke(this, EventArgs.Empty); }
-        protected override void OnClearComplete() { Changed?.Invoke(this, EventArgs.Empty); }
+        public void AddRange(EditorButton[] buttons) { foreach (var b in buttons) List.Add(b); Changed?.Invoke(this, EventArgs.Empty); }
     }
 
     public class ButtonPressedEventArgs : EventArgs
     {
-        public ButtonPressedEventArgs(EditorButton button) { Button = button; }
-        public EditorButton Button { get; }
+        internal ButtonPressedEventArgs(EditorButton button) { Button = button; }
+        internal EditorButton Button { get; }
     }
     public delegate void ButtonPressedEventHandler(object sender, ButtonPressedEventArgs e);
 
     public class OpenLinkEventArgs : EventArgs
     {
-        public OpenLinkEventArgs(object editValue) { EditValue = editValue; }
+        internal OpenLinkEventArgs(object editValue) { EditValue = editValue; }
         public object EditValue { get; set; }
-        public bool Handled { get; set; }
+        internal bool Handled { get; set; }
     }
     public delegate void OpenLinkEventHandler(object sender, OpenLinkEventArgs e);
-
-    public class ChangingEventArgs : CancelEventArgs
-    {
-        public ChangingEventArgs(object oldValue, object newValue) { OldValue = oldValue; NewValue = newValue; }
-        public object OldValue { get; }
-        public object NewValue { get; set; }
-    }
-    public delegate void ChangingEventHandler(object sender, ChangingEventArgs e);
 
     public class ComboBoxItemCollection : CollectionBase
     {
         internal event EventHandler Changed;
-        public object this[int index] { get => List[index]; set { List[index] = value; Changed?.Invoke(this, EventArgs.Empty); } }
+        public object this[int index] => List[index];
         public int Add(object item) { int i = List.Add(item); Changed?.Invoke(this, EventArgs.Empty); return i; }
         public void AddRange(object[] items) { foreach (var o in items) List.Add(o); Changed?.Invoke(this, EventArgs.Empty); }
-        public void AddRange(ICollection items) { foreach (var o in items) List.Add(o); Changed?.Invoke(this, EventArgs.Empty); }
-        public void Insert(int index, object item) { List.Insert(index, item); Changed?.Invoke(this, EventArgs.Empty); }
         public void Remove(object item) { List.Remove(item); Changed?.Invoke(this, EventArgs.Empty); }
         public bool Contains(object item) => List.Contains(item);
         public int IndexOf(object item) => List.IndexOf(item);
-        public void BeginUpdate() { }
-        public void EndUpdate() { }
         protected override void OnClearComplete() { Changed?.Invoke(this, EventArgs.Empty); }
-        protected override void OnRemoveComplete(int index, object value) { }
     }
 
     public class CheckedListBoxItem
     {
-        public CheckedListBoxItem() { }
-        public CheckedListBoxItem(object value) { Value = value; }
-        public CheckedListBoxItem(object value, CheckState checkState) { Value = value; CheckState = checkState; }
-        public CheckedListBoxItem(object value, string description) { Value = value; Description = description; }
         public CheckedListBoxItem(object value, string description, CheckState checkState) { Value = value; Description = description; CheckState = checkState; }
-        public CheckedListBoxItem(object value, string description, CheckState checkState, bool enabled) { Value = value; Description = description; CheckState = checkState; Enabled = enabled; }
-        public object Value { get; set; }
-        public string Description { get; set; }
+        public object Value { get; }
+        internal string Description { get; }
         internal CheckedListBoxItemCollection Owner;
         CheckState state;
         public CheckState CheckState { get => state; set { if (state == value) return; state = value; Owner?.OnItemCheck(this); } }
-        public bool Enabled { get; set; } = true;
-        public object Tag { get; set; }
         public override string ToString() => Description ?? Convert.ToString(Value);
     }
 
@@ -192,22 +144,16 @@ namespace DevExpress.XtraEditors.Controls
                 return null;
             }
         }
-        public int Add(CheckedListBoxItem item) { item.Owner = this; int i = List.Add(item); Changed?.Invoke(this, EventArgs.Empty); return i; }
-        public int Add(object value) => Add(new CheckedListBoxItem(value));
-        public int Add(object value, bool isChecked) => Add(new CheckedListBoxItem(value, isChecked ? CheckState.Checked : CheckState.Unchecked));
-        public int Add(object value, CheckState state) => Add(new CheckedListBoxItem(value, state));
-        public int Add(object value, CheckState state, bool enabled) => Add(new CheckedListBoxItem(value, null, state, enabled));
-        public int Add(object value, string description) => Add(new CheckedListBoxItem(value, description, CheckState.Unchecked, true));
+        internal int Add(CheckedListBoxItem item) { item.Owner = this; int i = List.Add(item); Changed?.Invoke(this, EventArgs.Empty); return i; }
+        // The item is always enabled here; the flag is the designer's.
+        public int Add(object value, CheckState state, bool enabled) => Add(new CheckedListBoxItem(value, null, state));
         public void AddRange(CheckedListBoxItem[] items) { foreach (var i in items) { i.Owner = this; List.Add(i); } Changed?.Invoke(this, EventArgs.Empty); }
-        public void AddRange(object[] values) { foreach (var v in values) { var i = new CheckedListBoxItem(v) { Owner = this }; List.Add(i); } Changed?.Invoke(this, EventArgs.Empty); }
         protected override void OnClearComplete() { Changed?.Invoke(this, EventArgs.Empty); }
     }
 
     public class ItemCheckEventArgs : EventArgs
     {
-        public ItemCheckEventArgs(int index, CheckState state) { Index = index; State = state; }
-        public int Index { get; }
-        public CheckState State { get; }
+        internal ItemCheckEventArgs() { }
     }
     public delegate void ItemCheckEventHandler(object sender, ItemCheckEventArgs e);
 }
@@ -220,16 +166,11 @@ namespace DevExpress.XtraEditors.Repository
     {
         public string Name { get; set; } = "";
         public AppearanceObject Appearance { get; } = new AppearanceObject();
-        public AppearanceObject AppearanceDisabled { get; } = new AppearanceObject();
-        public AppearanceObject AppearanceFocused { get; } = new AppearanceObject();
-        public AppearanceObject AppearanceReadOnly { get; } = new AppearanceObject();
         public bool AutoHeight { get; set; } = true;
         public BorderStyles BorderStyle { get; set; }
         public FormatInfo DisplayFormat { get; } = new FormatInfo();
         public FormatInfo EditFormat { get; } = new FormatInfo();
         public DevExpress.LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new DevExpress.LookAndFeel.UserLookAndFeel();
-        public string NullText { get; set; } = "";
-        public object Tag { get; set; }
         public bool AllowFocused { get; set; } = true;
         internal event EventHandler Changed;
         internal void RaiseChanged() => Changed?.Invoke(this, EventArgs.Empty);
@@ -237,9 +178,7 @@ namespace DevExpress.XtraEditors.Repository
         public bool ReadOnly { get => readOnly; set { readOnly = value; RaiseChanged(); } }
         public event EventHandler EditValueChanged;
         public event EventHandler Click;
-        public event EventHandler DoubleClick;
         internal void RaiseClick(object sender) => Click?.Invoke(sender, EventArgs.Empty);
-        internal void RaiseDoubleClick(object sender) => DoubleClick?.Invoke(sender, EventArgs.Empty);
         internal void RaiseEditValueChanged(object sender) => EditValueChanged?.Invoke(sender, EventArgs.Empty);
         public void BeginInit() { }
         public void EndInit() { }
@@ -255,9 +194,6 @@ namespace DevExpress.XtraEditors.Repository
         public int MaxLength { get => maxLength; set { maxLength = value; RaiseChanged(); } }
         char passwordChar;
         public char PasswordChar { get => passwordChar; set { passwordChar = value; RaiseChanged(); } }
-        public bool UseSystemPasswordChar { get; set; }
-        public CharacterCasing CharacterCasing { get; set; }
-        public bool AllowNullInput { get; set; }
         public override string GetDisplayText(object value)
         {
             if (!DisplayFormat.IsEmpty || !Mask.UseMaskAsDisplayFormat || string.IsNullOrEmpty(Mask.EditMask)) return base.GetDisplayText(value);
@@ -272,14 +208,8 @@ namespace DevExpress.XtraEditors.Repository
         TextEditStyles style;
         public TextEditStyles TextEditStyle { get => style; set { style = value; RaiseChanged(); } }
         public event ButtonPressedEventHandler ButtonClick;
-        public event ButtonPressedEventHandler ButtonPressed;
-        // Raises ButtonPressed then ButtonClick with the editor as sender, as a button press does.
-        public void RaiseButtonClick(object editor, EditorButton button)
-        {
-            var e = new ButtonPressedEventArgs(button);
-            ButtonPressed?.Invoke(editor, e);
-            ButtonClick?.Invoke(editor, e);
-        }
+        // Raises ButtonClick with the editor as sender, as a button press does.
+        internal void RaiseButtonClick(object editor, EditorButton button) => ButtonClick?.Invoke(editor, new ButtonPressedEventArgs(button));
     }
 
     public class RepositoryItemComboBox : RepositoryItemButtonEdit
@@ -287,8 +217,6 @@ namespace DevExpress.XtraEditors.Repository
         public RepositoryItemComboBox() { Items.Changed += (s, e) => RaiseChanged(); }
         public ComboBoxItemCollection Items { get; } = new ComboBoxItemCollection();
         public bool AutoComplete { get; set; } = true;
-        public int DropDownRows { get; set; } = 7;
-        public bool Sorted { get; set; }
         public event EventHandler SelectedIndexChanged;
         internal void RaiseSelectedIndexChanged(object sender) => SelectedIndexChanged?.Invoke(sender, EventArgs.Empty);
     }
@@ -298,8 +226,6 @@ namespace DevExpress.XtraEditors.Repository
         decimal min, max;
         public decimal MinValue { get => min; set { min = value; RaiseChanged(); } }
         public decimal MaxValue { get => max; set { max = value; RaiseChanged(); } }
-        public decimal Increment { get; set; } = 1;
-        public bool IsFloatValue { get; set; } = true;
     }
 
     public class RepositoryItemTimeEdit : RepositoryItemButtonEdit { }
@@ -307,9 +233,8 @@ namespace DevExpress.XtraEditors.Repository
     public class RepositoryItemDateEdit : RepositoryItemButtonEdit
     {
         public RepositoryItemTimeEdit CalendarTimeProperties { get; } = new RepositoryItemTimeEdit();
-        public DateTime MinValue { get; set; } = DateTime.MinValue;
-        public DateTime MaxValue { get; set; } = DateTime.MinValue;
-        public DefaultBoolean ShowClear { get; set; }
+        DateTime min = DateTime.MinValue;
+        public DateTime MinValue { get => min; set { min = value; RaiseChanged(); } }
     }
 
     public class RepositoryItemMemoEdit : RepositoryItemTextEdit
@@ -317,17 +242,12 @@ namespace DevExpress.XtraEditors.Repository
         ScrollBars scroll = ScrollBars.Vertical;
         public ScrollBars ScrollBars { get => scroll; set { scroll = value; RaiseChanged(); } }
         public bool WordWrap { get; set; } = true;
-        public bool AcceptsReturn { get; set; } = true;
-        public bool AcceptsTab { get; set; }
-        public int LinesCount { get; set; }
     }
 
     public class RepositoryItemHyperLinkEdit : RepositoryItemButtonEdit
     {
         string caption = "";
         public string Caption { get => caption; set { caption = value; RaiseChanged(); } }
-        public bool SingleClick { get; set; }
-        public Color LinkColor { get; set; } = Color.Blue;
         public event OpenLinkEventHandler OpenLink;
         internal void RaiseOpenLink(object sender, OpenLinkEventArgs e) => OpenLink?.Invoke(sender, e);
     }
@@ -338,14 +258,9 @@ namespace DevExpress.XtraEditors.Repository
         public string Caption { get => caption; set { caption = value; RaiseChanged(); } }
         public object ValueChecked { get; set; } = true;
         public object ValueUnchecked { get; set; } = false;
-        public object ValueGrayed { get; set; }
         public StyleIndeterminate NullStyle { get; set; } = StyleIndeterminate.Grayed;
-        public CheckStyles CheckStyle { get; set; }
-        public bool AllowGrayed { get; set; }
         public string DisplayValueChecked { get; set; } = "";
         public string DisplayValueUnchecked { get; set; } = "";
-        public string DisplayValueGrayed { get; set; } = "";
-        public HorzAlignment GlyphAlignment { get; set; }
 
         // Whether a stored value counts as checked (ValueChecked, or a true/non-zero value).
         public bool IsChecked(object value)
@@ -368,8 +283,7 @@ namespace DevExpress.XtraEditors.Repository
     {
         public RepositoryItemCheckedComboBoxEdit() { Items.Changed += (s, e) => RaiseChanged(); }
         public CheckedListBoxItemCollection Items { get; } = new CheckedListBoxItemCollection();
-        public char SeparatorChar { get; set; } = ',';
-        public bool SelectAllItemVisible { get; set; } = true;
+        const char SeparatorChar = ',';
         /// <summary>The checked items' values joined by the separator and a space, as EditValue holds them.</summary>
         public object GetCheckedItems()
         {
@@ -395,8 +309,6 @@ namespace DevExpress.XtraEditors.Repository
 
     public class RepositoryItemCollection : CollectionBase
     {
-        public RepositoryItem this[int index] => (RepositoryItem)List[index];
-        public int Add(RepositoryItem item) => List.Add(item);
         public void AddRange(RepositoryItem[] items) { foreach (var i in items) List.Add(i); }
     }
 }

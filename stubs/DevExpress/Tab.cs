@@ -11,35 +11,18 @@ using DevExpress.Utils;
 
 namespace DevExpress.XtraTab
 {
-    public enum TabHeaderLocation { Top, Bottom, Left, Right }
-
     public class TabPageChangedEventArgs : EventArgs
     {
-        public TabPageChangedEventArgs(XtraTabPage prevPage, XtraTabPage page) { PrevPage = prevPage; Page = page; }
-        public XtraTabPage PrevPage { get; }
-        public XtraTabPage Page { get; }
+        internal TabPageChangedEventArgs() { }
     }
     public delegate void TabPageChangedEventHandler(object sender, TabPageChangedEventArgs e);
-
-    public class TabPageChangingEventArgs : TabPageChangedEventArgs
-    {
-        public TabPageChangingEventArgs(XtraTabPage prevPage, XtraTabPage page) : base(prevPage, page) { }
-        public bool Cancel { get; set; }
-    }
-    public delegate void TabPageChangingEventHandler(object sender, TabPageChangingEventArgs e);
 
     public class XtraTabPage : Panel
     {
         public XtraTabPage() { Visible = false; }
         internal XtraTabControl Owner;
-        bool pageVisible = true, pageEnabled = true;
+        bool pageVisible = true;
         public bool PageVisible { get => pageVisible; set { if (pageVisible == value) return; pageVisible = value; Owner?.OnPageVisibilityChanged(this); Owner?.PerformLayout(); } }
-        public bool PageEnabled { get => pageEnabled; set { pageEnabled = value; Owner?.Invalidate(); } }
-        public XtraTabControl TabControl => Owner;
-        public AppearanceObject Appearance { get; } = new AppearanceObject();
-        public Image Image { get; set; }
-        public string Tooltip { get; set; } = "";
-        public bool ShowCloseButton { get; set; }
         protected override void OnTextChanged(EventArgs e) { base.OnTextChanged(e); Owner?.PerformLayout(); Owner?.Invalidate(); }
     }
 
@@ -50,21 +33,18 @@ namespace DevExpress.XtraTab
         internal XtraTabPageCollection(XtraTabControl owner) { this.owner = owner; }
         public int Count => pages.Count;
         public XtraTabPage this[int index] => pages[index];
-        public XtraTabPage Add(XtraTabPage page) { Insert(pages.Count, page); return page; }
-        public XtraTabPage Add(string text) => Add(new XtraTabPage { Text = text });
-        public void AddRange(XtraTabPage[] items) { foreach (var p in items) Add(p); }
-        public void Insert(int index, XtraTabPage page)
+        public void AddRange(XtraTabPage[] items)
         {
-            if (pages.Contains(page)) return;
-            pages.Insert(index, page);
-            page.Owner = owner;
-            owner.OnPageAdded(page);
+            foreach (var page in items)
+            {
+                if (pages.Contains(page)) continue;
+                pages.Add(page);
+                page.Owner = owner;
+                owner.OnPageAdded(page);
+            }
         }
-        public void Remove(XtraTabPage page) { if (pages.Remove(page)) owner.OnPageRemoved(page); }
-        public void RemoveAt(int index) => Remove(pages[index]);
-        public void Clear() { foreach (var p in pages.ToArray()) Remove(p); }
-        public int IndexOf(XtraTabPage page) => pages.IndexOf(page);
-        public bool Contains(XtraTabPage page) => pages.Contains(page);
+        internal int IndexOf(XtraTabPage page) => pages.IndexOf(page);
+        internal bool Contains(XtraTabPage page) => pages.Contains(page);
         public IEnumerator GetEnumerator() => pages.GetEnumerator();
     }
 
@@ -82,12 +62,6 @@ namespace DevExpress.XtraTab
         }
         public XtraTabPageCollection TabPages { get; }
         public event TabPageChangedEventHandler SelectedPageChanged;
-        public event TabPageChangingEventHandler SelectedPageChanging;
-        public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
-        public AppearanceObject Appearance { get; } = new AppearanceObject();
-        public TabHeaderLocation HeaderLocation { get; set; }
-        public DefaultBoolean ShowTabHeader { get; set; }
-        public DefaultBoolean MultiLine { get; set; }
 
         public XtraTabPage SelectedTabPage
         {
@@ -96,15 +70,11 @@ namespace DevExpress.XtraTab
             {
                 if (initializing) { pending = value; return; }
                 if (value == selected || (value != null && (!TabPages.Contains(value) || !value.PageVisible))) return;
-                var prev = selected;
-                var ch = new TabPageChangingEventArgs(prev, value);
-                SelectedPageChanging?.Invoke(this, ch);
-                if (ch.Cancel) return;
                 selected = value;
                 foreach (XtraTabPage p in TabPages) p.Visible = p == selected;
                 PerformLayout();
                 Invalidate();
-                SelectedPageChanged?.Invoke(this, new TabPageChangedEventArgs(prev, selected));
+                SelectedPageChanged?.Invoke(this, new TabPageChangedEventArgs());
             }
         }
         /// <summary>Index of the selected page among all pages, hidden ones included.</summary>
@@ -122,13 +92,6 @@ namespace DevExpress.XtraTab
             if (selected == null && page.PageVisible) SelectedTabPage = page;
             PerformLayout(); Invalidate();
         }
-        internal void OnPageRemoved(XtraTabPage page)
-        {
-            Controls.Remove(page);
-            page.Owner = null;
-            if (selected == page) { selected = null; SelectFirstVisible(); }
-            Invalidate();
-        }
         internal void OnPageVisibilityChanged(XtraTabPage page)
         {
             if (initializing) return;
@@ -136,14 +99,13 @@ namespace DevExpress.XtraTab
             else if (page.PageVisible && selected == null) SelectedTabPage = page;
             Invalidate();
         }
-        void SelectFirstVisible() { foreach (XtraTabPage p in TabPages) if (p.PageVisible) { SelectedTabPage = p; return; } }
         void SelectNextVisible(XtraTabPage from)
         {
             int i = TabPages.IndexOf(from);
             for (int k = i + 1; k < TabPages.Count; k++) if (TabPages[k].PageVisible) { SelectedTabPage = TabPages[k]; return; }
             for (int k = i - 1; k >= 0; k--) if (TabPages[k].PageVisible) { SelectedTabPage = TabPages[k]; return; }
-            var prev = selected; selected = null; from.Visible = false;
-            SelectedPageChanged?.Invoke(this, new TabPageChangedEventArgs(prev, null));
+            selected = null; from.Visible = false;
+            SelectedPageChanged?.Invoke(this, new TabPageChangedEventArgs());
         }
 
         public override Rectangle DisplayRectangle
@@ -188,7 +150,7 @@ namespace DevExpress.XtraTab
                     bool sel = h.Key == selected;
                     using (var b = new SolidBrush(sel ? SystemColors.Window : SystemColors.ControlLight)) g.FillRectangle(b, r.X, sel ? r.Y - 1 : r.Y, r.Width, sel ? r.Height + 2 : r.Height);
                     g.DrawRectangle(pen, r.X, sel ? r.Y - 1 : r.Y, r.Width, sel ? r.Height + 1 : r.Height);
-                    TextRenderer.DrawText(g, h.Key.Text, sel ? new Font(Font, FontStyle.Bold) : Font, r, h.Key.PageEnabled ? ForeColor : SystemColors.GrayText, TextFormatFlags.HorizontalCenter | TextFormatFlags.VerticalCenter);
+                    TextRenderer.DrawText(g, h.Key.Text, sel ? new Font(Font, FontStyle.Bold) : Font, r, ForeColor, TextFormatFlags.HorizontalCenter | TextFormatFlags.VerticalCenter);
                 }
             }
         }
@@ -196,9 +158,8 @@ namespace DevExpress.XtraTab
         {
             base.OnMouseDown(e);
             foreach (var h in headers)
-                if (h.Value.Contains(e.Location) && h.Key.PageEnabled) { SelectedTabPage = h.Key; break; }
+                if (h.Value.Contains(e.Location)) { SelectedTabPage = h.Key; break; }
         }
-        public XtraTabPage CalcHitInfoPage(Point pt) { foreach (var h in headers) if (h.Value.Contains(pt)) return h.Key; return null; }
         // While the designer builds the control no page change is raised; EndInit shows the page it chose.
         bool initializing;
         XtraTabPage pending;

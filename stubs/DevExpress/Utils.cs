@@ -11,20 +11,17 @@ namespace DevExpress.Utils
 {
     public enum FormatType { None, Numeric, DateTime, Custom }
     public enum HorzAlignment { Default, Near, Center, Far }
-    public enum VertAlignment { Default, Top, Center, Bottom }
-    public enum WordWrap { Default, Wrap, NoWrap }
-    public enum DefaultBoolean { True, False, Default }
-    public enum ToolTipAnchor { Default, Object, Cursor }
+    public enum WordWrap { Default, Wrap }
+    public enum DefaultBoolean { Default, True }
+    public enum ToolTipAnchor { Default }
 
     public class FormatInfo
     {
         public FormatType FormatType { get; set; }
         public string FormatString { get; set; } = "";
-        public IFormatProvider Format { get; set; }
+        internal bool IsEmpty => FormatType == FormatType.None || string.IsNullOrEmpty(FormatString);
 
-        public bool IsEmpty => FormatType == FormatType.None || string.IsNullOrEmpty(FormatString);
-
-        public string GetDisplayText(object value)
+        internal string GetDisplayText(object value)
         {
             if (value == null || value == DBNull.Value) return "";
             if (IsEmpty) return Convert.ToString(value, CultureInfo.CurrentCulture);
@@ -42,24 +39,19 @@ namespace DevExpress.Utils
 
     public class KeyShortcut
     {
-        public KeyShortcut(Keys key) { Key = key; }
-        public Keys Key { get; }
+        public KeyShortcut(Keys key) { }
     }
 
     public class AppearanceOptions
     {
         public bool UseFont { get; set; }
         public bool UseBackColor { get; set; }
-        public bool UseForeColor { get; set; }
         public bool UseTextOptions { get; set; }
-        public bool UseBorderColor { get; set; }
-        public bool UseImage { get; set; }
     }
 
     public class TextOptions
     {
         public HorzAlignment HAlignment { get; set; }
-        public VertAlignment VAlignment { get; set; }
         public WordWrap WordWrap { get; set; }
     }
 
@@ -67,9 +59,6 @@ namespace DevExpress.Utils
     {
         public Font Font { get; set; }
         public Color BackColor { get; set; }
-        public Color BackColor2 { get; set; }
-        public Color ForeColor { get; set; }
-        public Color BorderColor { get; set; }
         public AppearanceOptions Options { get; } = new AppearanceOptions();
         public TextOptions TextOptions { get; } = new TextOptions();
     }
@@ -79,23 +68,16 @@ namespace DevExpress.Utils
 
 namespace DevExpress.LookAndFeel
 {
-    public enum LookAndFeelStyle { Flat, UltraFlat, Style3D, Office2003, WindowsXP, Skin }
-
     public class UserLookAndFeel
     {
-        public static UserLookAndFeel Default { get; } = new UserLookAndFeel();
         public string SkinName { get; set; } = "";
         public bool UseDefaultLookAndFeel { get; set; } = true;
-        public bool UseWindowsXPTheme { get; set; }
-        public LookAndFeelStyle Style { get; set; } = LookAndFeelStyle.Skin;
-        public void SetSkinStyle(string skinName) { SkinName = skinName; }
     }
 
     public class DefaultLookAndFeel : Component
     {
-        public DefaultLookAndFeel() { }
         public DefaultLookAndFeel(IContainer container) { container?.Add(this); }
-        public UserLookAndFeel LookAndFeel => UserLookAndFeel.Default;
+        public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
     }
 }
 
@@ -120,6 +102,6 @@ namespace DevExpress.Export
 
 namespace DevExpress.Data
 {
-    public enum UnboundColumnType { Bound, Integer, Decimal, DateTime, String, Boolean, Object }
+    public enum UnboundColumnType { Bound, String }
     public enum ColumnSortOrder { None, Ascending, Descending }
 }

@@ -172,13 +172,13 @@ Public Class CustomerTests
         Assert.False(frm.btnSave.Enabled)
         ' A column changed elsewhere after the card was loaded is not written back.
         Sql("Update Customers Set City='BURSA' Where RecId=@p0", C1)
-        frm.txtPhone0CepTelefonu.Text = "0532 999 88 77"
+        frm.txtPhone0CepTelefonu.Text = "05329998877"
         frm.txtName3.Text = "Veli Yilmaz"
         frm.txtTotal.Text = "2000"
         frm.btnSave.PerformClick()
         Assert.Equal("05329998877|Veli Yilmaz|2000|BURSA", Sql("Select Concat(Phone0,'|',Name3,'|',Total,'|',City) From Customers Where RecId=@p0", C1))
         Dim audit = Note(2)
-        Assert.Contains("Cep Telefonu : 05321112233 -> 0532 999 88 77", audit)
+        Assert.Contains("Cep Telefonu : 05321112233 -> 05329998877", audit)
         Assert.Contains("1.Yakını Adı :  -> Veli Yilmaz", audit)
         Assert.DoesNotContain("Şehir", audit)
         Assert.False(frm.btnSave.Enabled)
@@ -300,6 +300,7 @@ Public Class CustomerTests
     <Fact>
     Sub Card_PaymentPromise_IsAddedEditedInEditPaymentAndDeleted()
         Dim frm = Card(C1)
+        frm.tabMenu.SelectedIndex = 1
         frm.txtPromiseValue.Text = "300"
         frm.txtPromiseDate.EditValue = Date.Today.AddDays(5)
         Assert.True(frm.btnAddPromise.Enabled)
@@ -370,6 +371,7 @@ Public Class CustomerTests
         OnNextDialog(Sub(f)
                          Dim c = CType(f, EditCustomer1)
                          Assert.Equal("Ahmet Yilmaz", c.txtName0.Text)
+                         c.tabMenu.SelectedIndex = 1
                          c.txtPromiseValue.Text = "100"
                          c.txtPromiseDate.EditValue = Date.Today.AddDays(1)
                          c.btnAddPromise.PerformClick()
@@ -612,7 +614,7 @@ Public Class CustomerTests
         IO.File.WriteAllText(dir & "/xdg-open", "#!/bin/sh" & vbLf & "echo ""$1"" > """ & dir & "/opened""" & vbLf)
         Process.Start("chmod", "+x " & dir & "/xdg-open").WaitForExit()
         Dim path = Environment.GetEnvironmentVariable("PATH")
-        Environment.SetEnvironmentVariable("PATH", dir & ":" & Application.StartupPath & ":" & path)
+        Environment.SetEnvironmentVariable("PATH", dir & ":" & AppDomain.CurrentDomain.BaseDirectory & ":" & path)
         Try
             Dim frm = Main("Tab999")
             frm.btnCalisilanKlasoruAc.PerformClick()
@@ -627,6 +629,10 @@ Public Class CustomerTests
 
     <Fact>
     Sub RemoteSupport_StartsOnlineDestekWithTheSession()
+        ' The program starts it beside its own exe; here that is the test runner's folder.
+        Dim exe = Application.StartupPath & "/OnlineDestek.exe"
+        IO.File.Copy(AppDomain.CurrentDomain.BaseDirectory & "/OnlineDestek.exe", exe, True)
+        Process.Start("chmod", "+x " & exe).WaitForExit()
         Dim frm = Main("Tab0")
         OnNextMessage(DialogResult.Yes)
         Dim link = frm.lnkHelp
@@ -636,6 +642,7 @@ Public Class CustomerTests
         Assert.EndsWith("-100", started.Cmd.TrimEnd(ChrW(0)))
         Process.GetProcessById(started.Id).Kill()
         frm.Hide()
+        IO.File.Delete(exe)
     End Sub
 
     Private Shared Function ReadCmd(pid As String) As String

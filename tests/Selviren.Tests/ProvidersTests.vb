@@ -373,6 +373,7 @@ Public Class ProvidersTests
         Assert.Equal("Ayşe Yılmaz|05511032242|Avea|Test Temsilci", V("Select Concat(Name,'|',Phone,'|',Operator,'|',Agent) From Customers118 Where CustomerId=@p0", RecId))
         Assert.NotEqual("", V("Select LastQueryDate From Customers Where RecId=@p0", RecId))
 
+        Messages.Clear()
         Ctl(f, "txtGsmByTc").Text = Tckn
         Ctl(f, "chkTurkcell").Checked = True
         Ctl(f, "chkVodafone").Checked = True
@@ -397,7 +398,7 @@ Public Class ProvidersTests
         Dim rep As New Report118
         rep.Show()
         Dim shown As DataTable = CType(Ctl(rep, "dg118"), DevExpress.XtraGrid.GridControl).DataSource
-        Assert.Equal("05511032242", shown.Select("FileNo='PRVT1'").Single()("Phone118"))
+        Assert.Equal("05511032242", String.Join(",", shown.Select("FileNo='PRVT1'").Select(Function(r) r("Phone118"))))
     End Sub
 
     <Fact>
@@ -408,6 +409,8 @@ Public Class ProvidersTests
         OnShown(Function(f) TypeOf f Is SendGsmByTc,
                 Sub(f)
                     Ctl(f, "chkTurkcell").Checked = True
+                    Ctl(f, "chkVodafone").Checked = False
+                    Ctl(f, "chkAvea").Checked = False
                     Click(f, "btnOk_Click")
                 End Sub)
         Click(m, "btnDoGsmByTc_Click")
@@ -418,7 +421,7 @@ Public Class ProvidersTests
         Dim rep As New ReportTcByGsm
         rep.Show()
         Dim shown As DataTable = CType(Ctl(rep, "dgTc"), DevExpress.XtraGrid.GridControl).DataSource
-        Assert.Equal("5352008627", shown.Select("FileNo='PRVT1'").Single()("Phone"))
+        Assert.Equal("5352008627", String.Join(",", shown.Select("FileNo='PRVT1'").Select(Function(r) r("Phone"))))
     End Sub
 
     <Fact>
