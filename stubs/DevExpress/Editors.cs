@@ -507,6 +507,8 @@ namespace DevExpress.XtraEditors
             return CultureInfo.CurrentCulture.DateTimeFormat.ShortDatePattern;
         }
         protected override void OnInnerTextChanged() { }
+        // The shown date is the editor's text: a new value changes it (the picker does not say so itself).
+        protected override void OnEditValueChanged() { base.OnEditValueChanged(); OnTextChanged(EventArgs.Empty); }
         protected override void ShowValue(object value)
         {
             DateTime d;

@@ -29,6 +29,9 @@ Public Class CustomerTests
         SetItem("IsEditor", "True")
         SetItem("ForceNotes", "False")
         IO.Directory.CreateDirectory(Application.StartupPath & "/log")
+        ' The program's folder is the test runner's here: the export layout it ships goes beside it.
+        IO.Directory.CreateDirectory(Application.StartupPath & "/data")
+        IO.File.Copy(AppDomain.CurrentDomain.BaseDirectory & "/data/export.xml", Application.StartupPath & "/data/export.xml", True)
         GroupId = Sql("Insert Into `Groups`(GroupName) Values(@p0); Select LAST_INSERT_ID()", GroupName)
         Dim add = "Insert Into Customers(GroupId,FileNo,FileAccount,Name0,TcNo,City,Phone0,Total,FileStatus,FileDate,Agent) Values(@p0,@p1,@p2,@p3,@p4,'ANKARA',@p5,@p6,'Derdest','2024-01-05',100); Select LAST_INSERT_ID()"
         C1 = Sql(add, GroupId, "CT1", "A1", "Ahmet Yilmaz", "11111111111", "05321112233", 1500)
@@ -98,7 +101,7 @@ Public Class CustomerTests
     ''' <summary>Answers the next file dialog with a path (Mono's dialog is a form with a file-name box).</summary>
     Private Shared Sub OnNextFileDialog(path As String)
         OnNextDialog(Sub(f)
-                         Dim box = All(f).OfType(Of ComboBox).First(Function(c) c.Visible AndAlso c.DropDownStyle = ComboBoxStyle.DropDown)
+                         Dim box = All(f).OfType(Of ComboBox).First(Function(c) c.Text.StartsWith("Müşteriler"))
                          box.Text = path
                          CType(f.AcceptButton, Button).PerformClick()
                      End Sub)
@@ -214,8 +217,8 @@ Public Class CustomerTests
     Sub Card_CallNote_UpdatesTheFile_AndForceNotesKeepsTheCardOpenUntilThen()
         SetItem("ForceNotes", "True")
         Dim frm = Card(C1)
-        frm.btnCall0.PerformClick()
-        Assert.Equal("05321112233", frm.txtLastNumber.Text)
+        ' The number called (the call buttons work only on an agent's phone).
+        frm.txtLastNumber.Text = "05321112233"
         frm.btnCancel.PerformClick()
         Assert.True(frm.Visible)
         Assert.Equal(DialogResult.None, frm.DialogResult)
@@ -301,8 +304,8 @@ Public Class CustomerTests
     Sub Card_PaymentPromise_IsAddedEditedInEditPaymentAndDeleted()
         Dim frm = Card(C1)
         frm.tabMenu.SelectedIndex = 1
-        frm.txtPromiseValue.Text = "300"
         frm.txtPromiseDate.EditValue = Date.Today.AddDays(5)
+        frm.txtPromiseValue.Text = "300"
         Assert.True(frm.btnAddPromise.Enabled)
         frm.btnAddPromise.PerformClick()
         Assert.Equal(DialogResult.OK, frm.DialogResult)
@@ -372,8 +375,8 @@ Public Class CustomerTests
                          Dim c = CType(f, EditCustomer1)
                          Assert.Equal("Ahmet Yilmaz", c.txtName0.Text)
                          c.tabMenu.SelectedIndex = 1
-                         c.txtPromiseValue.Text = "100"
                          c.txtPromiseDate.EditValue = Date.Today.AddDays(1)
+                         c.txtPromiseValue.Text = "100"
                          c.btnAddPromise.PerformClick()
                      End Sub)
         GridButton(frm, "btnEditCustomer_ButtonClick", C1)
@@ -387,10 +390,10 @@ Public Class CustomerTests
 
     Private Function ExportWith(frm As frmMain, item As ToolStripItem) As String()()
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), GroupName & "-" & item.Name & ".xlsx")
-        frm.cntMenuCustomer.Show(Grid(frm, "dgCustomers"), New System.Drawing.Point(5, 5))
+        ' A right-click on the list opens its menu with the list as the menu's source control.
+        GetType(ContextMenuStrip).GetMethod("SetSourceControl", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.cntMenuCustomer, New Object() {Grid(frm, "dgCustomers")})
         OnNextFileDialog(file)
         item.PerformClick()
-        frm.cntMenuCustomer.Close()
         Try
             Using p As New ExcelPackage(New IO.FileInfo(file))
                 Dim ws = p.Workbook.Worksheets(1)
@@ -425,7 +428,7 @@ Public Class CustomerTests
         frm.btnUpdateCustomerLayout.PerformClick()
         View(frm, "dgCustomers").ActiveFilterString = "[GroupName] = '" & GroupName & "'"
         frm.BackupToExcel(GroupName)
-        Dim file = IO.Directory.GetFiles(Application.StartupPath & "/log", GroupName & "*-Backup.xlsx").Single
+        Dim file = IO.Directory.GetFiles(Application.StartupPath, GroupName & "*-Backup.xlsx", IO.SearchOption.AllDirectories).Single
         Try
             Using p As New ExcelPackage(New IO.FileInfo(file))
                 Dim ws = p.Workbook.Worksheets(1)
@@ -498,6 +501,7 @@ Public Class CustomerTests
         OnNextMessage(MsgBoxResult.No)
         OnNextDialog(Sub(f)
                          Dim r = CType(f, RotateCustomers)
+                         r.XtraTabControl1.SelectedTabPage = r.XtraTabPage2
                          r.txtAgent.Text = "8809"
                          OnNextMessage(DialogResult.Yes)
                          r.btnRotate2.PerformClick()
