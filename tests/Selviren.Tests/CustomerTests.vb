@@ -99,9 +99,9 @@ Public Class CustomerTests
     End Function
 
     ''' <summary>Answers the next file dialog with a path (Mono's dialog is a form with a file-name box).</summary>
-    Private Shared Sub OnNextFileDialog(path As String)
+    Private Shared Sub OnNextFileDialog(path As String, Optional offered As String = "Müşteriler")
         OnNextDialog(Sub(f)
-                         Dim box = All(f).OfType(Of ComboBox).First(Function(c) c.Text.StartsWith("Müşteriler"))
+                         Dim box = All(f).OfType(Of ComboBox).First(Function(c) c.Text.StartsWith(offered))
                          box.Text = path
                          CType(f.AcceptButton, Button).PerformClick()
                      End Sub)
@@ -371,6 +371,9 @@ Public Class CustomerTests
         Dim frm = Main("Tab1")
         Dim list = Function() Rows(Grid(frm, "dgCustomers")).Where(Function(r) r("GroupName").ToString = GroupName).Select(Function(r) r("FileNo").ToString).OrderBy(Function(x) x).ToArray
         Assert.Equal({"CT1", "CT2", "CT3"}, list())
+        Sql("Insert Into Customers(GroupId,FileNo) Values(@p0,'CT4')", GroupId)
+        frm.btnRefreshCustomers.PerformClick()
+        Assert.Equal({"CT1", "CT2", "CT3", "CT4"}, list())
         OnNextDialog(Sub(f)
                          Dim c = CType(f, EditCustomer1)
                          Assert.Equal("Ahmet Yilmaz", c.txtName0.Text)
@@ -381,10 +384,31 @@ Public Class CustomerTests
                      End Sub)
         GridButton(frm, "btnEditCustomer_ButtonClick", C1)
         Assert.Equal(100, Rows(Grid(frm, "dgCustomers")).Single(Function(r) CInt(r("RecId")) = C1)("PromiseValue"))
-        Dim message = OnNextMessage(DialogResult.Yes)
+        OnNextMessage(DialogResult.Yes)
         GridButton(frm, "btnDeleteCustomer_ButtonClick", C2)
-        Assert.Equal({"CT1", "CT3"}, list())
+        Assert.Equal({"CT1", "CT3", "CT4"}, list())
         Assert.Equal(0L, Sql("Select Count(*) From CustomerNotes Where CustomerId=@p0", C2))
+        frm.Hide()
+    End Sub
+
+    <Fact>
+    Sub Grids_RightClickExport_WritesTheGridAsShown()
+        Dim frm = Main("Tab10")
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), GroupName & ".xlsx")
+        GetType(ContextMenuStrip).GetMethod("SetSourceControl", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.cntMenu, New Object() {Grid(frm, "dgGroups")})
+        OnNextFileDialog(file, "Kurumlar")
+        ' A click on the menu's item is a click on the menu, whose Click the export handles.
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.cntMenu, New Object() {EventArgs.Empty})
+        Try
+            Using p As New ExcelPackage(New IO.FileInfo(file))
+                Dim ws = p.Workbook.Worksheets(1)
+                Assert.Equal("Kurum Adı|Föy Sayısı", ws.Cells(1, 1).Text & "|" & ws.Cells(1, 2).Text)
+                Assert.Equal(2, ws.Dimension.End.Column)
+                Assert.Contains(GroupName & "|3", Enumerable.Range(2, ws.Dimension.End.Row - 1).Select(Function(r) ws.Cells(r, 1).Text & "|" & ws.Cells(r, 2).Text))
+            End Using
+        Finally
+            IO.File.Delete(file)
+        End Try
         frm.Hide()
     End Sub
 
@@ -450,7 +474,7 @@ Public Class CustomerTests
         Next
     End Sub
 
-    Private Function Rotate(grouping As MsgBoxResult, byTcNo As Boolean, ParamArray checkedAgents() As String) As Dictionary(Of Integer, Integer)
+    Private Function Rotate(grouping As DialogResult, byTcNo As Boolean, ParamArray checkedAgents() As String) As Dictionary(Of Integer, Integer)
         Dim frm = Main("Tab1")
         View(frm, "dgCustomers").ActiveFilterString = "[GroupName] = '" & GroupName & "'"
         OnNextMessage(grouping)
@@ -477,7 +501,7 @@ Public Class CustomerTests
         For i = 4 To 8
             Sql("Insert Into Customers(GroupId,FileNo,TcNo,Agent) Values(@p0,@p1,'',100)", GroupId, "CT" & i)
         Next
-        Dim agents = Rotate(MsgBoxResult.Yes, False, "8801", "8802", "8803")
+        Dim agents = Rotate(DialogResult.Yes, False, "8801", "8802", "8803")
         Assert.Equal(8, agents.Count)
         Dim counts = agents.Values.GroupBy(Function(a) a).Select(Function(g) g.Count).OrderBy(Function(x) x).ToArray
         Assert.Equal({2, 3, 3}, counts)
@@ -489,7 +513,7 @@ Public Class CustomerTests
     Sub Rotation_KeepsFilesOfOnePersonWithOneAgent()
         AddAgents("8801", "8802")
         Sql("Update Customers Set TcNo='11111111111' Where RecId=@p0", C3)
-        Dim agents = Rotate(MsgBoxResult.No, True, "8801", "8802")
+        Dim agents = Rotate(DialogResult.No, True, "8801", "8802")
         Assert.Equal(agents(C1), agents(C3))
         Assert.NotEqual(agents(C1), agents(C2))
     End Sub
@@ -498,7 +522,7 @@ Public Class CustomerTests
     Sub Rotation_ToATypedAgent_AssignsEveryShownFile()
         Dim frm = Main("Tab1")
         View(frm, "dgCustomers").ActiveFilterString = "[GroupName] = '" & GroupName & "' And [FileNo] <> 'CT3'"
-        OnNextMessage(MsgBoxResult.No)
+        OnNextMessage(DialogResult.No)
         OnNextDialog(Sub(f)
                          Dim r = CType(f, RotateCustomers)
                          r.XtraTabControl1.SelectedTabPage = r.XtraTabPage2
