@@ -150,14 +150,17 @@ Public Class ProvidersTests
         Watch.Start()
     End Sub
 
-    ''' <summary>Pumps messages until cond holds (a worker thread reports through Invoke).</summary>
-    Private Shared Sub WaitFor(cond As Func(Of Boolean), status As Control)
+    ''' <summary>
+    ''' Pumps messages until the worker thread's status label shows its last text (it reports
+    ''' through Invoke, so it can only finish while the form's thread pumps).
+    ''' </summary>
+    Private Shared Sub WaitFor(status As Control, done As String)
         Dim until = Now.AddSeconds(30)
-        While Not cond() AndAlso Now < until
+        While Not {done, "Bağlantı Hatası", "Yetersiz Kredi."}.Contains(status.Text) AndAlso Now < until
             Application.DoEvents()
             Threading.Thread.Sleep(50)
         End While
-        Assert.True(cond(), "zaman aşımı: " & status.Text)
+        Assert.Equal(done, status.Text)
     End Sub
 
     Private Shared Function SmsBalance() As Integer
@@ -314,7 +317,8 @@ Public Class ProvidersTests
                 End Sub)
         Click(m, "btnSendTcknSms_Click")
         Assert.Null(Failure)
-        WaitFor(Function() V("Select Count(*) From CustomerNotes Where CustomerId=@p0 And TmsgId<>''", RecId) = "1", Member(m, "lblTcknStatus"))
+        WaitFor(Member(m, "lblTcknStatus"), "Tckn Sms Gönderimi Bitti ")
+        Assert.Equal("1", V("Select Count(*) From CustomerNotes Where CustomerId=@p0 And TmsgId<>''", RecId))
         Assert.NotEqual("", V("Select LastTcknSmsDate From Customers Where RecId=@p0", RecId))
     End Sub
 
@@ -392,7 +396,8 @@ Public Class ProvidersTests
         OnShown(Function(f) TypeOf f Is Send118, Sub(f) Click(f, "btnOk_Click"))
         Click(m, "btnDo118_Click")
         Assert.Null(Failure)
-        WaitFor(Function() V("Select LastQueryDate From Customers Where RecId=@p0", RecId) <> "", Member(m, "lbl118Status"))
+        WaitFor(Member(m, "lbl118Status"), "Sorgulama Bitti ")
+        Assert.NotEqual("", V("Select LastQueryDate From Customers Where RecId=@p0", RecId))
         Assert.Equal("Ayşe Yılmaz|05511032242|Yönetici", V("Select Concat(Name,'|',Phone,'|',Agent) From Customers118 Where CustomerId=@p0", RecId))
         ' The 118 results report lists it.
         Dim rep As New Report118
@@ -415,7 +420,8 @@ Public Class ProvidersTests
                 End Sub)
         Click(m, "btnDoGsmByTc_Click")
         Assert.Null(Failure)
-        WaitFor(Function() V("Select LastGsmByTcQueryDate From Customers Where RecId=@p0", RecId) <> "", Member(m, "lblGsmByTcStatus"))
+        WaitFor(Member(m, "lblGsmByTcStatus"), "Sorgulama Bitti ")
+        Assert.NotEqual("", V("Select LastGsmByTcQueryDate From Customers Where RecId=@p0", RecId))
         Assert.Equal("05352008627|Turkcell|Yönetici", V("Select Concat('0',Phone,'|',Operator,'|',Agent) From CustomersGsmByTc Where CustomerId=@p0", RecId))
         ' The GSM-by-TCKN report lists it.
         Dim rep As New ReportTcByGsm
