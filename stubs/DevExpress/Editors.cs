@@ -492,12 +492,7 @@ namespace DevExpress.XtraEditors
             }
             base.ApplyProperties();
             Picker.Enabled = Enabled && !Properties.ReadOnly;
-            // MinValue keeps earlier days out of the calendar; the value shown stays as set.
-            if (Properties.MinValue > DateTimePicker.MinimumDateTime)
-            {
-                updating = true;
-                try { Picker.MinDate = Properties.MinValue.Date; } finally { updating = false; }
-            }
+
             Picker.CustomFormat = base.EditValue == null ? " " : Pattern();
         }
         string Pattern()
