@@ -21,7 +21,8 @@ for proj in tests/*/*.csproj tests/*/*.vbproj; do
   # write the legacy C:\asistan path, which MONO_IOMAP would not map back for File.Exists.
   iomap=()
   [[ $proj == *.vbproj ]] && iomap=(env MONO_IOMAP=all)
-  "${iomap[@]}" "${x[@]}" mono "$runner" "$dll" -noshadow -xml "$xml" || status=1
+  # A test left waiting on a dialog must not hold CI until its limit: a runner gets 30 minutes.
+  "${iomap[@]}" timeout -k 30 1800 "${x[@]}" mono "$runner" "$dll" -noshadow -xml "$xml" || status=1
   if [ -s "$xml" ]; then
     read -r p f < <(python3 -c 'import sys, xml.etree.ElementTree as E
 a = E.parse(sys.argv[1]).getroot().findall("assembly")

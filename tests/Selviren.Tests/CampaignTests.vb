@@ -1,6 +1,5 @@
 Imports System.Reflection
 Imports System.Windows.Forms
-Imports MySql.Data.MySqlClient
 Imports Selviren
 Imports Xunit
 
@@ -13,7 +12,6 @@ Public Class CampaignTests
     Implements IDisposable
 
     Const Agent As String = "9907"
-    Const Cs As String = "server=127.0.0.1;user=asistan;database=phonebook;port=3306;password=YOUR_DB_PASSWORD;Character Set=latin5"
     Private ReadOnly Messages As New List(Of String)
     Private ReadOnly Timers As New List(Of Timer)
 
@@ -41,31 +39,10 @@ Public Class CampaignTests
         Q("Delete From Log Where LogUser=@p0", Agent)
     End Sub
 
-    Private Shared Function Q(sql As String, ParamArray p() As Object) As DataTable
-        Using c As New MySqlConnection(Cs)
-            Dim da As New MySqlDataAdapter(sql, c)
-            For i = 0 To p.Length - 1
-                da.SelectCommand.Parameters.AddWithValue("@p" & i, p(i))
-            Next
-            Dim dt As New DataTable
-            da.Fill(dt)
-            Return dt
-        End Using
-    End Function
-
     ''' <summary>The first row's values of the given columns, as "a|b|c".</summary>
     Private Shared Function Vals(dt As DataTable, ParamArray cols() As String) As String
         Return String.Join("|", cols.Select(Function(c) If(IsDBNull(dt.Rows(0)(c)), "NULL", CStr(dt.Rows(0)(c)))))
     End Function
-
-    Private Shared Function Ctl(f As Form, name As String) As Object
-        Return f.Controls.Find(name, True)(0)
-    End Function
-
-    ''' <summary>Runs the form's own event handler, as a click on the button would.</summary>
-    Private Shared Sub Click(f As Form, handler As String)
-        f.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(f, {f, EventArgs.Empty})
-    End Sub
 
     ''' <summary>
     ''' Once a window matching pred opens (inside some modal loop), runs act on it once. An error
@@ -100,7 +77,7 @@ Public Class CampaignTests
         AddHandler tm.Tick, Sub()
                                 For Each f As Form In Application.OpenForms
                                     If f.GetType().Name = "MessageBoxForm" AndAlso seen.Add(f) Then
-                                        Messages.Add(f.Text & ": " & CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                                        Messages.Add(f.Text & ": " & MessageText(f))
                                         f.DialogResult = DialogResult.OK
                                         Exit For
                                     End If
@@ -278,5 +255,29 @@ Public Class CampaignTests
         rep.Show()
         Assert.Equal(3, CType(Ctl(rep, "dgOto").DataSource, DataTable).Select("Result Is Not Null").Length)
         rep.Close()
+    End Sub
+
+    <Fact>
+    Public Sub DeleteFromMainTabs_OnlyFinishedCampaignGoesWithItsItems()
+        ' A finished (2) and an active (1) campaign of each kind, each with one item.
+        For Each t In {"M", "O"}
+            For Each st In {2, 1}
+                Q("Insert Into " & t & "Campains(UserId,Status,CampainName,StartDate,EndDate) Values(@p0,@p1,'Silinecek',CURDATE(),CURDATE())", Agent, st)
+                Q("Insert Into " & t & "CampainItems(" & t & "CampainId,FileNo) Select Max(" & t & "CampainId),'CMPT1' From " & t & "Campains Where UserId=@p0", Agent)
+            Next
+        Next
+        Dim main As New frmMain
+        WatchMessages()
+        For Each t In {"M", "O"}
+            Dim ids = Q("Select " & t & "CampainId From " & t & "Campains Where UserId=@p0 Order by Status Desc", Agent).Rows.Cast(Of DataRow).Select(Function(r) r(0)).ToArray()
+            For Each id In ids
+                GridButton(main, If(t = "M", "btnDeleteIvr_ButtonClick", "btnDeleteOto_ButtonClick"), id)
+            Next
+            ' Only the active campaign and its item are left.
+            Assert.Equal("1", Sql("Select Group_Concat(Status) From " & t & "Campains Where UserId=@p0", Agent))
+            Assert.Equal(1L, Sql("Select Count(*) From " & t & "CampainItems Where " & t & "CampainId In (@p0,@p1)", ids(0), ids(1)))
+        Next
+        Dim ask = "Onay: Bu kaydı silmek istediğinize eminmisiniz ?", refuse = "Hata: Sadece tamamlanan kampanyaları silebilirsiniz."
+        Assert.Equal({ask, ask, refuse, ask, ask, refuse}, Messages.ToArray())
     End Sub
 End Class

@@ -1,5 +1,4 @@
 Imports DevExpress.XtraEditors
-Imports MySql.Data.MySqlClient
 Imports OfficeOpenXml
 
 ''' <summary>
@@ -11,19 +10,14 @@ Imports OfficeOpenXml
 Public Class CustomerTests
     Implements IDisposable
 
-    Const Db As String = "server=127.0.0.1;user=asistan;database=phonebook;port=3306;password=YOUR_DB_PASSWORD;Character Set=latin5"
     ReadOnly GroupName As String = "custtest-" & Guid.NewGuid().ToString("N").Substring(0, 8)
     ReadOnly GroupId As Integer
     ReadOnly C1, C2, C3 As Integer
     Shared ReadOnly Items As Type = GetType(EditCustomer1).Assembly.GetType("Selviren.publicitems")
-    Shared ReadOnly Pending As New List(Of Timer)
 
     Sub New()
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("tr-TR")
-        For Each t In Pending
-            t.Stop()
-        Next
-        Pending.Clear()
+        StopPending()
         SetItem("AgentNumber", "100")
         SetItem("AgentName", "Yonetici")
         SetItem("IsEditor", "True")
@@ -40,9 +34,7 @@ Public Class CustomerTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each t In Pending
-            t.Stop()
-        Next
+        StopPending()
         ' Forms a failed test left open; the main form's FormClosed would end the process.
         For Each f In Application.OpenForms.Cast(Of Form).ToList
             If TypeOf f Is frmMain Then f.Hide() Else f.Close()
@@ -59,44 +51,9 @@ Public Class CustomerTests
         Sql("Delete From asterisk.users Where extension Between '8801' And '8809'")
     End Sub
 
-    Private Shared Function Sql(text As String, ParamArray values() As Object) As Object
-        Using conn As New MySqlConnection(Db)
-            Dim cmd As New MySqlCommand(text, conn)
-            For i = 0 To values.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, values(i))
-            Next
-            conn.Open()
-            Return cmd.ExecuteScalar()
-        End Using
-    End Function
-
     Private Shared Sub SetItem(name As String, value As Object)
         Items.GetField(name).SetValue(Nothing, value)
     End Sub
-
-    ''' <summary>Handles the next modal form (a child dialog or a message box) once it is shown.</summary>
-    Private Shared Sub OnNextDialog(handle As Action(Of Form))
-        Dim t As New Timer With {.Interval = 100}
-        Pending.Add(t)
-        AddHandler t.Tick, Sub()
-                               Dim modal = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
-                               If modal IsNot Nothing Then
-                                   t.Stop()
-                                   handle(modal)
-                               End If
-                           End Sub
-        t.Start()
-    End Sub
-
-    ''' <summary>Answers the next message box and returns its text (Mono keeps it in msgbox_text).</summary>
-    Private Shared Function OnNextMessage(answer As DialogResult) As Func(Of String)
-        Dim text As String = Nothing
-        OnNextDialog(Sub(box)
-                         text = CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box))
-                         box.DialogResult = answer
-                     End Sub)
-        Return Function() text
-    End Function
 
     ''' <summary>Answers the next file dialog with a path (Mono's dialog is a form with a file-name box).</summary>
     Private Shared Sub OnNextFileDialog(path As String, Optional offered As String = "Müşteriler")
@@ -115,12 +72,6 @@ Public Class CustomerTests
             Next
         Next
     End Function
-
-    ''' <summary>Calls a grid button handler as the grid does: the sender's EditValue is the row's id.</summary>
-    Private Shared Sub GridButton(frm As Form, handler As String, id As Object)
-        Dim cell As New TextEdit With {.EditValue = id}
-        frm.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, New Object() {cell, Nothing})
-    End Sub
 
     Private Shared Function Rows(grid As DevExpress.XtraGrid.GridControl) As DataRow()
         If grid.DataSource Is Nothing Then Return {}

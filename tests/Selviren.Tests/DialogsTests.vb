@@ -29,44 +29,9 @@ Public Class DialogsTests
         C(Of Button)(frm, name).PerformClick()
     End Sub
 
-    Private Shared ReadOnly Pending As New List(Of Timer)
-
     ''' <summary>A dialog handler a failed test left waiting must not catch the next test's dialogs.</summary>
     Sub New()
-        For Each t In Pending
-            t.Stop()
-        Next
-        Pending.Clear()
-    End Sub
-
-    ''' <summary>Handles the next modal form (a child dialog or a message box) once it is shown.</summary>
-    Private Shared Sub OnNextDialog(handle As Action(Of Form))
-        Dim t As New Timer With {.Interval = 100}
-        Pending.Add(t)
-        AddHandler t.Tick, Sub()
-                               Dim modal = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
-                               If modal IsNot Nothing Then
-                                   t.Stop()
-                                   handle(modal)
-                               End If
-                           End Sub
-        t.Start()
-    End Sub
-
-    ''' <summary>Closes the next message box and returns its text (Mono keeps it in msgbox_text).</summary>
-    Private Shared Function OnNextMessage(answer As DialogResult) As Func(Of String)
-        Dim text As String = Nothing
-        OnNextDialog(Sub(box)
-                         text = CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box))
-                         box.DialogResult = answer
-                     End Sub)
-        Return Function() text
-    End Function
-
-    ''' <summary>Calls a grid button handler as the grid does: the sender's EditValue is the row's id.</summary>
-    Private Shared Sub GridButton(frm As Form, handler As String, id As Object)
-        Dim cell As New TextEdit With {.EditValue = id}
-        frm.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, New Object() {cell, Nothing})
+        StopPending()
     End Sub
 
     Private Shared Function Rows(frm As Form, grid As String) As DataRow()

@@ -1,4 +1,3 @@
-Imports MySql.Data.MySqlClient
 Imports OfficeOpenXml
 
 ''' <summary>
@@ -10,7 +9,6 @@ Imports OfficeOpenXml
 Public Class ImportTests
     Implements IDisposable
 
-    Const Db As String = "server=127.0.0.1;user=asistan;database=phonebook;port=3306;password=YOUR_DB_PASSWORD;Character Set=latin5"
     ReadOnly Dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "imptest-" & Guid.NewGuid().ToString("N").Substring(0, 8))
     ReadOnly GroupName As String = IO.Path.GetFileName(Dir)
     ReadOnly GroupId As Integer
@@ -34,17 +32,6 @@ Public Class ImportTests
         IO.Directory.Delete(Dir, True)
         Threading.Thread.CurrentThread.CurrentCulture = Culture
     End Sub
-
-    Private Shared Function Sql(text As String, ParamArray values() As Object) As Object
-        Using conn As New MySqlConnection(Db)
-            Dim cmd As New MySqlCommand(text, conn)
-            For i = 0 To values.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, values(i))
-            Next
-            conn.Open()
-            Return cmd.ExecuteScalar()
-        End Using
-    End Function
 
     ''' <summary>Writes one sheet: headers split on '|', each row as "Header=value;Header=value", after some title rows.</summary>
     Private Function Xlsx(name As String, headers As String, rows() As String, Optional titleRows As Integer = 0) As String

@@ -32,11 +32,11 @@ Public Class PhoneSystemTests
             Ctl(frm, "txtExtension").Text = "7851"
             Ctl(frm, "txtName").Text = "Test Dahili"
             Ctl(frm, "chkTab0").Checked = True
-            Tikla(frm, "btnChangePass_Click")
+            Click(frm, "btnChangePass_Click")
             Dim gizli = Ctl(frm, "txtSecret").Text, parola = Ctl(frm, "txtPassword").Text
             Assert.Equal(12, gizli.Length)
             Assert.Matches("^[a-zA-Z0-9]{12}$", parola)
-            Tikla(frm, "btnOk_Click")
+            Click(frm, "btnOk_Click")
             Assert.Equal(DialogResult.OK, frm.DialogResult)
             Assert.Equal("Test Dahili|out=Always|in=Always", Sql("SELECT CONCAT(name,'|',recording) FROM asterisk.users WHERE extension='7851'"))
             Assert.Equal(gizli, Sql("SELECT data FROM asterisk.sip WHERE id='7851' AND keyword='secret'"))
@@ -51,7 +51,7 @@ Public Class PhoneSystemTests
             Ctl(frm, "txtName").Text = "Yeni Ad"
             Ctl(frm, "ddlRecord").SelectedIndex = 1
             Ctl(frm, "txtFollowme").Text = "7852"
-            Tikla(frm, "btnOk_Click")
+            Click(frm, "btnOk_Click")
             Assert.Equal(DialogResult.OK, frm.DialogResult)
         End Using
         Assert.Equal("Yeni Ad|out=Adhoc|in=Adhoc", Sql("SELECT CONCAT(name,'|',recording) FROM asterisk.users WHERE extension='7851'"))
@@ -86,7 +86,7 @@ Public Class PhoneSystemTests
         Using frm As New EditExtension()
             frm.Show()
             Ctl(frm, "txtExtension").Text = no
-            Tikla(frm, "btnOk_Click")
+            Click(frm, "btnOk_Click")
         End Using
         Assert.Equal(1L, Sql("SELECT COUNT(*) FROM phonebook.CrmUsers WHERE UserId=" & no))
     End Sub
@@ -100,7 +100,7 @@ Public Class PhoneSystemTests
         AddHandler zamanlayici.Tick, Sub()
                                          For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
                                              If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
-                                                 Dim metin = CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
+                                                 Dim metin = MessageText(f)
                                                  Mesajlar.Add(metin)
                                                  f.DialogResult = If(metin.StartsWith("Bu kaydı silmek"), DialogResult.Yes, DialogResult.OK)
                                              End If
@@ -117,18 +117,40 @@ Public Class PhoneSystemTests
     End Sub
     Private AnaForm As frmMain
 
-    Private Shared Function Ctl(f As Form, ad As String) As Object
-        Return f.Controls.Find(ad, True)(0)
-    End Function
-
-    Private Shared Sub Tikla(f As Form, isleyici As String)
-        f.GetType().GetMethod(isleyici, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(f, {f, EventArgs.Empty})
-    End Sub
-
     Private Shared Function Sql(komut As String) As Object
         Using con As New MySqlConnection(Cs)
             con.Open()
             Return New MySqlCommand(komut, con).ExecuteScalar()
         End Using
     End Function
+
+    <Fact>
+    Sub AramaDetayi_TestAramasiniTariheVeNumarayaGoreGosterir()
+        ' Gizli "Test" düğmesinin araması stand-in santralden geçer; kaydı Arama Detayı'nda (Tab7) numarayla bulunur.
+        ' frmMain'in açılışı (Load) santrale bağlanır ve Arama Detayı'nın seçeneklerini doldurur.
+        Dim frm As New frmMain()
+        frm.Show()
+        Dim t0 As Date = Sql("SELECT NOW()")
+        Dim yontem = Function(ad As String) frm.GetType().GetMethod(ad, BindingFlags.NonPublic Or BindingFlags.Instance)
+        yontem("SimpleButton2_Click_1").Invoke(frm, {frm, EventArgs.Empty})
+        ' Müşteri bacağı (dst = numara) aramanın son kaydıdır.
+        Dim bitis = Now.AddSeconds(30)
+        Do While Now < bitis AndAlso Q("SELECT * FROM asteriskcdrdb.cdr WHERE dst='05550000000' AND calldate>=@p0", t0).Rows.Count = 0
+            Threading.Thread.Sleep(500)
+        Loop
+        yontem("CloseAsteriskManager").Invoke(frm, Nothing)
+        Ctl(frm, "txtStartDate").DateTime = Today
+        Ctl(frm, "txtEndDate").DateTime = Today
+        Ctl(frm, "txtPhoneNo").Text = "05550000000"
+        For Each secim In {0, 1}
+            Ctl(frm, "ddlSourceDest").SelectedIndex = secim
+            Click(frm, "btnShowCdr_Click")
+            Dim satirlar = CType(Ctl(frm, "dgCdr").DataSource, DataTable).Rows.Cast(Of DataRow).Where(Function(r) CDate(r("calldate")) >= t0 AndAlso r("accountcode") = "O|0").ToArray()
+            Assert.NotEmpty(satirlar)
+            Assert.All(satirlar, Sub(r) Assert.Equal("05550000000", r(If(secim = 0, "src", "dst"))))
+            Assert.All(satirlar, Sub(r) Assert.Contains(CStr(r("disposition")), {"Başarılı", "Cevap Yok", "Başarısız"}))
+        Next
+        ' frmMain kapanınca süreci bitirir; yalnızca gizlenir.
+        frm.Hide()
+    End Sub
 End Class

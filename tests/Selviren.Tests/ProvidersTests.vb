@@ -2,7 +2,6 @@ Imports System.Data
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports System.Xml.Linq
-Imports MySql.Data.MySqlClient
 Imports Selviren
 Imports Xunit
 
@@ -16,7 +15,6 @@ Public Class ProvidersTests
     Implements IDisposable
 
     Const Agent As String = "9909"
-    Const Cs As String = "server=127.0.0.1;user=asistan;database=phonebook;port=3306;password=YOUR_DB_PASSWORD;Character Set=latin5"
     Const Tckn As String = "10000000146"
     Const ProviderColumns As String = "SmsUserName,SmsPassword,SmsHeader,`118UserName`,`118Password`,TcknProviderId,TcknSmsUserName,TcknSmsPassword," &
         "TcknTurkcellHeader,TcknVodafoneHeader,TcknAveaHeader,TcknTurkcellCid,TcknTurkcellJid,TcknVodafoneCid,TcknVodafoneJid,TcknAveaCid,TcknAveaJid,GsmByTcUserName,GsmByTcPassword,ByPassDays"
@@ -63,31 +61,10 @@ Public Class ProvidersTests
         Q("Delete From CrmUsers Where UserId=@p0", Agent)
     End Sub
 
-    Private Shared Function Q(sql As String, ParamArray p() As Object) As DataTable
-        Using c As New MySqlConnection(Cs)
-            Dim da As New MySqlDataAdapter(sql, c)
-            For i = 0 To p.Length - 1
-                da.SelectCommand.Parameters.AddWithValue("@p" & i, p(i))
-            Next
-            Dim dt As New DataTable
-            da.Fill(dt)
-            Return dt
-        End Using
-    End Function
-
     Private Shared Function V(sql As String, ParamArray p() As Object) As String
         Dim dt = Q(sql, p)
         Return If(dt.Rows.Count = 0 OrElse IsDBNull(dt.Rows(0)(0)), "", CStr(dt.Rows(0)(0)))
     End Function
-
-    Private Shared Function Ctl(f As Form, name As String) As Object
-        Return f.Controls.Find(name, True)(0)
-    End Function
-
-    ''' <summary>Runs the form's own event handler, as a click on the button would.</summary>
-    Private Shared Sub Click(f As Form, handler As String)
-        f.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(f, {f, EventArgs.Empty})
-    End Sub
 
     Private Shared Sub SetField(o As Object, name As String, value As Object)
         o.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).SetValue(o, value)
@@ -141,7 +118,7 @@ Public Class ProvidersTests
         AddHandler Watch.Tick, Sub()
                                 For Each f As Form In Application.OpenForms
                                     If f.GetType().Name = "MessageBoxForm" AndAlso seen.Add(f) Then
-                                        Messages.Add(f.Text & ": " & CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                                        Messages.Add(f.Text & ": " & MessageText(f))
                                         f.DialogResult = Answer
                                         Exit For
                                     End If
