@@ -158,7 +158,7 @@ Partial Public Class ImportCustomer
                         sqlCmdDest0.Parameters.AddWithValue("@Name0", CleanNameInput(ChkNothing(row("AdiSoyadi"), DBNull.Value)))
                         ' A missing or empty Tckn, or the literal "0", marks the case as a company
                         ' ("Kurum"). Anything else marks it as a person ("Kişi").
-                        sqlCmdDest0.Parameters.AddWithValue("@FileCompany", IIf(ChkNothing(row("Tckn"), "0") = "0", "Kurum", "Kişi"))
+                        sqlCmdDest0.Parameters.AddWithValue("@FileCompany", IIf(ChkNothing(row("Tckn"), "") = "" Or ChkNothing(row("Tckn"), "") = "0", "Kurum", "Kişi"))
                         sqlCmdDest0.Parameters.AddWithValue("@BirthDate", ConvertDate(row("DogumTarihi")))
                         sqlCmdDest0.Parameters.AddWithValue("@FatherName", ChkNothing(row("BabaAdi"), DBNull.Value))
                         sqlCmdDest0.Parameters.AddWithValue("@MotherName", ChkNothing(row("AnneAdi"), DBNull.Value))

@@ -125,11 +125,12 @@ Partial Public Class frmMain
             cmd.Parameters.AddWithValue("@UserId", publicitems.AgentNumber)
             conn.Open()
             Dim myreader As MySqlDataReader = cmd.ExecuteReader()
-            ' With no matching user row, AdminTabs and FormVersion keep their earlier values. Null
-            ' columns become "" and "1".
+            ' With no matching user row, AdminTabs, FormVersion and IsPhoneActive keep their earlier
+            ' values. Null columns become "", "1" and "True".
             If myreader.Read Then
                 publicitems.AdminTabs = publicitems.ChkNullString(myreader("AdminTabs"), "")
                 publicitems.FormVersion = publicitems.ChkNullString(myreader("FormVersion"), "1")
+                publicitems.IsPhoneActive = publicitems.ChkNullString(myreader("IsPhoneActive"), "True")
             End If
             conn.Close()
         Catch ex As Exception

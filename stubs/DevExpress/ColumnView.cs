@@ -392,7 +392,7 @@ namespace DevExpress.XtraGrid.Views.Base
             if (c.ColumnEdit is RepositoryItemButtonEdit be && Attached.Columns[e.ColumnIndex] is DataGridViewButtonColumn)
             {
                 var b = be.Buttons.Cast<EditorButton>().FirstOrDefault(x => x.Visible);
-                e.Value = be.TextEditStyle == TextEditStyles.HideTextEditor && b != null ? b.FaceText() : DisplayText(e.RowIndex, r, c, v);
+                e.Value = be.TextEditStyle != TextEditStyles.Standard && b != null ? b.FaceText() : DisplayText(e.RowIndex, r, c, v);
                 return;
             }
             e.Value = DisplayText(e.RowIndex, r, c, v);

@@ -410,6 +410,7 @@ namespace DevExpress.XtraEditors
         {
             base.ApplyProperties();
             if (Box != null) Box.ReadOnly = true;
+            inner.Text = Properties.GetDisplayText(Properties.GetCheckedItems());
         }
         protected override void OnInnerTextChanged() { }
         protected override void ShowValue(object value) { Properties.SetCheckedItems(value); inner.Text = Properties.GetDisplayText(value); }
@@ -458,7 +459,8 @@ namespace DevExpress.XtraEditors
             Num.DecimalPlaces = Math.Min(4, Decimals());
         }
         int Decimals() { var f = Properties.DisplayFormat.FormatString ?? ""; int i = f.IndexOf('.'); return f.StartsWith("n") || f.StartsWith("N") ? (f.Length > 1 && char.IsDigit(f[1]) ? f[1] - '0' : 2) : i >= 0 ? f.Length - i - 1 : 0; }
-        protected override void OnInnerTextChanged() { }
+        // A typed number within the limits is the value at once; the spin control keeps it only when it validates.
+        protected override void OnInnerTextChanged() { if (decimal.TryParse(Num.Text, NumberStyles.Number, CultureInfo.CurrentCulture, out var d) && d >= Num.Minimum && d <= Num.Maximum) SetValueFromInner(d); }
         protected override void ShowValue(object value)
         {
             decimal d = 0;

@@ -106,6 +106,8 @@ Public Class CampaignTests
         OnShown(Function(f) f Is ed,
                 Sub(f)
                     Ctl(ed, "txtCampainName").Text = "Test Ivr"
+                    ' "Kanal Sayısı" typed into the spin box, as the user does.
+                    CType(Ctl(ed, "txtMaxChannel"), Control).Controls.OfType(Of NumericUpDown).Single().Controls.OfType(Of TextBox).Single().Text = "2"
                     Click(ed, "btnSelectCustomers_Click")
                     Click(ed, "btnOk_Click")
                 End Sub)
@@ -114,7 +116,7 @@ Public Class CampaignTests
 
         Dim c = Q("Select * From MCampains Where UserId=@p0", Agent)
         Assert.Equal(1, c.Rows.Count)
-        Assert.Equal("Test Ivr|1|900|1800|Otomatik|3|-1", Vals(c, "CampainName", "Status", "StartHour", "EndHour", "Trunk", "RecordCount", "CallOwnList"))
+        Assert.Equal("Test Ivr|1|900|1800|Otomatik|3|-1|2", Vals(c, "CampainName", "Status", "StartHour", "EndHour", "Trunk", "RecordCount", "CallOwnList", "MaxChannel"))
         Dim id As Integer = c.Rows(0)("MCampainId")
         ' One item per customer, with what iDialer dials: Phone0..2 and FileNo/Name0.
         Dim items = Q("Select i.MCampainItemId,i.FileNo,i.Phone0,i.Phone1,i.Total,i.Agent From MCampainItems i Join Customers c On c.RecId=i.CustomerId And c.Name0=i.Name0 Where MCampainId=@p0 Order by FileNo", id)

@@ -328,6 +328,7 @@ Public Class CustomerTests
         OnNextDialog(Sub(f)
                          Dim c = CType(f, EditCustomer1)
                          Assert.Equal("Ahmet Yilmaz", c.txtName0.Text)
+                         Assert.True(c.btnCall0.Enabled)
                          c.tabMenu.SelectedIndex = 1
                          c.txtPromiseDate.EditValue = Date.Today.AddDays(1)
                          c.txtPromiseValue.Text = "100"
@@ -340,6 +341,16 @@ Public Class CustomerTests
         Assert.Equal({"CT1", "CT3", "CT4"}, list())
         Assert.Equal(0L, Sql("Select Count(*) From CustomerNotes Where CustomerId=@p0", C2))
         frm.Hide()
+        ' With the admin's "Telefon Aktif" off, the next start's cards cannot call.
+        Sql("Update CrmUsers Set IsPhoneActive='False' Where UserId=100")
+        Try
+            Main("Tab1").Hide()
+            Dim off = Card(C1)
+            Assert.False(off.btnCall0.Enabled)
+            off.Close()
+        Finally
+            Sql("Update CrmUsers Set IsPhoneActive='True' Where UserId=100")
+        End Try
     End Sub
 
     <Fact>

@@ -183,6 +183,8 @@ Public Class ImportTests
         frm.txtFilePathHts.Text = Xlsx("hts", Hts, {"BuroFoyNo=N1;AdiSoyadi=Ali Veli;ToplamBorc=100;Telefon1=05321112233", "BuroFoyNo=E1;ToplamBorc=500", "AdiSoyadi=Anahtarsiz"})
         Kurum(frm.ddlGroupHts)
         Imported(Press(frm.btnOkHts), frm.lnkErrorsHts, "Total", 500)
+        ' No Tckn: a company.
+        Assert.Equal("Kurum", Sql("Select FileCompany From Customers Where GroupId=@p0 And FileNo='N1'", GroupId))
         frm.Close()
     End Sub
 

@@ -176,6 +176,9 @@ Public Class ProvidersTests
 
     <Fact>
     Public Sub CardSms_SendsOne_WritesNoteAndCounter()
+        ' Sent by the admin, within the limits of its seeded row (stubs/pbx-db/db.sql).
+        Pi.GetField("AgentNumber").SetValue(Nothing, "100")
+        Dim sent = CInt(V("Select SmsCount From CrmUsers Where UserId=100"))
         Dim before = SmsBalance()
         Dim f = CardSms()
         Ctl(f, "txtNumber").Text = "05321234567"
@@ -188,7 +191,8 @@ Public Class ProvidersTests
         Assert.Equal(1, note.Rows.Count)
         Assert.Equal("SMS Gönderildi - 05321234567 " & vbCrLf & "Ödeme hatırlatması", note.Rows(0)("Note"))
         Assert.Matches("^[0-9]+$", CStr(note.Rows(0)("JobId")))
-        Assert.Equal("1", V("Select SmsCount From CrmUsers Where UserId=@p0", Agent))
+        Assert.Equal(CStr(sent + 1), V("Select SmsCount From CrmUsers Where UserId=100"))
+        Q("Update CrmUsers Set SmsCount=@p0 Where UserId=100", sent)
         Assert.Equal(before - 1, SmsBalance())
     End Sub
 
