@@ -108,7 +108,7 @@ namespace Servis
                 {
                     // Address or phone rows whose case number is not among the valid risk rows are
                     // ignored silently.
-                    if(dosyalar.TryGetValue(kayit.DosyaNo,out var dosya))
+                    if(kayit.DosyaNo != null && dosyalar.TryGetValue(kayit.DosyaNo,out var dosya))
                     {
                         var adresBilgileri = new List<string>();
                         if(string.IsNullOrWhiteSpace(kayit.AdresTipi) == false)
@@ -149,7 +149,7 @@ namespace Servis
                 var telefonRaporu = (await excelMapper.FetchAsync<TelefonRaporu>(telefonBilgileriRaporuDosyaYolu)).ToList();
                 foreach(var kayit in telefonRaporu)
                 {
-                    if(dosyalar.TryGetValue(kayit.DosyaNo,out var dosya))
+                    if(kayit.DosyaNo != null && dosyalar.TryGetValue(kayit.DosyaNo,out var dosya))
                     {
                         // Set when a phone cannot go into a dedicated field; such numbers are kept
                         // in the note instead of being dropped.

@@ -55,10 +55,12 @@ namespace Servis.Tests
                 Risk("", "Boş Dosya", 10m),
                 Risk("DZ-3", "Zaten Var", 20m));
             var adres = Excel("adres", AdresBasliklari,
-                new object[] { "DZ-1", "Ev", "Atatürk Cad. No:5", "Kadıköy", "İstanbul", "Mehmet", new DateTime(1980, 5, 2), "Yılmaz Dosyası" });
+                new object[] { "DZ-1", "Ev", "Atatürk Cad. No:5", "Kadıköy", "İstanbul", "Mehmet", new DateTime(1980, 5, 2), "Yılmaz Dosyası" },
+                new object[] { "", "İş", "Dosya No'suz Sok. 1", "Şişli", "İstanbul", "", null, "" });
             var telefon = Excel("telefon", TelefonBasliklari,
                 new object[] { "DZ-1", "90 532 111 22 33", "GSM", "Cep Telefonu" },
-                new object[] { "DZ-1", "2163334455", "EV", "Ev Telefonu" });
+                new object[] { "DZ-1", "2163334455", "EV", "Ev Telefonu" },
+                new object[] { "", "5320000000", "GSM", "Cep Telefonu" });
 
             await Aktar(risk, adres, telefon);
 
