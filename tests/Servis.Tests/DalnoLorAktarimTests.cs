@@ -60,6 +60,8 @@ namespace Servis.Tests
             var telefon = Excel("telefon", TelefonBasliklari,
                 new object[] { "DZ-1", "90 532 111 22 33", "GSM", "Cep Telefonu" },
                 new object[] { "DZ-1", "2163334455", "EV", "Ev Telefonu" },
+                new object[] { "DZ-1", "4441234", "IS", "İş Telefonu" },
+                new object[] { "DZ-1", "4449876", "IS", "İş Telefonu" },
                 new object[] { "", "5320000000", "GSM", "Cep Telefonu" });
 
             await Aktar(risk, adres, telefon);
@@ -74,11 +76,12 @@ namespace Servis.Tests
             Assert.Equal(new DateTime(2024, 3, 15), yeni["FileDate"]);
             Assert.Equal("05321112233", yeni["Phone0"]);
             Assert.Equal("02163334455", yeni["Phone1"]);
+            Assert.Equal("04441234", yeni["Phone2"]);
             Assert.Equal("İstanbul", yeni["City"]);
             Assert.Equal("Mehmet", yeni["FatherName"]);
             Assert.Equal(new DateTime(1980, 5, 2), yeni["BirthDate"]);
             Assert.Equal("Yılmaz Dosyası", yeni["EkAlan1"]);
-            Assert.Equal("Ev Atatürk Cad. No:5 Kadıköy İstanbul", yeni["Note"]);
+            Assert.Equal("Ev Atatürk Cad. No:5 Kadıköy İstanbul IS 4449876", yeni["Note"]);
 
             Assert.Equal(new[] { ("", "Dosya No boş olamaz."), ("DZ-3", "Zaten kayıtlı") }, HataliSatirlar());
             Assert.Equal("Hatalı Kayıtlar : 2", olaylar.Single(x => x.HataliMesaj != null).HataliMesaj);

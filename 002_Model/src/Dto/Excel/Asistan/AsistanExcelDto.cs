@@ -30,10 +30,9 @@ namespace Model.Dto.Excel.Asistan
         {
             get
             {
-                // The getter writes the normalised value back, so repeated reads are idempotent.
+                // The getter returns the normalised value without storing it, so repeated reads are idempotent.
                 // Only 11-char values survive unchanged.
-                cepTelefonu=Başında9VarsaSil0YoksaEkle(cepTelefonu);
-                return cepTelefonu;
+                return Başında9VarsaSil0YoksaEkle(cepTelefonu);
             }
             set
             {
@@ -69,8 +68,7 @@ namespace Model.Dto.Excel.Asistan
         {
             get
             {
-                isTelefonu = Başında9VarsaSil0YoksaEkle(isTelefonu);
-                return isTelefonu;
+                return Başında9VarsaSil0YoksaEkle(isTelefonu);
             }
             set
             {
@@ -83,8 +81,7 @@ namespace Model.Dto.Excel.Asistan
         {
             get
             {
-                evTelefonu = Başında9VarsaSil0YoksaEkle(evTelefonu);
-                return evTelefonu;
+                return Başında9VarsaSil0YoksaEkle(evTelefonu);
             }
             set
             {
@@ -98,8 +95,7 @@ namespace Model.Dto.Excel.Asistan
         {
             get
             {
-                birinciYakiniTelefon = Başında9VarsaSil0YoksaEkle(birinciYakiniTelefon);
-                return birinciYakiniTelefon;
+                return Başında9VarsaSil0YoksaEkle(birinciYakiniTelefon);
             }
             set
             {
@@ -113,8 +109,7 @@ namespace Model.Dto.Excel.Asistan
         {
             get
             {
-                ikinciYakiniTelefon = Başında9VarsaSil0YoksaEkle(ikinciYakiniTelefon);
-                return ikinciYakiniTelefon;
+                return Başında9VarsaSil0YoksaEkle(ikinciYakiniTelefon);
             }
             set
             {
@@ -129,8 +124,7 @@ namespace Model.Dto.Excel.Asistan
         {
             get
             {
-                ucuncuYakiniTelefon = Başında9VarsaSil0YoksaEkle(ucuncuYakiniTelefon);
-                return ucuncuYakiniTelefon;
+                return Başında9VarsaSil0YoksaEkle(ucuncuYakiniTelefon);
             }
             set
             {
