@@ -2,7 +2,7 @@ Imports DevExpress.XtraEditors
 Imports OfficeOpenXml
 
 ''' <summary>
-''' Customer files and the customer card (issue 12): the Föy list, EditCustomer1 with its notes and promises,
+''' Customer files and the customer card: the Föy list, EditCustomer1 with its notes and promises,
 ''' EditNote/EditPayment, the rotation, the transfer, groups, settings, the log tab and the programs frmMain starts,
 ''' run through the real forms against phonebook on 127.0.0.1. Each test works in its own group "custtest-…" with
 ''' three files C1..C3; the groups, their rows, test agents and files are removed afterwards.

@@ -5,7 +5,7 @@ Imports MySql.Data.MySqlClient
 Imports Xunit
 
 ''' <summary>
-''' The DevExpress replacement (issue 4) as the program's forms use it, against the phonebook
+''' The DevExpress replacement as the program's forms use it, against the phonebook
 ''' database on 127.0.0.1: grids showing their rows and acting on the focused and the filtered
 ''' rows, editor buttons and links, tab pages, saved views and the .xlsx backup. Rows made here
 ''' carry a "dxtest-" name and are removed.

@@ -2,7 +2,7 @@ Imports DevExpress.XtraEditors
 Imports MySql.Data.MySqlClient
 
 ''' <summary>
-''' The dialogs frmMain and its forms open (issue 6), run through the real forms against the
+''' The dialogs frmMain and its forms open, run through the real forms against the
 ''' phonebook database on 127.0.0.1. Rows made here carry a "dlgtest" name and are removed.
 ''' </summary>
 Public Class DialogsTests

@@ -1,8 +1,8 @@
 Imports OfficeOpenXml
 
 ''' <summary>
-''' Toplu Föy Girişi (ImportCustomer), Kolon Seçimi (ImportColumns) and Toplu Ödeme Sözü Girişi (ImportPayment)
-''' (issue 11): each tab's import pressed through its own button on the real form, against phonebook on
+''' Toplu Föy Girişi (ImportCustomer), Kolon Seçimi (ImportColumns) and Toplu Ödeme Sözü Girişi (ImportPayment):
+''' each tab's import pressed through its own button on the real form, against phonebook on
 ''' 127.0.0.1. Every test works in its own group "imptest-…" holding one existing case E1; the test data are
 ''' small .xlsx files written here with EPPlus. The group and its rows are removed afterwards.
 ''' </summary>

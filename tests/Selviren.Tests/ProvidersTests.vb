@@ -6,7 +6,7 @@ Imports Selviren
 Imports Xunit
 
 ''' <summary>
-''' SMS, 118 and TCKN provider jobs (issue 9) through the program's forms, against the providers
+''' SMS, 118 and TCKN provider jobs through the program's forms, against the providers
 ''' stand-in (stubs/Providers, started by stubs/services.sh) and the phonebook database. The test
 ''' agent is 9909 and its customer FileNo PRVT1; CrmSettings' provider columns are put back after
 ''' each test. Provider accounts are those in stubs/Providers/accounts.json.

@@ -1,7 +1,7 @@
 Imports Xunit
 
 ''' <summary>
-''' Call recordings (issue 10): SshTransfer against the local sshd (stubs/Ssh/service.sh, root with the
+''' Call recordings: SshTransfer against the local sshd (stubs/Ssh/service.sh, root with the
 ''' program's password, /data/monitor/), and PlayRecord loading a recording through the real form.
 ''' Recordings made here go to /data/monitor/selviren-test/ and are removed.
 ''' </summary>
