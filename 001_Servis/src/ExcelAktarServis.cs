@@ -34,12 +34,9 @@ namespace Servis
             var kronometre = new Stopwatch();
             kronometre.Restart();
             var hatalıKayıtlar = new List<RiskRaporuExcelDto>();
-            // Copies the handler to a local before invoking so a subscriber removed between the
-            // null check and the call cannot cause a null dereference.
             void DosyaGuncellemeDurumuEventHandlerYay(string mesaj)
             {
-                EventHandler<ExcelAktarEventArgs> onDosyaGuncellemeDurumuEventHandler = DosyaGuncellemeDurumuEventHandler;
-                onDosyaGuncellemeDurumuEventHandler?.Invoke(this, new ExcelAktarEventArgs { KayitAktariliyor = mesaj });
+                DosyaGuncellemeDurumuEventHandler?.Invoke(this, new ExcelAktarEventArgs { KayitAktariliyor = mesaj });
             }
             DosyaGuncellemeDurumuEventHandlerYay("Excel içeri aktarılıyor");
             #region Excel Okuma İşlemleri
@@ -153,7 +150,7 @@ namespace Servis
                     {
                         // Set when a phone cannot go into a dedicated field; such numbers are kept
                         // in the note instead of being dropped.
-                        bool excelDeEklendi = false;
+                        bool notaEklenecek = false;
                         // Only the first work, home or mobile number fills its field; later ones
                         // of the same type go to the note.
                         if(kayit.TelefonTipiAciklama == "İş Telefonu")
@@ -164,7 +161,7 @@ namespace Servis
                             }
                             else
                             {
-                                excelDeEklendi = true;
+                                notaEklenecek = true;
                             }
                         }
                         else if(kayit.TelefonTipiAciklama == "Ev Telefonu")
@@ -175,7 +172,7 @@ namespace Servis
                             }
                             else
                             {
-                                excelDeEklendi = true;
+                                notaEklenecek = true;
                             }
                         }
                         else if(kayit.TelefonTipiAciklama == "Cep Telefonu")
@@ -186,7 +183,7 @@ namespace Servis
                             }
                             else 
                             {
-                                excelDeEklendi = true;
+                                notaEklenecek = true;
                             }
                         }                        
                         else if(string.IsNullOrWhiteSpace(dosya.BirinciYakiniTelefon))
@@ -206,9 +203,9 @@ namespace Servis
                         }
                         else 
                         {
-                            excelDeEklendi = true;
+                            notaEklenecek = true;
                         }
-                        if(excelDeEklendi)
+                        if(notaEklenecek)
                         {
                             var telefonBilgileri = new List<string>();
                             if(string.IsNullOrWhiteSpace(kayit.TelefonTipi) == false)

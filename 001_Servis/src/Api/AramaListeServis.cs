@@ -78,7 +78,7 @@ namespace Servis.Api
             kisi.BenzersizKisiId = musteriId.ToString();
             // In all-numbers mode priorities run 1 to 6 from mobile to third relative; a single
             // chosen type always gets priority 1.
-            if((int)aranacakNumara == -1)
+            if(aranacakNumara == AranacakNumara.Tumu)
             {
                 // Tüm numara tiplerine aranır
                 KisiyeTelefonEkle(cepTelefonu, 1, kisi);
@@ -102,9 +102,9 @@ namespace Servis.Api
             }
             aramaListeEkleApiDto.Kisi.Add(kisi);
         }
-        static void KisiyeTelefonEkle(object cepTelefonu, byte oncelik, Kisi kisi)
+        static void KisiyeTelefonEkle(object telefonDegeri, byte oncelik, Kisi kisi)
         {
-            var telefon = ObjedenTelefonLongÇevir(cepTelefonu);
+            var telefon = ObjedenTelefonLongÇevir(telefonDegeri);
             if(telefon != null)
             {
                 kisi.Telefon.Add(new Telefon { Numara = telefon.Value, Oncelik = oncelik });
@@ -114,9 +114,9 @@ namespace Servis.Api
         /// Blank or non-numeric strings give null so that number is skipped; a non-string value
         /// throws on the cast.
         /// </summary>
-        static long? ObjedenTelefonLongÇevir(object cepTelefonu)
+        static long? ObjedenTelefonLongÇevir(object telefonDegeri)
         {
-            string numara = (string)cepTelefonu;
+            string numara = (string)telefonDegeri;
             if(string.IsNullOrWhiteSpace(numara) == false && long.TryParse(numara, out var telefon))
             {
                 return telefon;

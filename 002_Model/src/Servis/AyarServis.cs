@@ -22,8 +22,7 @@ namespace Model.Servis
         {
             var ayarlarJson = File.ReadAllText(OrtakUygulamaAyarDosyaYoluGetir());
 
-            var harhangi = JsonSerializer.Deserialize<UygulamaConfig>(ayarlarJson);
-            return harhangi;
+            return JsonSerializer.Deserialize<UygulamaConfig>(ayarlarJson);
         }
 
         /// <summary>

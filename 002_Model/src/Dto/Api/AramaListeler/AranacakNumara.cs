@@ -1,7 +1,7 @@
 namespace Model.Dto.Api.AramaListeler
 {
     /// <summary>
-    /// Which contact number a call list dials; Tumu selects mobile, work and home.
+    /// Which contact number a call list dials; Tumu adds all six numbers: mobile, work, home and the three relatives' phones.
     /// </summary>
     public enum AranacakNumara
     {

@@ -32,7 +32,7 @@ namespace Model.Dto.Excel.Asistan
             {
                 // The getter returns the normalised value without storing it, so repeated reads are idempotent.
                 // Only 11-char values survive unchanged.
-                return Başında9VarsaSil0YoksaEkle(cepTelefonu);
+                return TelefonNumarasınıNormalleştir(cepTelefonu);
             }
             set
             {
@@ -41,11 +41,11 @@ namespace Model.Dto.Excel.Asistan
         }
 
         /// <summary>
-        /// Despite the name, no leading 9 is checked. Spaces are stripped, then the last 11 chars
+        /// Spaces are stripped, then the last 11 chars
         /// are kept, e.g. "90 532 123 45 67" -&gt; "05321234567". Only one 0 is added, so
         /// "5321234567" -&gt; "05321234567". Null and whitespace are returned as given.
         /// </summary>
-        private string Başında9VarsaSil0YoksaEkle(string telefonNumarasi)
+        private string TelefonNumarasınıNormalleştir(string telefonNumarasi)
         {
             if(!string.IsNullOrWhiteSpace(telefonNumarasi))
             {
@@ -68,7 +68,7 @@ namespace Model.Dto.Excel.Asistan
         {
             get
             {
-                return Başında9VarsaSil0YoksaEkle(isTelefonu);
+                return TelefonNumarasınıNormalleştir(isTelefonu);
             }
             set
             {
@@ -81,7 +81,7 @@ namespace Model.Dto.Excel.Asistan
         {
             get
             {
-                return Başında9VarsaSil0YoksaEkle(evTelefonu);
+                return TelefonNumarasınıNormalleştir(evTelefonu);
             }
             set
             {
@@ -95,7 +95,7 @@ namespace Model.Dto.Excel.Asistan
         {
             get
             {
-                return Başında9VarsaSil0YoksaEkle(birinciYakiniTelefon);
+                return TelefonNumarasınıNormalleştir(birinciYakiniTelefon);
             }
             set
             {
@@ -109,7 +109,7 @@ namespace Model.Dto.Excel.Asistan
         {
             get
             {
-                return Başında9VarsaSil0YoksaEkle(ikinciYakiniTelefon);
+                return TelefonNumarasınıNormalleştir(ikinciYakiniTelefon);
             }
             set
             {
@@ -124,7 +124,7 @@ namespace Model.Dto.Excel.Asistan
         {
             get
             {
-                return Başında9VarsaSil0YoksaEkle(ucuncuYakiniTelefon);
+                return TelefonNumarasınıNormalleştir(ucuncuYakiniTelefon);
             }
             set
             {
