@@ -100,8 +100,7 @@ namespace DevExpress.XtraGrid.Views.Base
                 IOrderedEnumerable<object> o = null;
                 foreach (var c in sorts)
                 {
-                    var col = c;
-                    Func<object, object> key = r => CellValue(r, col);
+                    Func<object, object> key = r => CellValue(r, c);
                     var cmp = Comparer<object>.Create(CriteriaOperator.Compare);
                     if (o == null) o = c.SortOrder == ColumnSortOrder.Ascending ? q.OrderBy(key, cmp) : q.OrderByDescending(key, cmp);
                     else o = c.SortOrder == ColumnSortOrder.Ascending ? o.ThenBy(key, cmp) : o.ThenByDescending(key, cmp);
@@ -317,7 +316,7 @@ namespace DevExpress.XtraGrid.Views.Base
                     else dc = new DataGridViewTextBoxColumn();
                     dc.HeaderText = c.GetCaption();
                     dc.Name = string.IsNullOrEmpty(c.Name) ? c.FieldName : c.Name;
-                    dc.Width = Math.Max(20, c.Width);
+                    dc.Width = Math.Max(GridColumn.MinWidth, c.Width);
                     dc.Tag = c;
                     dc.SortMode = DataGridViewColumnSortMode.Programmatic;
                     dc.ReadOnly = !CanEdit(c);
@@ -525,7 +524,7 @@ namespace DevExpress.XtraGrid.Views.Base
             return vals;
         }
 
-        // Sets a column's filter to the values chosen (all chosen clears it).</summary>
+        // Sets a column's filter to the values chosen (all chosen clears it).
         void ApplyColumnValuesFilter(GridColumn c, IList<object> chosen, int total)
         {
             if (chosen.Count == total) { c.ClearFilter(); return; }

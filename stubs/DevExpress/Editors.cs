@@ -97,28 +97,28 @@ namespace DevExpress.XtraEditors
             using (var b = new SolidBrush(Appearance.Options.UseBackColor && !Appearance.BackColor.IsEmpty ? Appearance.BackColor : hot ? ControlPaint.Light(BackColor) : BackColor)) g.FillRectangle(b, r);
             ControlPaint.DrawBorder3D(g, r, pressed ? Border3DStyle.SunkenOuter : Border3DStyle.RaisedInner);
             var img = Image;
-            var text = r;
-            text.Inflate(-2, 0);
+            var textBounds = r;
+            textBounds.Inflate(-2, 0);
             if (img != null)
             {
                 int ih = Math.Min(img.Height, r.Height - 4), iw = img.Height == 0 ? 0 : img.Width * ih / img.Height;
                 bool alone = string.IsNullOrEmpty(Text);
                 var ir = new Rectangle(alone ? r.X + (r.Width - iw) / 2 : r.X + 4, r.Y + (r.Height - ih) / 2, iw, ih);
                 if (Enabled) g.DrawImage(img, ir); else ControlPaint.DrawImageDisabled(g, img, ir.X, ir.Y, BackColor);
-                text = new Rectangle(ir.Right + 2, r.Y, Math.Max(0, r.Right - ir.Right - 4), r.Height);
+                textBounds = new Rectangle(ir.Right + 2, r.Y, Math.Max(0, r.Right - ir.Right - 4), r.Height);
             }
-            if (pressed) text.Offset(1, 1);
+            if (pressed) textBounds.Offset(1, 1);
             var font = Appearance.Options.UseFont && Appearance.Font != null ? Appearance.Font : Font;
             // Captions sized for the designers' font are drawn a little smaller when they would not fit.
             Font smaller = null;
-            for (float size = font.Size - 0.5f; size >= 6f && TextRenderer.MeasureText(g, Text, smaller ?? font, Size.Empty, TextFormatFlags.NoPadding).Width > text.Width; size -= 0.5f)
+            for (float size = font.Size - 0.5f; size >= 6f && TextRenderer.MeasureText(g, Text, smaller ?? font, Size.Empty, TextFormatFlags.NoPadding).Width > textBounds.Width; size -= 0.5f)
             {
                 smaller?.Dispose();
                 smaller = new Font(font.FontFamily, size, font.Style);
             }
             if (smaller != null) font = smaller;
             var color = !Enabled ? SystemColors.GrayText : ForeColor;
-            TextRenderer.DrawText(g, Text, font, text, color, TextFormatFlags.HorizontalCenter | TextFormatFlags.VerticalCenter | TextFormatFlags.SingleLine | TextFormatFlags.EndEllipsis | TextFormatFlags.NoPadding);
+            TextRenderer.DrawText(g, Text, font, textBounds, color, TextFormatFlags.HorizontalCenter | TextFormatFlags.VerticalCenter | TextFormatFlags.SingleLine | TextFormatFlags.EndEllipsis | TextFormatFlags.NoPadding);
             smaller?.Dispose();
             if (Focused && ShowFocusCues) { var f = r; f.Inflate(-3, -3); ControlPaint.DrawFocusRectangle(g, f); }
         }
@@ -278,8 +278,7 @@ namespace DevExpress.XtraEditors
                 var btn = new SimpleButton { Text = b.FaceText(), Enabled = b.Enabled, Margin = Padding.Empty, Padding = Padding.Empty, Tag = b, Image = b.ImageOptions.Image, TabStop = false };
                 btn.Height = Math.Max(18, Height);
                 btn.Width = b.Width > 0 ? b.Width : fill ? Math.Max(20, Width) : Math.Max(24, TextRenderer.MeasureText(btn.Text, Font).Width + 12);
-                var eb = b;
-                btn.Click += (s, e) => PerformClick(eb);
+                btn.Click += (s, e) => PerformClick(b);
                 buttonPanel.Controls.Add(btn);
             }
         }

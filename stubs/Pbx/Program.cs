@@ -246,7 +246,7 @@ class Pbx(string db, string monitor)
         string agentChan = agent == "" ? "" : $"SIP/{agent}-{Chan()}";
 
         var records = new List<Dictionary<string, object>>();
-        Dictionary<string, object> Record1(string chan, string dst, string dcontext, string dstchan, string app, string data, string disp, int bill, string id) => new()
+        Dictionary<string, object> CdrRow(string chan, string dst, string dcontext, string dstchan, string app, string data, string disp, int bill, string id) => new()
         {
             ["calldate"] = start, ["clid"] = clid, ["src"] = src, ["dst"] = dst, ["dcontext"] = dcontext, ["channel"] = chan,
             ["dstchannel"] = dstchan, ["lastapp"] = app, ["lastdata"] = data, ["duration"] = duration, ["billsec"] = bill,
@@ -259,12 +259,12 @@ class Pbx(string db, string monitor)
             // A Local channel leaves two records: the leg to the queue or extension (when the call got there)
             // and the leg that dialled the customer through the trunk.
             if (disposition == "ANSWERED")
-                records.Add(Record1(custChan + ";1", innerRaw, context, agentChan, innerApp, innerData, "ANSWERED", talk, uid));
-            records.Add(Record1(custChan + ";2", customerRaw, localContext, $"{trunk}-{Chan()}", "Dial", $"{trunk}/{customer},300",
+                records.Add(CdrRow(custChan + ";1", innerRaw, context, agentChan, innerApp, innerData, "ANSWERED", talk, uid));
+            records.Add(CdrRow(custChan + ";2", customerRaw, localContext, $"{trunk}-{Chan()}", "Dial", $"{trunk}/{customer},300",
                 disposition, talk, uid + "1"));
         }
         else
-            records.Add(Record1(custChan, innerRaw, context, agentChan, disposition == "ANSWERED" ? innerApp : "Dial",
+            records.Add(CdrRow(custChan, innerRaw, context, agentChan, disposition == "ANSWERED" ? innerApp : "Dial",
                 disposition == "ANSWERED" ? innerData : $"{trunk}/{customer},300", disposition, talk, uid));
 
         foreach (var r in records)

@@ -19,7 +19,7 @@ var ip = System.Net.IPAddress.Parse(Environment.GetEnvironmentVariable("PROVIDER
 var dir = AppContext.BaseDirectory;
 var accountsFile = Environment.GetEnvironmentVariable("PROVIDERS_ACCOUNTS") ?? Path.Combine(dir, "accounts.json");
 var stateFile = Environment.GetEnvironmentVariable("PROVIDERS_STATE") ?? "/var/lib/selviren-providers/state.json";
-var cert = Environment.GetEnvironmentVariable("PROVIDERS_CERT");
+var certFile = Environment.GetEnvironmentVariable("PROVIDERS_CERT");
 var store = new Store(accountsFile, stateFile);
 
 var builder = WebApplication.CreateBuilder(args);
@@ -27,11 +27,11 @@ builder.Logging.ClearProviders();
 builder.WebHost.ConfigureKestrel(k =>
 {
     k.Listen(ip, int.Parse(Environment.GetEnvironmentVariable("PROVIDERS_HTTP_PORT") ?? "80"));
-    if (!string.IsNullOrEmpty(cert))
+    if (!string.IsNullOrEmpty(certFile))
     {
-        var x = X509Certificate2.CreateFromPemFile(cert, Environment.GetEnvironmentVariable("PROVIDERS_KEY"));
-        x = X509CertificateLoader.LoadPkcs12(x.Export(X509ContentType.Pkcs12), null);
-        k.Listen(ip, int.Parse(Environment.GetEnvironmentVariable("PROVIDERS_HTTPS_PORT") ?? "443"), o => o.UseHttps(x));
+        var cert = X509Certificate2.CreateFromPemFile(certFile, Environment.GetEnvironmentVariable("PROVIDERS_KEY"));
+        cert = X509CertificateLoader.LoadPkcs12(cert.Export(X509ContentType.Pkcs12), null);
+        k.Listen(ip, int.Parse(Environment.GetEnvironmentVariable("PROVIDERS_HTTPS_PORT") ?? "443"), o => o.UseHttps(cert));
     }
 });
 var app = builder.Build();
