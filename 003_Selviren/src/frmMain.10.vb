@@ -51,11 +51,11 @@ Partial Public Class frmMain
                         Dim ad As String() = AdSoyad.Trim.Split(" ")
                         Dim adcount = 0
                         If ad.Length > 2 Then
-                            For Each dr In ad
+                            For Each word In ad
                                 If adcount < 2 Then
-                                    name = name & dr & " "
+                                    name = name & word & " "
                                 Else
-                                    surname = surname & dr & " "
+                                    surname = surname & word & " "
                                 End If
                                 adcount += 1
                             Next
@@ -117,18 +117,18 @@ Partial Public Class frmMain
     Public Shared Sub UpdateMaxReceivedMessageSize(ByVal client As SorguService.SorguService2SoapClient)
         If TypeOf client.Endpoint.Binding Is BasicHttpBinding Then
             Dim basicBinding As BasicHttpBinding = CType(client.Endpoint.Binding, BasicHttpBinding)
-            basicBinding.MaxReceivedMessageSize = 2147483647
+            basicBinding.MaxReceivedMessageSize = Integer.MaxValue
         ElseIf TypeOf client.Endpoint.Binding Is WSHttpBindingBase Then
             Dim wsBinding As WSHttpBindingBase = CType(client.Endpoint.Binding, WSHttpBindingBase)
-            wsBinding.MaxReceivedMessageSize = 2147483647
+            wsBinding.MaxReceivedMessageSize = Integer.MaxValue
         ElseIf TypeOf client.Endpoint.Binding Is CustomBinding Then
             Dim customBinding As CustomBinding = CType(client.Endpoint.Binding, CustomBinding)
             Dim transport As TransportBindingElement = customBinding.Elements.Find(Of TransportBindingElement)()
-            transport.MaxReceivedMessageSize = 2147483647
+            transport.MaxReceivedMessageSize = Integer.MaxValue
         Else
             Dim customBinding As CustomBinding = New CustomBinding(client.Endpoint.Binding)
             Dim transport As TransportBindingElement = customBinding.Elements.Find(Of TransportBindingElement)()
-            transport.MaxReceivedMessageSize = 2147483647
+            transport.MaxReceivedMessageSize = Integer.MaxValue
             client.Endpoint.Binding = customBinding
         End If
     End Sub
@@ -526,11 +526,11 @@ Partial Public Class frmMain
             Dim da As New MySqlDataAdapter(Sql, Con)
             ' The string converts to 6000 seconds.
             da.SelectCommand.CommandTimeout = "6000"
-            Dim dt As New DataSet()
-            da.Fill(dt)
+            Dim ds As New DataSet()
+            da.Fill(ds)
 
 
-            dgGsmByTc.DataSource = dt.Tables(0)
+            dgGsmByTc.DataSource = ds.Tables(0)
             ' The query button is enabled only when the load returned rows.
             If dgGsmByTc.Views(0).RowCount > 0 Then
                 btnDoGsmByTc.Enabled = True

@@ -20,15 +20,14 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub UpdateGsmByTcknLabel(ByVal message As String)
         If Me.InvokeRequired Then
-            Dim del As New UpdateLabelDelegate(AddressOf UpdateGsmByTcknLabel)
-            Me.Invoke(del, New Object() {message})
+            Me.Invoke(New UpdateLabelDelegate(AddressOf UpdateGsmByTcknLabel), New Object() {message})
         Else
             lblGsmByTcStatus.Text = message
         End If
     End Sub
     Private Sub btnGsmByTcSetting_Click(sender As Object, e As EventArgs) Handles btnGsmByTcSetting.Click
-        Dim ftr As New EditGsmByTcSettings
-        ftr.ShowDialog()
+        Dim frm As New EditGsmByTcSettings
+        frm.ShowDialog()
         LoadSettings()
     End Sub
     ''' <summary>
@@ -37,9 +36,9 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub btnDoGsmByTc_Click(sender As Object, e As EventArgs) Handles btnDoGsmByTc.Click
         If dgvGsmByTc.RowCount > 0 Then
-            Dim ftr As New SendGsmByTc
-            ftr.lblMsg.Text = "Toplam : " & dgvGsmByTc.RowCount & " Tckn Sorgusu yapılacak."
-            If ftr.ShowDialog() = DialogResult.OK Then
+            Dim frm As New SendGsmByTc
+            frm.lblMsg.Text = "Toplam : " & dgvGsmByTc.RowCount & " Tckn Sorgusu yapılacak."
+            If frm.ShowDialog() = DialogResult.OK Then
                 ' The log entry is written before any query runs. The filter expression records
                 ' which customers were selected.
                 LogDb("Toplu Tckn'den Gsm Sorgulama", "Toplu Tckn Sorgulandı - Sorgulanan Toplam Kayıt: " & dgvGsmByTc.RowCount & " Sorgulanan Kayıtlar :" & dgvGsmByTc.ActiveFilter.Expression)
@@ -57,7 +56,7 @@ Partial Public Class frmMain
                     ' Rows with an empty or null TcNo are dropped. If none remain, no thread is
                     ' started.
                     If tcNo <> "" Then
-                        dGsmByTc.Rows.Add(recId, tcNo, IIf(ftr.chkTurkcell.Checked, 1, 0), IIf(ftr.chkVodafone.Checked, 1, 0), IIf(ftr.chkAvea.Checked, 1, 0))
+                        dGsmByTc.Rows.Add(recId, tcNo, IIf(frm.chkTurkcell.Checked, 1, 0), IIf(frm.chkVodafone.Checked, 1, 0), IIf(frm.chkAvea.Checked, 1, 0))
                     End If
                 Next
                 If dGsmByTc.Rows.Count > 0 Then
@@ -130,10 +129,10 @@ Partial Public Class frmMain
                     ' fetched.
                     xd.XmlResolver = Nothing
                     xd.InnerXml = pResult
-                    ' If the response has no Status/Description, xnl is Nothing and reading
+                    ' If the response has no Status/Description, statusNode is Nothing and reading
                     ' InnerText throws, which ends the whole run.
-                    Dim xnl As XmlNode = xd.SelectSingleNode("//Status/Description")
-                    If (xnl.InnerText = "OK") Then
+                    Dim statusNode As XmlNode = xd.SelectSingleNode("//Status/Description")
+                    If (statusNode.InnerText = "OK") Then
                         ' Only the first ReportDetailMsisdnItem is read. ImportGsmByTc splits its
                         ' text on commas, so it may hold several numbers.
                         Dim Msisnds As String = xd.SelectSingleNode("//ReportDetailMsisdnItem/Msisdn").InnerText
@@ -141,7 +140,7 @@ Partial Public Class frmMain
                     Else
                         ' Any other non-OK description is skipped silently, and processing goes on
                         ' with the next operator or row.
-                        If (xnl.InnerText.Contains("Payment Required")) Then
+                        If (statusNode.InnerText.Contains("Payment Required")) Then
                             UpdateGsmByTcknLabel("Yetersiz Kredi.")
                             Exit Sub
                         End If
@@ -180,12 +179,12 @@ Partial Public Class frmMain
                     Dim xd As New XmlDocument()
                     xd.XmlResolver = Nothing
                     xd.InnerXml = pResult
-                    Dim xnl As XmlNode = xd.SelectSingleNode("//Status/Description")
-                    If (xnl.InnerText = "OK") Then
+                    Dim statusNode As XmlNode = xd.SelectSingleNode("//Status/Description")
+                    If (statusNode.InnerText = "OK") Then
                         Dim Msisnds As String = xd.SelectSingleNode("//ReportDetailMsisdnItem/Msisdn").InnerText
                         ImportGsmByTc(row("RecId"), "Vodafone", Msisnds)
                     Else
-                        If (xnl.InnerText.Contains("Payment Required")) Then
+                        If (statusNode.InnerText.Contains("Payment Required")) Then
                             UpdateGsmByTcknLabel("Yetersiz Kredi.")
                             Exit Sub
                         End If
@@ -222,12 +221,12 @@ Partial Public Class frmMain
                     Dim xd As New XmlDocument()
                     xd.XmlResolver = Nothing
                     xd.InnerXml = pResult
-                    Dim xnl As XmlNode = xd.SelectSingleNode("//Status/Description")
-                    If (xnl.InnerText = "OK") Then
+                    Dim statusNode As XmlNode = xd.SelectSingleNode("//Status/Description")
+                    If (statusNode.InnerText = "OK") Then
                         Dim Msisnds As String = xd.SelectSingleNode("//ReportDetailMsisdnItem/Msisdn").InnerText
                         ImportGsmByTc(row("RecId"), "Avea", Msisnds)
                     Else
-                        If (xnl.InnerText.Contains("Payment Required")) Then
+                        If (statusNode.InnerText.Contains("Payment Required")) Then
                             UpdateGsmByTcknLabel("Yetersiz Kredi.")
                             Exit Sub
                         End If
@@ -372,11 +371,11 @@ Partial Public Class frmMain
         End If
     End Sub
     Private Sub btnCsmByTcResults_Click(sender As Object, e As EventArgs) Handles btnCsmByTcResults.Click
-        Dim ftr As New ReportTcByGsm
+        Dim frm As New ReportTcByGsm
         ' The grid filter is converted to a where clause so the report covers the same customers
         ' the grid shows.
-        ftr.Filter = CriteriaToWhereClauseHelper.GetDataSetWhere(dgvGsmByTc.ActiveFilterString)
-        ftr.ShowDialog()
+        frm.Filter = CriteriaToWhereClauseHelper.GetDataSetWhere(dgvGsmByTc.ActiveFilterString)
+        frm.ShowDialog()
     End Sub
 #End Region
 #Region "Ivr"
@@ -431,9 +430,9 @@ Partial Public Class frmMain
                 sConn.Open()
                 ' When no matching row is found, the scalar is null and becomes 0, which blocks
                 ' the delete.
-                Dim _RecId As Integer = ChkNullToNumber(cmd.ExecuteScalar, 0)
+                Dim completedCampaignId As Integer = ChkNullToNumber(cmd.ExecuteScalar, 0)
                 sConn.Close()
-                If _RecId > 0 Then
+                If completedCampaignId > 0 Then
                     Dim sSql2 As String = "Delete From MCampainItems Where MCampainId=@MCampainId and MCampainItemId>0; Delete From MCampains Where UserId=@UserId and MCampainId=@MCampainId"
                     Dim cmd2 As New MySqlCommand(sSql2, sConn)
                     cmd2.Parameters.AddWithValue("@MCampainId", sender.EditValue)

@@ -30,35 +30,35 @@ Partial Public Class frmMain
                 Dim config As Model.Dto.Config.UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
                 ' latin5 is MySQL's Turkish character set. Text read and written over this
                 ' connection uses it.
-                Dim mysqlconn_Test As New MySql.Data.MySqlClient.MySqlConnection("server=" & config.ServerIp & ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
+                Dim conn As New MySql.Data.MySqlClient.MySqlConnection("server=" & config.ServerIp & ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
 
                 ' A row is found only when the campaign belongs to this agent and has Status 2.
                 ' ChkNullToNumber maps "no row" to 0, which sends the flow to the message telling
                 ' the agent that only completed campaigns can be deleted.
-                Dim sqls = "Select OCampainId From OCampains Where UserId=@UserId and OCampainId=@OCampainId and Status=2"
-                Dim commands As New MySql.Data.MySqlClient.MySqlCommand(sqls, mysqlconn_Test)
-                commands.Parameters.AddWithValue("@OCampainId", sender.EditValue)
-                commands.Parameters.AddWithValue("@UserId", publicitems.AgentNumber)
+                Dim selectSql = "Select OCampainId From OCampains Where UserId=@UserId and OCampainId=@OCampainId and Status=2"
+                Dim selectCmd As New MySql.Data.MySqlClient.MySqlCommand(selectSql, conn)
+                selectCmd.Parameters.AddWithValue("@OCampainId", sender.EditValue)
+                selectCmd.Parameters.AddWithValue("@UserId", publicitems.AgentNumber)
                 ' The same connection object is opened and closed around each command and reused
                 ' for the delete below.
-                mysqlconn_Test.Open()
-                Dim c As Integer = publicitems.ChkNullToNumber(commands.ExecuteScalar(), 0)
-                mysqlconn_Test.Close()
+                conn.Open()
+                Dim completedCampaignId As Integer = publicitems.ChkNullToNumber(selectCmd.ExecuteScalar(), 0)
+                conn.Close()
 
-                If c > 0 Then
+                If completedCampaignId > 0 Then
 
                     ' The campaign's items are removed before the campaign row itself. Both
                     ' statements run as one command on the same parameters, and the campaign
                     ' delete is again limited to the current agent.
-                    Dim sqlss = "Delete From OCampainItems Where OCampainId=@OCampainId and OCampainItemId>0; " &
+                    Dim deleteSql = "Delete From OCampainItems Where OCampainId=@OCampainId and OCampainItemId>0; " &
                                 "Delete From OCampains Where UserId=@UserId and OCampainId=@OCampainId"
-                    Dim commandz As New MySql.Data.MySqlClient.MySqlCommand(sqlss, mysqlconn_Test)
-                    commandz.Parameters.AddWithValue("@OCampainId", sender.EditValue)
-                    commandz.Parameters.AddWithValue("@UserId", publicitems.AgentNumber)
+                    Dim deleteCmd As New MySql.Data.MySqlClient.MySqlCommand(deleteSql, conn)
+                    deleteCmd.Parameters.AddWithValue("@OCampainId", sender.EditValue)
+                    deleteCmd.Parameters.AddWithValue("@UserId", publicitems.AgentNumber)
 
-                    mysqlconn_Test.Open()
-                    commandz.ExecuteNonQuery()
-                    mysqlconn_Test.Close()
+                    conn.Open()
+                    deleteCmd.ExecuteNonQuery()
+                    conn.Close()
 
                     ' Only the campaign list is reloaded here. Running dialers are not stopped as
                     ' they are in ResetOto.
@@ -127,7 +127,6 @@ Partial Public Class frmMain
                 WaitForm.Show()
                 Application.DoEvents()
                 Try
-                    Dim startdate As Date = Now
                     Dim dt As New DataTable
                     dt.Columns.Add("Agent")
                     dt.Columns.Add("incounttotal", Type.GetType("System.Int32"))
@@ -157,7 +156,7 @@ Partial Public Class frmMain
                     dt.Columns.Add("paymentperf", Type.GetType("System.Decimal"))
                     dt.Columns.Add("paymentperft", Type.GetType("System.Decimal"))
                     Dim config As Model.Dto.Config.UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-                    Dim mysqlconn_Test2 As New MySql.Data.MySqlClient.MySqlConnection("server=" & config.ServerIp & ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=3000;password=YOUR_DB_PASSWORD;Character Set=latin5")
+                    Dim conn As New MySql.Data.MySqlClient.MySqlConnection("server=" & config.ServerIp & ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=3000;password=YOUR_DB_PASSWORD;Character Set=latin5")
                     ' Percentages are computed in SQL. paymentperf is kept promises over due
                     ' promises, e.g. 3 kept and 1 missed gives 75. paymentperft divides the kept
                     ' amount by the amount promised. The kept amount filters on PromiseDate but
@@ -179,7 +178,7 @@ Partial Public Class frmMain
                            & "left join (select count(*) promisecount,sum(PromiseValue) promisesum,AgentNumber from CustomerPromises Where CreatedDate >= @StartDate and CreatedDate <= @EndDate Group By AgentNumber) Promise on usr.extension = Promise.AgentNumber " _
                            & "left join (select count(*) notpaymentcount,sum(PromiseValue) notpaymentsum,AgentNumber from CustomerPromises Where PromiseDate >= @StartDate and PromiseDate <= @EndDate and IsPayed=0 Group By AgentNumber) NotPayed on usr.extension = NotPayed.AgentNumber " _
                            & "left join (select count(*) paymentcount,sum(PayedValue) paymentsum,AgentNumber from CustomerPromises Where PromiseDate >= @StartDate and PromiseDate <= @EndDate and IsPayed=1 Group By AgentNumber) Payment on usr.extension = Payment.AgentNumber Where length(extension) >=3 Group By extension,name"
-                    Dim command2 As New MySql.Data.MySqlClient.MySqlCommand(sqls, mysqlconn_Test2)
+                    Dim command2 As New MySql.Data.MySqlClient.MySqlCommand(sqls, conn)
                     ' The report query can run long, so the connection and command timeouts are
                     ' set far higher than in the delete path. Both values are in seconds.
                     command2.CommandTimeout = 60000
@@ -187,7 +186,7 @@ Partial Public Class frmMain
                     ' twice covers that entire day.
                     command2.Parameters.AddWithValue("@StartDate", frm.txtStartDate.DateTime.ToString("yyyy-MM-dd 00:00:00"))
                     command2.Parameters.AddWithValue("@EndDate", frm.txtEndDate.DateTime.ToString("yyyy-MM-dd 23:59:59"))
-                    mysqlconn_Test2.Open()
+                    conn.Open()
                     Dim dr As MySql.Data.MySqlClient.MySqlDataReader = command2.ExecuteReader
 
                     While dr.Read
@@ -242,7 +241,7 @@ Partial Public Class frmMain
                             log.WriteLog("AgentReportAgent", "", ex.ToString)
                         End Try
                     End While
-                    mysqlconn_Test2.Close()
+                    conn.Close()
 
                     ' Columns are renamed to the Turkish captions shown in the grid. The format
                     ' settings below look columns up by these captions, so a rename here must be

@@ -44,8 +44,7 @@ Partial Public Class frmMain
 
                     dgvReport.Columns.Clear()
                     ' Status becomes the columns, agent the rows and Total the cell values.
-                    Dim dt = PivotTable(DBDS1.Tables(0), 0, 1, 2)
-                    dgReport.DataSource = dt
+                    dgReport.DataSource = PivotTable(DBDS1.Tables(0), 0, 1, 2)
 
                 Catch ex As Exception
                     ' On failure the grid stays empty. The wait form still closes because the
@@ -87,7 +86,7 @@ Partial Public Class frmMain
         ' the grid.
         For Each oRowNewRow As DataRow In oldTable.Rows
             Try
-                Dim oRowPivot = oColPivot.Rows.Add(oRowNewRow.Item(leftCol))
+                oColPivot.Rows.Add(oRowNewRow.Item(leftCol))
             Catch
             End Try
         Next

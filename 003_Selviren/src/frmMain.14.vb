@@ -165,12 +165,12 @@ Partial Public Class frmMain
                         " DATE_FORMAT(calldate, '%d.%m.%Y %H:%i:%S') 'Arama Tarihi', clid 'Görünen Numara', src 'Arayan', dst 'Aranan'" & vbTab & _
                         "from asteriskcdrdb.cdr where (lastapp = 'Dial' OR lastapp = 'Hangup' OR lastapp = 'Voicemail') AND billsec=0 AND " & _
                         "  calldate >= @StartDate AND calldate <= @EndDate and Length(src)>5 Group By src,dst order by calldate desc "
-                    Dim cmd As New MySqlDataAdapter(strsql, conn)
-                    cmd.SelectCommand.CommandTimeout = 60000
-                    cmd.SelectCommand.Parameters.AddWithValue("@StartDate", frm.txtStartDate.DateTime.ToString("yyyy-MM-dd 00:00:00"))
-                    cmd.SelectCommand.Parameters.AddWithValue("@EndDate", frm.txtEndDate.DateTime.ToString("yyyy-MM-dd 23:59:59"))
+                    Dim da As New MySqlDataAdapter(strsql, conn)
+                    da.SelectCommand.CommandTimeout = 60000
+                    da.SelectCommand.Parameters.AddWithValue("@StartDate", frm.txtStartDate.DateTime.ToString("yyyy-MM-dd 00:00:00"))
+                    da.SelectCommand.Parameters.AddWithValue("@EndDate", frm.txtEndDate.DateTime.ToString("yyyy-MM-dd 23:59:59"))
                     Dim ds As New DataSet()
-                    cmd.Fill(ds)
+                    da.Fill(ds)
 
                     dgvReport.Columns.Clear()
 
@@ -230,13 +230,13 @@ Partial Public Class frmMain
                                            "From Customers Inner Join Groups on Groups.GroupId =Customers.GroupId " & _
                                            "Inner Join CustomerPromises on Customers.RecId=CustomerPromises.CustomerId " & _
                                            "Where CustomerPromises.PromiseDate >= @StartDate AND CustomerPromises.PromiseDate <= @EndDate  order by CustomerPromises.AgentNumber "
-                    Dim cmd As New MySqlDataAdapter(strsql, conn)
-                    cmd.SelectCommand.CommandTimeout = 60000
-                    cmd.SelectCommand.Parameters.AddWithValue("@StartDate", frm.txtStartDate.DateTime.ToString("yyyy-MM-dd 00:00:00"))
-                    cmd.SelectCommand.Parameters.AddWithValue("@EndDate", frm.txtEndDate.DateTime.ToString("yyyy-MM-dd 23:59:59"))
+                    Dim da As New MySqlDataAdapter(strsql, conn)
+                    da.SelectCommand.CommandTimeout = 60000
+                    da.SelectCommand.Parameters.AddWithValue("@StartDate", frm.txtStartDate.DateTime.ToString("yyyy-MM-dd 00:00:00"))
+                    da.SelectCommand.Parameters.AddWithValue("@EndDate", frm.txtEndDate.DateTime.ToString("yyyy-MM-dd 23:59:59"))
 
                     Dim ds As New DataSet()
-                    cmd.Fill(ds)
+                    da.Fill(ds)
 
                     dgvReport.Columns.Clear()
 
@@ -297,13 +297,13 @@ Partial Public Class frmMain
                                            "From Customers Inner Join Groups on Groups.GroupId =Customers.GroupId " & _
                                            "Inner Join CustomerPromises on Customers.RecId=CustomerPromises.CustomerId " & _
                                            "Where CustomerPromises.CreatedDate >= @StartDate AND CustomerPromises.CreatedDate <= @EndDate  order by CustomerPromises.AgentNumber "
-                    Dim cmd As New MySqlDataAdapter(strsql, conn)
-                    cmd.SelectCommand.CommandTimeout = 60000
-                    cmd.SelectCommand.Parameters.AddWithValue("@StartDate", frm.txtStartDate.DateTime.ToString("yyyy-MM-dd 00:00:00"))
-                    cmd.SelectCommand.Parameters.AddWithValue("@EndDate", frm.txtEndDate.DateTime.ToString("yyyy-MM-dd 23:59:59"))
+                    Dim da As New MySqlDataAdapter(strsql, conn)
+                    da.SelectCommand.CommandTimeout = 60000
+                    da.SelectCommand.Parameters.AddWithValue("@StartDate", frm.txtStartDate.DateTime.ToString("yyyy-MM-dd 00:00:00"))
+                    da.SelectCommand.Parameters.AddWithValue("@EndDate", frm.txtEndDate.DateTime.ToString("yyyy-MM-dd 23:59:59"))
 
                     Dim ds As New DataSet()
-                    cmd.Fill(ds)
+                    da.Fill(ds)
 
                     dgvReport.Columns.Clear()
 
@@ -421,18 +421,18 @@ Partial Public Class frmMain
                     End If
 
 
-                    Dim cmd As New MySqlDataAdapter(SqlReport, conn)
-                    cmd.SelectCommand.CommandTimeout = 120000
-                    cmd.SelectCommand.Parameters.AddWithValue("@StartDate", frm.txtStartDate.DateTime.ToString("yyyy-MM-dd 00:00:00"))
-                    cmd.SelectCommand.Parameters.AddWithValue("@EndDate", frm.txtEndDate.DateTime.ToString("yyyy-MM-dd 23:59:59"))
+                    Dim da As New MySqlDataAdapter(SqlReport, conn)
+                    da.SelectCommand.CommandTimeout = 120000
+                    da.SelectCommand.Parameters.AddWithValue("@StartDate", frm.txtStartDate.DateTime.ToString("yyyy-MM-dd 00:00:00"))
+                    da.SelectCommand.Parameters.AddWithValue("@EndDate", frm.txtEndDate.DateTime.ToString("yyyy-MM-dd 23:59:59"))
                     ' Every name used in NoteTypeFac must get a value here, or the query fails for
                     ' lack of a parameter.
                     For i As Integer = 0 To NoteTypeValues.Count - 1
-                        cmd.SelectCommand.Parameters.AddWithValue("@NoteType" & i, NoteTypeValues(i))
+                        da.SelectCommand.Parameters.AddWithValue("@NoteType" & i, NoteTypeValues(i))
                     Next
 
                     Dim ds As New DataSet()
-                    cmd.Fill(ds)
+                    da.Fill(ds)
 
                     dgvReport.Columns.Clear()
 

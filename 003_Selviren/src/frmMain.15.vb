@@ -41,7 +41,7 @@ Partial Public Class frmMain
                 dt.Columns.Add("TcknSentSms", Type.GetType("System.String"))
                 dt.Columns.Add("Query118", Type.GetType("System.String"))
                 dt.Columns.Add("QueryByTckn", Type.GetType("System.String"))
-                Dim SingleRow As String
+                Dim agent As String
                 Dim StartTime, FirstCall, LastCall, EndTime, Active, OnPhone, Dnd0, Dnd1, Dnd2, Dnd3, Rejected, Missed, SentSms, TcknSentSms, Query118, QueryByTckn As String
                 Dim selvirenAyar = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
                 Dim conn As New MySqlConnection("server=" & selvirenAyar.ServerIp & ";user=asistan;database=phonebook;port=" & selvirenAyar.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
@@ -68,27 +68,27 @@ Partial Public Class frmMain
                 While reader.Read()
 
                     ' The agent label is "UserId-name".
-                    SingleRow = publicitems.ChkNullString(reader("UserId"), "") & "-" & publicitems.ChkNullString(reader("name"), "")
+                    agent = publicitems.ChkNullString(reader("UserId"), "") & "-" & publicitems.ChkNullString(reader("name"), "")
                     StartTime = publicitems.ChkNullString(reader("StartTime"), "")
                     FirstCall = publicitems.ChkNullString(reader("FirstCall"), "")
                     LastCall = publicitems.ChkNullString(reader("LastCall"), "")
                     EndTime = publicitems.ChkNullString(reader("EndTime"), "")
                     ' The summed status values are treated as whole seconds when building the
                     ' TimeSpan.
-                    Dim sentTime As New TimeSpan(0, 0, publicitems.ChkNullToNumber(reader("Active"), 0))
+                    Dim duration As New TimeSpan(0, 0, publicitems.ChkNullToNumber(reader("Active"), 0))
                     ' Hours include Days*24 so totals over a day keep growing instead of wrapping.
                     ' For example, 90061 seconds is 1 day 01:01:01 and shows as "25:01:01".
-                    Active = String.Format("{0}:{1}:{2}", (sentTime.Hours + (sentTime.Days * 24)).ToString("##0"), sentTime.Minutes.ToString("00"), sentTime.Seconds.ToString("00"))
-                    sentTime = New TimeSpan(0, 0, publicitems.ChkNullToNumber(reader("OnPhone"), 0))
-                    OnPhone = String.Format("{0}:{1}:{2}", (sentTime.Hours + (sentTime.Days * 24)).ToString("##0"), sentTime.Minutes.ToString("00"), sentTime.Seconds.ToString("00"))
-                    sentTime = New TimeSpan(0, 0, publicitems.ChkNullToNumber(reader("Dnd0"), 0))
-                    Dnd0 = String.Format("{0}:{1}:{2}", (sentTime.Hours + (sentTime.Days * 24)).ToString("##0"), sentTime.Minutes.ToString("00"), sentTime.Seconds.ToString("00"))
-                    sentTime = New TimeSpan(0, 0, publicitems.ChkNullToNumber(reader("Dnd1"), 0))
-                    Dnd1 = String.Format("{0}:{1}:{2}", (sentTime.Hours + (sentTime.Days * 24)).ToString("##0"), sentTime.Minutes.ToString("00"), sentTime.Seconds.ToString("00"))
-                    sentTime = New TimeSpan(0, 0, publicitems.ChkNullToNumber(reader("Dnd2"), 0))
-                    Dnd2 = String.Format("{0}:{1}:{2}", (sentTime.Hours + (sentTime.Days * 24)).ToString("##0"), sentTime.Minutes.ToString("00"), sentTime.Seconds.ToString("00"))
-                    sentTime = New TimeSpan(0, 0, publicitems.ChkNullToNumber(reader("Dnd3"), 0))
-                    Dnd3 = String.Format("{0}:{1}:{2}", (sentTime.Hours + (sentTime.Days * 24)).ToString("##0"), sentTime.Minutes.ToString("00"), sentTime.Seconds.ToString("00"))
+                    Active = String.Format("{0}:{1}:{2}", (duration.Hours + (duration.Days * 24)).ToString("##0"), duration.Minutes.ToString("00"), duration.Seconds.ToString("00"))
+                    duration = New TimeSpan(0, 0, publicitems.ChkNullToNumber(reader("OnPhone"), 0))
+                    OnPhone = String.Format("{0}:{1}:{2}", (duration.Hours + (duration.Days * 24)).ToString("##0"), duration.Minutes.ToString("00"), duration.Seconds.ToString("00"))
+                    duration = New TimeSpan(0, 0, publicitems.ChkNullToNumber(reader("Dnd0"), 0))
+                    Dnd0 = String.Format("{0}:{1}:{2}", (duration.Hours + (duration.Days * 24)).ToString("##0"), duration.Minutes.ToString("00"), duration.Seconds.ToString("00"))
+                    duration = New TimeSpan(0, 0, publicitems.ChkNullToNumber(reader("Dnd1"), 0))
+                    Dnd1 = String.Format("{0}:{1}:{2}", (duration.Hours + (duration.Days * 24)).ToString("##0"), duration.Minutes.ToString("00"), duration.Seconds.ToString("00"))
+                    duration = New TimeSpan(0, 0, publicitems.ChkNullToNumber(reader("Dnd2"), 0))
+                    Dnd2 = String.Format("{0}:{1}:{2}", (duration.Hours + (duration.Days * 24)).ToString("##0"), duration.Minutes.ToString("00"), duration.Seconds.ToString("00"))
+                    duration = New TimeSpan(0, 0, publicitems.ChkNullToNumber(reader("Dnd3"), 0))
+                    Dnd3 = String.Format("{0}:{1}:{2}", (duration.Hours + (duration.Days * 24)).ToString("##0"), duration.Minutes.ToString("00"), duration.Seconds.ToString("00"))
 
                     Rejected = publicitems.ChkNullString(reader("Rejected"), "")
                     Missed = publicitems.ChkNullString(reader("Missed"), "")
@@ -100,7 +100,7 @@ Partial Public Class frmMain
                     ' Values go in by position, so this order must match the column order added
                     ' above, not the order of the variable declarations. Active comes before
                     ' LastCall here.
-                    dt.Rows.Add(New Object() {SingleRow, StartTime, FirstCall, Active, OnPhone, Dnd0, Dnd1, Dnd2, Dnd3, LastCall, EndTime, Rejected, Missed, SentSms, TcknSentSms, Query118, QueryByTckn})
+                    dt.Rows.Add(New Object() {agent, StartTime, FirstCall, Active, OnPhone, Dnd0, Dnd1, Dnd2, Dnd3, LastCall, EndTime, Rejected, Missed, SentSms, TcknSentSms, Query118, QueryByTckn})
 
                 End While
                 conn.Close()

@@ -123,18 +123,18 @@ Partial Public Class frmMain
     Private Sub btnExportVoice_Click(sender As Object, e As EventArgs) Handles btnExportVoice.Click
         If dgvVoice.RowCount > 0 Then
             If MessageBox.Show("Toplam : " & dgvVoice.RowCount & " adet ses kaydı dışarıya aktarılacak. Bu işlem uzun sürebilir.", "Aktarma Onayı", MessageBoxButtons.OKCancel) = DialogResult.OK Then
-                Dim fileDialog As New FolderBrowserDialog()
-                Dim res As DialogResult = fileDialog.ShowDialog()
+                Dim folderDialog As New FolderBrowserDialog()
+                Dim res As DialogResult = folderDialog.ShowDialog()
                 If (res = DialogResult.OK) Then
                     ' The active filter expression is logged before any file is written, so the
                     ' audit shows which subset of rows was exported.
                     publicitems.LogDb("Toplu Ses Kaydı Export", "Toplu Ses Kaydı Export Edildi - Toplam Kayıt: " & dgvVoice.RowCount & " Export Edilen Kayıtlar :" & dgvVoice.ActiveFilter.Expression)
-                    Dim FolderName As String = fileDialog.SelectedPath
+                    Dim FolderName As String = folderDialog.SelectedPath
                     If Not Directory.Exists(FolderName) Then
-                        Dim di As DirectoryInfo = Directory.CreateDirectory(FolderName)
+                        Directory.CreateDirectory(FolderName)
                     End If
                     If Not Directory.Exists(FolderName & "\records") Then
-                        Dim di As DirectoryInfo = Directory.CreateDirectory(FolderName & "\records")
+                        Directory.CreateDirectory(FolderName & "\records")
                     End If
                     ' convert.bat runs later with this folder as its working directory, so both
                     ' files must sit here. Copies that already exist are kept.

@@ -69,7 +69,7 @@ Public Class iDialer
                 End If
                 DialerStatus = "Çalışıyor"
                 Dim Ayarlar As Model.Dto.Config.UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-                Dim SqlConnection As New MySqlConnection("server=" & Ayarlar.ServerIp & ";user=asistan;database=phonebook;port=" & Ayarlar.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
+                Dim conn As New MySqlConnection("server=" & Ayarlar.ServerIp & ";user=asistan;database=phonebook;port=" & Ayarlar.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
                 Dim dtsInfo As New DataSet
                 Dim Sql As String
                 ' With CallOwnList set, only that phone column is dialled. Once it has no rows
@@ -81,7 +81,7 @@ Public Class iDialer
                     ' the count is below MaxRetry and the item has no "Başarılı" result.
                     ' Least-called rows come first.
                     Sql = "Select MCampainItemId,MCampainId,CustomerId,FileNo,Name0 'Name',Phone" & CallLists & " 'Phone',Agent,Duration,Result,CallCount" & CallLists & " 'CallCount' FROM MCampainItems Where MCampainId=@MCampainId and (ISNULL(Phone" & CallLists & ")=0 and Phone" & CallLists & "<>'') and CallCount" & CallLists & "<@CallCount and (ISNULL(Result)=1 Or Result <> 'Başarılı') Order by CallCount,MCampainItemId"
-                    Dim adpt As New MySqlDataAdapter(Sql, SqlConnection)
+                    Dim adpt As New MySqlDataAdapter(Sql, conn)
                     adpt.SelectCommand.Parameters.AddWithValue("@MCampainId", CampainId)
                     adpt.SelectCommand.Parameters.AddWithValue("@CallCount", MaxRetry)
                     adpt.Fill(dtsInfo)
@@ -93,7 +93,7 @@ Public Class iDialer
                     ii = 0
                 ElseIf (CallOwnList = -1 And CallLists <= 2) Then
                     Sql = "Select MCampainItemId,MCampainId,CustomerId,FileNo,Name0 'Name',Phone" & CallLists & " 'Phone',Agent,Duration,Result,CallCount" & CallLists & " 'CallCount' FROM MCampainItems Where MCampainId=@MCampainId and (ISNULL(Phone" & CallLists & ")=0 and Phone" & CallLists & "<>'') and CallCount" & CallLists & "<@CallCount and (ISNULL(Result)=1 Or Result <> 'Başarılı') Order by CallCount,MCampainItemId"
-                    Dim adpt As New MySqlDataAdapter(Sql, SqlConnection)
+                    Dim adpt As New MySqlDataAdapter(Sql, conn)
                     adpt.SelectCommand.Parameters.AddWithValue("@MCampainId", CampainId)
                     adpt.SelectCommand.Parameters.AddWithValue("@CallCount", MaxRetry)
                     adpt.Fill(dtsInfo)
@@ -255,17 +255,17 @@ b1:
     Private Sub ErrorRecordM(ByVal CampainType As String, ByVal CallLists As Integer, ByVal RecordId As Integer, ByVal Result As String, ByVal Duration As Integer, ByVal Agent As Integer)
         Try
             Dim Ayarlar As Model.Dto.Config.UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-            Dim SqlConnection As New MySqlConnection("server=" & Ayarlar.ServerIp & ";user=asistan;database=phonebook;port=" & Ayarlar.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
-            SqlConnection.Open()
+            Dim conn As New MySqlConnection("server=" & Ayarlar.ServerIp & ";user=asistan;database=phonebook;port=" & Ayarlar.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
+            conn.Open()
             Dim commandString As String = "Update MCampainItems Set Result=@Result,Duration=@Duration,CallCount" & CallLists & "=(CallCount" & CallLists & "+1),CallDate=@CallDate Where MCampainItemId=@RecordId;"
-            Dim cmd As New MySqlCommand(commandString, SqlConnection)
+            Dim cmd As New MySqlCommand(commandString, conn)
             cmd.Parameters.AddWithValue("@Result", Result)
             cmd.Parameters.AddWithValue("@Duration", Duration)
             ' Sent as text in MySQL's datetime layout.
             cmd.Parameters.AddWithValue("@CallDate", Now.ToString("yyyy-MM-dd HH:mm:ss"))
             cmd.Parameters.AddWithValue("@RecordId", RecordId)
             cmd.ExecuteNonQuery()
-            SqlConnection.Close()
+            conn.Close()
         Catch ex As Exception
             Dim Log As New Logger
             Log.WriteLog("ErrorRecordM", CampainType & "," & CallLists & "," & RecordId & "," & Result & "," & Duration & "," & Agent, ex.ToString)
@@ -275,16 +275,16 @@ b1:
     Private Sub CampainFinished(ByVal CampainId As String)
         Try
             Dim Ayarlar As Model.Dto.Config.UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-            Dim SqlConnection As New MySqlConnection("server=" & Ayarlar.ServerIp & ";user=asistan;database=phonebook;port=" & Ayarlar.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
-            SqlConnection.Open()
+            Dim conn As New MySqlConnection("server=" & Ayarlar.ServerIp & ";user=asistan;database=phonebook;port=" & Ayarlar.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
+            conn.Open()
             ' Only a row whose UserId equals AgentNumber is closed. Another user's campaign
             ' stays unchanged.
             Dim commandString As String = "Update MCampains Set Status=2 Where UserId=@UserId and MCampainId=@MCampainId"
-            Dim cmd As New MySqlCommand(commandString, SqlConnection)
+            Dim cmd As New MySqlCommand(commandString, conn)
             cmd.Parameters.AddWithValue("@MCampainId", CampainId)
             cmd.Parameters.AddWithValue("@UserId", AgentNumber)
             cmd.ExecuteNonQuery()
-            SqlConnection.Close()
+            conn.Close()
         Catch ex As Exception
             Dim Log As New Logger
             Log.WriteLog("CampainFinished", CampainId, ex.ToString)

@@ -75,7 +75,7 @@ Partial Public Class frmMain
         LoadLayout()
         ' Registered only at the end of the constructor, so earlier exceptions do not reach this
         ' handler.
-        AddHandler Application.ThreadException, AddressOf Form1_UIThreadException
+        AddHandler Application.ThreadException, AddressOf frmMain_UIThreadException
         AddHandler AppDomain.CurrentDomain.UnhandledException, AddressOf CurrentDomain_UnhandledException
 
         Me.Text = "Selviren Yönetim s" & publicitems._Version & " (" & publicitems.AgentNumber & ")"
@@ -137,7 +137,7 @@ Partial Public Class frmMain
 
         End Try
     End Sub
-    Private Sub Form1_UIThreadException(ByVal sender As Object, ByVal e As ThreadExceptionEventArgs)
+    Private Sub frmMain_UIThreadException(ByVal sender As Object, ByVal e As ThreadExceptionEventArgs)
         log.WriteLog("CrashUI", "", e.Exception.ToString)
         Application.Exit()
     End Sub
@@ -218,7 +218,7 @@ Partial Public Class frmMain
             dgvCustomers.ActiveFilter.Add(item)
         Next
     End Sub
-    Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles btnLoadExport.Click
+    Private Sub btnLoadExport_Click(sender As Object, e As EventArgs) Handles btnLoadExport.Click
         ' Restoring the XML replaces the active filter as well, so the current filter is cloned
         ' first and its conditions are added back afterwards. This way the export columns apply to
         ' the same rows.
@@ -233,7 +233,7 @@ Partial Public Class frmMain
     ''' The filter is cleared before saving so the export layout keeps only columns and formatting,
     ''' not the rows picked now. The grid itself is left unfiltered after this click.
     ''' </summary>
-    Private Sub SimpleButton2_Click(sender As Object, e As EventArgs) Handles btnSaveExport.Click
+    Private Sub btnSaveExport_Click(sender As Object, e As EventArgs) Handles btnSaveExport.Click
         dgvCustomers.ActiveFilter.Clear()
         dgvCustomers.SaveLayoutToXml(Application.StartupPath & "\data\export.xml")
     End Sub

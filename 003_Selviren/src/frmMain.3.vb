@@ -30,25 +30,25 @@ Partial Public Class frmMain
         wf.Show()
 
         Dim con As MySql.Data.MySqlClient.MySqlConnection
-        Dim ssqll As String
-        Dim cmdd As MySql.Data.MySqlClient.MySqlCommand
-        Dim myReaderr As MySql.Data.MySqlClient.MySqlDataReader
+        Dim probeSql As String
+        Dim probeCmd As MySql.Data.MySqlClient.MySqlCommand
+        Dim probeReader As MySql.Data.MySqlClient.MySqlDataReader
         con = New MySql.Data.MySqlClient.MySqlConnection("server=" & cfg.ServerIp & ";user=asistan;database=phonebook;port=" &
                                                       cfg.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
         ' The WHERE 0=1 probe returns no rows but still fails when the UserTCKN column is missing,
         ' so it checks the schema without reading any data.
-        ssqll = "Select UserTCKN from CrmUsers Where 0=1"
-        cmdd = New MySql.Data.MySqlClient.MySqlCommand(ssqll, con)
+        probeSql = "Select UserTCKN from CrmUsers Where 0=1"
+        probeCmd = New MySql.Data.MySqlClient.MySqlCommand(probeSql, con)
         ' The connection is opened outside the Try, so an unreachable server throws straight out
         ' of Load before any tab is set up.
         con.Open()
         Try
 
-            myReaderr = cmdd.ExecuteReader()
+            probeReader = probeCmd.ExecuteReader()
         Catch
-            Dim sqli As String = "Alter Table CrmUsers Add Column UserTCKN varchar(11) null;"
-            Dim cmdq As New MySql.Data.MySqlClient.MySqlCommand(sqli, con)
-            cmdq.ExecuteNonQuery()
+            Dim alterSql As String = "Alter Table CrmUsers Add Column UserTCKN varchar(11) null;"
+            Dim alterCmd As New MySql.Data.MySqlClient.MySqlCommand(alterSql, con)
+            alterCmd.ExecuteNonQuery()
         End Try
         con.Close()
 
@@ -105,36 +105,21 @@ Partial Public Class frmMain
         ' DoEvents lets the wait form and its message repaint before each blocking step, since
         ' Load runs on the UI thread.
         Application.DoEvents()
-        Dim t0 As Boolean
-        Dim t1 As Boolean
-        Dim t2 As Boolean
-        Dim t3 As Boolean
-        Dim t4 As Boolean
-        Dim t5 As Boolean
-        Dim t6 As Boolean
 
-        t0 = tabMenu.TabPages(0).PageVisible
-        t1 = tabMenu.TabPages(1).PageVisible
-        t2 = tabMenu.TabPages(2).PageVisible
-        t3 = tabMenu.TabPages(3).PageVisible
-        t4 = tabMenu.TabPages(4).PageVisible
-        t5 = tabMenu.TabPages(5).PageVisible
-        t6 = tabMenu.TabPages(6).PageVisible
-
-        ' Pages 7 and 8 are the message and call campaign tabs. The Asterisk connection is made
+        ' Tab4 and Tab5 are the message and call campaign tabs. The Asterisk connection is made
         ' before either campaign list is filled, and only when at least one of those tabs is
         ' visible.
-        If tabMenu.TabPages(7).PageVisible = True Or tabMenu.TabPages(8).PageVisible = True Then
+        If Tab4.PageVisible = True Or Tab5.PageVisible = True Then
             wf.lblmsg.Text = "Asterisk Bağlantısı kuruluyor."
             Application.DoEvents()
             InitAsteriskManager()
         End If
-        If tabMenu.TabPages(7).PageVisible = True Then
+        If Tab4.PageVisible = True Then
             wf.lblmsg.Text = "Mesaj Kampanyaları Yükleniyor."
             Application.DoEvents()
             FillIvrs()
         End If
-        If tabMenu.TabPages(8).PageVisible = True Then
+        If Tab5.PageVisible = True Then
             wf.lblmsg.Text = "Arama Kampanyaları Yükleniyor."
             Application.DoEvents()
             FillOtoCalls()
@@ -143,14 +128,14 @@ Partial Public Class frmMain
         ' The timers are enabled only after both fills have returned, so no tick can run during
         ' loading. This block depends on the page visibility set by the AdminTabs loop above, so
         ' it must stay below that loop.
-        If tabMenu.TabPages(7).PageVisible = True Then
+        If Tab4.PageVisible = True Then
             wf.lblmsg.Text = "Mesaj Kampanyaları Başlatılıyor."
             Application.DoEvents()
             tmrIvrStatus.Enabled = True
             tmrIvr.Enabled = True
         End If
 
-        If tabMenu.TabPages(8).PageVisible = True Then
+        If Tab5.PageVisible = True Then
             wf.lblmsg.Text = "Arama Kampanyaları Başlatılıyor."
             Application.DoEvents()
             tmrOtoStatus.Enabled = True

@@ -315,20 +315,20 @@ Partial Public Class frmMain
         cmd.Parameters.AddWithValue("@UserId", publicitems.AgentNumber)
         Dim reader As MySqlDataReader = cmd.ExecuteReader
         While reader.Read
-            Dim isDialer As New iDialer
+            Dim ivrDialer As New iDialer
             Dim campainName As String = CStr(reader("CampainName"))
-            isDialer.CampainName = CStr(reader("CampainName"))
-            isDialer.CampainId = CInt(reader("MCampainId"))
-            isDialer.StartDate = CDate(reader("StartDate"))
-            isDialer.EndDate = CDate(reader("EndDate"))
-            isDialer.StartTime = CInt(reader("StartHour"))
-            isDialer.EndTime = CInt(reader("EndHour"))
-            isDialer.Trunk = CStr(reader("Trunk"))
-            isDialer.Queue = CStr(reader("Queue"))
-            isDialer.MaxChannel = CInt(reader("MaxChannel"))
-            isDialer.MaxRetry = CInt(reader("MaxRetry"))
+            ivrDialer.CampainName = CStr(reader("CampainName"))
+            ivrDialer.CampainId = CInt(reader("MCampainId"))
+            ivrDialer.StartDate = CDate(reader("StartDate"))
+            ivrDialer.EndDate = CDate(reader("EndDate"))
+            ivrDialer.StartTime = CInt(reader("StartHour"))
+            ivrDialer.EndTime = CInt(reader("EndHour"))
+            ivrDialer.Trunk = CStr(reader("Trunk"))
+            ivrDialer.Queue = CStr(reader("Queue"))
+            ivrDialer.MaxChannel = CInt(reader("MaxChannel"))
+            ivrDialer.MaxRetry = CInt(reader("MaxRetry"))
             ' A null CallOwnList becomes -1.
-            isDialer.CallOwnList = CType(publicitems.ChkNullToNumber(reader("CallOwnList"), -1), Integer)
+            ivrDialer.CallOwnList = CType(publicitems.ChkNullToNumber(reader("CallOwnList"), -1), Integer)
             ' A campaign already in iDialers is skipped, so each campaign gets one dialer thread
             ' per day. The object built above is then discarded.
             For i = 0 To iDialers.Count - 1
@@ -337,9 +337,9 @@ Partial Public Class frmMain
                 End If
             Next
             ' All dialers share this form's single manager connection.
-            isDialer.manager = manager
-            iDialers.Add(isDialer)
-            Dim thdial As Thread = New Thread(AddressOf isDialer.Start)
+            ivrDialer.manager = manager
+            iDialers.Add(ivrDialer)
+            Dim thdial As Thread = New Thread(AddressOf ivrDialer.Start)
             thdial.Start()
             ' This log entry is written only when a new dialer thread is started.
             publicitems.LogDb("Ivr Kampanyası Başlatıldı", "Ivr Kampanyası :" & campainName)

@@ -47,7 +47,7 @@ Partial Public Class frmMain
         Do While reader.Read
             Dim oto_ As oDialer = New oDialer
 
-            Dim campDet As String = reader("CampainName")
+            Dim campaignName As String = reader("CampainName")
             oto_.CampainName = reader("CampainName")
             oto_.CampainId = reader("OCampainId")
 
@@ -78,7 +78,7 @@ Partial Public Class frmMain
             oDialers.Add(oto_)
             Dim oTh As Threading.Thread = New Threading.Thread(AddressOf oto_.Start)
             oTh.Start()
-            LogDb("Otomatik Arama Kampanyası Başlatıldı", "Otomatik Arama Kampanyası :" & campDet)
+            LogDb("Otomatik Arama Kampanyası Başlatıldı", "Otomatik Arama Kampanyası :" & campaignName)
 devam_:
         Loop
         reader.Close()
@@ -446,15 +446,15 @@ devam_:
         End Try
     End Sub
 
-    Private Shared Sub DeleteRecords(RecId As Integer, con As MySql.Data.MySqlClient.MySqlConnection, sql As String)
+    Private Shared Sub DeleteRecords(groupId As Integer, con As MySql.Data.MySqlClient.MySqlConnection, sql As String)
         Dim comm = New MySql.Data.MySqlClient.MySqlCommand(sql, con)
-        comm.Parameters.AddWithValue("@GroupId", RecId)
+        comm.Parameters.AddWithValue("@GroupId", groupId)
         ' Integer.MaxValue seconds leaves large group deletions effectively unbounded in time.
         comm.CommandTimeout = Integer.MaxValue
         ' A start entry with no matching "silindi" entry shows which statement did not finish.
-        Serilog.Log.Information("DeleteRecords {Sql} {RecId} ", sql, RecId)
+        Serilog.Log.Information("DeleteRecords {Sql} {RecId} ", sql, groupId)
         comm.ExecuteNonQuery()
-        Serilog.Log.Information("DeleteRecords silindi {Sql} {RecId} ", sql, RecId)
+        Serilog.Log.Information("DeleteRecords silindi {Sql} {RecId} ", sql, groupId)
     End Sub
 
 #End Region

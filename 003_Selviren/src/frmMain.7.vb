@@ -217,11 +217,9 @@ Partial Public Class frmMain
             Dim sql As String = "SELECT Customers.RecId,Customers.GroupId,Customers.FileNo,Customers.FileAccount,Customers.FileDate,Customers.FileType,Customers.FileStatus,Customers.FileStatus2,Customers.FileCloseDate,Customers.Phone0,Customers.Phone1,Customers.Phone2,Customers.Name0,Customers.SentSms,Customers.Phone3,Customers.Name3,Customers.Phone4,Customers.Name4,Customers.Phone5,Customers.Name5,Customers.CreatedDate,Customers.NextCallDate,Customers.LastCallDate,Customers.LastCallExt,Customers.Note,Customers.Note2,Customers.MessageCount,Customers.CallCount,Customers.PromiseDate,Customers.PromiseValue,Customers.PromiseAgent,Customers.Agent,Customers.Ssk,Customers.Total,Customers.City,Customers.Phone0Checked,Customers.UyapChecked,Customers.EsasNo,Customers.IcraDairesi,Customers.UyapCheckResult,Customers.UyapCheckedDate,Groups.GroupName,Customers.TcNo,Customers.BirthDate,Customers.FatherName,Customers.MotherName,Customers.AracAktif ,Customers.SgkAktif ,Customers.BagKurAktif ,Customers.EmekliAktif ,Customers.KamuSgkAktif,Customers.RotatedDate,TebligatDurumu,TebligatTarihi,EkAlan1,EkAlan2,EkAlan3,FileCompany    FROM Customers Left Join Groups on Customers.GroupId=Groups.GroupId  where Phone0 like '05%' "
             Dim dataAdapter As New MySqlDataAdapter(sql, conn)
             dataAdapter.SelectCommand.CommandTimeout = 6000
-            Dim table As DataTable
             Dim ds As New DataSet
             dataAdapter.Fill(ds)
-            table = ds.Tables(0)
-            dgSms.DataSource = table
+            dgSms.DataSource = ds.Tables(0)
             If dgSms.Views(0).RowCount > 0 Then
                 btnSendSms.Enabled = True
             Else
@@ -248,7 +246,7 @@ Partial Public Class frmMain
                 frm.lblMsg.Text = "Toplam : " & dgvSms.RowCount & " SMS gönderilecek."
                 If frm.ShowDialog() = DialogResult.OK Then
                     LogDb("Toplu Sms Gönderme", "Toplu Sms Gönderildi - Gönderilen Toplam Sms: " & dgvSms.RowCount & " Sms Gönderilen Kayıtlar :" & dgvSms.ActiveFilter.Expression)
-                    Dim customers As New SmsService.ArrayOfString
+                    Dim numbers As New SmsService.ArrayOfString
                     Dim messages As New SmsService.ArrayOfString
 
                     For i As Integer = 0 To dgvSms.RowCount - 1
@@ -257,7 +255,7 @@ Partial Public Class frmMain
                             Dim phone As String = ChkNullString(dgvSms.GetRowCellValue(i, "Phone0"), "")
                             Dim name As String = ChkNullString(dgvSms.GetRowCellValue(i, "Name0"), "")
                             Dim message As String = Replace(Replace(frm.txtMessage.Text, "[FileNo]", fileNo), "[Name]", name)
-                            customers.Add(phone)
+                            numbers.Add(phone)
                             messages.Add(message)
                         Catch ex As Exception
                             Serilog.Log.Error(ex, "Gönderilecek sms hazırlanırken hata oluştu")
@@ -265,7 +263,7 @@ Partial Public Class frmMain
                     Next
                     Dim smsClient As New SmsService.SmsService2SoapClient("SmsService2Soap", "http://api.dranetra.com.tr/SmsService2.asmx")
                     smsClient.ChannelFactory.Endpoint.Binding.SendTimeout = TimeSpan.FromMinutes(10)
-                    Dim result As String = smsClient.SendSmsOneToOne(SmsUserName, SmsPassword, frm.txtHeader.Text, customers, messages, "Yönetim")
+                    Dim result As String = smsClient.SendSmsOneToOne(SmsUserName, SmsPassword, frm.txtHeader.Text, numbers, messages, "Yönetim")
                     Serilog.Log.Information("Smsler apiye aktarıldı")
                     If result.Contains("OK") Then
                         For i As Integer = 0 To dgvSms.RowCount - 1
@@ -331,8 +329,8 @@ Partial Public Class frmMain
     Private Sub btnGetSmsBalance_Click(sender As Object, e As EventArgs) Handles btnGetSmsBalance.Click
         Try
             Dim smsClient As New SmsService.SmsService2SoapClient("SmsService2Soap", "http://api.dranetra.com.tr/SmsService2.asmx")
-            Dim average As String = smsClient.GetBalance(smsUserName, smsPassword)
-            MessageBox.Show("Kalan Kredi : " & average, "Bilgi", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Dim kalanKredi As String = smsClient.GetBalance(smsUserName, smsPassword)
+            MessageBox.Show("Kalan Kredi : " & kalanKredi, "Bilgi", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
             MessageBox.Show("Hata : " & ex.ToString, "Hata", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try

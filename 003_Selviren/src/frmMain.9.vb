@@ -24,27 +24,27 @@ Partial Public Class frmMain
                     Dim stcknMessageTurkcell = ""
                     If publicItems.TcknTurkcellHeader <> "" Then
 
-                        Dim stcknsms12 As String = String.Empty
-                        stcknsms12 += ("<Submit xmlns:i=""http://www.w3.org/2001/XMLSchema-instance"" xmlns=""TckApi"">")
-                        stcknsms12 += ("<Credential>")
-                        stcknsms12 = stcknsms12 & "<Password>" & publicItems.TcknSmsPassword & "</Password>"
-                        stcknsms12 = stcknsms12 & "<Username>" & publicItems.TcknSmsUserName & "</Username>"
-                        stcknsms12 += ("</Credential>")
-                        stcknsms12 = stcknsms12 & "<From>" & System.Security.SecurityElement.Escape(publicItems.TcknTurkcellHeader) & "</From>"
-                        stcknsms12 = stcknsms12 & "<Message>" & System.Security.SecurityElement.Escape(CStr(row("Message"))) & "</Message>"
-                        stcknsms12 += ("<Note></Note>")
-                        stcknsms12 += ("<Operator>Turkcell</Operator>")
-                        stcknsms12 += ("<ScheduledDeliveryTime i:nil=""true"" />")
-                        stcknsms12 += ("<To xmlns:d2p1=""http://schemas.microsoft.com/2003/10/Serialization/Arrays"">")
-                        stcknsms12 = stcknsms12 & "<d2p1:string>" & System.Security.SecurityElement.Escape(CStr(row("TcNo"))) & "</d2p1:string>"
-                        stcknsms12 += ("</To>")
-                        stcknsms12 += ("</Submit>")
+                        Dim turkcellXml As String = String.Empty
+                        turkcellXml += ("<Submit xmlns:i=""http://www.w3.org/2001/XMLSchema-instance"" xmlns=""TckApi"">")
+                        turkcellXml += ("<Credential>")
+                        turkcellXml = turkcellXml & "<Password>" & publicItems.TcknSmsPassword & "</Password>"
+                        turkcellXml = turkcellXml & "<Username>" & publicItems.TcknSmsUserName & "</Username>"
+                        turkcellXml += ("</Credential>")
+                        turkcellXml = turkcellXml & "<From>" & System.Security.SecurityElement.Escape(publicItems.TcknTurkcellHeader) & "</From>"
+                        turkcellXml = turkcellXml & "<Message>" & System.Security.SecurityElement.Escape(CStr(row("Message"))) & "</Message>"
+                        turkcellXml += ("<Note></Note>")
+                        turkcellXml += ("<Operator>Turkcell</Operator>")
+                        turkcellXml += ("<ScheduledDeliveryTime i:nil=""true"" />")
+                        turkcellXml += ("<To xmlns:d2p1=""http://schemas.microsoft.com/2003/10/Serialization/Arrays"">")
+                        turkcellXml = turkcellXml & "<d2p1:string>" & System.Security.SecurityElement.Escape(CStr(row("TcNo"))) & "</d2p1:string>"
+                        turkcellXml += ("</To>")
+                        turkcellXml += ("</Submit>")
                         Dim sXmlRetun As String = ""
                         Dim tcknrequest = CType(WebRequest.Create("http://tckn.barabut.com/xml/syncreply/Submit"), HttpWebRequest)
                         tcknrequest.Method = "POST"
                         tcknrequest.ContentType = "application/xml"
                         Dim tw = New StreamWriter(tcknrequest.GetRequestStream())
-                        tw.Write(stcknsms12)
+                        tw.Write(turkcellXml)
                         tw.Flush()
                         tw.Close()
                         Dim tresponse As HttpWebResponse = CType(tcknrequest.GetResponse(), HttpWebResponse)
@@ -66,27 +66,27 @@ Partial Public Class frmMain
                     Dim stcknMessageVodafone = ""
                     If publicItems.TcknVodafoneHeader <> "" Then
 
-                        Dim stcknsms12v As String = String.Empty
-                        stcknsms12v += ("<Submit xmlns:i=""http://www.w3.org/2001/XMLSchema-instance"" xmlns=""TckApi"">")
-                        stcknsms12v += ("<Credential>")
-                        stcknsms12v = stcknsms12v & "<Password>" & publicItems.TcknSmsPassword & "</Password>"
-                        stcknsms12v = stcknsms12v & "<Username>" & publicItems.TcknSmsUserName & "</Username>"
-                        stcknsms12v += ("</Credential>")
-                        stcknsms12v = stcknsms12v & "<From>" & System.Security.SecurityElement.Escape(publicItems.TcknVodafoneHeader) & "</From>"
-                        stcknsms12v = stcknsms12v & "<Message>" & System.Security.SecurityElement.Escape(CStr(row("Message"))) & "</Message>"
-                        stcknsms12v += ("<Note></Note>")
-                        stcknsms12v += ("<Operator>Vodafone</Operator>")
-                        stcknsms12v += ("<ScheduledDeliveryTime i:nil=""true"" />")
-                        stcknsms12v += ("<To xmlns:d2p1=""http://schemas.microsoft.com/2003/10/Serialization/Arrays"">")
-                        stcknsms12v = stcknsms12v & "<d2p1:string>" & System.Security.SecurityElement.Escape(CStr(row("TcNo"))) & "</d2p1:string>"
-                        stcknsms12v += ("</To>")
-                        stcknsms12v += ("</Submit>")
+                        Dim vodafoneXml As String = String.Empty
+                        vodafoneXml += ("<Submit xmlns:i=""http://www.w3.org/2001/XMLSchema-instance"" xmlns=""TckApi"">")
+                        vodafoneXml += ("<Credential>")
+                        vodafoneXml = vodafoneXml & "<Password>" & publicItems.TcknSmsPassword & "</Password>"
+                        vodafoneXml = vodafoneXml & "<Username>" & publicItems.TcknSmsUserName & "</Username>"
+                        vodafoneXml += ("</Credential>")
+                        vodafoneXml = vodafoneXml & "<From>" & System.Security.SecurityElement.Escape(publicItems.TcknVodafoneHeader) & "</From>"
+                        vodafoneXml = vodafoneXml & "<Message>" & System.Security.SecurityElement.Escape(CStr(row("Message"))) & "</Message>"
+                        vodafoneXml += ("<Note></Note>")
+                        vodafoneXml += ("<Operator>Vodafone</Operator>")
+                        vodafoneXml += ("<ScheduledDeliveryTime i:nil=""true"" />")
+                        vodafoneXml += ("<To xmlns:d2p1=""http://schemas.microsoft.com/2003/10/Serialization/Arrays"">")
+                        vodafoneXml = vodafoneXml & "<d2p1:string>" & System.Security.SecurityElement.Escape(CStr(row("TcNo"))) & "</d2p1:string>"
+                        vodafoneXml += ("</To>")
+                        vodafoneXml += ("</Submit>")
                         Dim sXmlRetun As String = ""
                         Dim tcknrequest = CType(WebRequest.Create("http://tckn.barabut.com/xml/syncreply/Submit"), HttpWebRequest)
                         tcknrequest.Method = "POST"
                         tcknrequest.ContentType = "application/xml"
                         Dim tw = New StreamWriter(tcknrequest.GetRequestStream())
-                        tw.Write(stcknsms12v)
+                        tw.Write(vodafoneXml)
                         tw.Flush()
                         tw.Close()
                         Dim tresponse As HttpWebResponse = CType(tcknrequest.GetResponse(), HttpWebResponse)
@@ -110,27 +110,27 @@ Partial Public Class frmMain
                     Dim stcknMessageAvea = ""
                     If publicItems.TcknAveaHeader <> "" Then
 
-                        Dim stcknsms12a As String = String.Empty
-                        stcknsms12a += ("<Submit xmlns:i=""http://www.w3.org/2001/XMLSchema-instance"" xmlns=""TckApi"">")
-                        stcknsms12a += ("<Credential>")
-                        stcknsms12a = stcknsms12a & "<Password>" & publicItems.TcknSmsPassword & "</Password>"
-                        stcknsms12a = stcknsms12a & "<Username>" & publicItems.TcknSmsUserName & "</Username>"
-                        stcknsms12a += ("</Credential>")
-                        stcknsms12a = stcknsms12a & "<From>" & System.Security.SecurityElement.Escape(publicItems.TcknAveaHeader) & "</From>"
-                        stcknsms12a = stcknsms12a & "<Message>" & System.Security.SecurityElement.Escape(CStr(row("Message"))) & "</Message>"
-                        stcknsms12a += ("<Note></Note>")
-                        stcknsms12a += ("<Operator>Avea</Operator>")
-                        stcknsms12a += ("<ScheduledDeliveryTime i:nil=""true"" />")
-                        stcknsms12a += ("<To xmlns:d2p1=""http://schemas.microsoft.com/2003/10/Serialization/Arrays"">")
-                        stcknsms12a = stcknsms12a & "<d2p1:string>" & System.Security.SecurityElement.Escape(CStr(row("TcNo"))) & "</d2p1:string>"
-                        stcknsms12a += ("</To>")
-                        stcknsms12a += ("</Submit>")
+                        Dim aveaXml As String = String.Empty
+                        aveaXml += ("<Submit xmlns:i=""http://www.w3.org/2001/XMLSchema-instance"" xmlns=""TckApi"">")
+                        aveaXml += ("<Credential>")
+                        aveaXml = aveaXml & "<Password>" & publicItems.TcknSmsPassword & "</Password>"
+                        aveaXml = aveaXml & "<Username>" & publicItems.TcknSmsUserName & "</Username>"
+                        aveaXml += ("</Credential>")
+                        aveaXml = aveaXml & "<From>" & System.Security.SecurityElement.Escape(publicItems.TcknAveaHeader) & "</From>"
+                        aveaXml = aveaXml & "<Message>" & System.Security.SecurityElement.Escape(CStr(row("Message"))) & "</Message>"
+                        aveaXml += ("<Note></Note>")
+                        aveaXml += ("<Operator>Avea</Operator>")
+                        aveaXml += ("<ScheduledDeliveryTime i:nil=""true"" />")
+                        aveaXml += ("<To xmlns:d2p1=""http://schemas.microsoft.com/2003/10/Serialization/Arrays"">")
+                        aveaXml = aveaXml & "<d2p1:string>" & System.Security.SecurityElement.Escape(CStr(row("TcNo"))) & "</d2p1:string>"
+                        aveaXml += ("</To>")
+                        aveaXml += ("</Submit>")
                         Dim sXmlRetun As String = ""
                         Dim tcknrequest = CType(WebRequest.Create("http://tckn.barabut.com/xml/syncreply/Submit"), HttpWebRequest)
                         tcknrequest.Method = "POST"
                         tcknrequest.ContentType = "application/xml"
                         Dim tw = New StreamWriter(tcknrequest.GetRequestStream())
-                        tw.Write(stcknsms12a)
+                        tw.Write(aveaXml)
                         tw.Flush()
                         tw.Close()
                         Dim tresponse As HttpWebResponse = CType(tcknrequest.GetResponse(), HttpWebResponse)
@@ -154,28 +154,28 @@ Partial Public Class frmMain
                         'noteleri ekle.
                         Dim uygulamaAyar = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
                         Dim mysqlconnection2 = New MySqlConnection("server=" & uygulamaAyar.ServerIp & ";user=asistan;database=phonebook;port=" & uygulamaAyar.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
-                        Dim mySqlCommand22 = New MySqlCommand("INSERT INTO CustomerNotes(CustomerId,FileAccount,Agent,AgentNumber,Note,Phone,IsPhoneCall,NoteType,TmsgId,VmsgId,AmsgId,TProviderId) Values(@CustomerId,@FileAccount,@Agent,@AgentNumber,@Note,@Phone,1,3,@TmsgId,@VmsgId,@AmsgId,@TProviderId)", mysqlconnection2)
-                        mySqlCommand22.Parameters.AddWithValue("@CustomerId", row("RecId"))
-                        mySqlCommand22.Parameters.AddWithValue("@FileAccount", row("FileAccount"))
-                        mySqlCommand22.Parameters.AddWithValue("@Agent", publicItems.AgentName)
-                        mySqlCommand22.Parameters.AddWithValue("@AgentNumber", publicItems.AgentNumber)
-                        mySqlCommand22.Parameters.AddWithValue("@Note", "SMS Gönderildi - TCKN : " & row("TcNo") & " " & vbNewLine & row("Message"))
-                        mySqlCommand22.Parameters.AddWithValue("@Phone", row("TcNo"))
-                        mySqlCommand22.Parameters.AddWithValue("@TmsgId", stcknMessageTurkcell)
-                        mySqlCommand22.Parameters.AddWithValue("@VmsgId", stcknMessageVodafone)
-                        mySqlCommand22.Parameters.AddWithValue("@AmsgId", stcknMessageAvea)
-                        mySqlCommand22.Parameters.AddWithValue("@TProviderId", publicItems.TcknProviderId)
+                        Dim insertNoteCmd = New MySqlCommand("INSERT INTO CustomerNotes(CustomerId,FileAccount,Agent,AgentNumber,Note,Phone,IsPhoneCall,NoteType,TmsgId,VmsgId,AmsgId,TProviderId) Values(@CustomerId,@FileAccount,@Agent,@AgentNumber,@Note,@Phone,1,3,@TmsgId,@VmsgId,@AmsgId,@TProviderId)", mysqlconnection2)
+                        insertNoteCmd.Parameters.AddWithValue("@CustomerId", row("RecId"))
+                        insertNoteCmd.Parameters.AddWithValue("@FileAccount", row("FileAccount"))
+                        insertNoteCmd.Parameters.AddWithValue("@Agent", publicItems.AgentName)
+                        insertNoteCmd.Parameters.AddWithValue("@AgentNumber", publicItems.AgentNumber)
+                        insertNoteCmd.Parameters.AddWithValue("@Note", "SMS Gönderildi - TCKN : " & row("TcNo") & " " & vbNewLine & row("Message"))
+                        insertNoteCmd.Parameters.AddWithValue("@Phone", row("TcNo"))
+                        insertNoteCmd.Parameters.AddWithValue("@TmsgId", stcknMessageTurkcell)
+                        insertNoteCmd.Parameters.AddWithValue("@VmsgId", stcknMessageVodafone)
+                        insertNoteCmd.Parameters.AddWithValue("@AmsgId", stcknMessageAvea)
+                        insertNoteCmd.Parameters.AddWithValue("@TProviderId", publicItems.TcknProviderId)
                         Serilog.Log.Information("Tckn Sms gönderildi not ekleniyor  3009 {CustomerId} {FileAccount} {Agent} {AgentNumber} {Note} {Phone} {TmsgId} {VmsgId} {AmsgId} {TProviderId}", row("RecId"), row("FileAccount"), publicItems.AgentName, publicItems.AgentNumber, "SMS Gönderildi - TCKN : " & row("TcNo") & " " & vbNewLine & row("Message"), row("TcNo"), stcknMessageTurkcell, stcknMessageVodafone, stcknMessageAvea, publicItems.TcknProviderId)
                         mysqlconnection2.Open()
-                        mySqlCommand22.ExecuteNonQuery()
+                        insertNoteCmd.ExecuteNonQuery()
                         mysqlconnection2.Close()
                         Serilog.Log.Information("Tckn Sms gönderildi not eklendi  3009 {CustomerId} {FileAccount} {Agent} {AgentNumber} {Note} {Phone} {TmsgId} {VmsgId} {AmsgId} {TProviderId}", row("RecId"), row("FileAccount"), publicItems.AgentName, publicItems.AgentNumber, "SMS Gönderildi - TCKN : " & row("TcNo") & " " & vbNewLine & row("Message"), row("TcNo"), stcknMessageTurkcell, stcknMessageVodafone, stcknMessageAvea, publicItems.TcknProviderId)
 
-                        Dim mySqlCommandUpdate = "Update Customers Set LastTcknSmsDate=NOW() Where RecId=@RecId"
-                        Dim mySqlCommand22U = New MySqlCommand(mySqlCommandUpdate, mysqlconnection2)
-                        mySqlCommand22U.Parameters.AddWithValue("@RecId", row("RecId"))
+                        Dim updateSql = "Update Customers Set LastTcknSmsDate=NOW() Where RecId=@RecId"
+                        Dim updateDateCmd = New MySqlCommand(updateSql, mysqlconnection2)
+                        updateDateCmd.Parameters.AddWithValue("@RecId", row("RecId"))
                         mysqlconnection2.Open()
-                        mySqlCommand22U.ExecuteNonQuery()
+                        updateDateCmd.ExecuteNonQuery()
                         mysqlconnection2.Close()
                     End If
                 Else
@@ -223,27 +223,27 @@ Partial Public Class frmMain
                         'noteleri ekle.
                         Dim uygulamaAyar = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
                         Dim mysqlconnection2 = New MySqlConnection("server=" & uygulamaAyar.ServerIp & ";user=asistan;database=phonebook;port=" & uygulamaAyar.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
-                        Dim mySqlCommand22 = New MySqlCommand("INSERT INTO CustomerNotes(CustomerId,FileAccount,Agent,AgentNumber,Note,Phone,IsPhoneCall,NoteType,TmsgId,VmsgId,AmsgId) Values(@CustomerId,@FileAccount,@Agent,@AgentNumber,@Note,@Phone,1,3,@TmsgId,@VmsgId,@AmsgId)", mysqlconnection2)
-                        mySqlCommand22.Parameters.AddWithValue("@CustomerId", row("RecId"))
-                        mySqlCommand22.Parameters.AddWithValue("@FileAccount", row("FileAccount"))
-                        mySqlCommand22.Parameters.AddWithValue("@Agent", publicItems.AgentName)
-                        mySqlCommand22.Parameters.AddWithValue("@AgentNumber", publicItems.AgentNumber)
-                        mySqlCommand22.Parameters.AddWithValue("@Note", "SMS Gönderildi - TCKN : " & row("TcNo") & " " & vbNewLine & row("Message"))
-                        mySqlCommand22.Parameters.AddWithValue("@Phone", row("TcNo"))
-                        mySqlCommand22.Parameters.AddWithValue("@TmsgId", stcknMessageId)
-                        mySqlCommand22.Parameters.AddWithValue("@VmsgId", stcknMessageIdv)
-                        mySqlCommand22.Parameters.AddWithValue("@AmsgId", stcknMessageIda)
+                        Dim insertNoteCmd = New MySqlCommand("INSERT INTO CustomerNotes(CustomerId,FileAccount,Agent,AgentNumber,Note,Phone,IsPhoneCall,NoteType,TmsgId,VmsgId,AmsgId) Values(@CustomerId,@FileAccount,@Agent,@AgentNumber,@Note,@Phone,1,3,@TmsgId,@VmsgId,@AmsgId)", mysqlconnection2)
+                        insertNoteCmd.Parameters.AddWithValue("@CustomerId", row("RecId"))
+                        insertNoteCmd.Parameters.AddWithValue("@FileAccount", row("FileAccount"))
+                        insertNoteCmd.Parameters.AddWithValue("@Agent", publicItems.AgentName)
+                        insertNoteCmd.Parameters.AddWithValue("@AgentNumber", publicItems.AgentNumber)
+                        insertNoteCmd.Parameters.AddWithValue("@Note", "SMS Gönderildi - TCKN : " & row("TcNo") & " " & vbNewLine & row("Message"))
+                        insertNoteCmd.Parameters.AddWithValue("@Phone", row("TcNo"))
+                        insertNoteCmd.Parameters.AddWithValue("@TmsgId", stcknMessageId)
+                        insertNoteCmd.Parameters.AddWithValue("@VmsgId", stcknMessageIdv)
+                        insertNoteCmd.Parameters.AddWithValue("@AmsgId", stcknMessageIda)
                         Serilog.Log.Information("Tckn Sms gönderildi not ekleniyor  3078 {CustomerId} {FileAccount} {Agent} {AgentNumber} {Note} {Phone} {TmsgId} {VmsgId} {AmsgId}", row("RecId"), row("FileAccount"), publicItems.AgentName, publicItems.AgentNumber, "SMS Gönderildi - TCKN : " & row("TcNo") & " " & vbNewLine & row("Message"), row("TcNo"), stcknMessageId, stcknMessageIdv, stcknMessageIda)
 
                         mysqlconnection2.Open()
-                        mySqlCommand22.ExecuteNonQuery()
+                        insertNoteCmd.ExecuteNonQuery()
                         mysqlconnection2.Close()
                         Serilog.Log.Information("Tckn Sms gönderildi not eklendi  3078 {CustomerId} {FileAccount} {Agent} {AgentNumber} {Note} {Phone} {TmsgId} {VmsgId} {AmsgId}", row("RecId"), row("FileAccount"), publicItems.AgentName, publicItems.AgentNumber, "SMS Gönderildi - TCKN : " & row("TcNo") & " " & vbNewLine & row("Message"), row("TcNo"), stcknMessageId, stcknMessageIdv, stcknMessageIda)
-                        Dim mySqlCommandUpdate = "Update Customers Set LastTcknSmsDate=NOW() Where RecId=@RecId"
-                        Dim mySqlCommand22U = New MySqlCommand(mySqlCommandUpdate, mysqlconnection2)
-                        mySqlCommand22U.Parameters.AddWithValue("@RecId", row("RecId"))
+                        Dim updateSql = "Update Customers Set LastTcknSmsDate=NOW() Where RecId=@RecId"
+                        Dim updateDateCmd = New MySqlCommand(updateSql, mysqlconnection2)
+                        updateDateCmd.Parameters.AddWithValue("@RecId", row("RecId"))
                         mysqlconnection2.Open()
-                        mySqlCommand22U.ExecuteNonQuery()
+                        updateDateCmd.ExecuteNonQuery()
                         mysqlconnection2.Close()
                     End If
                 End If
@@ -273,8 +273,8 @@ Partial Public Class frmMain
     Private Sub Fill118Customers()
         Try
             Dim mysqlconnection = New MySqlConnection("server=" & Model.Servis.AyarServis.SelvirenAyarlarınıOku().ServerIp & ";user=asistan;database=phonebook;port=" & Model.Servis.AyarServis.SelvirenAyarlarınıOku().SqlServerPort & ";Connection Timeout=60000;password=YOUR_DB_PASSWORD;Character Set=latin5")
-            Dim myDbCommand As String = "SELECT Customers.RecId,Customers.GroupId,Customers.FileNo,Customers.FileAccount,Customers.FileDate,Customers.FileType,Customers.FileStatus,Customers.FileStatus2,Customers.FileCloseDate,Customers.Phone0,Customers.Phone1,Customers.Phone2,Customers.Name0,Customers.SentSms,Customers.Phone3,Customers.Name3,Customers.Phone4,Customers.Name4,Customers.Phone5,Customers.Name5,Customers.CreatedDate,Customers.NextCallDate,Customers.LastCallDate,Customers.LastCallExt,Customers.Note,Customers.Note2,Customers.MessageCount,Customers.CallCount,Customers.PromiseDate,Customers.PromiseValue,Customers.PromiseAgent,Customers.Agent,Customers.Ssk,Customers.Total,Customers.City,Customers.Phone0Checked,Customers.UyapChecked,Customers.EsasNo,Customers.IcraDairesi,Customers.UyapCheckResult,Customers.UyapCheckedDate,Groups.GroupName,Customers.TcNo,Customers.BirthDate,Customers.FatherName,Customers.MotherName,Customers.AracAktif ,Customers.SgkAktif ,Customers.BagKurAktif ,Customers.EmekliAktif ,Customers.KamuSgkAktif,Customers.RotatedDate,LastQueryDate,TebligatDurumu,TebligatTarihi,EkAlan1,EkAlan2,EkAlan3,FileCompany    FROM Customers Left Join Groups on Customers.GroupId=Groups.GroupId  where IFNULL(City,'')<>'' "
-            Dim myDbDataAdapter As New MySqlDataAdapter(myDbCommand, mysqlconnection)
+            Dim sql As String = "SELECT Customers.RecId,Customers.GroupId,Customers.FileNo,Customers.FileAccount,Customers.FileDate,Customers.FileType,Customers.FileStatus,Customers.FileStatus2,Customers.FileCloseDate,Customers.Phone0,Customers.Phone1,Customers.Phone2,Customers.Name0,Customers.SentSms,Customers.Phone3,Customers.Name3,Customers.Phone4,Customers.Name4,Customers.Phone5,Customers.Name5,Customers.CreatedDate,Customers.NextCallDate,Customers.LastCallDate,Customers.LastCallExt,Customers.Note,Customers.Note2,Customers.MessageCount,Customers.CallCount,Customers.PromiseDate,Customers.PromiseValue,Customers.PromiseAgent,Customers.Agent,Customers.Ssk,Customers.Total,Customers.City,Customers.Phone0Checked,Customers.UyapChecked,Customers.EsasNo,Customers.IcraDairesi,Customers.UyapCheckResult,Customers.UyapCheckedDate,Groups.GroupName,Customers.TcNo,Customers.BirthDate,Customers.FatherName,Customers.MotherName,Customers.AracAktif ,Customers.SgkAktif ,Customers.BagKurAktif ,Customers.EmekliAktif ,Customers.KamuSgkAktif,Customers.RotatedDate,LastQueryDate,TebligatDurumu,TebligatTarihi,EkAlan1,EkAlan2,EkAlan3,FileCompany    FROM Customers Left Join Groups on Customers.GroupId=Groups.GroupId  where IFNULL(City,'')<>'' "
+            Dim myDbDataAdapter As New MySqlDataAdapter(sql, mysqlconnection)
             myDbDataAdapter.SelectCommand.CommandTimeout = ("6000")
             Dim ds As New DataSet
             myDbDataAdapter.Fill(ds)

@@ -206,7 +206,7 @@ Public Class DevExpressTests
             ' The export view shows the name column again.
             view.Columns("Name0").Visible = True
             ' "SaveExport" is the hidden admin button that keeps the export view.
-            frm.GetType().GetMethod("SimpleButton2_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, New Object() {Nothing, EventArgs.Empty})
+            frm.GetType().GetMethod("btnSaveExport_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, New Object() {Nothing, EventArgs.Empty})
             layouts.SelectedIndex = -1
             layouts.SelectedIndex = 0
             Assert.False(view.Columns("Name0").Visible)
