@@ -45,10 +45,10 @@ Partial Public Class ImportCustomer
             ' written to the error workbook.
             WriteExcelHeader(DosyaReaderYts1.Tables(0))
 
-            Dim gncyt As Model.Dto.Config.UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
+            Dim config As Model.Dto.Config.UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
             ' The optional backup runs before any database write, so it captures the state from
             ' before this import.
-            If gncyt.AutoExcelBackup = "True" Then
+            If config.AutoExcelBackup = "True" Then
                 frmMain.BackupToExcel("Import")
 
             End If
@@ -75,7 +75,7 @@ Partial Public Class ImportCustomer
             Dim errorCustomer As Integer = 0
 
             LogDb("Excel Import(YTS-Akbank)", "Excel Dosyası Import Ediliyor : " & txtFilePath1Yts2.Text & " Kopyası : " & copyFileName & " Toplam Kayıt : " & DosyaReaderYts1.Tables(0).Rows.Count)
-            Dim totalVeriyenidenguncelle As Integer = 0
+            Dim rowCounter As Integer = 0
             For Each row As DataRow In DosyaReaderYts1.Tables(0).Rows
                 ' Each row has its own Try, so a failing row goes to the error workbook and the
                 ' loop moves on to the next row.
@@ -84,9 +84,9 @@ Partial Public Class ImportCustomer
                     ' Cancel buttons were disabled beforehand, so the click handler cannot start a
                     ' second import while this one is running.
                     System.Windows.Forms.Application.DoEvents()
-                    totalVeriyenidenguncelle += 1
+                    rowCounter += 1
                     Imported = True
-                    lblRecordsYts2.Text = "Kayıtlar Aktarılıyor : " & totalVeriyenidenguncelle & "/" & DosyaReaderYts1.Tables(0).Rows.Count
+                    lblRecordsYts2.Text = "Kayıtlar Aktarılıyor : " & rowCounter & "/" & DosyaReaderYts1.Tables(0).Rows.Count
 
                     ' Both keys are required: Servis Dosya ID identifies the case, and Birim Raf
                     ' No links it to its address rows. Exit Try still reaches the summary label
@@ -102,7 +102,7 @@ Partial Public Class ImportCustomer
                     ' updated. Any other value inserts a new customer.
                     Dim RecordId As Integer = GetRecordId(groupId, row("Servis Dosya ID"))
                     If RecordId > 0 Then
-                        Dim sqlConnection1 As New MySql.Data.MySqlClient.MySqlConnection("server=" & gncyt.ServerIp & ";user=appuser;database=phonebook;port=" & gncyt.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;")
+                        Dim sqlConnection1 As New MySql.Data.MySqlClient.MySqlConnection("server=" & config.ServerIp & ";user=appuser;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;")
                         Dim cmd As MySql.Data.MySqlClient.MySqlCommand
                         Dim sqlx As String
 
@@ -160,7 +160,7 @@ Partial Public Class ImportCustomer
                         Log.Information("btnOkYts2_Click not eklendi CustomerId : {CustomerId} Agent : {Agent} AgentNumber : {AgentNumber} Note : {Note} NoteType : {NoteType}", RecordId, AgentName, AgentNumber, "Güncelleme : Excel Toplu Güncelleme", 2)
                         updateCustomer += 1
                     Else
-                        Dim sqlConnection1 As New MySql.Data.MySqlClient.MySqlConnection("server=" & gncyt.ServerIp & ";user=appuser;database=phonebook;port=" & gncyt.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;")
+                        Dim sqlConnection1 As New MySql.Data.MySqlClient.MySqlConnection("server=" & config.ServerIp & ";user=appuser;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;")
 
                         Dim sqlx As String
 
@@ -205,7 +205,7 @@ Partial Public Class ImportCustomer
                         ' debtor with many entries.
                         DosyaReaderYts2.Tables(0).DefaultView.Sort = "Adres. Desc"
                         Dim Note0 As String = ""
-                        Dim DataValue = 0
+                        Dim phoneIndex = 0
                         For Each rowView As DataRowView In DosyaReaderYts2.Tables(0).DefaultView
                             ' An address qualifies only when its trimmed value is longer than five
                             ' characters, its type contains GSM, Telefon or Diğer Adresi, and its
@@ -218,9 +218,9 @@ Partial Public Class ImportCustomer
                                     ' the sixth are still appended to Note0 below, so the note
                                     ' lists every qualifying number while the columns hold the
                                     ' first six in sort order.
-                                    If DataValue <= 5 Then
-                                        cmd.Parameters.AddWithValue("@Phone" & DataValue, CleanPhoneInput(ChkNothingString(rowView("Adres."), "")))
-                                        DataValue += 1
+                                    If phoneIndex <= 5 Then
+                                        cmd.Parameters.AddWithValue("@Phone" & phoneIndex, CleanPhoneInput(ChkNothingString(rowView("Adres."), "")))
+                                        phoneIndex += 1
                                     End If
 
                                     Note0 &= rowView("Adres Tipi.") & " : " & rowView("Adres.") & vbCrLf
@@ -229,9 +229,9 @@ Partial Public Class ImportCustomer
                         Next
                         ' Every @Phone parameter must exist before the insert runs. For example,
                         ' with two numbers found, Phone2 to Phone5 get empty strings here.
-                        While DataValue <= 5
-                            cmd.Parameters.AddWithValue("@Phone" & DataValue, "")
-                            DataValue += 1
+                        While phoneIndex <= 5
+                            cmd.Parameters.AddWithValue("@Phone" & phoneIndex, "")
+                            phoneIndex += 1
                         End While
                         cmd.Parameters.AddWithValue("@City", ChkNothing(row("İl"), DBNull.Value))
                         cmd.Parameters.AddWithValue("@Note", Note0)

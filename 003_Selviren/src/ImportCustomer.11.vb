@@ -66,8 +66,8 @@ Partial Public Class ImportCustomer
                         Dim Log As New Logger
                         Log.WriteLog("Excel Import(izci-İşbank)", "", "Excel Dosyası Import Edildi:" + txtFilePath1Yts3.Text + " Kopyası : " + kopyaIsmi)
                         Dim eklenen As Integer = 0
+                        Dim guncellenen As Integer = 0
                         Dim silinen As Integer = 0
-                        Dim veritabandakiKayt As Integer = 0
                         Dim hatalı As Integer = 0
                         publicitems.LogDb("Excel Import(izci-İşbank)", "Excel Dosyası Import Ediliyor : " + txtFilePath1Yts3.Text + " Kopyası : " + kopyaIsmi + " Toplam Kayıt : " & ds.Tables(0).Rows.Count)
 
@@ -194,7 +194,7 @@ Partial Public Class ImportCustomer
 
                                     ' This counter holds updated records and is shown as
                                     ' "Güncellenen Kayıt".
-                                    silinen += 1
+                                    guncellenen += 1
                                 Else
                                     Console.WriteLine("insert")
                                     Dim Con As New MySqlConnection("server=" & appSettings.ServerIp & ";user=asistan;database=phonebook;port=" & appSettings.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;")
@@ -316,10 +316,10 @@ devam:
 
                             ' The counters are refreshed after every row, whether it was inserted,
                             ' updated or rejected.
-                            lblRecordsYtsInfo3.Text = "Eklenen Kayıt : " & eklenen & " Güncellenen Kayıt : " & silinen & " Silinen Kayıt : " & veritabandakiKayt & " Hatalı Kayıt : " & hatalı & " Toplam Kayıt : " & ds.Tables(0).Rows.Count
+                            lblRecordsYtsInfo3.Text = "Eklenen Kayıt : " & eklenen & " Güncellenen Kayıt : " & guncellenen & " Silinen Kayıt : " & silinen & " Hatalı Kayıt : " & hatalı & " Toplam Kayıt : " & ds.Tables(0).Rows.Count
                         Next
 
-                        publicitems.LogDb("Excel Import(YTS-İşbank)", "Excel Dosyası Import Edildi Eklenen Kayıt : " & eklenen & " Güncellenen Kayıt : " & silinen & " Silinen Kayıt : " & veritabandakiKayt & " Hatalı Kayıt : " & hatalı & " Toplam Kayıt : " & ds.Tables(0).Rows.Count)
+                        publicitems.LogDb("Excel Import(YTS-İşbank)", "Excel Dosyası Import Edildi Eklenen Kayıt : " & eklenen & " Güncellenen Kayıt : " & guncellenen & " Silinen Kayıt : " & silinen & " Hatalı Kayıt : " & hatalı & " Toplam Kayıt : " & ds.Tables(0).Rows.Count)
 
                         ' Buttons come back here only after the row loop ends. If an exception
                         ' escapes the loop, the outer Catch re-enables them instead.

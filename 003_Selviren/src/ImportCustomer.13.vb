@@ -49,7 +49,7 @@ Partial Public Class ImportCustomer
 
             Dim conf = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
             ' The full Excel backup runs only when the automatic backup setting is on.
-            If conf.AutoExcelBackup = Convert.ToBoolean("True") Then
+            If conf.AutoExcelBackup Then
                 frmMain.BackupToExcel("Import")
             End If
 
@@ -127,15 +127,15 @@ Partial Public Class ImportCustomer
                         Co.Close()
 
                         Dim sqlcomnote As String = "INSERT INTO CustomerNotes(CustomerId,Agent,AgentNumber,Note,NoteType) Values(@CustomerId,@Agent,@AgentNumber,@Note,@NoteType);"
-                        Dim SqlCcommandNote As New MySqlCommand(sqlcomnote, Co)
-                        SqlCcommandNote.Parameters.AddWithValue("@CustomerId", RecId)
-                        SqlCcommandNote.Parameters.AddWithValue("@Agent", AgentName)
-                        SqlCcommandNote.Parameters.AddWithValue("@AgentNumber", AgentNumber)
-                        SqlCcommandNote.Parameters.AddWithValue("@Note", "Güncelleme : Excel Toplu Güncelleme")
-                        SqlCcommandNote.Parameters.AddWithValue("@NoteType", 2)
+                        Dim SqlCommandNote As New MySqlCommand(sqlcomnote, Co)
+                        SqlCommandNote.Parameters.AddWithValue("@CustomerId", RecId)
+                        SqlCommandNote.Parameters.AddWithValue("@Agent", AgentName)
+                        SqlCommandNote.Parameters.AddWithValue("@AgentNumber", AgentNumber)
+                        SqlCommandNote.Parameters.AddWithValue("@Note", "Güncelleme : Excel Toplu Güncelleme")
+                        SqlCommandNote.Parameters.AddWithValue("@NoteType", 2)
                         Log.Information("btnOkYts4_Click not ekleniyor CustomerId : {CustomerId} Agent : {Agent} AgentNumber : {AgentNumber} Note : {Note} NoteType : {NoteType}", RecId, AgentName, AgentNumber, "Güncelleme : Excel Toplu Güncelleme", 2)
                         Co.Open()
-                        SqlCcommandNote.ExecuteNonQuery()
+                        SqlCommandNote.ExecuteNonQuery()
                         Co.Close()
                         Log.Information("btnOkYts4_Click not eklendi CustomerId : {CustomerId} Agent : {Agent} AgentNumber : {AgentNumber} Note : {Note} NoteType : {NoteType}", RecId, AgentName, AgentNumber, "Güncelleme : Excel Toplu Güncelleme", 2)
                         TotalUpdated += 1

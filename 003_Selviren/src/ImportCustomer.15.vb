@@ -66,18 +66,18 @@ Partial Public Class ImportCustomer
             ' The copy name is timestamped only to the second, and File.Copy without overwrite
             ' throws if the target exists, so the copies are made before any row is touched and a
             ' failed copy ends the import with nothing written.
-            Dim mySourcePath As String = Application.StartupPath + "\log\Import" + Now.ToString("dd-MM-yyyy HH-mm-ss") & "-Kopya.xlsx"
-            File.Copy(txtFilePath1Yts5.Text, mySourcePath)
-            Dim mySourcePathAdres As String = Application.StartupPath + "\log\Import Adres" + Now.ToString("dd-MM-yyyy HH-mm-ss") & "-Kopya.xlsx"
-            File.Copy(txtFilePath2Yts5.Text, mySourcePathAdres)
+            Dim copyPath As String = Application.StartupPath + "\log\Import" + Now.ToString("dd-MM-yyyy HH-mm-ss") & "-Kopya.xlsx"
+            File.Copy(txtFilePath1Yts5.Text, copyPath)
+            Dim copyPathAdres As String = Application.StartupPath + "\log\Import Adres" + Now.ToString("dd-MM-yyyy HH-mm-ss") & "-Kopya.xlsx"
+            File.Copy(txtFilePath2Yts5.Text, copyPathAdres)
             Dim importLogger As New Logger
-            importLogger.WriteLog("Excel Import(Yts-Örnek Kurum)", "", "Excel Dosyası Import Edildi:" & txtFilePath1Yts5.Text & " Kopyası : " & mySourcePath)
+            importLogger.WriteLog("Excel Import(Yts-Örnek Kurum)", "", "Excel Dosyası Import Edildi:" & txtFilePath1Yts5.Text & " Kopyası : " & copyPath)
             Dim record As Integer = 0
             Dim record_del As Integer = 0
             Dim record_updated As Integer = 0
             Dim error_record As Integer = 0
 
-            LogDb("Excel Import(YTS-Örnek Kurum)", "Excel Dosyası Import Ediliyor : " & txtFilePath1Yts5.Text & " Kopyası : " & mySourcePath & " Toplam Kayıt : " & ds.Tables(0).Rows.Count)
+            LogDb("Excel Import(YTS-Örnek Kurum)", "Excel Dosyası Import Ediliyor : " & txtFilePath1Yts5.Text & " Kopyası : " & copyPath & " Toplam Kayıt : " & ds.Tables(0).Rows.Count)
 
             Dim counter As Integer = 0
             For Each dr As DataRow In ds.Tables(0).Rows
@@ -167,7 +167,7 @@ Partial Public Class ImportCustomer
                         ' than six qualify.
                         ds2.Tables(0).DefaultView.Sort = "Adresi Desc"
                         Dim note As String = ""
-                        Dim telRecId As Integer = 0
+                        Dim phoneIndex As Integer = 0
                         For Each drv As DataRowView In ds2.Tables(0).DefaultView
                             ' And binds tighter than AndAlso, so Substring runs only after the
                             ' length test (> 5) has passed, which guarantees a first character
@@ -175,11 +175,11 @@ Partial Public Class ImportCustomer
                             ' cleaning.
                             If drv("adresi").ToString.Trim.Length > 5 And (drv("adres_tipi_kodu").ToString().Contains("GSM") Or drv("adres_tipi_kodu").ToString().Contains("Telefon") Or drv("adres_tipi_kodu").ToString().Contains("Diğer Adresi")) And IsNumeric(CleanPhoneInput(drv("adresi"))) AndAlso IsNumeric(drv("adresi").ToString.Trim.Substring(0, 1)) Then
                                 ' Runs at most once per matching row because of Exit Do. After six
-                                ' phones, telRecId is 6 and later numbers are skipped, but they
+                                ' phones, phoneIndex is 6 and later numbers are skipped, but they
                                 ' are still appended to the note.
-                                Do While telRecId <= 5
-                                    cmd.Parameters.AddWithValue("@Phone" & telRecId, CleanPhoneInput(ChkNothingString(drv("adresi"), "")))
-                                    telRecId = telRecId + 1
+                                Do While phoneIndex <= 5
+                                    cmd.Parameters.AddWithValue("@Phone" & phoneIndex, CleanPhoneInput(ChkNothingString(drv("adresi"), "")))
+                                    phoneIndex = phoneIndex + 1
                                     Exit Do
                                 Loop
                                 note &= drv("adres_tipi_kodu") & " : " & drv("adresi") & vbNewLine
@@ -187,9 +187,9 @@ Partial Public Class ImportCustomer
                         Next
                         ' The INSERT names all six @PhoneN placeholders, so the slots left
                         ' unfilled are padded with "".
-                        Do While telRecId <= 5
-                            cmd.Parameters.AddWithValue("@Phone" & telRecId, "")
-                            telRecId = telRecId + 1
+                        Do While phoneIndex <= 5
+                            cmd.Parameters.AddWithValue("@Phone" & phoneIndex, "")
+                            phoneIndex = phoneIndex + 1
                         Loop
                         cmd.Parameters.AddWithValue("@City", ChkNothing(dr("il_kodu"), DBNull.Value))
                         cmd.Parameters.AddWithValue("@Note", note)

@@ -30,7 +30,7 @@ Partial Public Class ImportCustomer
     ''' present. It stops at the first missing column, so a sheet lacking several columns reports
     ''' only one of them per attempt, in the order checked here.
     ''' </summary>
-    Private Function IsExcelFormatOk6Yts1(ByVal dt As DataTable) As Boolean
+    Private Function IsExcelFormatOkTurkcell1(ByVal dt As DataTable) As Boolean
 
         Dim Rt As Boolean = True
 
@@ -97,7 +97,7 @@ Partial Public Class ImportCustomer
     ''' Contact numbers sheet. Only 'Takip ID' and 'İrtibat No' are required here; any other columns
     ''' are accepted without being checked.
     ''' </summary>
-    Private Function IsExcelFormatOk6Yts2(ByVal dt As DataTable) As Boolean
+    Private Function IsExcelFormatOkTurkcell2(ByVal dt As DataTable) As Boolean
 
         Dim Rt As Boolean = True
 
@@ -128,7 +128,7 @@ Partial Public Class ImportCustomer
     ''' Identity details sheet. It requires five columns and stops at the first missing one, like
     ''' the report check.
     ''' </summary>
-    Private Function IsExcelFormatOk6Yts3(ByVal dt As DataTable) As Boolean
+    Private Function IsExcelFormatOkTurkcell3(ByVal dt As DataTable) As Boolean
 
         Dim Rt As Boolean = True
 
@@ -174,7 +174,7 @@ Partial Public Class ImportCustomer
     ''' <summary>
     ''' Address sheet. It requires only 'Takip ID' and 'Adres Şehir Kod'.
     ''' </summary>
-    Private Function IsExcelFormatOk6Yts4(ByVal dt As DataTable) As Boolean
+    Private Function IsExcelFormatOkTurkcell4(ByVal dt As DataTable) As Boolean
 
         Dim Rt As Boolean = True
 

@@ -88,9 +88,9 @@ Partial Public Class ImportCustomer
                         'Müşteri Güncelle
                         Dim connection As MySqlConnection = New MySqlConnection("server=" & config.ServerIp & ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;")
                         Dim query As String = ""
-                        ' The same closing-date test picks both the query and the parameters at
-                        ' 96. Keep the two in step, or @FileCloseDate ends up unbound or left
-                        ' over.
+                        ' The same closing-date test picks both the query and the parameters in
+                        ' the If blocks below. Keep the two in step, or @FileCloseDate ends up
+                        ' unbound or left over.
                         If ChkNothing(dr("Kapanış Tarihi"), "") <> "" Then
                             query = "Update Customers set Total=@Total,FileStatus=@FileStatus,IcraDairesi=@IcraDairesi,EsasNo=@EsasNo,FileCloseDate=@FileCloseDate Where RecId=@RecId "
                         Else
@@ -204,7 +204,7 @@ Partial Public Class ImportCustomer
                             command.Parameters.AddWithValue("@FatherName", ChkNothing(ds2.Tables(0).DefaultView(0)("Baba Adı"), DBNull.Value))
                             command.Parameters.AddWithValue("@MotherName", DBNull.Value)
                             ' The status here follows the contact report's closing date, but the
-                            ' INSERT shape at 137 follows the case list's closing date. Both must
+                            ' INSERT chosen above follows the case list's closing date. Both must
                             ' agree for @FileCloseDate to match the statement.
                             If ChkNothing(ds2.Tables(0).DefaultView(0)("Kapama Tarihi"), "") <> "" Then
                                 command.Parameters.AddWithValue("@FileCloseDate", ConvertDate(dr("Kapanış Tarihi")))

@@ -51,10 +51,10 @@ Partial Public Class ImportCustomer
                     Dim datelog As New Logger
                     datelog.WriteLog("Excel Import(Yts-Vodafone)", "", "Excel Dosyası Import Edildi:" & txtFilePath1Yts7.Text & " Kopyası : " & excelcopy)
 
-                    Dim ekleneitemat As Integer = 0
-                    Dim silineitemat As Integer = 0
-                    Dim guncellenenitemat As Integer = 0
-                    Dim hataliitemat As Integer = 0
+                    Dim eklenen As Integer = 0
+                    Dim silinen As Integer = 0
+                    Dim guncellenen As Integer = 0
+                    Dim hatali As Integer = 0
                     LogDb("Excel Import(YTS-Vodafone)", "Excel Dosyası Import Ediliyor : " & txtFilePath1Yts7.Text & " Kopyası : " & excelcopy & " Toplam Kayıt : " & ds.Tables(0).Rows.Count)
                     Dim recordcount As Integer = 0
                     For Each dr As DataRow In ds.Tables(0).Rows
@@ -70,9 +70,9 @@ Partial Public Class ImportCustomer
                             ' skipped. The loop goes on with the next row.
                             If ChkNothing(dr("Servis Dosya ID"), "") = "" Then
                                 WriteExcelRow(dr, "Zorunlu Alanlar Yok")
-                                hataliitemat = hataliitemat + 1
+                                hatali = hatali + 1
 
-                                lnkErrorsyts7.Text = "Hatalı Kayıtlar : " & hataliitemat
+                                lnkErrorsyts7.Text = "Hatalı Kayıtlar : " & hatali
                                 lnkErrorsyts7.Visible = True
                                 ' Exit Try skips the rest of this row but still reaches the
                                 ' summary label update after the Try.
@@ -130,7 +130,7 @@ Partial Public Class ImportCustomer
                                 con.Close()
                                 ' The updated count rises only after both the update and its note
                                 ' have been written.
-                                guncellenenitemat = guncellenenitemat + 1
+                                guncellenen = guncellenen + 1
                             Else
                                 Dim con = New MySql.Data.MySqlClient.MySqlConnection(
 "server=" & setting.ServerIp & ";user=asistan;database=phonebook;port=" & setting.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;")
@@ -230,7 +230,7 @@ Partial Public Class ImportCustomer
                                 con.Open()
                                 cmd.ExecuteNonQuery()
                                 con.Close()
-                                ekleneitemat = ekleneitemat + 1
+                                eklenen = eklenen + 1
                             End If
 
                         Catch ex As Exception
@@ -238,8 +238,8 @@ Partial Public Class ImportCustomer
                             ' is not stopped.
                             Try
                                 WriteExcelRow(dr, ex.ToString)
-                                hataliitemat = hataliitemat + 1
-                                lnkErrorsyts7.Text = "Hatalı Kayıtlar : " & hataliitemat
+                                hatali = hatali + 1
+                                lnkErrorsyts7.Text = "Hatalı Kayıtlar : " & hatali
                                 lnkErrorsyts7.Visible = True
                             Catch exp As Exception
 
@@ -248,12 +248,12 @@ Partial Public Class ImportCustomer
                         End Try
                         ' The summary is refreshed after every row, whether it was inserted,
                         ' updated or failed.
-                        lblRecordsYtsInfo7.Text = "Eklenen Kayıt : " & ekleneitemat & " Güncellenen Kayıt : " & guncellenenitemat & " Silinen Kayıt : " & silineitemat & " Hatalı Kayıt : " & hataliitemat & " Toplam Kayıt : " & ds.Tables(0).Rows.Count
+                        lblRecordsYtsInfo7.Text = "Eklenen Kayıt : " & eklenen & " Güncellenen Kayıt : " & guncellenen & " Silinen Kayıt : " & silinen & " Hatalı Kayıt : " & hatali & " Toplam Kayıt : " & ds.Tables(0).Rows.Count
 
                     Next
 
                     ' This closing log is only reached when the whole loop has finished.
-                    LogDb("Excel Import(YTS-Vodafone)", "Excel Dosyası Import Edildi Eklenen Kayıt : " & ekleneitemat & " Güncellenen Kayıt : " & guncellenenitemat & " Silinen Kayıt : " & silineitemat & " Hatalı Kayıt : " & hataliitemat & " Toplam Kayıt : " & ds.Tables(0).Rows.Count)
+                    LogDb("Excel Import(YTS-Vodafone)", "Excel Dosyası Import Edildi Eklenen Kayıt : " & eklenen & " Güncellenen Kayıt : " & guncellenen & " Silinen Kayıt : " & silinen & " Hatalı Kayıt : " & hatali & " Toplam Kayıt : " & ds.Tables(0).Rows.Count)
                     btnOkYts7.Enabled = True
                     btnCancel.Enabled = True
 
@@ -270,12 +270,12 @@ Partial Public Class ImportCustomer
     ''' Opens the error workbook with whatever program Windows has associated with .xlsx files.
     ''' </summary>
     Private Sub lnkErrorsyts7_OpenLinkyts(sender As Object, e As DevExpress.XtraEditors.Controls.OpenLinkEventArgs) Handles lnkErrorsyts7.OpenLink
-        Dim piEksilenataske As New System.Diagnostics.ProcessStartInfo()
-        piEksilenataske.FileName = System.Windows.Forms.Application.StartupPath & "\data\hatalı kayıtlar.xlsx"
+        Dim startInfo As New System.Diagnostics.ProcessStartInfo()
+        startInfo.FileName = System.Windows.Forms.Application.StartupPath & "\data\hatalı kayıtlar.xlsx"
 
-        Dim pEksilenataske As New System.Diagnostics.Process()
-        pEksilenataske.StartInfo = piEksilenataske
-        pEksilenataske.Start()
+        Dim process As New System.Diagnostics.Process()
+        process.StartInfo = startInfo
+        process.Start()
 
     End Sub
 

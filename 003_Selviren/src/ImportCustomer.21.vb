@@ -20,7 +20,7 @@ Partial Public Class ImportCustomer
     ''' </summary>
     Private Function IsExcelFormatOkBravifen2(dt As DataTable) As Boolean
         ' Daha kesin mantık
-        Dim IsExcelFormatOk As Boolean = True
+        Dim isValid As Boolean = True
         Try
             If dt.Columns("MusteriNo") Is Nothing Then
                 MessageBox.Show("Telefon Dosya formatı geçersiz. 'MusteriNo' kolonu bulunamadı. Lütfen dosya formatını kontrol ediniz.", "Hata", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -43,7 +43,7 @@ Partial Public Class ImportCustomer
             MessageBox.Show("Excel kolonları kontrolü yapılırken bir hata oluştu. Lütfen dosya formatını kontrol ediniz.", "Hata", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
         End Try
-        Return IsExcelFormatOk
+        Return isValid
     End Function
 
 
@@ -347,7 +347,7 @@ Partial Public Class ImportCustomer
     ''' </summary>
     Private Function IsExcelFormatOkRalmeriaBank1(dt As DataTable) As Boolean
         '' Daha kesin mantık
-        Dim IsExcelFormatOk As Boolean = True
+        Dim isValid As Boolean = True
         Try
             If dt.Columns("ENTRY ID") Is Nothing Then
                 MessageBox.Show("Dosya formatı geçersiz. 'ENTRY ID' kolonu bulunamadı. Lütfen dosya formatını kontrol ediniz.", "Hata", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -416,7 +416,7 @@ Partial Public Class ImportCustomer
             MessageBox.Show("Excel kolonları kontrolü yapılırken bir hata oluştu. Lütfen dosya formatını kontrol ediniz.", "Hata", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
         End Try
-        Return IsExcelFormatOk
+        Return isValid
     End Function
 
 End Class

@@ -136,8 +136,8 @@ Partial Public Class ImportCustomer
             Dim BackupFile2 As String = Application.StartupPath & "\log\Import Adres" & Now.ToString("dd-MM-yyyy HH-mm-ss") & "-Kopya.xlsx"
             File.Copy(txtFilePath2OdeaBank.Text, BackupFile2)
 
-            Dim gg As New Logger
-            gg.WriteLog("Excel Import(RalmeriaBank)", "", "Excel Dosyası Import Edildi:" & txtFilePath1OdeaBank.Text & " Kopyası : " & BackupFile)
+            Dim importLogger As New Logger
+            importLogger.WriteLog("Excel Import(RalmeriaBank)", "", "Excel Dosyası Import Edildi:" & txtFilePath1OdeaBank.Text & " Kopyası : " & BackupFile)
 
             Dim Added As Integer = 0
             Dim Deleted As Integer = 0
@@ -191,13 +191,13 @@ Partial Public Class ImportCustomer
                         ' The text "İcra" and all dots are removed with an exact, case-sensitive
                         ' match. Surrounding spaces are kept. For example, "12. İcra" becomes "12
                         ' ".
-                        sqlComm.Parameters.AddWithValue("@IcraDairesi", PublicItems.ChkNothing(dr("ICRA DAIRESI KODU"), "").ToString.Replace("İcra", "").ToString.Replace(".", ""))
+                        sqlComm.Parameters.AddWithValue("@IcraDairesi", PublicItems.ChkNothing(dr("ICRA DAIRESI KODU"), "").ToString.Replace("İcra", "").Replace(".", ""))
 
                         ' Dashes in the file number become slashes, so "15-340" is stored as
                         ' "15/340". The value "0-0" becomes "0/0" and is stored as an empty
                         ' string.
-                        Dim fileNo As String = PublicItems.ChkNothing(dr("DOSYA NO"), "").ToString.Replace("-", "/")
-                        sqlComm.Parameters.AddWithValue("@EsasNo", IIf(fileNo = "0/0", "", fileNo))
+                        Dim esasNo As String = PublicItems.ChkNothing(dr("DOSYA NO"), "").ToString.Replace("-", "/")
+                        sqlComm.Parameters.AddWithValue("@EsasNo", IIf(esasNo = "0/0", "", esasNo))
                         sqlComm.Parameters.AddWithValue("@RecId", intRecordId)
                         ' The same connection is opened and closed around each command. There is
                         ' no transaction. If the note insert fails after the update has run, the
@@ -232,10 +232,10 @@ Partial Public Class ImportCustomer
 
 
                         sqlComm.Parameters.AddWithValue("@Total", PublicItems.ChkNothing(dr("TOPLAM MEVCUT FARK").ToString.Replace(".", ""), DBNull.Value))
-                        sqlComm.Parameters.AddWithValue("@IcraDairesi", PublicItems.ChkNothing(dr("ICRA DAIRESI KODU"), "").ToString.Replace("İcra", "").ToString.Replace(".", ""))
+                        sqlComm.Parameters.AddWithValue("@IcraDairesi", PublicItems.ChkNothing(dr("ICRA DAIRESI KODU"), "").ToString.Replace("İcra", "").Replace(".", ""))
 
-                        Dim fileNo As String = PublicItems.ChkNothing(dr("DOSYA NO"), "").ToString.Replace("-", "/")
-                        sqlComm.Parameters.AddWithValue("@EsasNo", IIf(fileNo = "0/0", "", fileNo))
+                        Dim esasNo As String = PublicItems.ChkNothing(dr("DOSYA NO"), "").ToString.Replace("-", "/")
+                        sqlComm.Parameters.AddWithValue("@EsasNo", IIf(esasNo = "0/0", "", esasNo))
                         sqlComm.Parameters.AddWithValue("@FileDate", PublicItems.ConvertDate(dr("TAKIM ATAMA TARIHI")))
                         sqlComm.Parameters.AddWithValue("@FileType", PublicItems.ChkNothing(dr("URUN KODU"), ""))
                         sqlComm.Parameters.AddWithValue("@FileStatus", IIf(PublicItems.ChkNothing(dr("KAPAMA TIPI"), "") = "", "Derdest", "İnfaz"))
@@ -326,8 +326,7 @@ Partial Public Class ImportCustomer
     ''' </summary>
     Private Sub lnkErrorsRalmeriaBank_OpenLink(sender As Object, e As OpenLinkEventArgs) Handles lnkErrorsOdeaBank.OpenLink
         Dim p As New Process()
-        Dim psi As New ProcessStartInfo(Application.StartupPath & "\data\hatalı kayıtlar.xlsx")
-        p.StartInfo = psi
+        p.StartInfo = New ProcessStartInfo(Application.StartupPath & "\data\hatalı kayıtlar.xlsx")
         p.Start()
     End Sub
 

@@ -48,7 +48,7 @@ Partial Public Class ImportCustomer
             End If
             '********* Tekrar Eden Kolon İsimlerini Farklılaştır *********
 
-            Dim YtsGroupId As Integer = ddlGroupIhope.SelectedItem.Value
+            Dim groupId As Integer = ddlGroupIhope.SelectedItem.Value
 
             'Excel Kolonları Kontrol Et
             If Not IsExcelFormatOkIhope1(dtRecords1.Tables(0)) Then
@@ -121,7 +121,7 @@ Partial Public Class ImportCustomer
                     End If
 
                     'Kayıt Var Mı Kontrol Et
-                    Dim RecordId As Integer = GetRecordId(YtsGroupId, row("Dosya No"))
+                    Dim RecordId As Integer = GetRecordId(groupId, row("Dosya No"))
 
                     ' An existing case only gets Total, IcraDairesi and EsasNo overwritten.
                     ' Phones, identity data and Notes are left as they are, and a type 2 note
@@ -175,7 +175,7 @@ Partial Public Class ImportCustomer
                         Dim cmd As New MySql.Data.MySqlClient.MySqlCommand(sql, con)
 
                         cmd.Parameters.AddWithValue("@FileNo", ChkNothing(row("Dosya No"), ""))
-                        cmd.Parameters.AddWithValue("@GroupId", YtsGroupId)
+                        cmd.Parameters.AddWithValue("@GroupId", groupId)
                         cmd.Parameters.AddWithValue("@Total", ChkNothing(row("Bakiye"), DBNull.Value))
                         cmd.Parameters.AddWithValue("@IcraDairesi", ChkNothing(row("Adliye"), "").ToString.Replace(" ADLİYESİ", "") & " " & ChkNothing(row("Merci"), " ").ToString.Replace(". İCRA MÜDÜRLÜĞÜ", ""))
                         cmd.Parameters.AddWithValue("@EsasNo", ChkNothing(row("Mrc. Dos. No"), ""))
@@ -198,7 +198,7 @@ Partial Public Class ImportCustomer
                         dtRecords2.Tables(0).DefaultView.Sort = "[İletişim Tipi] Asc"
 
                         Dim Notes As String = ""
-                        Dim phoneNumber As Integer = 0
+                        Dim phoneIndex As Integer = 0
                         For Each row2 As DataRowView In dtRecords2.Tables(0).DefaultView
                             ' Entries of five characters or fewer, and non-numeric ones such as
                             ' e-mail addresses, are skipped entirely and are not written to Notes
@@ -208,9 +208,9 @@ Partial Public Class ImportCustomer
                                 ' 5). Under Option Compare Text this comparison ignores case.
                                 ' Every numeric entry, valid or not, is still listed in Notes with
                                 ' its validity.
-                                If phoneNumber <= 5 And ChkNothingString(row2("Geçerlilik"), "") = "Geçerli" Then
-                                    cmd.Parameters.AddWithValue("@Phone" & phoneNumber, CleanPhoneInput(ChkNothingString(row2("İletişim Bilgisi (Tel/Faks/GSM/E-posta)"), "")))
-                                    phoneNumber += 1
+                                If phoneIndex <= 5 And ChkNothingString(row2("Geçerlilik"), "") = "Geçerli" Then
+                                    cmd.Parameters.AddWithValue("@Phone" & phoneIndex, CleanPhoneInput(ChkNothingString(row2("İletişim Bilgisi (Tel/Faks/GSM/E-posta)"), "")))
+                                    phoneIndex += 1
                                 End If
                                 Notes &= row2("İletişim Bilgisi (Tel/Faks/GSM/E-posta)") & " : " & ChkNothingString(row2("Geçerlilik"), "") & vbNewLine
                                 Continue For
@@ -220,9 +220,9 @@ Partial Public Class ImportCustomer
                         ' Every @Phone0 to @Phone5 name appears in the insert, so unused slots get
                         ' an empty string. For example, two valid numbers fill Phone0 and Phone1,
                         ' and Phone2 to Phone5 become "".
-                        While phoneNumber <= 5
-                            cmd.Parameters.AddWithValue("@Phone" & phoneNumber, "")
-                            phoneNumber += 1
+                        While phoneIndex <= 5
+                            cmd.Parameters.AddWithValue("@Phone" & phoneIndex, "")
+                            phoneIndex += 1
                         End While
 
                         ' Only the first identity row for the file number is used. A non-empty VKN

@@ -36,19 +36,19 @@ Partial Public Class ImportCustomer
 			btnOkTurkcell.Enabled = False
 			btnCancel.Enabled = False
 			Dim ds As DataSet = ReadBigExcel(txtFilePathTurkcell1.Text, 1, "", "Takip ID")
-			If Not IsExcelFormatOk6Yts1(ds.Tables(0)) Then
+			If Not IsExcelFormatOkTurkcell1(ds.Tables(0)) Then
 				Exit Sub
 			End If
 			Dim ds2 As DataSet = ReadBigExcel(txtFilePathTurkcell2.Text, 1, "", "Takip ID")
-			If Not IsExcelFormatOk6Yts2(ds2.Tables(0)) Then
+			If Not IsExcelFormatOkTurkcell2(ds2.Tables(0)) Then
 				Exit Sub
 			End If
 			Dim ds3 As DataSet = ReadBigExcel(txtFilePathTurkcell3.Text, 1, "", "Takip ID")
-			If Not IsExcelFormatOk6Yts3(ds3.Tables(0)) Then
+			If Not IsExcelFormatOkTurkcell3(ds3.Tables(0)) Then
 				Exit Sub
 			End If
 			Dim ds4 As DataSet = ReadBigExcel(txtFilePathTurkcell4.Text, 1, "", "Takip ID")
-			If Not IsExcelFormatOk6Yts4(ds4.Tables(0)) Then
+			If Not IsExcelFormatOkTurkcell4(ds4.Tables(0)) Then
 				Exit Sub
 			End If
 			If ds.Tables.Count = 0 Or ds2.Tables.Count = 0 Or ds3.Tables.Count = 0 Or ds4.Tables.Count = 0 Then

@@ -42,7 +42,7 @@ Partial Public Class ImportCustomer
             ' WriteExcelRow.
             WriteExcelHeader(dsExcel.Tables(0))
 
-            Dim gridgroup As Integer
+            Dim groupId As Integer
             Dim grupad As String = "", newgrup As String = ""
             '' backup
             Dim config_ As Model.Dto.Config.UygulamaConfig
@@ -50,7 +50,7 @@ Partial Public Class ImportCustomer
             config_ = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
             ' The spreadsheet backup from the main form runs only when AutoExcelBackup is set. The
             ' file copy below runs every time.
-            If config_.AutoExcelBackup = Boolean.Parse("True") Then
+            If config_.AutoExcelBackup Then
                 frmMain.BackupToExcel("Import")
             End If
             Application.DoEvents()
@@ -75,17 +75,17 @@ Partial Public Class ImportCustomer
             Dim ErrorRow As Integer = 0
             publicitems.LogDb("Excel Import(Asistan)", "Excel Dosyası Import Ediliyor : " & txtFilePath.Text & " Kopyası : " & backupfile & " Toplam Kayıt : " & dsExcel.Tables(0).Rows.Count)
             Application.DoEvents()
-            Dim imported As Integer = 0
+            Dim rowCounter As Integer = 0
             For Each rw As DataRow In dsExcel.Tables(0).Rows
                 Try
                     Application.DoEvents()
-                    imported += 1
+                    rowCounter += 1
                     ' This is set as soon as the first row is visited, even if every row then
                     ' fails.
                     Me.Imported = True
                     ' The counter counts rows visited, including failed and skipped ones, so it
                     ' reaches the total even when nothing is written.
-                    lblRecords.Text = "Kayıtlar Aktarılıyor : " & imported & "/" & dsExcel.Tables(0).Rows.Count
+                    lblRecords.Text = "Kayıtlar Aktarılıyor : " & rowCounter & "/" & dsExcel.Tables(0).Rows.Count
                     ' Rows with an empty Kurum Adı or Föy No never touch the database and count as
                     ' failed. If either header is absent from the sheet, the lookup throws and the
                     ' row is counted as failed through the Catch, with the exception text.
@@ -104,10 +104,10 @@ Partial Public Class ImportCustomer
                     ' reuses the earlier id.
                     If grupad <> newgrup Then
                         grupad = newgrup
-                        gridgroup = publicitems.GetGroupId(grupad)
+                        groupId = publicitems.GetGroupId(grupad)
                     End If
                     '' find existing record
-                    Dim gridRow As Integer = publicitems.GetRecordId(gridgroup, rw("Föy No"))
+                    Dim recordId As Integer = publicitems.GetRecordId(groupId, rw("Föy No"))
                     ' The 38th column (index 37) is read by position, not by header name. A value
                     ' of "sil" in any letter case marks the row for deletion, and sheets with 37
                     ' or fewer columns never delete. The existing record is matched on both the
@@ -115,7 +115,7 @@ Partial Public Class ImportCustomer
                     ' different record.
                     If dsExcel.Tables(0).Columns.Count > 37 AndAlso publicitems.ChkNothing(rw.Item(37), "").ToString.ToLower = "sil" Then
                         ' Kayıt silinecek
-                        If gridRow > 0 Then
+                        If recordId > 0 Then
                             ' A new connection is built for each row and opened only around each
                             ' command.
                             Dim mySqlConnectionStr As String = "server=" & config_.ServerIp & ";user=asistan;database=phonebook;port=" & config_.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;"
@@ -126,12 +126,12 @@ Partial Public Class ImportCustomer
                             ' counted as failed.
                             Dim commandText As String = "Delete From CustomerPromises Where CustomerId=@RecId; Delete From CustomersGsmByTc Where CustomerId=@RecId; Delete From Customers118 Where CustomerId=@RecId; Delete From CustomerNotes Where CustomerId=@RecId; Delete From Customers Where  RecId=@RecId;"
                             Dim sqlCommand = New MySqlCommand(commandText, sqlConnection)
-                            sqlCommand.Parameters.AddWithValue("@RecId", gridRow)
-                            Log.Information("Not Siliniyor içeri aktarırken {CustomerId} : ", gridRow)
+                            sqlCommand.Parameters.AddWithValue("@RecId", recordId)
+                            Log.Information("Not Siliniyor içeri aktarırken {CustomerId} : ", recordId)
                             sqlConnection.Open()
                             sqlCommand.ExecuteNonQuery()
                             sqlConnection.Close()
-                            Log.Information("Not Silindi içeri aktarırken {CustomerId} : ", gridRow)
+                            Log.Information("Not Silindi içeri aktarırken {CustomerId} : ", recordId)
                             DeletedRow += 1
                         End If
                         ' A "sil" row whose record is not found is skipped and counted in no
@@ -142,7 +142,7 @@ Partial Public Class ImportCustomer
                     End If
                     ' A positive id means a matching record exists and is updated. Zero or a
                     ' negative value falls through to an insert.
-                    If gridRow > 0 Then
+                    If recordId > 0 Then
                         Dim mySqlConnectionStr As String = "server=" & config_.ServerIp & ";user=asistan;database=phonebook;port=" & config_.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;"
                         Dim sqlConnection As New MySqlConnection(mySqlConnectionStr)
                         ' FileNo and GroupId are always rewritten. Every other column is set only
@@ -260,7 +260,7 @@ Partial Public Class ImportCustomer
                         ' Parameters are added for every column whether or not the SET list names
                         ' them. They are bound by name, so the order in which they are added does
                         ' not matter.
-                        sqlCommand.Parameters.AddWithValue("@GroupId", gridgroup)
+                        sqlCommand.Parameters.AddWithValue("@GroupId", groupId)
                         sqlCommand.Parameters.AddWithValue("@FileNo", publicitems.ChkNothing(rw("Föy No"), ""))
                         ' An empty Hukuki Durumu is stored as "Derdest". Below, an empty Borçlu
                         ' Türü becomes "Kişi", an empty Agent becomes "0" and an empty Uyap
@@ -318,7 +318,7 @@ Partial Public Class ImportCustomer
                         sqlCommand.Parameters.AddWithValue("@EkAlan3", publicitems.ChkNothing(rw("Ek Alan 3"), DBNull.Value))
                         sqlCommand.Parameters.AddWithValue("@Note", publicitems.ChkNothingString(rw("Not"), DBNull.Value))
 
-                        sqlCommand.Parameters.AddWithValue("@RecId", gridRow)
+                        sqlCommand.Parameters.AddWithValue("@RecId", recordId)
                         sqlConnection.Open()
                         sqlCommand.ExecuteNonQuery()
                         sqlConnection.Close()
@@ -329,16 +329,16 @@ Partial Public Class ImportCustomer
                         ' fails, the customer update above is already saved, but the row is
                         ' counted as failed rather than updated.
                         sqlCommand = New MySqlCommand(commandText, sqlConnection)
-                        sqlCommand.Parameters.AddWithValue("@CustomerId", gridRow)
+                        sqlCommand.Parameters.AddWithValue("@CustomerId", recordId)
                         sqlCommand.Parameters.AddWithValue("@Agent", publicitems.AgentName)
                         sqlCommand.Parameters.AddWithValue("@AgentNumber", publicitems.AgentNumber)
                         sqlCommand.Parameters.AddWithValue("@Note", "Güncelleme : Excel Toplu Güncelleme")
                         sqlCommand.Parameters.AddWithValue("@NoteType", 2)
-                        Log.Information("Not Ekleniyor içeri aktarırken {CustomerId} : {Agent} : {AgentNumber} : {Note} : {NoteType}", gridRow, publicitems.AgentName, publicitems.AgentNumber, "Güncelleme : Excel Toplu Güncelleme", 2)
+                        Log.Information("Not Ekleniyor içeri aktarırken {CustomerId} : {Agent} : {AgentNumber} : {Note} : {NoteType}", recordId, publicitems.AgentName, publicitems.AgentNumber, "Güncelleme : Excel Toplu Güncelleme", 2)
                         sqlConnection.Open()
                         sqlCommand.ExecuteNonQuery()
                         sqlConnection.Close()
-                        Log.Information("Not Eklendi içeri aktarırken {CustomerId} : {Agent} : {AgentNumber} : {Note} : {NoteType}", gridRow, publicitems.AgentName, publicitems.AgentNumber, "Güncelleme : Excel Toplu Güncelleme", 2)
+                        Log.Information("Not Eklendi içeri aktarırken {CustomerId} : {Agent} : {AgentNumber} : {Note} : {NoteType}", recordId, publicitems.AgentName, publicitems.AgentNumber, "Güncelleme : Excel Toplu Güncelleme", 2)
                         UpdatedRow += 1
                     Else
                         Dim mySqlConnectionStr As String = "server=" & config_.ServerIp & ";user=asistan;database=phonebook;port=" & config_.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;"
@@ -351,7 +351,7 @@ Partial Public Class ImportCustomer
                             & ",@FileAccount,@City,@FileDate,@FileType,@FileStatus,@Phone0,@Phone1,@Phone2,@Name0,@Phone3,@Name3,@Phone4" _
                             & ",@Name4,@Phone5,@Name5,@NextCallDate,@Note,@Agent,@Total,@FileStatus2,@Barkod,@TebligatDurumu,@TebligatTarihi,@EkAlan1,@EkAlan2,@EkAlan3,@FileCompany,@FileCloseDate)"
                         Dim sqlCommand = New MySqlCommand(commandText, sqlConnection)
-                        sqlCommand.Parameters.AddWithValue("@GroupId", gridgroup)
+                        sqlCommand.Parameters.AddWithValue("@GroupId", groupId)
                         sqlCommand.Parameters.AddWithValue("@FileNo", publicitems.ChkNothing(rw("Föy No"), ""))
                         sqlCommand.Parameters.AddWithValue("@FileStatus", publicitems.ChkNothing(rw("Hukuki Durumu"), "Derdest"))
                         ' On insert, dots are removed and the result is trimmed, e.g. " Ankara 3.

@@ -48,8 +48,7 @@ Partial Public Class ImportCustomer
 
             Dim GroupId As Integer = ddlGroupHts.SelectedItem.Value
             Dim uyg As UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-            ' Boolean.Parse("True") is just True, so this tests the setting directly.
-            If uyg.AutoExcelBackup = Boolean.Parse("True") Then
+            If uyg.AutoExcelBackup Then
                 frmMain.BackupToExcel("Import")
             End If
 
@@ -94,12 +93,12 @@ Partial Public Class ImportCustomer
                     ' updated, otherwise it is inserted.
                     Dim RecId As Integer = GetRecordId(GroupId, row("BuroFoyNo"))
                     If RecId > 0 Then
-                        Dim conStrDest As New MySqlConnection("server=" & uyg.ServerIp & ";user=asistan;database=phonebook;port=" & uyg.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;")
+                        Dim conn As New MySqlConnection("server=" & uyg.ServerIp & ";user=asistan;database=phonebook;port=" & uyg.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;")
                         ' Existing cases only get these five columns refreshed. Contact details,
                         ' group and file number are left as stored.
                         Dim sqlComDest0 As String = "Update Customers set Total=@Total,FileStatus=@FileStatus,IcraDairesi=@IcraDairesi,EsasNo=@EsasNo,FileCloseDate=@FileCloseDate"
                         sqlComDest0 = sqlComDest0 & " Where RecId=@RecId "
-                        Dim sqlCmdDest0 As New MySqlCommand(sqlComDest0, conStrDest)
+                        Dim sqlCmdDest0 As New MySqlCommand(sqlComDest0, conn)
 
                         ' Dots are stripped from the debt text, e.g. "12.345,67" becomes
                         ' "12345,67". A missing value becomes "0".
@@ -113,15 +112,15 @@ Partial Public Class ImportCustomer
                         sqlCmdDest0.Parameters.AddWithValue("@EsasNo", ChkNothing(row("IcraNo"), ""))
 
                         sqlCmdDest0.Parameters.AddWithValue("@RecId", RecId)
-                        conStrDest.Open()
+                        conn.Open()
                         sqlCmdDest0.ExecuteNonQuery()
-                        conStrDest.Close()
+                        conn.Close()
 
                         ' The update and this note run as separate statements with no transaction.
                         ' If the note insert fails, the Customers update is already saved, yet the
                         ' row is still counted as an error and written to the error workbook.
                         Dim sqlComDestNote As String = "INSERT INTO CustomerNotes(CustomerId,Agent,AgentNumber,Note,NoteType) Values(@CustomerId,@Agent,@AgentNumber,@Note,@NoteType);"
-                        Dim sqlCmdDestNote As New MySqlCommand(sqlComDestNote, conStrDest)
+                        Dim sqlCmdDestNote As New MySqlCommand(sqlComDestNote, conn)
                         sqlCmdDestNote.Parameters.AddWithValue("@CustomerId", RecId)
                         sqlCmdDestNote.Parameters.AddWithValue("@Agent", AgentName)
                         sqlCmdDestNote.Parameters.AddWithValue("@AgentNumber", AgentNumber)
@@ -130,17 +129,17 @@ Partial Public Class ImportCustomer
                         ' This entry and the one after the insert bracket the note insert, so a
                         ' missing second entry points to a failed note insert.
                         Serilog.Log.Information("btnOkHts_Click log ekleniyor CustomerId : {CustomerId} Agent : {Agent} AgentNumber : {AgentNumber} Note : {Note} NoteType : {NoteType}", RecId, AgentName, AgentNumber, "Güncelleme : Excel Toplu Güncelleme", 2)
-                        conStrDest.Open()
+                        conn.Open()
                         sqlCmdDestNote.ExecuteNonQuery()
-                        conStrDest.Close()
+                        conn.Close()
                         Serilog.Log.Information("btnOkHts_Click log eklendi CustomerId : {CustomerId} Agent : {Agent} AgentNumber : {AgentNumber} Note : {Note} NoteType : {NoteType}", RecId, AgentName, AgentNumber, "Güncelleme : Excel Toplu Güncelleme", 2)
                         UpdateRecords = UpdateRecords + 1
                     Else
                         'Kayıt Yoksa ekleniyor
 
-                        Dim conStrDest As New MySqlConnection("server=" & uyg.ServerIp & ";user=asistan;database=phonebook;port=" & uyg.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;")
+                        Dim conn As New MySqlConnection("server=" & uyg.ServerIp & ";user=asistan;database=phonebook;port=" & uyg.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;")
                         Dim sqlComDest0 As String = "INSERT INTO Customers(FileNo,GroupId,Total,IcraDairesi,EsasNo,FileDate,FileType,FileStatus,FileCloseDate,TcNo,FileAccount,Name0,FileCompany,BirthDate,FatherName,MotherName,Phone0,Phone1,Phone2,Phone3,Phone4,Phone5,City,Note,Agent,TebligatDurumu) Values(@FileNo,@GroupId,@Total,@IcraDairesi,@EsasNo,@FileDate,@FileType,@FileStatus,@FileCloseDate,@TcNo,@FileAccount,@Name0,@FileCompany,@BirthDate,@FatherName,@MotherName,@Phone0,@Phone1,@Phone2,@Phone3,@Phone4,@Phone5,@City,@Note,@Agent,@TebligatDurumu)"
-                        Dim sqlCmdDest0 As New MySqlCommand(sqlComDest0, conStrDest)
+                        Dim sqlCmdDest0 As New MySqlCommand(sqlComDest0, conn)
                         sqlCmdDest0.Parameters.AddWithValue("@FileNo", ChkNothing(row("BuroFoyNo"), ""))
                         sqlCmdDest0.Parameters.AddWithValue("@GroupId", GroupId)
                         sqlCmdDest0.Parameters.AddWithValue("@Total", ChkNothing(row("ToplamBorc"), 0).ToString.Replace(".", ""))
@@ -175,9 +174,9 @@ Partial Public Class ImportCustomer
                         ' New cases start with no agent assigned (0).
                         sqlCmdDest0.Parameters.AddWithValue("@Agent", 0)
 
-                        conStrDest.Open()
+                        conn.Open()
                         sqlCmdDest0.ExecuteNonQuery()
-                        conStrDest.Close()
+                        conn.Close()
                         NewRecords = NewRecords + 1
                     End If
                 Catch ex As Exception

@@ -13,7 +13,7 @@ Partial Public Class ImportCustomer
     ''' </summary>
     Private Function IsExcelFormatOkAys4(dt As DataTable) As Boolean
         ' Dosyanın format olup olmadığının kontrolü yapılıyor.
-        Dim IsExcelFormatOkYts = True
+        Dim isValid = True
         Try
             ' Customerid kolonu var mı
             If dt.Columns("Müşteri No") Is Nothing Then
@@ -45,7 +45,7 @@ Partial Public Class ImportCustomer
             Return False
         End Try
 
-        Return IsExcelFormatOkYts
+        Return isValid
     End Function
 
     Private Sub btnOkAys_Click(sender As Object, e As EventArgs) Handles btnOkHsbc.Click
@@ -325,8 +325,7 @@ Partial Public Class ImportCustomer
                         ' separated by line breaks. Phones A and B with address X give A, B and X
                         ' on three lines. With no address rows and no phones, the note is a single
                         ' line break.
-                        Dim sNote As String = String.Join(vbNewLine, listPhone) & vbNewLine & String.Join(vbNewLine, AllAdress)
-                        addNewCustomer.Parameters.AddWithValue("@Note", sNote)
+                        addNewCustomer.Parameters.AddWithValue("@Note", String.Join(vbNewLine, listPhone) & vbNewLine & String.Join(vbNewLine, AllAdress))
                         addNewCustomer.Parameters.AddWithValue("@Agent", "0")
 
                         bilgiCon.Open()
@@ -374,9 +373,8 @@ NextRecord:
     ''' Opens the error workbook with the program Windows associates with .xlsx files.
     ''' </summary>
     Private Sub lnkErrorsAys_OpenLinkAys(sender As Object, e As OpenLinkEventArgs) Handles lnkErrorsAys.OpenLink
-        Dim fileName As String = Application.StartupPath & "\data\hatalı kayıtlar.xlsx"
         Dim p As New Process()
-        p.StartInfo = New ProcessStartInfo(fileName)
+        p.StartInfo = New ProcessStartInfo(Application.StartupPath & "\data\hatalı kayıtlar.xlsx")
         p.Start()
     End Sub
 

@@ -75,9 +75,7 @@ Partial Public Class ImportCustomer
             ' the outer handler.
             Dim GroupId As Integer = ddlGroupYts.SelectedItem.Value
 
-            Dim chk = IsExcelFormatOkYts(ds.Tables(0))
-
-            If chk = False Then
+            If Not IsExcelFormatOkYts(ds.Tables(0)) Then
                 btnOkYts.Enabled = True
                 btnCancel.Enabled = True
                 Exit Sub
@@ -132,90 +130,90 @@ Partial Public Class ImportCustomer
                     ' result above zero updates that record; anything else inserts a new debtor.
                     Dim c As Integer = GetRecordId(GroupId, CStr(row(0)))
                     If c > 0 Then
-                        Dim strConnectionPhone As String = "server=" & ayar.ServerIp & ";user=asistan;database=phonebook;port=" & ayar.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;"
-                        Dim ConnectionPhone As New MySqlConnection(strConnectionPhone)
-                        Dim MysqlCommandPhone As MySqlCommand
-                        Dim strSqlPhone = "Update Customers set Total=@Total,FileStatus=@FileStatus,IcraDairesi=@IcraDairesi,EsasNo=@EsasNo,FileCloseDate=@FileCloseDate"
-                        strSqlPhone += " Where RecId=@RecId "
-                        MysqlCommandPhone = New MySqlCommand(strSqlPhone, ConnectionPhone)
-                        MysqlCommandPhone.Parameters.AddWithValue("@Total", ChkNothing(row(2), DBNull.Value))
+                        Dim connStr As String = "server=" & ayar.ServerIp & ";user=asistan;database=phonebook;port=" & ayar.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;"
+                        Dim conn As New MySqlConnection(connStr)
+                        Dim cmd As MySqlCommand
+                        Dim sql = "Update Customers set Total=@Total,FileStatus=@FileStatus,IcraDairesi=@IcraDairesi,EsasNo=@EsasNo,FileCloseDate=@FileCloseDate"
+                        sql += " Where RecId=@RecId "
+                        cmd = New MySqlCommand(sql, conn)
+                        cmd.Parameters.AddWithValue("@Total", ChkNothing(row(2), DBNull.Value))
                         ' An empty close date means the file is still open ("Derdest"). Any value
                         ' marks it "İnfaz".
-                        MysqlCommandPhone.Parameters.AddWithValue("@FileStatus", IIf(ChkNothing(row(11), "") = "", "Derdest", "İnfaz"))
-                        MysqlCommandPhone.Parameters.AddWithValue("@FileCloseDate", ConvertDate(row(11)))
+                        cmd.Parameters.AddWithValue("@FileStatus", IIf(ChkNothing(row(11), "") = "", "Derdest", "İnfaz"))
+                        cmd.Parameters.AddWithValue("@FileCloseDate", ConvertDate(row(11)))
                         ' Dots are stripped from the enforcement office name before storing. The
                         ' insert path does the same.
-                        MysqlCommandPhone.Parameters.AddWithValue("@IcraDairesi", ChkNothing(row(4), "").ToString().Replace(".", ""))
-                        MysqlCommandPhone.Parameters.AddWithValue("@EsasNo", ChkNothing(row(5), ""))
-                        MysqlCommandPhone.Parameters.AddWithValue("@RecId", c)
-                        ConnectionPhone.Open()
-                        MysqlCommandPhone.ExecuteNonQuery()
-                        ConnectionPhone.Close()
+                        cmd.Parameters.AddWithValue("@IcraDairesi", ChkNothing(row(4), "").ToString().Replace(".", ""))
+                        cmd.Parameters.AddWithValue("@EsasNo", ChkNothing(row(5), ""))
+                        cmd.Parameters.AddWithValue("@RecId", c)
+                        conn.Open()
+                        cmd.ExecuteNonQuery()
+                        conn.Close()
 
                         ' The note goes through a second open of the same connection, after the
                         ' update has finished. The two are separate statements, so if the note
                         ' fails the update stays, the row is counted as failed and Updatecount is
                         ' not raised.
                         Dim sqlstrNote As String = "INSERT INTO CustomerNotes(CustomerId,Agent,AgentNumber,Note,NoteType) Values(@CustomerId,@Agent,@AgentNumber,@Note,@NoteType);"
-                        Dim NewMysqlCommandNote = New MySqlCommand(sqlstrNote, ConnectionPhone)
+                        Dim NewMysqlCommandNote = New MySqlCommand(sqlstrNote, conn)
                         NewMysqlCommandNote.Parameters.AddWithValue("@CustomerId", c)
                         NewMysqlCommandNote.Parameters.AddWithValue("@Agent", AgentName)
                         NewMysqlCommandNote.Parameters.AddWithValue("@AgentNumber", AgentNumber)
                         NewMysqlCommandNote.Parameters.AddWithValue("@Note", "Güncelleme : Excel Toplu Güncelleme")
                         NewMysqlCommandNote.Parameters.AddWithValue("@NoteType", 2)
                         Serilog.Log.Information("btnOkYts_Click not ekleniyor CustomerId : {CustomerId} Agent : {Agent} AgentNumber : {AgentNumber} Note : {Note} NoteType : {NoteType}", c, AgentName, AgentNumber, "Güncelleme : Excel Toplu Güncelleme", 2)
-                        ConnectionPhone.Open()
+                        conn.Open()
                         NewMysqlCommandNote.ExecuteNonQuery()
-                        ConnectionPhone.Close()
+                        conn.Close()
                         Serilog.Log.Information("btnOkYts_Click not eklendi CustomerId : {CustomerId} Agent : {Agent} AgentNumber : {AgentNumber} Note : {Note} NoteType : {NoteType}", c, AgentName, AgentNumber, "Güncelleme : Excel Toplu Güncelleme", 2)
 
                         Updatecount += 1
                     Else
-                        Dim strConnectionPhone As String = "server=" & ayar.ServerIp & ";user=asistan;database=phonebook;port=" & ayar.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;"
-                        Dim ConnectionPhone As New MySqlConnection(strConnectionPhone)
+                        Dim connStr As String = "server=" & ayar.ServerIp & ";user=asistan;database=phonebook;port=" & ayar.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;"
+                        Dim conn As New MySqlConnection(connStr)
 
-                        Dim MysqlCommandPhone As MySqlCommand
-                        Dim strSqlPhone = "INSERT INTO Customers(FileNo,GroupId,Total,IcraDairesi,EsasNo,FileDate,FileType,FileStatus,FileCloseDate,TcNo,FileAccount,Name0,FileCompany,BirthDate,FatherName,MotherName,Phone0,Phone1,Phone2,Phone3,Phone4,Phone5,City,Note,Agent) Values(@FileNo,@GroupId,@Total,@IcraDairesi,@EsasNo,@FileDate,@FileType,@FileStatus,@FileCloseDate,@TcNo,@FileAccount,@Name0,@FileCompany,@BirthDate,@FatherName,@MotherName,@Phone0,@Phone1,@Phone2,@Phone3,@Phone4,@Phone5,@City,@Note,@Agent)"
-                        MysqlCommandPhone = New MySqlCommand(strSqlPhone, ConnectionPhone)
+                        Dim cmd As MySqlCommand
+                        Dim sql = "INSERT INTO Customers(FileNo,GroupId,Total,IcraDairesi,EsasNo,FileDate,FileType,FileStatus,FileCloseDate,TcNo,FileAccount,Name0,FileCompany,BirthDate,FatherName,MotherName,Phone0,Phone1,Phone2,Phone3,Phone4,Phone5,City,Note,Agent) Values(@FileNo,@GroupId,@Total,@IcraDairesi,@EsasNo,@FileDate,@FileType,@FileStatus,@FileCloseDate,@TcNo,@FileAccount,@Name0,@FileCompany,@BirthDate,@FatherName,@MotherName,@Phone0,@Phone1,@Phone2,@Phone3,@Phone4,@Phone5,@City,@Note,@Agent)"
+                        cmd = New MySqlCommand(sql, conn)
 
-                        MysqlCommandPhone.Parameters.AddWithValue("@FileNo", ChkNothing(row(0), ""))
-                        MysqlCommandPhone.Parameters.AddWithValue("@GroupId", GroupId)
-                        MysqlCommandPhone.Parameters.AddWithValue("@Total", ChkNothing(row(2), DBNull.Value))
-                        MysqlCommandPhone.Parameters.AddWithValue("@IcraDairesi", ChkNothing(row(4), "").ToString().Replace(".", ""))
-                        MysqlCommandPhone.Parameters.AddWithValue("@EsasNo", ChkNothing(row(5), ""))
-                        MysqlCommandPhone.Parameters.AddWithValue("@FileDate", ConvertDate(row(8)))
-                        MysqlCommandPhone.Parameters.AddWithValue("@FileType", ChkNothing(row(10), DBNull.Value))
-                        MysqlCommandPhone.Parameters.AddWithValue("@FileStatus", IIf(ChkNothing(row(11), "") = "", "Derdest", "İnfaz"))
-                        MysqlCommandPhone.Parameters.AddWithValue("@FileCloseDate", ConvertDate(row(11)))
-                        MysqlCommandPhone.Parameters.AddWithValue("@TcNo", ChkNothing(row(14), DBNull.Value))
-                        MysqlCommandPhone.Parameters.AddWithValue("@FileAccount", ChkNothing(row(15), DBNull.Value))
+                        cmd.Parameters.AddWithValue("@FileNo", ChkNothing(row(0), ""))
+                        cmd.Parameters.AddWithValue("@GroupId", GroupId)
+                        cmd.Parameters.AddWithValue("@Total", ChkNothing(row(2), DBNull.Value))
+                        cmd.Parameters.AddWithValue("@IcraDairesi", ChkNothing(row(4), "").ToString().Replace(".", ""))
+                        cmd.Parameters.AddWithValue("@EsasNo", ChkNothing(row(5), ""))
+                        cmd.Parameters.AddWithValue("@FileDate", ConvertDate(row(8)))
+                        cmd.Parameters.AddWithValue("@FileType", ChkNothing(row(10), DBNull.Value))
+                        cmd.Parameters.AddWithValue("@FileStatus", IIf(ChkNothing(row(11), "") = "", "Derdest", "İnfaz"))
+                        cmd.Parameters.AddWithValue("@FileCloseDate", ConvertDate(row(11)))
+                        cmd.Parameters.AddWithValue("@TcNo", ChkNothing(row(14), DBNull.Value))
+                        cmd.Parameters.AddWithValue("@FileAccount", ChkNothing(row(15), DBNull.Value))
                         ' The full name is first name, a space, then surname, each cleaned
                         ' separately.
-                        MysqlCommandPhone.Parameters.AddWithValue("@Name0", CleanNameInput(ChkNothing(row(16), DBNull.Value)) & " " & CleanNameInput(ChkNothing(row(17), DBNull.Value)))
+                        cmd.Parameters.AddWithValue("@Name0", CleanNameInput(ChkNothing(row(16), DBNull.Value)) & " " & CleanNameInput(ChkNothing(row(17), DBNull.Value)))
                         ' An empty surname column marks the debtor as an institution ("Kurum");
                         ' otherwise it is a person ("Kişi").
-                        MysqlCommandPhone.Parameters.AddWithValue("@FileCompany", IIf(ChkNothing(row(17), "") = "", "Kurum", "Kişi"))
-                        MysqlCommandPhone.Parameters.AddWithValue("@BirthDate", ConvertDate(row(19)))
-                        MysqlCommandPhone.Parameters.AddWithValue("@FatherName", ChkNothing(row(20), DBNull.Value))
-                        MysqlCommandPhone.Parameters.AddWithValue("@MotherName", ChkNothing(row(21), DBNull.Value))
+                        cmd.Parameters.AddWithValue("@FileCompany", IIf(ChkNothing(row(17), "") = "", "Kurum", "Kişi"))
+                        cmd.Parameters.AddWithValue("@BirthDate", ConvertDate(row(19)))
+                        cmd.Parameters.AddWithValue("@FatherName", ChkNothing(row(20), DBNull.Value))
+                        cmd.Parameters.AddWithValue("@MotherName", ChkNothing(row(21), DBNull.Value))
                         Dim aPhone() As String = ChkNothingString(row(22), "").ToString().Split(","c)
                         ' Pads or truncates to exactly six phone slots. "5551,5552" fills slots 0
                         ' and 1 and leaves 2–5 as Nothing. A seventh number and beyond is dropped.
                         Array.Resize(aPhone, 6)
-                        MysqlCommandPhone.Parameters.AddWithValue("@Phone0", CleanPhoneInput(ChkNothingString(aPhone(0), "")))
-                        MysqlCommandPhone.Parameters.AddWithValue("@Phone1", CleanPhoneInput(ChkNothingString(aPhone(1), "")))
-                        MysqlCommandPhone.Parameters.AddWithValue("@Phone2", CleanPhoneInput(ChkNothingString(aPhone(2), "")))
-                        MysqlCommandPhone.Parameters.AddWithValue("@Phone3", CleanPhoneInput(ChkNothingString(aPhone(3), "")))
-                        MysqlCommandPhone.Parameters.AddWithValue("@Phone4", CleanPhoneInput(ChkNothingString(aPhone(4), "")))
-                        MysqlCommandPhone.Parameters.AddWithValue("@Phone5", CleanPhoneInput(ChkNothingString(aPhone(5), "")))
-                        MysqlCommandPhone.Parameters.AddWithValue("@City", ChkNothing(row(24), DBNull.Value))
-                        MysqlCommandPhone.Parameters.AddWithValue("@Note", ChkNothingString(row(26), DBNull.Value))
+                        cmd.Parameters.AddWithValue("@Phone0", CleanPhoneInput(ChkNothingString(aPhone(0), "")))
+                        cmd.Parameters.AddWithValue("@Phone1", CleanPhoneInput(ChkNothingString(aPhone(1), "")))
+                        cmd.Parameters.AddWithValue("@Phone2", CleanPhoneInput(ChkNothingString(aPhone(2), "")))
+                        cmd.Parameters.AddWithValue("@Phone3", CleanPhoneInput(ChkNothingString(aPhone(3), "")))
+                        cmd.Parameters.AddWithValue("@Phone4", CleanPhoneInput(ChkNothingString(aPhone(4), "")))
+                        cmd.Parameters.AddWithValue("@Phone5", CleanPhoneInput(ChkNothingString(aPhone(5), "")))
+                        cmd.Parameters.AddWithValue("@City", ChkNothing(row(24), DBNull.Value))
+                        cmd.Parameters.AddWithValue("@Note", ChkNothingString(row(26), DBNull.Value))
                         ' The agent comes from the actor column and falls back to 0 when empty.
-                        MysqlCommandPhone.Parameters.AddWithValue("@Agent", ChkNullToNumber(row(29), 0))
+                        cmd.Parameters.AddWithValue("@Agent", ChkNullToNumber(row(29), 0))
 
-                        ConnectionPhone.Open()
-                        MysqlCommandPhone.ExecuteNonQuery()
-                        ConnectionPhone.Close()
+                        conn.Open()
+                        cmd.ExecuteNonQuery()
+                        conn.Close()
                         Addcount += 1
                     End If
                 Catch ex As Exception

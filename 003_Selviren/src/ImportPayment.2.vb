@@ -125,17 +125,17 @@ Partial Public Class ImportPayment
                 ' Header names come from this range; with the default StartRow of 1 it is row 1
                 ' from column 1 to the last used column. A blank header cell gets a generated
                 ' column name.
-                For Each ex As ExcelRangeBase In sheet.Cells(StartRow, StartRow, 1, sheet.Dimension.End.Column)
+                For Each headerCell As ExcelRangeBase In sheet.Cells(StartRow, StartRow, 1, sheet.Dimension.End.Column)
                     Try
                         ' The match is a substring test on the whole DecimalColumns string, so
                         ' with "Tutar,Faiz" a header "Tut" is also typed Decimal.
-                        If DecimalColumns <> "" And DecimalColumns.Contains(ex.Text) Then
-                            dt.Columns.Add(ex.Text, GetType(Decimal))
+                        If DecimalColumns <> "" And DecimalColumns.Contains(headerCell.Text) Then
+                            dt.Columns.Add(headerCell.Text, GetType(Decimal))
                         Else
-                            dt.Columns.Add(ex.Text)
+                            dt.Columns.Add(headerCell.Text)
                         End If
-                    Catch exx As Exception
-                        dt.Columns.Add(ex.Text)
+                    Catch ex As Exception
+                        dt.Columns.Add(headerCell.Text)
                     End Try
 
                 Next
@@ -147,12 +147,12 @@ Partial Public Class ImportPayment
                 For i = StartRow + 1 To sheet.Dimension.End.Row
                     wf.lblmsg.Text = "Kayıtlar Okunuyor..." & i
                     Application.DoEvents()
-                    Dim firstRowData As ExcelRange = sheet.Cells(i, 1, i, sheet.Dimension.End.Column)
+                    Dim rowCells As ExcelRange = sheet.Cells(i, 1, i, sheet.Dimension.End.Column)
 
                     ' Every sheet row yields a DataRow, even a fully blank one.
                     Dim newDataRow As DataRow = dt.Rows.Add()
 
-                    For Each x As Object In firstRowData
+                    For Each x As Object In rowCells
 
                         If Not x.Text Is Nothing Then
                             ' Sheet columns are 1-based and DataTable columns 0-based, so column C
@@ -173,12 +173,12 @@ Partial Public Class ImportPayment
             End Using
             ds.Tables.Add(dt)
 
-        Catch eex As Exception
+        Catch ex As Exception
 
             ' EPPlus reads only .xlsx, so older .xls files fall back to the Jet OLE DB provider.
             ' That provider runs only in a 32-bit process. This path ignores StartRow and
             ' DecimalColumns and takes the first row as headers (HDR=Yes).
-            If eex.ToString.Contains("OldExcelFormatException") = True Then
+            If ex.ToString.Contains("OldExcelFormatException") = True Then
                 Try
                     Dim excelConnection As New OleDbConnection(String.Format("Provider=Microsoft.Jet.OLEDB.4.0;data source={0};Extended Properties='Excel 8.0;HDR=Yes;'", fileName))
                     excelConnection.Open()
@@ -200,11 +200,11 @@ Partial Public Class ImportPayment
                     excelConnection.Close()
 
 
-                Catch eexx As Exception
-                    MessageBox.Show(eexx.ToString)
+                Catch ex1 As Exception
+                    MessageBox.Show(ex1.ToString)
                 End Try
             Else
-                MessageBox.Show(eex.ToString)
+                MessageBox.Show(ex.ToString)
             End If
 
         End Try

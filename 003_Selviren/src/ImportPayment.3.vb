@@ -97,10 +97,10 @@ Partial Public Class ImportPayment
 							Errors += 1
 							lnkErrorsyts.Text = "Hatalı Kayıtlar : " & Errors
 							lnkErrorsyts.Visible = True
-                            GoTo Found
+                            GoTo RowRejected
                         End If
                         Dim CustomerId As Integer = 0
-                        Dim NewAgent As Integer = 0
+                        Dim customerAgent As Integer = 0
                         Dim cfg = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
                         Dim Areader As MySqlDataReader
                         Dim AConn As New MySqlConnection("server=" & cfg.ServerIp & ";user=asistan;database=phonebook;port=" & cfg.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
@@ -115,7 +115,7 @@ Partial Public Class ImportPayment
                         ' the group.
                         If Areader.Read Then
                             CustomerId = ChkNullToNumber(Areader("RecId"), 0)
-                            NewAgent = ChkNullToNumber(Areader("Agent"), 0)
+                            customerAgent = ChkNullToNumber(Areader("Agent"), 0)
                         End If
                         AConn.Close()
 
@@ -149,7 +149,7 @@ Partial Public Class ImportPayment
                                     Updated += 1
                                     ' Jumping here skips the insert below, so a row that matched
                                     ' an open promise never adds another promise.
-                                    GoTo SuccessfulAdding
+                                    GoTo NextRow
                                 Catch exb As Exception
                                     WriteExcelRow(rw, exb.ToString)
                                     Errors += 1
@@ -158,7 +158,7 @@ Partial Public Class ImportPayment
                                     ' A failed update also jumps past the insert block. The row is
                                     ' counted only as an error, and no second, paid promise is
                                     ' created for it.
-                                    GoTo SuccessfulAdding
+                                    GoTo NextRow
                                 End Try
                             End If
                             Try
@@ -175,12 +175,12 @@ Partial Public Class ImportPayment
 								' with 0 as the fallback, so the inserted promise is fully paid.
 								BCommand.Parameters.AddWithValue("@PromiseValue", ChkNullToNumber(rw("Tahsilat Tutarı"), 0))
 								BCommand.Parameters.AddWithValue("@PayedValue", ChkNullToNumber(rw("Tahsilat Tutarı"), 0))
-								BCommand.Parameters.AddWithValue("@AgentNumber", NewAgent)
+								BCommand.Parameters.AddWithValue("@AgentNumber", customerAgent)
 								BConn.Open()
 								BCommand.ExecuteScalar()
 								BConn.Close()
 								Added += 1
-								GoTo SuccessfulAdding
+								GoTo NextRow
                             Catch exb As Exception
                                 WriteExcelRow(rw, exb.ToString)
 								Errors += 1
@@ -193,7 +193,7 @@ Partial Public Class ImportPayment
 							lnkErrorsyts.Text = "Hatalı Kayıtlar : " & Errors
 							lnkErrorsyts.Visible = True
                         End If
-Found:
+RowRejected:
                     End If
                 Catch ex As Exception
                     ' Failures while recording a rejected row are swallowed so the loop continues.
@@ -208,7 +208,7 @@ Found:
                 End Try
 ' Every path ends here: the update and insert branches jump in with GoTo, while rejected rows and
 ' caught exceptions fall through. The counters are therefore refreshed once per row.
-SuccessfulAdding:
+NextRow:
                 lblRecordsYtsInfo.Text = "Eklenen Kayıt : " & Added & " Güncellenen Kayıt : " & Updated & " Silinen Kayıt : " & Deleted & " Hatalı Kayıt : " & Errors & " Toplam Kayıt : " & ds.Tables(0).Rows.Count
 			Next
 			LogDb("Excel Import YTS", "Excel Dosyası Import Edildi Eklenen Kayıt : " & Added & " Güncellenen Kayıt : " & Updated & " Silinen Kayıt : " & Deleted & " Hatalı Kayıt : " & Errors & " Toplam Kayıt : " & ds.Tables(0).Rows.Count)
@@ -235,7 +235,7 @@ SuccessfulAdding:
 			System.IO.File.Delete(DocPath)
 		End If
 		Try
-			Using f1ileStream As New System.IO.FileStream(DocPath, System.IO.FileMode.Create)
+			Using fileStream As New System.IO.FileStream(DocPath, System.IO.FileMode.Create)
 				Dim workbook As NPOI.SS.UserModel.IWorkbook = New NPOI.XSSF.UserModel.XSSFWorkbook()
 				Dim sheet As NPOI.SS.UserModel.ISheet = workbook.CreateSheet()
 				Dim header As NPOI.SS.UserModel.IRow = sheet.CreateRow(0)
@@ -246,7 +246,7 @@ SuccessfulAdding:
 				' The error text goes one column past the data. With 5 data columns (ordinals 0 to
 				' 4), "Hata" sits at index 5.
 				header.CreateCell(dt.Columns.Count).SetCellValue("Hata")
-				workbook.Write(f1ileStream, False)
+				workbook.Write(fileStream, False)
 			End Using
 		Catch ex As Exception
 			MsgBox(ex.ToString)
