@@ -39,13 +39,13 @@ Public Class RoundCornersEditor
 
             ' Starts at zero, so a dropdown with nothing checked returns a value with no corner
             ' flags.
-            Dim Enumerator As Corners
+            Dim selectedCorners As Corners
 
-            For Each removeItem As Object In ListBox.CheckedItems
+            For Each checkedItem As Object In ListBox.CheckedItems
 
                 ' Item texts must match the Corners member names exactly, since Enum.Parse maps
                 ' them back. Checking TopLeft and BottomRight gives TopLeft Or BottomRight.
-                Enumerator = Enumerator Or CType([Enum].Parse(GetType(Corners), removeItem.ToString()), Corners)
+                selectedCorners = selectedCorners Or CType([Enum].Parse(GetType(Corners), checkedItem.ToString()), Corners)
 
             Next
 
@@ -53,7 +53,7 @@ Public Class RoundCornersEditor
 
             Presenter.CloseDropDown()
 
-            Return Enumerator
+            Return selectedCorners
 
         Else
 

@@ -9,13 +9,13 @@ Public Class Edit118Settings
     Private Sub bind()
         Dim ayar = AyarServis.SelvirenAyarlarınıOku
         Dim sqlcon As New MySqlConnection("server=" & ayar.ServerIp & ";user=asistan;database=phonebook;port=" & ayar.SqlServerPort & ";Connection Timeout=60;" & "password=YOUR_DB_PASSWORD;Character Set=latin5")
-        Dim sqlcmd1 As String = "Select * from CrmSettings Where RecId=1"
-        Dim SqlCom1 As New MySqlCommand(sqlcmd1, sqlcon)
+        Dim sql As String = "Select * from CrmSettings Where RecId=1"
+        Dim SqlCom1 As New MySqlCommand(sql, sqlcon)
         sqlcon.Open()
-        Dim MyRdrMs1 As MySqlDataReader = SqlCom1.ExecuteReader()
-        If MyRdrMs1.Read Then
-            txtPassword.Text = ChkNullString(MyRdrMs1("118Password"), "")
-            txtUserName.Text = ChkNullString(MyRdrMs1("118UserName"), "")
+        Dim reader As MySqlDataReader = SqlCom1.ExecuteReader()
+        If reader.Read Then
+            txtPassword.Text = ChkNullString(reader("118Password"), "")
+            txtUserName.Text = ChkNullString(reader("118UserName"), "")
         End If
         sqlcon.Close()
     End Sub
@@ -24,8 +24,8 @@ Public Class Edit118Settings
         Dim ayar = AyarServis.SelvirenAyarlarınıOku
 
         Dim sqlcon As New MySqlConnection("server=" & ayar.ServerIp & ";user=asistan;database=phonebook;port=" & ayar.SqlServerPort & ";Connection Timeout=60;" & "password=YOUR_DB_PASSWORD;Character Set=latin5")
-        Dim sqlcmd As String = "Update CrmSettings set `118Password`=@Password118,`118UserName`=@UserName118 Where RecId=1 "
-        Dim SqlCom As New MySqlCommand(sqlcmd, sqlcon)
+        Dim sql As String = "Update CrmSettings set `118Password`=@Password118,`118UserName`=@UserName118 Where RecId=1 "
+        Dim SqlCom As New MySqlCommand(sql, sqlcon)
         SqlCom.Parameters.AddWithValue("@Password118", txtPassword.Text)
         SqlCom.Parameters.AddWithValue("@UserName118", txtUserName.Text)
         sqlcon.Open()

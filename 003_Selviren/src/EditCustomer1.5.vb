@@ -25,7 +25,7 @@ Partial Public Class EditCustomer1
             ' inserts a new row.
             If Id > 0 Then
                 Dim appConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-                Dim mc123 = New MySqlConnection("server=" & appConfig.ServerIp & ";user=asistan;database=phonebook;port=" & appConfig.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
+                Dim conn = New MySqlConnection("server=" & appConfig.ServerIp & ";user=asistan;database=phonebook;port=" & appConfig.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
                 ' CreatedDate=CreatedDate leaves the column unchanged. It keeps the SET clause
                 ' non-empty even when nothing changed, so every fragment after it can start with a
                 ' comma.
@@ -150,53 +150,53 @@ Partial Public Class EditCustomer1
 
                 ' Every parameter is bound whether or not its column was appended above. The SQL
                 ' text alone decides which columns are written.
-                Dim mccom = New MySqlCommand(sqlupdate, mc123)
-                mccom.Parameters.AddWithValue("@GroupId", ddlGroup.SelectedItem.Value)
-                mccom.Parameters.AddWithValue("@FileNo", txtFileNo.Text)
-                mccom.Parameters.AddWithValue("@EsasNo", txtEsasNo.Text)
-                mccom.Parameters.AddWithValue("@IcraDairesi", txtIcraDairesi.Text)
-                mccom.Parameters.AddWithValue("@FileAccount", txtFileAccount.Text)
-                mccom.Parameters.AddWithValue("@FileDate", ConvertDate(txtFileDate.Text))
-                mccom.Parameters.AddWithValue("@FileType", txtFileType.Text)
-                mccom.Parameters.AddWithValue("@FileStatus", txtFileStatus.Text)
-                mccom.Parameters.AddWithValue("@FileStatus2", ddlFileStatus2.Text)
+                Dim cmd = New MySqlCommand(sqlupdate, conn)
+                cmd.Parameters.AddWithValue("@GroupId", ddlGroup.SelectedItem.Value)
+                cmd.Parameters.AddWithValue("@FileNo", txtFileNo.Text)
+                cmd.Parameters.AddWithValue("@EsasNo", txtEsasNo.Text)
+                cmd.Parameters.AddWithValue("@IcraDairesi", txtIcraDairesi.Text)
+                cmd.Parameters.AddWithValue("@FileAccount", txtFileAccount.Text)
+                cmd.Parameters.AddWithValue("@FileDate", ConvertDate(txtFileDate.Text))
+                cmd.Parameters.AddWithValue("@FileType", txtFileType.Text)
+                cmd.Parameters.AddWithValue("@FileStatus", txtFileStatus.Text)
+                cmd.Parameters.AddWithValue("@FileStatus2", ddlFileStatus2.Text)
 
 
-                mccom.Parameters.AddWithValue("@Phone0", CleanPhoneString(txtPhone0CepTelefonu.Text))
-                mccom.Parameters.AddWithValue("@Phone1", CleanPhoneString(txtPhone1IsTelefonu.Text))
-                mccom.Parameters.AddWithValue("@Phone2", CleanPhoneString(txtPhone2EvTelefonu.Text))
-                mccom.Parameters.AddWithValue("@Name0", txtName0.Text)
+                cmd.Parameters.AddWithValue("@Phone0", CleanPhoneString(txtPhone0CepTelefonu.Text))
+                cmd.Parameters.AddWithValue("@Phone1", CleanPhoneString(txtPhone1IsTelefonu.Text))
+                cmd.Parameters.AddWithValue("@Phone2", CleanPhoneString(txtPhone2EvTelefonu.Text))
+                cmd.Parameters.AddWithValue("@Name0", txtName0.Text)
 
-                mccom.Parameters.AddWithValue("@Phone3", CleanPhoneString(txtPhone3YakiniTel1.Text))
-                mccom.Parameters.AddWithValue("@Name3", txtName3.Text)
+                cmd.Parameters.AddWithValue("@Phone3", CleanPhoneString(txtPhone3YakiniTel1.Text))
+                cmd.Parameters.AddWithValue("@Name3", txtName3.Text)
 
-                mccom.Parameters.AddWithValue("@Phone4", CleanPhoneString(txtPhone4YakiniTel2.Text))
-                mccom.Parameters.AddWithValue("@Name4", txtName4.Text)
+                cmd.Parameters.AddWithValue("@Phone4", CleanPhoneString(txtPhone4YakiniTel2.Text))
+                cmd.Parameters.AddWithValue("@Name4", txtName4.Text)
 
-                mccom.Parameters.AddWithValue("@Phone5", CleanPhoneString(txtPhone5YakiniTel3.Text))
-                mccom.Parameters.AddWithValue("@Name5", txtName5.Text)
-                mccom.Parameters.AddWithValue("@Note", txtNote.Text)
-                mccom.Parameters.AddWithValue("@Agent", txtAgent.Text)
-                mccom.Parameters.AddWithValue("@Total", txtTotal.Text)
-                mccom.Parameters.AddWithValue("@City", txtCity.Text)
-                mccom.Parameters.AddWithValue("@TcNo", txtTcNo.Text)
-                mccom.Parameters.AddWithValue("@BirthDate", ConvertDate(txtBirthDate.Text))
-                mccom.Parameters.AddWithValue("@FatherName", txtFatherName.Text)
-                mccom.Parameters.AddWithValue("@MotherName", txtMotherName.Text)
-                mccom.Parameters.AddWithValue("@Barkod", txtBarkod.Text)
-                mccom.Parameters.AddWithValue("@TebligatDurumu", txtTebligatDurumu.Text)
-                mccom.Parameters.AddWithValue("@TebligatTarihi", ConvertDate(txtTebligatTarihi.Text))
-                mccom.Parameters.AddWithValue("@EkAlan1", txtEkAlan1.Text)
-                mccom.Parameters.AddWithValue("@EkAlan2", txtEkAlan2.Text)
-                mccom.Parameters.AddWithValue("@EkAlan3", txtEkAlan3.Text)
+                cmd.Parameters.AddWithValue("@Phone5", CleanPhoneString(txtPhone5YakiniTel3.Text))
+                cmd.Parameters.AddWithValue("@Name5", txtName5.Text)
+                cmd.Parameters.AddWithValue("@Note", txtNote.Text)
+                cmd.Parameters.AddWithValue("@Agent", txtAgent.Text)
+                cmd.Parameters.AddWithValue("@Total", txtTotal.Text)
+                cmd.Parameters.AddWithValue("@City", txtCity.Text)
+                cmd.Parameters.AddWithValue("@TcNo", txtTcNo.Text)
+                cmd.Parameters.AddWithValue("@BirthDate", ConvertDate(txtBirthDate.Text))
+                cmd.Parameters.AddWithValue("@FatherName", txtFatherName.Text)
+                cmd.Parameters.AddWithValue("@MotherName", txtMotherName.Text)
+                cmd.Parameters.AddWithValue("@Barkod", txtBarkod.Text)
+                cmd.Parameters.AddWithValue("@TebligatDurumu", txtTebligatDurumu.Text)
+                cmd.Parameters.AddWithValue("@TebligatTarihi", ConvertDate(txtTebligatTarihi.Text))
+                cmd.Parameters.AddWithValue("@EkAlan1", txtEkAlan1.Text)
+                cmd.Parameters.AddWithValue("@EkAlan2", txtEkAlan2.Text)
+                cmd.Parameters.AddWithValue("@EkAlan3", txtEkAlan3.Text)
 
-                mccom.Parameters.AddWithValue("@RecId", Id)
+                cmd.Parameters.AddWithValue("@RecId", Id)
 
                 ' The connection is open only for this statement and is closed before the note
                 ' insert reopens it.
-                mc123.Open()
-                mccom.ExecuteNonQuery()
-                mc123.Close()
+                conn.Open()
+                cmd.ExecuteNonQuery()
+                conn.Close()
                 ' Only these fields trigger a change note. An edit limited to GroupId, FileNo,
                 ' FileDate, FileType, Total, TcNo, BirthDate, FatherName, MotherName or
                 ' TebligatTarihi is saved without a note.
@@ -280,18 +280,18 @@ Partial Public Class EditCustomer1
                     ' The note uses the same connection object, which is reopened and closed
                     ' around this one statement.
                     Dim sqlNoteInsert = "INSERT INTO CustomerNotes(CustomerId,Agent,AgentNumber,Note,NoteType) Values(@CustomerId,@Agent,@AgentNumber,@Note,@NoteType)"
-                    Dim mccom12 = New MySqlCommand(sqlNoteInsert, mc123)
-                    mccom12.Parameters.AddWithValue("@CustomerId", Id)
-                    mccom12.Parameters.AddWithValue("@Agent", AgentName)
-                    mccom12.Parameters.AddWithValue("@AgentNumber", AgentNumber)
-                    mccom12.Parameters.AddWithValue("@Note", updateNote)
-                    mccom12.Parameters.AddWithValue("@NoteType", 2)
+                    Dim noteCmd = New MySqlCommand(sqlNoteInsert, conn)
+                    noteCmd.Parameters.AddWithValue("@CustomerId", Id)
+                    noteCmd.Parameters.AddWithValue("@Agent", AgentName)
+                    noteCmd.Parameters.AddWithValue("@AgentNumber", AgentNumber)
+                    noteCmd.Parameters.AddWithValue("@Note", updateNote)
+                    noteCmd.Parameters.AddWithValue("@NoteType", 2)
                     ' The note is logged before and after the insert. A failed insert leaves only
                     ' the first entry.
                     Log.Information("Not ekleniyor. CustomerId : {Id} Agent: {Agent} AgentNumber: {AgentNumber} Note: {Note} NoteType: {NoteType}", Id, AgentName, AgentNumber, updateNote, 2)
-                    mc123.Open()
-                    mccom12.ExecuteNonQuery()
-                    mc123.Close()
+                    conn.Open()
+                    noteCmd.ExecuteNonQuery()
+                    conn.Close()
                     Log.Information("Not eklendi. CustomerId : {Id} Agent: {Agent} AgentNumber: {AgentNumber} Note: {Note} NoteType: {NoteType}", Id, AgentName, AgentNumber, updateNote, 2)
 
                     ' This runs only when a change note was inserted.
@@ -301,53 +301,53 @@ Partial Public Class EditCustomer1
 
             Else
                 Dim appConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-                Dim mc12 = New MySqlConnection("server=" & appConfig.ServerIp & ";user=asistan;database=phonebook;port=" & appConfig.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
+                Dim conn = New MySqlConnection("server=" & appConfig.ServerIp & ";user=asistan;database=phonebook;port=" & appConfig.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
                 ' The second statement returns the generated key. ExecuteScalar reads the first
                 ' column of the first row, which comes from the SELECT because the INSERT returns
                 ' no rows.
-                Dim sqlupdate = "INSERT INTO Customers(GroupId,FileNo,EsasNo,IcraDairesi,FileAccount,FileDate,FileType,FileStatus,Phone0,Phone1,Phone2,Name0,Phone3,Name3,Phone4,Name4,Phone5,Name5,Note,Agent,Total,City,TcNo,BirthDate,FatherName,MotherName,Barkod,TebligatDurumu,TebligatTarihi,EkAlan1,EkAlan2,EkAlan3) Values(@GroupId,@FileNo,@EsasNo,@IcraDairesi,@FileAccount,@FileDate,@FileType,@FileStatus,@Phone0,@Phone1,@Phone2,@Name0,@Phone3,@Name3,@Phone4,@Name4,@Phone5,@Name5,@Note,@Agent,@Total,@City,@TcNo,@BirthDate,@FatherName,@MotherName,@Barkod,@TebligatDurumu,@TebligatTarihi,@EkAlan1,@EkAlan2,@EkAlan3); Select LAST_INSERT_ID();"
-                Dim mccom = New MySqlCommand(sqlupdate, mc12)
-                mccom.Parameters.AddWithValue("@GroupId", ddlGroup.SelectedItem.Value)
-                mccom.Parameters.AddWithValue("@FileNo", txtFileNo.Text)
-                mccom.Parameters.AddWithValue("@EsasNo", txtEsasNo.Text)
-                mccom.Parameters.AddWithValue("@IcraDairesi", txtIcraDairesi.Text)
-                mccom.Parameters.AddWithValue("@FileAccount", txtFileAccount.Text)
-                mccom.Parameters.AddWithValue("@FileDate", ConvertDate(txtFileDate.Text))
-                mccom.Parameters.AddWithValue("@FileType", txtFileType.Text)
-                mccom.Parameters.AddWithValue("@FileStatus", txtFileStatus.Text)
+                Dim sqlInsert = "INSERT INTO Customers(GroupId,FileNo,EsasNo,IcraDairesi,FileAccount,FileDate,FileType,FileStatus,Phone0,Phone1,Phone2,Name0,Phone3,Name3,Phone4,Name4,Phone5,Name5,Note,Agent,Total,City,TcNo,BirthDate,FatherName,MotherName,Barkod,TebligatDurumu,TebligatTarihi,EkAlan1,EkAlan2,EkAlan3) Values(@GroupId,@FileNo,@EsasNo,@IcraDairesi,@FileAccount,@FileDate,@FileType,@FileStatus,@Phone0,@Phone1,@Phone2,@Name0,@Phone3,@Name3,@Phone4,@Name4,@Phone5,@Name5,@Note,@Agent,@Total,@City,@TcNo,@BirthDate,@FatherName,@MotherName,@Barkod,@TebligatDurumu,@TebligatTarihi,@EkAlan1,@EkAlan2,@EkAlan3); Select LAST_INSERT_ID();"
+                Dim cmd = New MySqlCommand(sqlInsert, conn)
+                cmd.Parameters.AddWithValue("@GroupId", ddlGroup.SelectedItem.Value)
+                cmd.Parameters.AddWithValue("@FileNo", txtFileNo.Text)
+                cmd.Parameters.AddWithValue("@EsasNo", txtEsasNo.Text)
+                cmd.Parameters.AddWithValue("@IcraDairesi", txtIcraDairesi.Text)
+                cmd.Parameters.AddWithValue("@FileAccount", txtFileAccount.Text)
+                cmd.Parameters.AddWithValue("@FileDate", ConvertDate(txtFileDate.Text))
+                cmd.Parameters.AddWithValue("@FileType", txtFileType.Text)
+                cmd.Parameters.AddWithValue("@FileStatus", txtFileStatus.Text)
 
-                mccom.Parameters.AddWithValue("@Phone0", CleanPhoneString(txtPhone0CepTelefonu.Text))
-                mccom.Parameters.AddWithValue("@Phone1", CleanPhoneString(txtPhone1IsTelefonu.Text))
-                mccom.Parameters.AddWithValue("@Phone2", CleanPhoneString(txtPhone2EvTelefonu.Text))
-                mccom.Parameters.AddWithValue("@Name0", txtName0.Text)
+                cmd.Parameters.AddWithValue("@Phone0", CleanPhoneString(txtPhone0CepTelefonu.Text))
+                cmd.Parameters.AddWithValue("@Phone1", CleanPhoneString(txtPhone1IsTelefonu.Text))
+                cmd.Parameters.AddWithValue("@Phone2", CleanPhoneString(txtPhone2EvTelefonu.Text))
+                cmd.Parameters.AddWithValue("@Name0", txtName0.Text)
 
-                mccom.Parameters.AddWithValue("@Phone3", CleanPhoneString(txtPhone3YakiniTel1.Text))
-                mccom.Parameters.AddWithValue("@Name3", txtName3.Text)
+                cmd.Parameters.AddWithValue("@Phone3", CleanPhoneString(txtPhone3YakiniTel1.Text))
+                cmd.Parameters.AddWithValue("@Name3", txtName3.Text)
 
-                mccom.Parameters.AddWithValue("@Phone4", CleanPhoneString(txtPhone4YakiniTel2.Text))
-                mccom.Parameters.AddWithValue("@Name4", txtName4.Text)
+                cmd.Parameters.AddWithValue("@Phone4", CleanPhoneString(txtPhone4YakiniTel2.Text))
+                cmd.Parameters.AddWithValue("@Name4", txtName4.Text)
 
-                mccom.Parameters.AddWithValue("@Phone5", CleanPhoneString(txtPhone5YakiniTel3.Text))
-                mccom.Parameters.AddWithValue("@Name5", txtName5.Text)
-                mccom.Parameters.AddWithValue("@Note", txtNote.Text)
-                mccom.Parameters.AddWithValue("@Agent", txtAgent.Text)
-                mccom.Parameters.AddWithValue("@Total", txtTotal.Text)
-                mccom.Parameters.AddWithValue("@City", txtCity.Text)
-                mccom.Parameters.AddWithValue("@TcNo", txtTcNo.Text)
-                mccom.Parameters.AddWithValue("@BirthDate", ConvertDate(txtBirthDate.Text))
-                mccom.Parameters.AddWithValue("@FatherName", txtFatherName.Text)
-                mccom.Parameters.AddWithValue("@MotherName", txtMotherName.Text)
-                mccom.Parameters.AddWithValue("@Barkod", txtBarkod.Text)
-                mccom.Parameters.AddWithValue("@TebligatDurumu", txtTebligatDurumu.Text)
-                mccom.Parameters.AddWithValue("@TebligatTarihi", ConvertDate(txtTebligatTarihi.Text))
-                mccom.Parameters.AddWithValue("@EkAlan1", txtEkAlan1.Text)
-                mccom.Parameters.AddWithValue("@EkAlan2", txtEkAlan2.Text)
-                mccom.Parameters.AddWithValue("@EkAlan3", txtEkAlan3.Text)
-                mc12.Open()
+                cmd.Parameters.AddWithValue("@Phone5", CleanPhoneString(txtPhone5YakiniTel3.Text))
+                cmd.Parameters.AddWithValue("@Name5", txtName5.Text)
+                cmd.Parameters.AddWithValue("@Note", txtNote.Text)
+                cmd.Parameters.AddWithValue("@Agent", txtAgent.Text)
+                cmd.Parameters.AddWithValue("@Total", txtTotal.Text)
+                cmd.Parameters.AddWithValue("@City", txtCity.Text)
+                cmd.Parameters.AddWithValue("@TcNo", txtTcNo.Text)
+                cmd.Parameters.AddWithValue("@BirthDate", ConvertDate(txtBirthDate.Text))
+                cmd.Parameters.AddWithValue("@FatherName", txtFatherName.Text)
+                cmd.Parameters.AddWithValue("@MotherName", txtMotherName.Text)
+                cmd.Parameters.AddWithValue("@Barkod", txtBarkod.Text)
+                cmd.Parameters.AddWithValue("@TebligatDurumu", txtTebligatDurumu.Text)
+                cmd.Parameters.AddWithValue("@TebligatTarihi", ConvertDate(txtTebligatTarihi.Text))
+                cmd.Parameters.AddWithValue("@EkAlan1", txtEkAlan1.Text)
+                cmd.Parameters.AddWithValue("@EkAlan2", txtEkAlan2.Text)
+                cmd.Parameters.AddWithValue("@EkAlan3", txtEkAlan3.Text)
+                conn.Open()
                 ' The new key goes into Id, so any later click on this form takes the update
                 ' branch for the same record.
-                Id = ChkNullToNumber(mccom.ExecuteScalar, 0)
-                mc12.Close()
+                Id = ChkNullToNumber(cmd.ExecuteScalar, 0)
+                conn.Close()
             End If
             ' The snapshot is refreshed only after the database calls succeed. On an exception the
             ' old values stay, so a retry compares against what was first loaded. If the update

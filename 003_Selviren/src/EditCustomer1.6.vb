@@ -94,8 +94,7 @@ Partial Public Class EditCustomer1
             ' server IP, and any other error shows the full exception.
             If ex.Message.Contains("Unable to connect") Then
                 Dim config As Model.Dto.Config.UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-                Dim ip = config.ServerIp
-                MessageBox.Show("Sunucuya ile bağlantı kurulamadı. Sunucu Ip Adresi : " & ip, "Bağlantı Başarısız")
+                MessageBox.Show("Sunucuya ile bağlantı kurulamadı. Sunucu Ip Adresi : " & config.ServerIp, "Bağlantı Başarısız")
             Else
                 MessageBox.Show(ex.ToString(), "Hata")
             End If
@@ -162,8 +161,7 @@ Partial Public Class EditCustomer1
         Catch ex As Exception
             If ex.Message.Contains("Unable to connect") Then
                 Dim config As Model.Dto.Config.UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-                Dim ip = config.ServerIp
-                MessageBox.Show("Sunucuya ile bağlantı kurulamadı. Sunucu Ip Adresi : " & ip, "Bağlantı Başarısız")
+                MessageBox.Show("Sunucuya ile bağlantı kurulamadı. Sunucu Ip Adresi : " & config.ServerIp, "Bağlantı Başarısız")
             Else
                 MessageBox.Show(ex.ToString(), "Hata")
             End If
@@ -176,19 +174,18 @@ Partial Public Class EditCustomer1
 
     Private Sub btnEditPayment_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles btnEditPayment.ButtonClick
         ' EditValue of the grid button holds the record's RecId.
-        Dim Id As Int32 = sender.EditValue
+        Dim promiseId As Int32 = sender.EditValue
         Try
             ' Editing is allowed only when the current agent number equals the agent shown on the
             ' card.
-            Dim fm As New EditPayment() With {.PaymentId = Id, .AllowEdit = IIf(AgentNumber = txtAgent.Text, True, False)}
+            Dim fm As New EditPayment() With {.PaymentId = promiseId, .AllowEdit = IIf(AgentNumber = txtAgent.Text, True, False)}
             If fm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                 bindPromises()
             End If
         Catch ex As Exception
             If ex.Message.Contains("Unable to connect") Then
                 Dim config As Model.Dto.Config.UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-                Dim ip = config.ServerIp
-                MessageBox.Show("Sunucuya ile bağlantı kurulamadı. Sunucu Ip Adresi : " & ip, "Bağlantı Başarısız")
+                MessageBox.Show("Sunucuya ile bağlantı kurulamadı. Sunucu Ip Adresi : " & config.ServerIp, "Bağlantı Başarısız")
             Else
                 MessageBox.Show(ex.ToString(), "Hata")
             End If
@@ -196,7 +193,7 @@ Partial Public Class EditCustomer1
     End Sub
 
     Private Sub btnDeletePayment_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles btnDeletePayment.ButtonClick
-        Dim Id As Int32 = sender.EditValue
+        Dim promiseId As Int32 = sender.EditValue
         ' The focused row is read before anything else so the deleted amount can still be logged.
         ' The log runs before bindPromises, while that row is still in the grid.
         Dim rowIndex As Integer = dgvPromise.FocusedRowHandle
@@ -207,7 +204,7 @@ Partial Public Class EditCustomer1
                 Dim con As New MySqlConnection("server=" & appConfig.ServerIp & ";user=asistan;database=phonebook;port=" & appConfig.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
                 Dim sql As String = "Delete from CustomerPromises Where RecId=@RecId"
                 Dim cmd As New MySqlCommand(sql, con)
-                cmd.Parameters.AddWithValue("@RecId", Id)
+                cmd.Parameters.AddWithValue("@RecId", promiseId)
                 con.Open()
                 cmd.ExecuteNonQuery()
                 con.Close()
@@ -217,8 +214,7 @@ Partial Public Class EditCustomer1
         Catch ex As Exception
             If ex.Message.Contains("Unable to connect") Then
                 Dim config As Model.Dto.Config.UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-                Dim ip = config.ServerIp
-                MessageBox.Show("Sunucuya ile bağlantı kurulamadı. Sunucu Ip Adresi : " & ip, "Bağlantı Başarısız")
+                MessageBox.Show("Sunucuya ile bağlantı kurulamadı. Sunucu Ip Adresi : " & config.ServerIp, "Bağlantı Başarısız")
             Else
                 MessageBox.Show(ex.ToString(), "Hata")
             End If
@@ -240,7 +236,7 @@ Partial Public Class EditCustomer1
     End Sub
 
     Private Sub btnDeleteNote_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles btnDeleteNote.ButtonClick
-        Dim Id As Int32 = sender.EditValue
+        Dim noteId As Int32 = sender.EditValue
         Dim rowIndex As Integer = dgvNotes.FocusedRowHandle
         ' Only type 0 notes, those added by agents through this form, can be deleted. The type is
         ' checked before asking for confirmation.
@@ -255,13 +251,13 @@ Partial Public Class EditCustomer1
                 Dim con As New MySqlConnection("server=" & appConfig.ServerIp & ";user=asistan;database=phonebook;port=" & appConfig.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
                 Dim sql As String = "Delete from CustomerNotes Where RecId=@RecId"
                 Dim cmd As New MySqlCommand(sql, con)
-                cmd.Parameters.AddWithValue("@RecId", Id)
-                Serilog.Log.Information("Not siliniyor. RecId : {RecId}", Id)
+                cmd.Parameters.AddWithValue("@RecId", noteId)
+                Serilog.Log.Information("Not siliniyor. RecId : {RecId}", noteId)
                 con.Open()
                 cmd.ExecuteNonQuery()
                 con.Close()
 
-                Serilog.Log.Information("Not silindi. RecId : {RecId}", Id)
+                Serilog.Log.Information("Not silindi. RecId : {RecId}", noteId)
                 ' This must run before bindNotes, because rebinding removes the row whose Note
                 ' text is logged.
                 LogDb("Kayıt Silme", "Not Silindi Föy No : " & txtFileNo.Text & " Not :" & dgvNotes.GetRowCellValue(rowIndex, "Note"))
@@ -272,8 +268,7 @@ Partial Public Class EditCustomer1
         Catch ex As Exception
             If ex.Message.Contains("Unable to connect") Then
                 Dim config As Model.Dto.Config.UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-                Dim ip = config.ServerIp
-                MessageBox.Show("Sunucuya ile bağlantı kurulamadı. Sunucu Ip Adresi : " & ip, "Bağlantı Başarısız")
+                MessageBox.Show("Sunucuya ile bağlantı kurulamadı. Sunucu Ip Adresi : " & config.ServerIp, "Bağlantı Başarısız")
             Else
                 MessageBox.Show(ex.ToString(), "Hata")
             End If

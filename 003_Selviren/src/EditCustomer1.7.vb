@@ -23,10 +23,10 @@ Partial Public Class EditCustomer1
                 Dim selComm As MySqlCommand = New MySqlCommand("SELECT QueryLimit-QueryCount FROM CrmUsers where UserId=@UserId", Connection)
                 selComm.Parameters.AddWithValue("@UserId", AgentNumber)
                 Connection.Open()
-                Dim totalCount As Integer = ChkNullToNumber(selComm.ExecuteScalar(), 0)
+                Dim remainingQueries As Integer = ChkNullToNumber(selComm.ExecuteScalar(), 0)
                 Connection.Close()
 
-                If totalCount > 0 Then
+                If remainingQueries > 0 Then
                     Dim GoNext As Boolean = False
 Tekrar:
                     Application.DoEvents()
@@ -43,10 +43,10 @@ Tekrar:
                             dt.Columns("FullName").Expression = "Name + ' ' + SurName"
                             dt.DefaultView.Sort = "Operator,City,District,Number"
 
-                            Dim selComm1 As MySqlCommand = New MySqlCommand("Update CrmUsers Set QueryCount=(QueryCount+1) Where UserId=@UserId; Update phonebook.CrmUsersStatus Set Query118=Query118+1 Where UserId=@UserId and LogDate=CURDATE();", Connection)
-                            selComm1.Parameters.AddWithValue("@UserId", AgentNumber)
+                            Dim countCmd As MySqlCommand = New MySqlCommand("Update CrmUsers Set QueryCount=(QueryCount+1) Where UserId=@UserId; Update phonebook.CrmUsersStatus Set Query118=Query118+1 Where UserId=@UserId and LogDate=CURDATE();", Connection)
+                            countCmd.Parameters.AddWithValue("@UserId", AgentNumber)
                             Connection.Open()
-                            selComm1.ExecuteNonQuery()
+                            countCmd.ExecuteNonQuery()
                             Connection.Close()
 
                             Dim updatecomm As MySqlCommand = New MySqlCommand("Update Customers Set LastQueryDate=NOW() Where RecId=@RecId", Connection)
@@ -247,9 +247,9 @@ Tekrar:
     Private Sub btnOk3_Click(sender As System.Object, e As EventArgs) Handles btnOkTcKndenGsmSorgula.Click
         Try
             Application.DoEvents()
-            Dim TotalCount As Integer = 0
+            Dim addedCount As Integer = 0
 
-            Dim TotalCount118 As Integer
+            Dim foundCount As Integer
             Dim RowsCount As Integer
 
             lblResult3.Text = ""
@@ -296,10 +296,10 @@ Tekrar:
 
                         If xmlDoc.SelectSingleNode("//Status/Description").InnerText = "OK" Then
                             Dim msisdn As String = xmlDoc.SelectSingleNode("//ReportDetailMsisdnItem/Msisdn").InnerText
-                            TotalCount118 += msisdn.Split(",").Count
+                            foundCount += msisdn.Split(",").Count
 
                             RowsCount = ImportGsmByTc(Id, "Turkcell", msisdn)
-                            TotalCount += RowsCount
+                            addedCount += RowsCount
 
                         End If
                     End If
@@ -334,10 +334,10 @@ Tekrar:
 
                         If xmlDoc.SelectSingleNode("//Status/Description").InnerText = "OK" Then
                             Dim msisdn As String = xmlDoc.SelectSingleNode("//ReportDetailMsisdnItem/Msisdn").InnerText
-                            TotalCount118 += msisdn.Split(",").Count
+                            foundCount += msisdn.Split(",").Count
 
                             RowsCount = ImportGsmByTc(Id, "Vodafone", msisdn)
-                            TotalCount += RowsCount
+                            addedCount += RowsCount
 
                         End If
                     End If
@@ -370,25 +370,25 @@ Tekrar:
 
                         If xmlDoc.SelectSingleNode("//Status/Description").InnerText = "OK" Then
                             Dim msisdn As String = xmlDoc.SelectSingleNode("//ReportDetailMsisdnItem/Msisdn").InnerText
-                            TotalCount118 += msisdn.Split(",").Count
+                            foundCount += msisdn.Split(",").Count
 
                             RowsCount = ImportGsmByTc(Id, "Avea", msisdn)
-                            TotalCount += RowsCount
+                            addedCount += RowsCount
 
                         End If
                     End If
-                    If TotalCount > 0 Then
-                        Dim selComm1 As MySqlCommand = New MySqlCommand("Update CrmUsers Set GsmByTcknCount=(GsmByTcknCount+1) Where UserId=@UserId; Update phonebook.CrmUsersStatus Set QueryByTckn=QueryByTckn+1 Where UserId=@UserId and LogDate=CURDATE();", Connection)
-                        selComm1.Parameters.AddWithValue("@UserId", AgentNumber)
+                    If addedCount > 0 Then
+                        Dim countCmd As MySqlCommand = New MySqlCommand("Update CrmUsers Set GsmByTcknCount=(GsmByTcknCount+1) Where UserId=@UserId; Update phonebook.CrmUsersStatus Set QueryByTckn=QueryByTckn+1 Where UserId=@UserId and LogDate=CURDATE();", Connection)
+                        countCmd.Parameters.AddWithValue("@UserId", AgentNumber)
                         Connection.Open()
-                        selComm1.ExecuteNonQuery()
+                        countCmd.ExecuteNonQuery()
                         Connection.Close()
                     End If
 
-                    If TotalCount118 > 0 Then
-                        lblResult3.Text = TotalCount118 & " Sonuç Bulundu " & TotalCount & " Kayıt Eklendi"
+                    If foundCount > 0 Then
+                        lblResult3.Text = foundCount & " Sonuç Bulundu " & addedCount & " Kayıt Eklendi"
                     Else
-                        lblResult3.Text = TotalCount118 & " Sonuç Bulundu "
+                        lblResult3.Text = foundCount & " Sonuç Bulundu "
                     End If
 
                     query = "Update Customers Set LastGsmByTcQueryDate=NOW() Where RecId=@RecId"

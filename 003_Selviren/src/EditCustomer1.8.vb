@@ -6,8 +6,8 @@ Partial Public Class EditCustomer1
 #Region "Tckn'den Gsm"
     Private Sub BindGsmByTc()
         Try
-            Dim ConfigAs34 = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-            Dim con As New MySqlConnection($"server={ConfigAs34.ServerIp};user=asistan;database=phonebook;port={ConfigAs34.SqlServerPort};Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
+            Dim config = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
+            Dim con As New MySqlConnection($"server={config.ServerIp};user=asistan;database=phonebook;port={config.SqlServerPort};Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
             ' Status codes 0 to 4 become readable labels in Status2, and any other code gives NULL
             ' there. The newest rows come first.
             Dim Sql As String = "Select *,Case When Status=0 Then 'Görüşülmedi'  When Status=1 Then 'Kendisi'  When Status=2 Then 'İsim Benzerliği' When Status=3 Then 'Aranmayacak' When Status=4 Then 'Yakını' End as Status2 from CustomersGsmByTc Where CustomerId=@RecId Order by CreatedDate Desc"
@@ -22,8 +22,8 @@ Partial Public Class EditCustomer1
             ' A connection failure is recognised by its message text, and the server IP is shown.
             ' Any other error shows in full.
             If (ex.Message.Contains("Unable to connect")) Then
-                Dim ConfigAs34 = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-                MessageBox.Show($"Sunucuya ile bağlantı kurulamadı. Sunucu Ip Adresi : {ConfigAs34.ServerIp}", "Bağlantı Başarısız")
+                Dim config = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
+                MessageBox.Show($"Sunucuya ile bağlantı kurulamadı. Sunucu Ip Adresi : {config.ServerIp}", "Bağlantı Başarısız")
 
             Else
                 MessageBox.Show(ex.ToString, "Hata")
@@ -34,19 +34,19 @@ Partial Public Class EditCustomer1
     ''' Returns how many phones were newly stored. For Phones "a, b, a" with neither stored before,
     ''' it returns 2, because the third insert finds the first.
     ''' </summary>
-    Private Function ImportGsmByTc(RecId As Integer, GsmOperator As String, Phones As String) As Integer
+    Private Function ImportGsmByTc(customerId As Integer, GsmOperator As String, Phones As String) As Integer
         Dim Count = 0
         Dim Phones1() As String = Phones.Split(",").ToArray
 
         If Phones1.Length > 0 Then
             For Each item In Phones1
-                Dim ConfigAs34 = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-                Dim con As New MySqlConnection("server=" & ConfigAs34.ServerIp & ";user=asistan;database=phonebook;port=" & ConfigAs34.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
+                Dim config = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
+                Dim con As New MySqlConnection("server=" & config.ServerIp & ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
                 ' NOT EXISTS skips a phone this customer already has, so the row count is 0 and
                 ' Count stays the same. New rows always start with Status 0.
                 Dim Sql As String = "INSERT INTO CustomersGsmByTc(CustomerId,Phone,Operator,Agent,AgentNumber,Status) Select @CustomerId,@Phone,@Operator,@Agent,@AgentNumber,0 From DUAL Where NOT EXISTS(SELECT CustomerId FROM CustomersGsmByTc WHERE CustomerId=@CustomerId and Phone=@Phone) Limit 1"
                 Dim Cmd As New MySqlCommand(Sql, Con)
-                Cmd.Parameters.AddWithValue("@CustomerId", RecId)
+                Cmd.Parameters.AddWithValue("@CustomerId", customerId)
                 Cmd.Parameters.AddWithValue("@Phone", item.Trim)
                 Cmd.Parameters.AddWithValue("@Operator", GsmOperator)
                 Cmd.Parameters.AddWithValue("@Agent", AgentName)
@@ -73,8 +73,8 @@ Partial Public Class EditCustomer1
         Try
             If MessageBox.Show("Bu kaydı silmek istediğinizden eminmisiniz.?", "Silme Onayı", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
 
-                Dim ConfigAs34 = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-                Dim Con As New MySqlConnection("server=" & ConfigAs34.ServerIp & ";user=asistan;database=phonebook;port=" & ConfigAs34.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
+                Dim config = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
+                Dim Con As New MySqlConnection("server=" & config.ServerIp & ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
                 Dim Sql As String = "Delete from CustomersGsmByTc Where RecId=@RecId"
                 Dim Cmd As New MySqlCommand(Sql, Con)
                 Cmd.Parameters.AddWithValue("@RecId", RecId)
@@ -88,8 +88,8 @@ Partial Public Class EditCustomer1
             End If
         Catch ex As Exception
             If (ex.Message.Contains("Unable to connect")) Then
-                Dim ConfigAs34 = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-                MessageBox.Show("Sunucuya ile bağlantı kurulamadı. Sunucu Ip Adresi : " & ConfigAs34.ServerIp, "Bağlantı Başarısız")
+                Dim config = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
+                MessageBox.Show("Sunucuya ile bağlantı kurulamadı. Sunucu Ip Adresi : " & config.ServerIp, "Bağlantı Başarısız")
             Else
                 MessageBox.Show(ex.ToString, "Hata")
             End If

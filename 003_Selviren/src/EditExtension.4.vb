@@ -20,18 +20,18 @@ Partial Public Class EditExtension
                 Exit Sub
             End If
 
-            Dim d As String = ""
+            Dim followmeDest As String = ""
             If txtFollowme.Text.Trim <> "" Then
-                d = "from-did-direct," & txtFollowme.Text.Trim & ",1"
+                followmeDest = "from-did-direct," & txtFollowme.Text.Trim & ",1"
             End If
 
             Dim cnf As Model.Dto.Config.UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
 
             Dim sc As New MySql.Data.MySqlClient.MySqlConnection("server=" & cnf.ServerIp & ";user=asistan;database=asterisk;port=" & cnf.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
-            Dim sq As String = "Select extension from queues_config"
-            Dim st As New MySql.Data.MySqlClient.MySqlCommand(sq, sc)
+            Dim queueSql As String = "Select extension from queues_config"
+            Dim queueCmd As New MySql.Data.MySqlClient.MySqlCommand(queueSql, sc)
             sc.Open()
-            Dim sdr As MySql.Data.MySqlClient.MySqlDataReader = st.ExecuteReader
+            Dim sdr As MySql.Data.MySqlClient.MySqlDataReader = queueCmd.ExecuteReader
             Do While sdr.Read
                 If ChkNullEmptyString(sdr("extension"), "") = txtExtension.Text.Trim Then
                     sdr.Close()
@@ -40,44 +40,44 @@ Partial Public Class EditExtension
                     Exit Sub
                 End If
                 If txtFollowme.Text.Trim <> "" And ChkNullEmptyString(sdr("extension"), "") = txtFollowme.Text.Trim Then
-                    d = "ext-queues," & txtFollowme.Text.Trim & ",1"
+                    followmeDest = "ext-queues," & txtFollowme.Text.Trim & ",1"
                     sdr.Close()
                     Exit Do
                 End If
             Loop
             sc.Close()
 
-            Dim ddrn As New MySql.Data.MySqlClient.MySqlConnection("server=" & cnf.ServerIp & ";user=asistan;database=asterisk;port=" & cnf.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
-            ddrn.Open()
+            Dim dynrouteConn As New MySql.Data.MySqlClient.MySqlConnection("server=" & cnf.ServerIp & ";user=asistan;database=asterisk;port=" & cnf.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
+            dynrouteConn.Open()
             Try
-                Dim dyndr As String = "Select * From dynroute Where dynroute_id > 1;"
-                Dim dyncmd As New MySql.Data.MySqlClient.MySqlCommand(dyndr, ddrn)
+                Dim dynrouteSql As String = "Select * From dynroute Where dynroute_id > 1;"
+                Dim dyncmd As New MySql.Data.MySqlClient.MySqlCommand(dynrouteSql, dynrouteConn)
                 Dim dynrd As MySql.Data.MySqlClient.MySqlDataReader = dyncmd.ExecuteReader
                 Do While dynrd.Read
-                    Dim ddns As New MySql.Data.MySqlClient.MySqlConnection("server=" & cnf.ServerIp & ";user=asistan;database=asterisk;port=" & cnf.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
-                    Dim ddscmd As New MySql.Data.MySqlClient.MySqlCommand("Delete From dynroute_dests Where dynroute_id=@dynroute_id and selection=@selection; Insert Into dynroute_dests(dynroute_id,selection,dest) values(@dynroute_id,@selection,@dest);", ddns)
-                    ddscmd.Parameters.AddWithValue("@dynroute_id", dynrd("dynroute_id"))
-                    ddscmd.Parameters.AddWithValue("@selection", txtExtension.Text.Trim)
-                    ddscmd.Parameters.AddWithValue("@dest", "from-did-direct," & txtExtension.Text.Trim & ",1")
-                    ddns.Open()
-                    ddscmd.ExecuteNonQuery()
-                    ddns.Close()
+                    Dim destConn As New MySql.Data.MySqlClient.MySqlConnection("server=" & cnf.ServerIp & ";user=asistan;database=asterisk;port=" & cnf.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
+                    Dim destCmd As New MySql.Data.MySqlClient.MySqlCommand("Delete From dynroute_dests Where dynroute_id=@dynroute_id and selection=@selection; Insert Into dynroute_dests(dynroute_id,selection,dest) values(@dynroute_id,@selection,@dest);", destConn)
+                    destCmd.Parameters.AddWithValue("@dynroute_id", dynrd("dynroute_id"))
+                    destCmd.Parameters.AddWithValue("@selection", txtExtension.Text.Trim)
+                    destCmd.Parameters.AddWithValue("@dest", "from-did-direct," & txtExtension.Text.Trim & ",1")
+                    destConn.Open()
+                    destCmd.ExecuteNonQuery()
+                    destConn.Close()
                 Loop
             Catch ex As Exception
                 Log.Error(ex, "Dinamik yönlendirme hatası")
             End Try
-            ddrn.Close()
+            dynrouteConn.Close()
 
             If extension > 0 Then
                 LogDb("Kayıt Düzenleme", "Dahili Düzenlendi : " & extension)
                 Dim rec As String = "Always"
                 If ddlRecord.SelectedItem.ToString = "Pasif" Then rec = "Adhoc"
-                Dim urladdress As String = "https://" & cnf.ServerIp & "/editextention.php?tech=sip&extension=" & extension & "&name=" & Turkce(txtName.Text.Trim) & "&devinfo_secret=" & txtSecret.Text.Trim & "&record=" & rec & "&callgroup=" & txtGroup.Text.Trim & IIf(txtFollowme.Text.Trim <> "", "&followme=" & d, "")
+                Dim urladdress As String = "https://" & cnf.ServerIp & "/editextention.php?tech=sip&extension=" & extension & "&name=" & Turkce(txtName.Text.Trim) & "&devinfo_secret=" & txtSecret.Text.Trim & "&record=" & rec & "&callgroup=" & txtGroup.Text.Trim & IIf(txtFollowme.Text.Trim <> "", "&followme=" & followmeDest, "")
                 Dim reloadurl As String = "https://" & cnf.ServerIp & "/admin/config.php?handler=reload"
-                Dim conf As String = ReadWebPage(urladdress, "admin", "YOUR_ADMIN_PASSWORD")
+                Dim pbxReply As String = ReadWebPage(urladdress, "admin", "YOUR_ADMIN_PASSWORD")
                 ReadWebPage(reloadurl, "admin", "YOUR_ADMIN_PASSWORD")
 
-                If conf.Contains("ok") Then
+                If pbxReply.Contains("ok") Then
                     Dim cs As New MySql.Data.MySqlClient.MySqlConnection("server=" & cnf.ServerIp & ";user=asistan;database=phonebook;port=" & cnf.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
                     Dim sqlcm As String = "Insert Into CrmUsers(UserId,Password,AutoFilter,IsPhoneActive,GsmByTcknLimit,SmsLimit,TcknSmsLimit,QueryLimit,FormVersion,CrmApplicationPath,ForceNotes,PromiseAgent, CrmIncomingBusyEvent, CrmIncomingCanceledEvent, CrmIncomingEndEvent, CrmIncomingErrorEvent, CrmIncomingRingingEvent, CrmIncomingStartEvent, CrmOutgoingBusyEvent, CrmOutgoingCanceledEvent, CrmOutgoingEndEvent, CrmOutgoingErrorEvent, CrmOutgoingRingingEvent, CrmOutgoingStartEvent, IsEditor,IsAdmin,AdminTabs,CanSpy,ShowOnList,ShowFiles) Values(@UserId,@Password,@AutoFilter,@IsPhoneActive,@GsmByTcknLimit,@SmsLimit,@TcknSmsLimit,@QueryLimit,@FormVersion,@CrmApplicationPath,@ForceNotes,@PromiseAgent, @CrmIncomingBusyEvent, @CrmIncomingCanceledEvent, @CrmIncomingEndEvent, @CrmIncomingErrorEvent, @CrmIncomingRingingEvent, @CrmIncomingStartEvent, @CrmOutgoingBusyEvent, @CrmOutgoingCanceledEvent, @CrmOutgoingEndEvent, @CrmOutgoingErrorEvent, @CrmOutgoingRingingEvent, @CrmOutgoingStartEvent, @IsEditor,@IsAdmin,@AdminTabs,@CanSpy,@ShowOnList,@ShowFiles) ON DUPLICATE KEY UPDATE Password=@Password,AutoFilter=@AutoFilter,IsPhoneActive=@IsPhoneActive,GsmByTcknLimit=@GsmByTcknLimit,SmsLimit=@SmsLimit,TcknSmsLimit=@TcknSmsLimit,QueryLimit=@QueryLimit,FormVersion=@FormVersion,CrmApplicationPath=@CrmApplicationPath,ForceNotes=@ForceNotes,PromiseAgent=@PromiseAgent,CrmIncomingBusyEvent=@CrmIncomingBusyEvent,CrmIncomingCanceledEvent=@CrmIncomingCanceledEvent,CrmIncomingEndEvent=@CrmIncomingEndEvent,CrmIncomingErrorEvent=@CrmIncomingErrorEvent,CrmIncomingRingingEvent=@CrmIncomingRingingEvent,CrmIncomingStartEvent=@CrmIncomingStartEvent,CrmOutgoingBusyEvent=@CrmOutgoingBusyEvent,CrmOutgoingCanceledEvent=@CrmOutgoingCanceledEvent,CrmOutgoingEndEvent=@CrmOutgoingEndEvent,CrmOutgoingErrorEvent=@CrmOutgoingErrorEvent,CrmOutgoingRingingEvent=@CrmOutgoingRingingEvent,CrmOutgoingStartEvent=@CrmOutgoingStartEvent,IsEditor=@IsEditor,IsAdmin=@IsAdmin,AdminTabs=@AdminTabs,CanSpy=@CanSpy,ShowOnList=@ShowOnList,ShowFiles=@ShowFiles;"
                     Dim cmd As New MySql.Data.MySqlClient.MySqlCommand(sqlcm, cs)
@@ -140,12 +140,12 @@ Partial Public Class EditExtension
                 LogDb("Kayıt Ekleme", "Dahili Eklendi : " & txtExtension.Text.Trim)
                 Dim rec As String = "Always"
                 If ddlRecord.SelectedItem.ToString = "Pasif" Then rec = "Adhoc"
-                Dim urladdress As String = "https://" & cnf.ServerIp & "/addextention.php?tech=sip&extension=" & txtExtension.Text.Trim & "&name=" & Turkce(txtName.Text.Trim) & "&devinfo_secret=" & txtSecret.Text.Trim & "&record=" & rec & "&callgroup=" & txtGroup.Text.Trim & "&followme=" & d
+                Dim urladdress As String = "https://" & cnf.ServerIp & "/addextention.php?tech=sip&extension=" & txtExtension.Text.Trim & "&name=" & Turkce(txtName.Text.Trim) & "&devinfo_secret=" & txtSecret.Text.Trim & "&record=" & rec & "&callgroup=" & txtGroup.Text.Trim & "&followme=" & followmeDest
                 Dim reloadurl As String = "https://" & cnf.ServerIp & "/admin/config.php?handler=reload"
-                Dim conf As String = ReadWebPage(urladdress, "admin", "YOUR_ADMIN_PASSWORD")
+                Dim pbxReply As String = ReadWebPage(urladdress, "admin", "YOUR_ADMIN_PASSWORD")
                 ReadWebPage(reloadurl, "admin", "YOUR_ADMIN_PASSWORD")
 
-                If conf.Contains("ok") Then
+                If pbxReply.Contains("ok") Then
                     Dim cs As New MySql.Data.MySqlClient.MySqlConnection("server=" & cnf.ServerIp & ";user=asistan;database=phonebook;port=" & cnf.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
                     Dim sqlcm As String = "Insert Into CrmUsers(UserId,Password,AutoFilter,IsPhoneActive,GsmByTcknLimit,SmsLimit,TcknSmsLimit,QueryLimit,FormVersion,CrmApplicationPath,ForceNotes,PromiseAgent, CrmIncomingBusyEvent, CrmIncomingCanceledEvent, CrmIncomingEndEvent, CrmIncomingErrorEvent, CrmIncomingRingingEvent, CrmIncomingStartEvent, CrmOutgoingBusyEvent, CrmOutgoingCanceledEvent, CrmOutgoingEndEvent, CrmOutgoingErrorEvent, CrmOutgoingRingingEvent, CrmOutgoingStartEvent, IsEditor,IsAdmin,AdminTabs,CanSpy,ShowOnList,ShowFiles) Values(@UserId,@Password,@AutoFilter,@IsPhoneActive,@GsmByTcknLimit,@SmsLimit,@TcknSmsLimit,@QueryLimit,@FormVersion,@CrmApplicationPath,@ForceNotes,@PromiseAgent, @CrmIncomingBusyEvent, @CrmIncomingCanceledEvent, @CrmIncomingEndEvent, @CrmIncomingErrorEvent, @CrmIncomingRingingEvent, @CrmIncomingStartEvent, @CrmOutgoingBusyEvent, @CrmOutgoingCanceledEvent, @CrmOutgoingEndEvent, @CrmOutgoingErrorEvent, @CrmOutgoingRingingEvent, @CrmOutgoingStartEvent, @IsEditor,@IsAdmin,@AdminTabs,@CanSpy,@ShowOnList,@ShowFiles) ON DUPLICATE KEY UPDATE Password=@Password,IsPhoneActive=@IsPhoneActive,GsmByTcknLimit=@GsmByTcknLimit,SmsLimit=@SmsLimit,TcknSmsLimit=@TcknSmsLimit,QueryLimit=@QueryLimit,FormVersion=@FormVersion,CrmApplicationPath=@CrmApplicationPath,ForceNotes=@ForceNotes,PromiseAgent=@PromiseAgent,CrmIncomingBusyEvent=@CrmIncomingBusyEvent,CrmIncomingCanceledEvent=@CrmIncomingCanceledEvent,CrmIncomingEndEvent=@CrmIncomingEndEvent,CrmIncomingErrorEvent=@CrmIncomingErrorEvent,CrmIncomingRingingEvent=@CrmIncomingRingingEvent,CrmIncomingStartEvent=@CrmIncomingStartEvent,CrmOutgoingBusyEvent=@CrmOutgoingBusyEvent,CrmOutgoingCanceledEvent=@CrmOutgoingCanceledEvent,CrmOutgoingEndEvent=@CrmOutgoingEndEvent,CrmOutgoingErrorEvent=@CrmOutgoingErrorEvent,CrmOutgoingRingingEvent=@CrmOutgoingRingingEvent,CrmOutgoingStartEvent=@CrmOutgoingStartEvent,IsEditor=@IsEditor,IsAdmin=@IsAdmin,AdminTabs=@AdminTabs,CanSpy=@CanSpy,ShowOnList=@ShowOnList,ShowFiles=@ShowFiles;"
                     Dim cmd As New MySql.Data.MySqlClient.MySqlCommand(sqlcm, cs)

@@ -9,14 +9,14 @@ Public Class EditGsmByTcSettings
     Private Sub bind()
         Dim ayar = AyarServis.SelvirenAyarlarınıOku
         Dim sqlcon As New MySqlConnection("server=" & ayar.ServerIp & ";user=asistan;database=phonebook;port=" & ayar.SqlServerPort & ";Connection Timeout=60;" & "password=YOUR_DB_PASSWORD;Character Set=latin5")
-        Dim sqlcmd1 As String = "Select * from CrmSettings Where RecId=1"
-        Dim SqlCom1 As New MySqlCommand(sqlcmd1, sqlcon)
+        Dim sql As String = "Select * from CrmSettings Where RecId=1"
+        Dim SqlCom1 As New MySqlCommand(sql, sqlcon)
         sqlcon.Open()
-        Dim MyRdrMs1 As MySqlDataReader = SqlCom1.ExecuteReader()
+        Dim reader As MySqlDataReader = SqlCom1.ExecuteReader()
         ' If no RecId=1 row exists, both boxes keep their designer default of empty text.
-        If MyRdrMs1.Read Then
-            txtPassword.Text = ChkNullString(MyRdrMs1("GsmByTcPassword"), "")
-            txtUserName.Text = ChkNullString(MyRdrMs1("GsmByTcUserName"), "")
+        If reader.Read Then
+            txtPassword.Text = ChkNullString(reader("GsmByTcPassword"), "")
+            txtUserName.Text = ChkNullString(reader("GsmByTcUserName"), "")
         End If
         sqlcon.Close()
     End Sub
@@ -27,8 +27,8 @@ Public Class EditGsmByTcSettings
         Dim sqlcon As New MySqlConnection("server=" & ayar.ServerIp & ";user=asistan;database=phonebook;port=" & ayar.SqlServerPort & ";Connection Timeout=60;" & "password=YOUR_DB_PASSWORD;Character Set=latin5")
         ' This only updates the existing RecId=1 row. If that row is missing, nothing is saved and
         ' no error is raised.
-        Dim sqlcmd As String = "Update CrmSettings set  GsmByTcPassword=@GsmByTcPassword,GsmByTcUserName=@GsmByTcUserName Where RecId=1 "
-        Dim SqlCom As New MySqlCommand(sqlcmd, sqlcon)
+        Dim sql As String = "Update CrmSettings set  GsmByTcPassword=@GsmByTcPassword,GsmByTcUserName=@GsmByTcUserName Where RecId=1 "
+        Dim SqlCom As New MySqlCommand(sql, sqlcon)
         SqlCom.Parameters.AddWithValue("@GsmByTcPassword", txtPassword.Text)
         SqlCom.Parameters.AddWithValue("@GsmByTcUserName", txtUserName.Text)
         sqlcon.Open()

@@ -64,8 +64,8 @@ Public Class EditPayment
                 ' Matching on the message text separates a server that cannot be reached from
                 ' other errors.
                 If ex.Message.Contains("Unable to connect") Then
-                    Dim uyarı = AyarServis.SelvirenAyarlarınıOku()
-                    MessageBox.Show("Sunucuya ile bağlantı kurulamadı. Sunucu Ip Adresi : " & uyarı.ServerIp, "Bağlantı Başarısız")
+                    Dim config = AyarServis.SelvirenAyarlarınıOku()
+                    MessageBox.Show("Sunucuya ile bağlantı kurulamadı. Sunucu Ip Adresi : " & config.ServerIp, "Bağlantı Başarısız")
                 Else
                     MessageBox.Show(ex.ToString, "Hata")
                 End If
@@ -114,8 +114,8 @@ Public Class EditPayment
 
         Catch ex As Exception
             If ex.Message.Contains("Unable to connect") Then
-                Dim uyarı = AyarServis.SelvirenAyarlarınıOku()
-                MessageBox.Show("Sunucuya ile bağlantı kurulamadı. Sunucu Ip Adresi : " & uyarı.ServerIp, "Bağlantı Başarısız")
+                Dim config = AyarServis.SelvirenAyarlarınıOku()
+                MessageBox.Show("Sunucuya ile bağlantı kurulamadı. Sunucu Ip Adresi : " & config.ServerIp, "Bağlantı Başarısız")
             Else
                 MessageBox.Show(ex.ToString, "Hata")
             End If

@@ -24,7 +24,7 @@ Public Class Login
         Dim urlString As String = ""
         'Update Control
         Application.DoEvents()
-        Dim fileReader As String
+        Dim latestVersion As String
         Dim thisVersion As String = publicitems._Version
         Dim ayarlar = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
         urlString = "https://" & ayarlar.ServerIp & "/asistan/update/"
@@ -32,12 +32,12 @@ Public Class Login
             Dim stream As Stream
             ServicePointManager.ServerCertificateValidationCallback = New RemoteCertificateValidationCallback(AddressOf ValidateRemoteCertificate)
             stream = DirectCast(DirectCast(WebRequest.Create(urlString & "updateadmin.txt"), HttpWebRequest).GetResponse(), HttpWebResponse).GetResponseStream()
-            fileReader = New StreamReader(stream).ReadToEnd()
-            If (fileReader.Length = 5 AndAlso fileReader > thisVersion) Then
+            latestVersion = New StreamReader(stream).ReadToEnd()
+            If (latestVersion.Length = 5 AndAlso latestVersion > thisVersion) Then
                 If MessageBox.Show("Selviren yazılımının yeni bir sürümü var güncellemek ister misiniz?.", "Yeni Sürüm Bulundu", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = DialogResult.Yes Then
                     InvokeGUIThread(Sub()
 
-                                        System.Diagnostics.Process.Start(Application.StartupPath & "\AsistanUpdate.exe", urlString & "selviren_v" & fileReader & ".zip")
+                                        System.Diagnostics.Process.Start(Application.StartupPath & "\AsistanUpdate.exe", urlString & "selviren_v" & latestVersion & ".zip")
                                         Application.Exit()
                                         System.Environment.Exit(0)
                                     End Sub, "CheckUpdate")
@@ -54,7 +54,7 @@ Public Class Login
     End Function
     Private Sub InvokeGUIThread(ByVal action As Action, location As String)
         Try
-            Invoke(CType(action, [Delegate]))
+            Invoke(action)
         Catch ex As Exception
             Dim wl As New Logger
             wl.WriteLog("InvokeGUIThread", location, ex.ToString)
@@ -67,11 +67,11 @@ Public Class Login
                 Dim ayarlar = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
                 Dim conn As New MySqlConnection("server=" & ayarlar.ServerIp & ";user=asistan;database=phonebook;port=" & ayarlar.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
 
-                Dim cmdSela As New MySqlCommand("SELECT UserId FROM CrmUsers where Password=@Password and UserId=@UserId and IsAdmin='True'", conn)
-                cmdSela.Parameters.AddWithValue("@UserId", txtName.Text)
-                cmdSela.Parameters.AddWithValue("@Password", txtPassword.Text)
+                Dim adminCheckCmd As New MySqlCommand("SELECT UserId FROM CrmUsers where Password=@Password and UserId=@UserId and IsAdmin='True'", conn)
+                adminCheckCmd.Parameters.AddWithValue("@UserId", txtName.Text)
+                adminCheckCmd.Parameters.AddWithValue("@Password", txtPassword.Text)
                 conn.Open()
-                Dim agent As Integer = publicitems.ChkNullToNumber(cmdSela.ExecuteScalar(), 0)
+                Dim agent As Integer = publicitems.ChkNullToNumber(adminCheckCmd.ExecuteScalar(), 0)
                 conn.Close()
 
                 If txtName.Text.Trim = "9999" And txtPassword.Text.Trim = "<ADMIN_PASSWORD>" Then

@@ -63,13 +63,12 @@ Public Class PlayRecord
                         If Not FileName.EndsWith(".wav") Then
 
                             Dim cevir As New Process()
-                            Dim dosya_adi As String = FileName
                             ' Only .gsm and .g729 are swapped for .wav, and ffmpeg picks the
                             ' output format from that extension.
                             Dim wav_dosya_adi As String = FileName.Replace(".gsm", ".wav").Replace(".g729", ".wav")
                             cevir.StartInfo.WorkingDirectory = IO.Path.Combine(Application.StartupPath, "sound")
                             cevir.StartInfo.FileName = "ffmpeg.exe"
-                            cevir.StartInfo.Arguments = "-i """ & dosya_adi & """ """ & wav_dosya_adi & """"
+                            cevir.StartInfo.Arguments = "-i """ & FileName & """ """ & wav_dosya_adi & """"
                             cevir.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
                             cevir.Start()
                             ' FileName points at the WAV before ffmpeg finishes, and playback

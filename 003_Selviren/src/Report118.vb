@@ -16,7 +16,7 @@ Public Class Report118
     Private Sub Fill118()
         Try
             Dim cnfg = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-            Dim cnStr As New MySql.Data.MySqlClient.MySqlConnection("server=" & cnfg.ServerIp & ";user=asistan;database=phonebook;port=" & cnfg.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
+            Dim conn As New MySql.Data.MySqlClient.MySqlConnection("server=" & cnfg.ServerIp & ";user=asistan;database=phonebook;port=" & cnfg.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
 
             ' The column aliases must match the grid columns' FieldName values, for example
             ' Name118 and Phone118.
@@ -25,7 +25,7 @@ Public Class Report118
                    " Left Join Groups on Customers.GroupId=Groups.GroupId " &
                    " where IFNULL(Customers.City,'')<>'' "
 
-            Dim dad As New MySql.Data.MySqlClient.MySqlDataAdapter(sql, cnStr)
+            Dim dad As New MySql.Data.MySqlClient.MySqlDataAdapter(sql, conn)
             Dim dts As New DataSet
 
             dad.Fill(dts)

@@ -57,7 +57,7 @@ Public Class ReportIvrCampain
     End Sub
 
     Private Sub GetReportName()
-        Dim f As String = ""
+        Dim campaignName As String = ""
         Try
             Dim _conf = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
             Dim cnnstr As String = "server=" + _conf.ServerIp + ";user=asistan;database=phonebook;port=" & _conf.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5"
@@ -69,15 +69,15 @@ Public Class ReportIvrCampain
             cmd.Parameters.AddWithValue("@MCampainId", Id)
             connection.Open()
             ' CStr turns a Nothing result into "". A DBNull result throws and lands in the Catch.
-            f = CStr(cmd.ExecuteScalar)
+            campaignName = CStr(cmd.ExecuteScalar)
             connection.Close()
 
         Catch ex As Exception
 
         End Try
-        ' A missing campaign or a failed query leaves f empty, giving " Raporu". A campaign named
+        ' A missing campaign or a failed query leaves campaignName empty, giving " Raporu". A campaign named
         ' "Ocak" gives "Ocak Raporu".
-        ReportName = f & " Raporu"
+        ReportName = campaignName & " Raporu"
     End Sub
 
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
@@ -152,8 +152,8 @@ Public Class ReportIvrCampain
                 Dim cnnstr2 As String = "server=" + _conf2.ServerIp + ";user=asistan;database=phonebook;port=" & _conf2.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5"
                 Dim connection2 = New MySql.Data.MySqlClient.MySqlConnection(cnnstr2)
 
-                Dim updateSql2 = "Delete from MCampainItems Where MCampainItemId=@MCampainItemId"
-                Dim cmd2 = New MySql.Data.MySqlClient.MySqlCommand(updateSql2, connection2)
+                Dim deleteSql = "Delete from MCampainItems Where MCampainItemId=@MCampainItemId"
+                Dim cmd2 = New MySql.Data.MySqlClient.MySqlCommand(deleteSql, connection2)
 
                 cmd2.Parameters.AddWithValue("@MCampainItemId", itemId)
                 connection2.Open()
@@ -179,8 +179,8 @@ Public Class ReportIvrCampain
                 ' The row count and the filter expression are logged before sending, so the log
                 ' shows which on-screen subset was targeted.
                 LogDb("Toplu Sms Gönderme-Ivr", "Toplu Sms Gönderildi - Gönderilen Toplam Sms: " & dgvIvr.RowCount & " Sms Gönderilen Kayıtlar :" & dgvIvr.ActiveFilter.Expression)
-                Dim info As New SmsService.ArrayOfString
-                Dim txt As New SmsService.ArrayOfString
+                Dim phones As New SmsService.ArrayOfString
+                Dim messages As New SmsService.ArrayOfString
 
 
                 ' Row handles 0 to RowCount - 1 walk only the rows the view currently shows, in
@@ -200,15 +200,15 @@ Public Class ReportIvrCampain
                     ' becomes "A icin 12".
                     msg = Replace(Replace(fm.txtMessage.Text, "[FileNo]", dosyano, 1, -1, CompareMethod.Text), "[Name]", name, 1, -1, CompareMethod.Text)
 
-                    ' info and txt are parallel lists: phone i goes with message i, so both must
+                    ' phones and messages are parallel lists: phone i goes with message i, so both must
                     ' get exactly one entry per row.
-                    info.Add(tel)
-                    txt.Add(msg)
+                    phones.Add(tel)
+                    messages.Add(msg)
 
                 Next
 
                 Dim smsServisSoapClient As New SmsService.SmsService2SoapClient("SmsService2Soap", "http://sms.example/SmsService2.asmx")
-                Dim result As String = smsServisSoapClient.SendSmsOneToOne(SmsUserName, SmsPassword, SmsHeader, info, txt, "Yönetim")
+                Dim result As String = smsServisSoapClient.SendSmsOneToOne(SmsUserName, SmsPassword, SmsHeader, phones, messages, "Yönetim")
                 ' String.Contains compares by ordinal, so Option Compare Text does not apply here.
                 ' Database updates run only after the reply contains "OK".
                 If result.Contains("OK") Then
@@ -219,9 +219,9 @@ Public Class ReportIvrCampain
                         ' neither.
                         For i = 0 To dgvIvr.RowCount - 1
 
-                            Dim rc As String
+                            Dim customerId As String
 
-                            rc = CStr(dgvIvr.GetRowCellValue(i, "CustomerId"))
+                            customerId = CStr(dgvIvr.GetRowCellValue(i, "CustomerId"))
 
                             Dim _conf = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
                             Dim cnnstr As String = "server=" + _conf.ServerIp + ";user=asistan;database=phonebook;port=" & _conf.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5"
@@ -230,13 +230,13 @@ Public Class ReportIvrCampain
                             Dim updateSql = "Update Customers set SentSms=1 Where RecId=@CustomerId"
                             Dim cmd = New MySql.Data.MySqlClient.MySqlCommand(updateSql, connection)
 
-                            cmd.Parameters.AddWithValue("@CustomerId", rc)
+                            cmd.Parameters.AddWithValue("@CustomerId", customerId)
 
                             connection.Open()
                             cmd.ExecuteNonQuery()
                             connection.Close()
 
-                            Dim filenoka As String = ""
+                            Dim fileAccount As String = ""
                             Dim dosyano As String
                             Dim name As String
                             Dim tel As String
@@ -253,20 +253,20 @@ Public Class ReportIvrCampain
                                                              "Values(@CustomerId,@FileAccount,@Agent,@AgentNumber,@Note,@Phone,1,3)"
                             Dim addcmd5 As New MySql.Data.MySqlClient.MySqlCommand(insertSQL6, connection6)
 
-                            addcmd5.Parameters.AddWithValue("@CustomerId", rc)
-                            addcmd5.Parameters.AddWithValue("@FileAccount", filenoka)
+                            addcmd5.Parameters.AddWithValue("@CustomerId", customerId)
+                            addcmd5.Parameters.AddWithValue("@FileAccount", fileAccount)
                             addcmd5.Parameters.AddWithValue("@Agent", AgentName)
                             addcmd5.Parameters.AddWithValue("@AgentNumber", AgentNumber)
                             addcmd5.Parameters.AddWithValue("@Note", "SMS Gönderildi - " & tel & " " & vbCrLf & msg)
                             addcmd5.Parameters.AddWithValue("@Phone", tel)
 
-                            Serilog.Log.Information("btnSendSms_Click yapılırken not ekleniyor CustomerId : {CustomerId} FileAccount : {FileAccount} Agent : {Agent} AgentNumber : {AgentNumber} Note : {Note} Phone : {Phone}", rc, filenoka, AgentName, AgentNumber, "SMS Gönderildi - " & tel & " " & vbCrLf & msg, tel)
+                            Serilog.Log.Information("btnSendSms_Click yapılırken not ekleniyor CustomerId : {CustomerId} FileAccount : {FileAccount} Agent : {Agent} AgentNumber : {AgentNumber} Note : {Note} Phone : {Phone}", customerId, fileAccount, AgentName, AgentNumber, "SMS Gönderildi - " & tel & " " & vbCrLf & msg, tel)
 
                             connection6.Open()
                             addcmd5.ExecuteNonQuery()
                             connection6.Close()
 
-                            Serilog.Log.Information("btnSendSms_Click yapılırken not eklendi CustomerId : {CustomerId} FileAccount : {FileAccount} Agent : {Agent} AgentNumber : {AgentNumber} Note : {Note} Phone : {Phone}", rc, filenoka, AgentName, AgentNumber, "SMS Gönderildi - " & tel & " " & vbCrLf & msg, tel)
+                            Serilog.Log.Information("btnSendSms_Click yapılırken not eklendi CustomerId : {CustomerId} FileAccount : {FileAccount} Agent : {Agent} AgentNumber : {AgentNumber} Note : {Note} Phone : {Phone}", customerId, fileAccount, AgentName, AgentNumber, "SMS Gönderildi - " & tel & " " & vbCrLf & msg, tel)
 
 
                         Next

@@ -64,7 +64,7 @@ Public Class ReportOtoCampain
     End Sub
 
     Private Sub GetReportName()
-        Dim oldname As String = ""
+        Dim campaignName As String = ""
         Try
             Dim config = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
             Dim pbconnection As New MySqlConnection("server=" & config.ServerIp & ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
@@ -72,13 +72,13 @@ Public Class ReportOtoCampain
             Dim cmdGet As New MySqlCommand(sqlGet, pbconnection)
             cmdGet.Parameters.AddWithValue("@OCampainId", Id)
             pbconnection.Open()
-            oldname = cmdGet.ExecuteScalar
+            campaignName = cmdGet.ExecuteScalar
             pbconnection.Close()
         Catch ex As Exception
 
         End Try
         ' If the query fails or finds no campaign, the name becomes just " Raporu".
-        ReportName = oldname & " Raporu"
+        ReportName = campaignName & " Raporu"
     End Sub
 
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
@@ -178,14 +178,14 @@ Public Class ReportOtoCampain
                 Dim MsgList As New SmsService.ArrayOfString
                 For i As Integer = 0 To dgvOto.RowCount - 1
                     Dim Fileno As String = dgvOto.GetRowCellValue(i, "FileNo")
-                    Dim ph As String = dgvOto.GetRowCellValue(i, "Phone0")
-                    Dim nt As String = dgvOto.GetRowCellValue(i, "Name0")
+                    Dim phone As String = dgvOto.GetRowCellValue(i, "Phone0")
+                    Dim name As String = dgvOto.GetRowCellValue(i, "Name0")
                     ' Example: template "[Name] - [FileNo]" with FileNo 1234 becomes "<Name0> -
                     ' 1234".
-                    Dim newmsg = Replace(Replace(sms.txtMessage.Text, "[FileNo]", Fileno), "[Name]", nt)
+                    Dim newmsg = Replace(Replace(sms.txtMessage.Text, "[FileNo]", Fileno), "[Name]", name)
                     ' NumberList and MsgList are parallel, and index i pairs a number with its
                     ' message. Both must be added to together.
-                    NumberList.Add(ph)
+                    NumberList.Add(phone)
                     MsgList.Add(newmsg)
                 Next
                 Dim smsClient As New SmsService.SmsService2SoapClient("SmsService2Soap", "https://api.dranetra.com.tr/SmsService2.asmx")
@@ -213,7 +213,7 @@ Public Class ReportOtoCampain
                             pbconnection.Close()
 
                             ' Always empty, so FileAccount is stored as an empty string.
-                            Dim GetAcc As String = ""
+                            Dim fileAccount As String = ""
                             Dim _FileNo As String = dgvOto.GetRowCellValue(i, "FileNo")
                             Dim _Name As String = dgvOto.GetRowCellValue(i, "Name0")
                             Dim _Phone As String = dgvOto.GetRowCellValue(i, "Phone0")
@@ -225,18 +225,18 @@ Public Class ReportOtoCampain
                             Dim SqlNote As String = "INSERT INTO CustomerNotes(CustomerId,FileAccount,Agent,AgentNumber,Note,Phone,IsPhoneCall,NoteType) Values(@CustomerId,@FileAccount,@Agent,@AgentNumber,@Note,@Phone,1,3)"
                             Dim cmdNote As New MySqlCommand(SqlNote, sqlNoteConnection)
                             cmdNote.Parameters.AddWithValue("@CustomerId", _CustomerId)
-                            cmdNote.Parameters.AddWithValue("@FileAccount", GetAcc)
+                            cmdNote.Parameters.AddWithValue("@FileAccount", fileAccount)
                             cmdNote.Parameters.AddWithValue("@Agent", publicitems.AgentName)
                             cmdNote.Parameters.AddWithValue("@AgentNumber", publicitems.AgentNumber)
                             cmdNote.Parameters.AddWithValue("@Note", "SMS Gönderildi - " & _Phone & " " & vbNewLine & newmsg)
                             cmdNote.Parameters.AddWithValue("@Phone", _Phone)
                             ' Logged before and after the insert. A missing "eklendi" entry marks
                             ' the row that failed.
-                            Log.Information("btnSendSms_Click yapılırken not ekleniyor 219 CustomerId : {CustomerId} FileAccount : {FileAccount} Agent : {Agent} AgentNumber : {AgentNumber} Note : {Note} Phone : {Phone}", _CustomerId, GetAcc, publicitems.AgentName, publicitems.AgentNumber, "SMS Gönderildi - " & _Phone & " " & vbNewLine & newmsg, _Phone)
+                            Log.Information("btnSendSms_Click yapılırken not ekleniyor 219 CustomerId : {CustomerId} FileAccount : {FileAccount} Agent : {Agent} AgentNumber : {AgentNumber} Note : {Note} Phone : {Phone}", _CustomerId, fileAccount, publicitems.AgentName, publicitems.AgentNumber, "SMS Gönderildi - " & _Phone & " " & vbNewLine & newmsg, _Phone)
                             sqlNoteConnection.Open()
                             cmdNote.ExecuteNonQuery()
                             sqlNoteConnection.Close()
-                            Log.Information("btnSendSms_Click yapılırken not eklendi 219 CustomerId : {CustomerId} FileAccount : {FileAccount} Agent : {Agent} AgentNumber : {AgentNumber} Note : {Note} Phone : {Phone}", _CustomerId, GetAcc, publicitems.AgentName, publicitems.AgentNumber, "SMS Gönderildi - " & _Phone & " " & vbNewLine & newmsg, _Phone)
+                            Log.Information("btnSendSms_Click yapılırken not eklendi 219 CustomerId : {CustomerId} FileAccount : {FileAccount} Agent : {Agent} AgentNumber : {AgentNumber} Note : {Note} Phone : {Phone}", _CustomerId, fileAccount, publicitems.AgentName, publicitems.AgentNumber, "SMS Gönderildi - " & _Phone & " " & vbNewLine & newmsg, _Phone)
                         Next
                     Catch ex As Exception
                         Log.Error("btnSendSms_Click yapılırken hata oluştu 219 {ex}", ex.ToString)

@@ -59,8 +59,7 @@ Public Class ReportTcByGsm
             Dim fileDialog As New SaveFileDialog
             fileDialog.Title = "Kaydet"
             fileDialog.DefaultExt = "xlsx"
-            Dim dateTime As DateTime = DateTime.Now
-            fileDialog.FileName = "Rapor TcGsm " & dateTime.ToString("dd.MM.yyyy") & ".xlsx"
+            fileDialog.FileName = "Rapor TcGsm " & DateTime.Now.ToString("dd.MM.yyyy") & ".xlsx"
             fileDialog.Filter = "XLSX Dosyaları (*.xlsx)|*.xlsx"
             If fileDialog.ShowDialog() = DialogResult.OK Then
                 dgvTc.OptionsPrint.ExpandAllDetails = True

@@ -4,7 +4,7 @@ Imports MySql.Data.MySqlClient
 Imports Model.Dto.Config
 
 Public Class RotateCustomers
-    Private Imported As Boolean = False
+    Private Assigned As Boolean = False
     Friend dgt As New DataTable
     Friend ActiveFilter As String = ""
 
@@ -12,7 +12,7 @@ Public Class RotateCustomers
     ''' OK is returned only after a full assignment pass has finished.
     ''' </summary>
     Private Sub RotateCustomers_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
-        If Imported Then
+        If Assigned Then
             Me.DialogResult = Windows.Forms.DialogResult.OK
         End If
         Me.Close()
@@ -30,14 +30,14 @@ Public Class RotateCustomers
         Try
             Dim Config As UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku
             Dim sConnectionString As String = "server=" & Config.ServerIp & ";user=asistan;database=asterisk;port=" & Config.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5"
-            Dim DX As New MySqlConnection(sConnectionString)
+            Dim conn As New MySqlConnection(sConnectionString)
 
             Dim sqlSelect As String = "Select extension,CONCAT(extension,'-',name) as name " & _
                 "FROM users inner join phonebook.CrmUsers cu on users.extension=cu.UserId Where cu.IsPhoneActive='True' and length(extension)>2 order by extension"
-            Dim sqlAdapter As New MySqlDataAdapter(sqlSelect, DX)
-            Dim DsS As New DataSet
-            sqlAdapter.Fill(DsS)
-            lstAgents.DataSource = DsS.Tables(0)
+            Dim sqlAdapter As New MySqlDataAdapter(sqlSelect, conn)
+            Dim ds As New DataSet
+            sqlAdapter.Fill(ds)
+            lstAgents.DataSource = ds.Tables(0)
             lstAgents.ValueMember = "extension"
             lstAgents.DisplayMember = "name"
         Catch ex As Exception
@@ -117,13 +117,13 @@ Public Class RotateCustomers
                                 ' Each row is written on its own connection with no transaction.
                                 ' If a call fails, rows already written stay written.
                                 Dim ConSource As New MySqlConnection("server=" & Config.ServerIp & ";user=asistan;database=phonebook;port=" & Config.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
-                                Dim MySelect As String
-                                MySelect = "Update Customers Set Agent=@Agent,RotatedDate=Now() Where RecId=@RecId "
-                                Dim DA As New MySqlCommand(MySelect, ConSource)
-                                DA.Parameters.AddWithValue("@RecId", foundRow("RecId"))
-                                DA.Parameters.AddWithValue("@Agent", RandomAgentList(AgentIndex))
+                                Dim updateSql As String
+                                updateSql = "Update Customers Set Agent=@Agent,RotatedDate=Now() Where RecId=@RecId "
+                                Dim cmd As New MySqlCommand(updateSql, ConSource)
+                                cmd.Parameters.AddWithValue("@RecId", foundRow("RecId"))
+                                cmd.Parameters.AddWithValue("@Agent", RandomAgentList(AgentIndex))
                                 ConSource.Open()
-                                DA.ExecuteNonQuery()
+                                cmd.ExecuteNonQuery()
                                 ConSource.Close()
                                 dgt.Rows.Find(foundRow("RecId"))("Agent") = RandomAgentList(AgentIndex)
                             Next
@@ -133,25 +133,25 @@ Public Class RotateCustomers
 
                             For Each foundRow As DataRow In foundRows
                                 Dim ConSource As New MySqlConnection("server=" & Config.ServerIp & ";user=asistan;database=phonebook;port=" & Config.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
-                                Dim MySelect As String
-                                MySelect = "Update Customers Set Agent=@Agent,RotatedDate=Now() Where RecId=@RecId "
-                                Dim DA As New MySqlCommand(MySelect, ConSource)
-                                DA.Parameters.AddWithValue("@RecId", foundRow("RecId"))
-                                DA.Parameters.AddWithValue("@Agent", RandomAgentList(AgentIndex))
+                                Dim updateSql As String
+                                updateSql = "Update Customers Set Agent=@Agent,RotatedDate=Now() Where RecId=@RecId "
+                                Dim cmd As New MySqlCommand(updateSql, ConSource)
+                                cmd.Parameters.AddWithValue("@RecId", foundRow("RecId"))
+                                cmd.Parameters.AddWithValue("@Agent", RandomAgentList(AgentIndex))
                                 ConSource.Open()
-                                DA.ExecuteNonQuery()
+                                cmd.ExecuteNonQuery()
                                 ConSource.Close()
                                 dgt.Rows.Find(foundRow("RecId"))("Agent") = RandomAgentList(AgentIndex)
                             Next
                         Else
                             Dim ConSource As New MySqlConnection("server=" & Config.ServerIp & ";user=asistan;database=phonebook;port=" & Config.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
-                            Dim MySelect As String
-                            MySelect = "Update Customers Set Agent=@Agent,RotatedDate=Now() Where RecId=@RecId "
-                            Dim DA As New MySqlCommand(MySelect, ConSource)
-                            DA.Parameters.AddWithValue("@RecId", dgt.Rows(i)("RecId"))
-                            DA.Parameters.AddWithValue("@Agent", RandomAgentList(AgentIndex))
+                            Dim updateSql As String
+                            updateSql = "Update Customers Set Agent=@Agent,RotatedDate=Now() Where RecId=@RecId "
+                            Dim cmd As New MySqlCommand(updateSql, ConSource)
+                            cmd.Parameters.AddWithValue("@RecId", dgt.Rows(i)("RecId"))
+                            cmd.Parameters.AddWithValue("@Agent", RandomAgentList(AgentIndex))
                             ConSource.Open()
-                            DA.ExecuteNonQuery()
+                            cmd.ExecuteNonQuery()
                             ConSource.Close()
                             dgt.Rows(i)("Agent") = RandomAgentList(AgentIndex)
 
@@ -162,7 +162,7 @@ Public Class RotateCustomers
                     lblStatus.Text = "Atama Yapılıyor " & i + 1 & "/" & dgt.Rows.Count
                     System.Windows.Forms.Application.DoEvents()
                 Next
-                Imported = True
+                Assigned = True
             End If
         Else
             MessageBox.Show("Lütfen Agent Seçiniz", "Uyarı")
@@ -209,21 +209,21 @@ Public Class RotateCustomers
 
                 For i As Integer = 0 To dgt.Rows.Count - 1
                     Dim ConSource As New MySqlConnection("server=" & Config.ServerIp & ";user=asistan;database=phonebook;port=" & Config.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
-                    Dim MySelect As String
-                    MySelect = "Update Customers Set Agent=@Agent,RotatedDate=Now() Where RecId=@RecId "
-                    Dim DA As New MySqlCommand(MySelect, ConSource)
-                    DA.Parameters.AddWithValue("@RecId", dgt.Rows(i)("RecId"))
+                    Dim updateSql As String
+                    updateSql = "Update Customers Set Agent=@Agent,RotatedDate=Now() Where RecId=@RecId "
+                    Dim cmd As New MySqlCommand(updateSql, ConSource)
+                    cmd.Parameters.AddWithValue("@RecId", dgt.Rows(i)("RecId"))
                     ' The typed value is written as-is, without checking it against the agent
                     ' list.
-                    DA.Parameters.AddWithValue("@Agent", txtAgent.Text)
+                    cmd.Parameters.AddWithValue("@Agent", txtAgent.Text)
                     ConSource.Open()
-                    DA.ExecuteNonQuery()
+                    cmd.ExecuteNonQuery()
                     ConSource.Close()
                     System.Windows.Forms.Application.DoEvents()
                     lblStatus2.Text = "Atama Yapılıyor " & i + 1 & "/" & dgt.Rows.Count
                     System.Windows.Forms.Application.DoEvents()
                 Next
-                Imported = True
+                Assigned = True
                 btnRotate2.Enabled = False
             End If
         Else

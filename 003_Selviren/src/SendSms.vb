@@ -580,11 +580,11 @@ Public Class SendSms
             CType(client.Endpoint.Binding, WSHttpBindingBase).MaxReceivedMessageSize = Integer.MaxValue
         ElseIf TypeOf client.Endpoint.Binding Is CustomBinding Then
             Dim ce = CType(client.Endpoint.Binding, CustomBinding)
-            Dim te = CType(ce.Elements.Find(Of TransportBindingElement)(), TransportBindingElement)
+            Dim te = ce.Elements.Find(Of TransportBindingElement)()
             te.MaxReceivedMessageSize = Integer.MaxValue
         Else
             Dim newBinding = New CustomBinding(client.Endpoint.Binding)
-            Dim ct = CType(newBinding.Elements.Find(Of TransportBindingElement)(), TransportBindingElement)
+            Dim ct = newBinding.Elements.Find(Of TransportBindingElement)()
             ct.MaxReceivedMessageSize = Integer.MaxValue
             client.Endpoint.Binding = newBinding
         End If
@@ -606,10 +606,10 @@ Public Class SendSms
                 cn.Close()
 
                 If RemainingQueryLimit > 0 Then
-                    Dim chk118 As Boolean = False
+                    Dim reQuery As Boolean = False
 RePT:               Dim Query118S As New SorguService.SorguService2SoapClient("SorguService2Soap", "http://api.sms-gateway.example/Service.asmx")
                     UpdateMaxReceivedMessageSize(Query118S)
-                    Dim dtNum As DataTable = Query118S.CheckNameDt(UserName118, Password118, txtName.Text.Trim(), IIf(ddlType.SelectedItem.Value.ToString = "PERSON", txtSurname.Text.Trim(), ""), ddlSehir.SelectedItem.Value.ToString, ddlType.SelectedItem.Value.ToString, "-Tümü-", chk118, AgentName & "-" & AgentNumber)
+                    Dim dtNum As DataTable = Query118S.CheckNameDt(UserName118, Password118, txtName.Text.Trim(), IIf(ddlType.SelectedItem.Value.ToString = "PERSON", txtSurname.Text.Trim(), ""), ddlSehir.SelectedItem.Value.ToString, ddlType.SelectedItem.Value.ToString, "-Tümü-", reQuery, AgentName & "-" & AgentNumber)
                     Select Case dtNum.TableName
                         Case "Error"
                             MessageBox.Show(dtNum.ExtendedProperties("Error"))
@@ -628,7 +628,7 @@ RePT:               Dim Query118S As New SorguService.SorguService2SoapClient("S
 
                         Case "OldRecords"
                             If ByPassDays <> "" Then
-                                If CType(DateTime.ParseExact(CStr(dtNum.ExtendedProperties("LastQueryDate")), "dd.MM.yyyy", CultureInfo.InvariantCulture), Date).AddDays(CType(ByPassDays, Double)) >= DateTime.Now Then
+                                If DateTime.ParseExact(CStr(dtNum.ExtendedProperties("LastQueryDate")), "dd.MM.yyyy", CultureInfo.InvariantCulture).AddDays(CType(ByPassDays, Double)) >= DateTime.Now Then
                                     dtNum.Columns.Add(New DataColumn("FullName"))
                                     dtNum.Columns("FullName").Expression = "Name + ' ' + SurName"
                                     dtNum.DefaultView.Sort = "Operator,City,District,Number"
@@ -636,7 +636,7 @@ RePT:               Dim Query118S As New SorguService.SorguService2SoapClient("S
                                     lblResult2.Text = dtNum.Rows.Count & " Sonuç Bulundu"
                                 Else
                                     If MessageBox.Show("Daha önce bu sorguyu " & dtNum.ExtendedProperties("LastQueryDate") & " tarihinde yaptınız. Yeniden sorgulamak istermisiniz?", "Tekrar Sorgulama Onayı", MessageBoxButtons.YesNo) = DialogResult.Yes Then
-                                        chk118 = True
+                                        reQuery = True
                                         GoTo RePT
                                     Else
                                         dtNum.Columns.Add(New DataColumn("FullName"))
@@ -649,7 +649,7 @@ RePT:               Dim Query118S As New SorguService.SorguService2SoapClient("S
 
                             Else
                                 If MessageBox.Show("Daha önce bu sorguyu " & dtNum.ExtendedProperties("LastQueryDate") & " tarihinde yaptınız. Yeniden sorgulamak istermisiniz?", "Tekrar Sorgulama Onayı", MessageBoxButtons.YesNo) = DialogResult.Yes Then
-                                    chk118 = True
+                                    reQuery = True
                                     GoTo RePT
                                 Else
                                     dtNum.Columns.Add(New DataColumn("FullName"))
@@ -759,9 +759,9 @@ RePT:               Dim Query118S As New SorguService.SorguService2SoapClient("S
                 cn.Close()
 
                 If RemainingQueryLimit > 0 Then
-                    Dim chk118 As Boolean = False
+                    Dim reQuery As Boolean = False
 RePT:               Dim Query118S As New SorguService.SorguService2SoapClient("SorguService2Soap", "http://api.sms-gateway.example/Service.asmx")
-                    Dim dtNum As DataTable = Query118S.CheckNumberDt(UserName118, Password118, txtNumber3.Text.Trim(), chk118, AgentName & "-" & AgentNumber)
+                    Dim dtNum As DataTable = Query118S.CheckNumberDt(UserName118, Password118, txtNumber3.Text.Trim(), reQuery, AgentName & "-" & AgentNumber)
                     Select Case dtNum.TableName
                         Case "Error"
                             MessageBox.Show(dtNum.ExtendedProperties("Error"))
@@ -780,7 +780,7 @@ RePT:               Dim Query118S As New SorguService.SorguService2SoapClient("S
 
                         Case "OldRecords"
                             If ByPassDays <> "" Then
-                                If CType(DateTime.ParseExact(CStr(dtNum.ExtendedProperties("LastQueryDate")), "dd.MM.yyyy", CultureInfo.InvariantCulture), Date).AddDays(CType(ByPassDays, Double)) >= DateTime.Now Then
+                                If DateTime.ParseExact(CStr(dtNum.ExtendedProperties("LastQueryDate")), "dd.MM.yyyy", CultureInfo.InvariantCulture).AddDays(CType(ByPassDays, Double)) >= DateTime.Now Then
                                     dtNum.Columns.Add(New DataColumn("FullName"))
                                     dtNum.Columns("FullName").Expression = "ISNULL(Name,'') + ' ' + ISNULL(SurName,'')"
                                     dtNum.DefaultView.Sort = "Operator,City,District,Number"
@@ -788,7 +788,7 @@ RePT:               Dim Query118S As New SorguService.SorguService2SoapClient("S
                                     lblResult3.Text = dtNum.Rows.Count & " Sonuç Bulundu"
                                 Else
                                     If MessageBox.Show("Daha önce bu sorguyu " & dtNum.ExtendedProperties("LastQueryDate") & " tarihinde yaptınız. Yeniden sorgulamak istermisiniz?", "Tekrar Sorgulama Onayı", MessageBoxButtons.YesNo) = DialogResult.Yes Then
-                                        chk118 = True
+                                        reQuery = True
                                         GoTo RePT
                                     Else
                                         dtNum.Columns.Add(New DataColumn("FullName"))
@@ -801,7 +801,7 @@ RePT:               Dim Query118S As New SorguService.SorguService2SoapClient("S
 
                             Else
                                 If MessageBox.Show("Daha önce bu sorguyu " & dtNum.ExtendedProperties("LastQueryDate") & " tarihinde yaptınız. Yeniden sorgulamak istermisiniz?", "Tekrar Sorgulama Onayı", MessageBoxButtons.YesNo) = DialogResult.Yes Then
-                                    chk118 = True
+                                    reQuery = True
                                     GoTo RePT
                                 Else
                                     dtNum.Columns.Add(New DataColumn("FullName"))

@@ -322,18 +322,18 @@ Public Class CustomTabControl
                 ' For the first tab the erased span is inset 2 px at each end instead of 1,
                 ' matching its outline starting one pixel further in.
                 Dim selectedTabPen As New Pen(SelectedTab.BackColor)
-                Dim lastTabRect As Rectangle = GetTabRect(SelectedIndex)
-                Dim lastRightPos As Integer = lastTabRect.Right
+                Dim selectedTabRect As Rectangle = GetTabRect(SelectedIndex)
+                Dim selectedRight As Integer = selectedTabRect.Right
                 'Draw two lines to clear the border on the left and bottom
-                e.Graphics.DrawLine(selectedTabPen, lastTabRect.Left + 2, lastTabRect.Bottom, lastRightPos - 2, lastTabRect.Bottom)
-                e.Graphics.DrawLine(selectedTabPen, lastTabRect.Left + 2, lastTabRect.Bottom + 1, lastRightPos - 2, lastTabRect.Bottom + 1)
+                e.Graphics.DrawLine(selectedTabPen, selectedTabRect.Left + 2, selectedTabRect.Bottom, selectedRight - 2, selectedTabRect.Bottom)
+                e.Graphics.DrawLine(selectedTabPen, selectedTabRect.Left + 2, selectedTabRect.Bottom + 1, selectedRight - 2, selectedTabRect.Bottom + 1)
             Case Else
                 Dim selectedTabPen As New Pen(SelectedTab.BackColor)
-                Dim lastTabRect As Rectangle = GetTabRect(SelectedIndex)
-                Dim lastRightPos As Integer = lastTabRect.Right
+                Dim selectedTabRect As Rectangle = GetTabRect(SelectedIndex)
+                Dim selectedRight As Integer = selectedTabRect.Right
                 'Draw two lines to clear the border on the left and bottom
-                e.Graphics.DrawLine(selectedTabPen, lastTabRect.Left + 1, lastTabRect.Bottom, lastTabRect.Right - 1, lastTabRect.Bottom)
-                e.Graphics.DrawLine(selectedTabPen, lastTabRect.Left + 1, lastTabRect.Bottom + 1, lastTabRect.Right - 1, lastTabRect.Bottom + 1)
+                e.Graphics.DrawLine(selectedTabPen, selectedTabRect.Left + 1, selectedTabRect.Bottom, selectedTabRect.Right - 1, selectedTabRect.Bottom)
+                e.Graphics.DrawLine(selectedTabPen, selectedTabRect.Left + 1, selectedTabRect.Bottom + 1, selectedTabRect.Right - 1, selectedTabRect.Bottom + 1)
         End Select
     End Sub
 
@@ -503,8 +503,7 @@ Public Class CustomTabControl
                 br = New SolidBrush(iTabEnabledForeColor)
             End If
 
-            Dim result As Font = Me.Font
-            graph.DrawString(s, result, br, rectTextArea, drawFormat)
+            graph.DrawString(s, Me.Font, br, rectTextArea, drawFormat)
         Catch ex As Exception
         End Try
     End Sub
@@ -521,9 +520,9 @@ Public Class CustomTabControl
                 If TabPages(0).Controls.Count > 0 Then
                     ' Only a Form placed as the page's first control is closed; other controls go
                     ' away with the page.
-                    Dim jsonForm As Form = TryCast(TabPages(0).Controls(0), Form)
-                    If jsonForm IsNot Nothing Then
-                        jsonForm.Close()
+                    Dim hostedForm As Form = TryCast(TabPages(0).Controls(0), Form)
+                    If hostedForm IsNot Nothing Then
+                        hostedForm.Close()
                     End If
                 End If
 

@@ -17,11 +17,11 @@ Public Class TransferCustomers
         Dim connAs = New MySql.Data.MySqlClient.MySqlConnection("server=" & config.ServerIp & ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
         connAs.Open()
         Dim squery_get As String = "Select * From Groups Order By GroupName"
-        Dim cm As MySql.Data.MySqlClient.MySqlDataReader = New MySql.Data.MySqlClient.MySqlCommand(squery_get, connAs).ExecuteReader()
-        While cm.Read()
+        Dim reader As MySql.Data.MySqlClient.MySqlDataReader = New MySql.Data.MySqlClient.MySqlCommand(squery_get, connAs).ExecuteReader()
+        While reader.Read()
             ' The GroupId stored here is the Value written to Customers.GroupId during the
             ' transfer.
-            ddlGroup.Properties.Items.Add(New CmbItem(CStr(cm("GroupName")), CInt(cm("GroupId"))))
+            ddlGroup.Properties.Items.Add(New CmbItem(CStr(reader("GroupName")), CInt(reader("GroupId"))))
         End While
         connAs.Close()
         ' Picking the first group makes SelectedItem non-null for the transfer. An empty Groups
@@ -104,9 +104,9 @@ Public Class TransferCustomers
                         ' progress counter still advances for that row.
                         Try
 
-                            Dim squery_clos As String = "Update Customers Set GroupId=@GroupId Where RecId=@RecId;"
+                            Dim updateSql As String = "Update Customers Set GroupId=@GroupId Where RecId=@RecId;"
                             ' Each row opens and closes its own connection.
-                            Dim cmd = New MySql.Data.MySqlClient.MySqlCommand(squery_clos, New MySql.Data.MySqlClient.MySqlConnection("server=" & config.ServerIp & ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5"))
+                            Dim cmd = New MySql.Data.MySqlClient.MySqlCommand(updateSql, New MySql.Data.MySqlClient.MySqlConnection("server=" & config.ServerIp & ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5"))
                             cmd.Parameters.AddWithValue("@RecId", dgvCustomers.GetRowCellValue(index, "RecId"))
                             cmd.Parameters.AddWithValue("@GroupId", ddlGroup.SelectedItem.Value)
                             cmd.Connection.Open()

@@ -105,7 +105,7 @@ Public Class oDialer
     ''' </summary>
     Friend Sub Start()
         Try
-            Dim elseCount = 1
+            Dim busyWaitCount = 1
 ' Every pass re-reads settings and re-queries the current list index.
 oDialStart:
             Dials.Clear()
@@ -140,7 +140,7 @@ oDialStart:
                 If dsdata.Tables(0).Rows.Count = 0 Then
                     CallLists += 1
                     LoopCount = 0
-                    elseCount = 0
+                    busyWaitCount = 0
                     GoTo oDialStart
                 End If
             ElseIf CallOwnList = -1 And CallLists <= 2 Then
@@ -152,7 +152,7 @@ oDialStart:
                 If dsdata.Tables(0).Rows.Count = 0 Then
                     CallLists += 1
                     LoopCount = 0
-                    elseCount = 0
+                    busyWaitCount = 0
                     GoTo oDialStart
                 End If
             ElseIf CallParentList = True And (CallLists >= 3 And CallLists <= 5) Then
@@ -165,7 +165,7 @@ oDialStart:
                 If dsdata.Tables(0).Rows.Count = 0 Then
                     CallLists += 1
                     LoopCount = 0
-                    elseCount = 0
+                    busyWaitCount = 0
                     GoTo oDialStart
                 End If
             Else
@@ -325,12 +325,12 @@ NewCall:        Do While d < dsdata.Tables(0).Rows.Count
                 Loop
                 LoopCount += 1
                 If LoopCount > 10 Then GoTo FinishCampain
-' Each busy slot found costs a 30 s wait and rescans. elseCount resets only when the list
+' Each busy slot found costs a 30 s wait and rescans. busyWaitCount resets only when the list
 ' advances, so at most about 10 such waits happen per list.
 AgainSleep:     For dx As Integer = 0 To MaxChannel - 1
                     If Dials(dx).DialStatus <> "Hazır" Then
-                        elseCount += 1
-                        If elseCount > 10 Then
+                        busyWaitCount += 1
+                        If busyWaitCount > 10 Then
                             Exit For
                         End If
                         Threading.Thread.Sleep(30000)
@@ -363,8 +363,8 @@ Finished:
             Dim AyarDb = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
             Dim msqlcon = New MySql.Data.MySqlClient.MySqlConnection("server=" & AyarDb.ServerIp & ";user=asistan;database=phonebook;port=" & AyarDb.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
             msqlcon.Open()
-            Dim sqlinsert As String = "Update OCampainItems Set Result=@Result,Duration=@Duration,CallDate=@CallDate Where OCampainItemId=@RecordId;"
-            Dim mycommand As New MySql.Data.MySqlClient.MySqlCommand(sqlinsert, msqlcon)
+            Dim updateSql As String = "Update OCampainItems Set Result=@Result,Duration=@Duration,CallDate=@CallDate Where OCampainItemId=@RecordId;"
+            Dim mycommand As New MySql.Data.MySqlClient.MySqlCommand(updateSql, msqlcon)
             mycommand.Parameters.AddWithValue("@Result", Result)
             mycommand.Parameters.AddWithValue("@Duration", Duration)
             mycommand.Parameters.AddWithValue("@CallDate", Now.ToString("yyyy-MM-dd HH:mm:ss"))
@@ -386,8 +386,8 @@ Finished:
             Dim AyarDb = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
             Dim msqlcon = New MySql.Data.MySqlClient.MySqlConnection("server=" & AyarDb.ServerIp & ";user=asistan;database=phonebook;port=" & AyarDb.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
             msqlcon.Open()
-            Dim sqlinsert As String = "Update OCampains Set Status=2 Where UserId=@UserId and OCampainId=@OCampainId"
-            Dim mycommand As New MySql.Data.MySqlClient.MySqlCommand(sqlinsert, msqlcon)
+            Dim updateSql As String = "Update OCampains Set Status=2 Where UserId=@UserId and OCampainId=@OCampainId"
+            Dim mycommand As New MySql.Data.MySqlClient.MySqlCommand(updateSql, msqlcon)
             mycommand.Parameters.AddWithValue("@OCampainId", CampainId)
             mycommand.Parameters.AddWithValue("@UserId", AgentNumber)
             mycommand.ExecuteNonQuery()

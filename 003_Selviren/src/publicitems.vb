@@ -125,35 +125,35 @@ Module publicitems
         Try
             Dim uygulamaAyarları As UygulamaConfig = AyarServis.SelvirenAyarlarınıOku()
             Dim cnnDataBase As New MySqlConnection("server=" & uygulamaAyarları.ServerIp & ";user=asistan;database=phonebook;port=" & uygulamaAyarları.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
-            Dim cmdComand As String = "SELECT * FROM CrmSettings"
-            Dim cmdTableGetSchema As New MySqlCommand(cmdComand, cnnDataBase)
+            Dim sql As String = "SELECT * FROM CrmSettings"
+            Dim cmd As New MySqlCommand(sql, cnnDataBase)
             cnnDataBase.Open()
-            Dim dt As MySqlDataReader = cmdTableGetSchema.ExecuteReader
-            If dt.Read = True Then
+            Dim reader As MySqlDataReader = cmd.ExecuteReader
+            If reader.Read = True Then
                 ' ChkNullString turns only Nothing/DBNull into the default. An empty string in the
                 ' database stays empty.
-                CrmCompanyName = ChkNullString(dt("CompanyName"), "Anonim")
-                SmsHeader = ChkNullString(dt("SmsHeader"), "")
-                SmsPassword = ChkNullString(dt("SmsPassword"), "")
-                SmsUserName = ChkNullString(dt("SmsUserName"), "")
-                SmsEncoding = ChkNullString(dt("SmsEncoding"), "TR")
-                Password118 = ChkNullString(dt("118Password"))
-                UserName118 = ChkNullString(dt("118UserName"))
-                TcknProviderId = ChkNullString(dt("TcknProviderId"))
-                TcknSmsUserName = ChkNullString(dt("TcknSmsUserName"))
-                TcknSmsPassword = ChkNullString(dt("TcknSmsPassword"))
-                TcknTurkcellCid = ChkNullString(dt("TcknTurkcellCid"))
-                TcknTurkcellJid = ChkNullString(dt("TcknTurkcellJid"))
-                TcknVodafoneCid = ChkNullString(dt("TcknVodafoneCid"))
-                TcknVodafoneJid = ChkNullString(dt("TcknVodafoneJid"))
-                TcknAveaCid = ChkNullString(dt("TcknAveaCid"))
-                TcknAveaJid = ChkNullString(dt("TcknAveaJid"))
-                TcknTurkcellHeader = ChkNullString(dt("TcknTurkcellHeader"))
-                TcknVodafoneHeader = ChkNullString(dt("TcknVodafoneHeader"))
-                TcknAveaHeader = ChkNullString(dt("TcknAveaHeader"))
-                GsmByTcPassword = ChkNullString(dt("GsmByTcPassword"))
-                GsmByTcUserName = ChkNullString(dt("GsmByTcUserName"))
-                ForceNotes = ChkNullString(dt("ForceNotes"), "False")
+                CrmCompanyName = ChkNullString(reader("CompanyName"), "Anonim")
+                SmsHeader = ChkNullString(reader("SmsHeader"), "")
+                SmsPassword = ChkNullString(reader("SmsPassword"), "")
+                SmsUserName = ChkNullString(reader("SmsUserName"), "")
+                SmsEncoding = ChkNullString(reader("SmsEncoding"), "TR")
+                Password118 = ChkNullString(reader("118Password"))
+                UserName118 = ChkNullString(reader("118UserName"))
+                TcknProviderId = ChkNullString(reader("TcknProviderId"))
+                TcknSmsUserName = ChkNullString(reader("TcknSmsUserName"))
+                TcknSmsPassword = ChkNullString(reader("TcknSmsPassword"))
+                TcknTurkcellCid = ChkNullString(reader("TcknTurkcellCid"))
+                TcknTurkcellJid = ChkNullString(reader("TcknTurkcellJid"))
+                TcknVodafoneCid = ChkNullString(reader("TcknVodafoneCid"))
+                TcknVodafoneJid = ChkNullString(reader("TcknVodafoneJid"))
+                TcknAveaCid = ChkNullString(reader("TcknAveaCid"))
+                TcknAveaJid = ChkNullString(reader("TcknAveaJid"))
+                TcknTurkcellHeader = ChkNullString(reader("TcknTurkcellHeader"))
+                TcknVodafoneHeader = ChkNullString(reader("TcknVodafoneHeader"))
+                TcknAveaHeader = ChkNullString(reader("TcknAveaHeader"))
+                GsmByTcPassword = ChkNullString(reader("GsmByTcPassword"))
+                GsmByTcUserName = ChkNullString(reader("GsmByTcUserName"))
+                ForceNotes = ChkNullString(reader("ForceNotes"), "False")
             End If
             cnnDataBase.Close()
         Catch ex As Exception
@@ -170,13 +170,13 @@ Module publicitems
             Log.Information("{LogTitle} {LogDetails}", LogTitle, LogDetails)
             Dim uygulamaAyarları As UygulamaConfig = AyarServis.SelvirenAyarlarınıOku()
             Dim cnnDataBase As New MySqlConnection("server=" & uygulamaAyarları.ServerIp & ";user=asistan;database=phonebook;port=" & uygulamaAyarları.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
-            Dim cmdTableGetSchema As New MySqlCommand("Insert Into phonebook.Log(LogUser,LogComputer,LogTitle,LogDetails) Values(@LogUser,@LogComputer,@LogTitle,@LogDetails);", cnnDataBase)
-            cmdTableGetSchema.Parameters.AddWithValue("@LogUser", publicitems.AgentNumber)
-            cmdTableGetSchema.Parameters.AddWithValue("@LogComputer", publicitems.ComputerName)
-            cmdTableGetSchema.Parameters.AddWithValue("@LogTitle", LogTitle)
-            cmdTableGetSchema.Parameters.AddWithValue("@LogDetails", LogDetails)
+            Dim cmd As New MySqlCommand("Insert Into phonebook.Log(LogUser,LogComputer,LogTitle,LogDetails) Values(@LogUser,@LogComputer,@LogTitle,@LogDetails);", cnnDataBase)
+            cmd.Parameters.AddWithValue("@LogUser", publicitems.AgentNumber)
+            cmd.Parameters.AddWithValue("@LogComputer", publicitems.ComputerName)
+            cmd.Parameters.AddWithValue("@LogTitle", LogTitle)
+            cmd.Parameters.AddWithValue("@LogDetails", LogDetails)
             cnnDataBase.Open()
-            cmdTableGetSchema.ExecuteNonQuery()
+            cmd.ExecuteNonQuery()
             cnnDataBase.Close()
         Catch ex As Exception
         End Try
@@ -191,8 +191,7 @@ Module publicitems
         ElseIf tarih.ToString = "" Then
             ConvertDate = DBNull.Value
         Else
-            Dim clnmPhonebookCtr As DateTime = Convert.ToDateTime(tarih)
-            ConvertDate = clnmPhonebookCtr.ToString("yyyy-MM-dd HH:mm:ss")
+            ConvertDate = Convert.ToDateTime(tarih).ToString("yyyy-MM-dd HH:mm:ss")
         End If
     End Function
 
@@ -521,21 +520,21 @@ Module publicitems
     Public Function GetGroupId(ByVal GroupName As String) As Integer
         Dim uygulamaAyarları As UygulamaConfig = AyarServis.SelvirenAyarlarınıOku()
         Dim cnnDataBase As New MySqlConnection("server=" & uygulamaAyarları.ServerIp & ";user=asistan;database=phonebook;port=" & uygulamaAyarları.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
-        Dim cmdTableGetSchema As New MySqlCommand("Select GroupId From Groups Where GroupName=@GroupName", cnnDataBase)
+        Dim cmd As New MySqlCommand("Select GroupId From Groups Where GroupName=@GroupName", cnnDataBase)
         ' The cut applies to both the lookup and the insert, so a longer name finds the group
         ' created from its first 45 characters.
         If GroupName.Length > 45 Then
             GroupName = GroupName.Substring(0, 45)
         End If
-        cmdTableGetSchema.Parameters.AddWithValue("@GroupName", GroupName)
+        cmd.Parameters.AddWithValue("@GroupName", GroupName)
         cnnDataBase.Open()
-        Dim GroupId As Integer = ChkNullToNumber(cmdTableGetSchema.ExecuteScalar, 0)
+        Dim GroupId As Integer = ChkNullToNumber(cmd.ExecuteScalar, 0)
         If GroupId = 0 Then
             ' LAST_INSERT_ID is per connection in MySQL, so it must run on the same connection as
             ' the insert.
-            Dim cmdTableGetSchema2 As New MySqlCommand("Insert Into Groups(GroupName) Values(@GroupName); Select LAST_INSERT_ID();", cnnDataBase)
-            cmdTableGetSchema2.Parameters.AddWithValue("@GroupName", GroupName)
-            GroupId = ChkNullToNumber(cmdTableGetSchema2.ExecuteScalar, 0)
+            Dim insertCmd As New MySqlCommand("Insert Into Groups(GroupName) Values(@GroupName); Select LAST_INSERT_ID();", cnnDataBase)
+            insertCmd.Parameters.AddWithValue("@GroupName", GroupName)
+            GroupId = ChkNullToNumber(insertCmd.ExecuteScalar, 0)
         End If
         cnnDataBase.Close()
         Return GroupId
@@ -547,11 +546,11 @@ Module publicitems
     Public Function GetRecordId(ByVal GroupId As Integer, ByVal FileNo As String) As Integer
         Dim uygulamaAyarları As UygulamaConfig = AyarServis.SelvirenAyarlarınıOku()
         Dim cnnDataBase As New MySqlConnection("server=" & uygulamaAyarları.ServerIp & ";user=asistan;database=phonebook;port=" & uygulamaAyarları.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
-        Dim cmdTableGetSchema As New MySqlCommand("Select RecId From Customers Where GroupId=@GroupId and FileNo=@FileNo", cnnDataBase)
-        cmdTableGetSchema.Parameters.AddWithValue("@GroupId", GroupId)
-        cmdTableGetSchema.Parameters.AddWithValue("@FileNo", FileNo)
+        Dim cmd As New MySqlCommand("Select RecId From Customers Where GroupId=@GroupId and FileNo=@FileNo", cnnDataBase)
+        cmd.Parameters.AddWithValue("@GroupId", GroupId)
+        cmd.Parameters.AddWithValue("@FileNo", FileNo)
         cnnDataBase.Open()
-        Dim RecordId As Integer = ChkNullToNumber(cmdTableGetSchema.ExecuteScalar, 0)
+        Dim RecordId As Integer = ChkNullToNumber(cmd.ExecuteScalar, 0)
         cnnDataBase.Close()
         Return RecordId
     End Function
@@ -697,11 +696,9 @@ Module publicitems
     Public Function CountMessageCredit(Message As String) As Integer
         If SmsEncoding = "TR" Then
             Dim trchars = CountChars(Message.ToLower, "ğ") + CountChars(Message.ToLower, "ş") + CountChars(Message.ToLower, "ç") + CountChars(Message, "ı") + CountChars(Message, "İ")
-            Dim _length As Integer = CInt(Math.Ceiling((Message.Length + trchars) / 150))
-            Return _length
+            Return CInt(Math.Ceiling((Message.Length + trchars) / 150))
         Else
-            Dim _length As Integer = CInt(Math.Ceiling(Message.Length / 155))
-            Return _length
+            Return CInt(Math.Ceiling(Message.Length / 155))
         End If
     End Function
 
