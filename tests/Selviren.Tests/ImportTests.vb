@@ -90,8 +90,8 @@ Public Class ImportTests
                                    If TypeOf f Is ImportColumns AndAlso dialog IsNot Nothing Then
                                        dialog(f)
                                    Else
-                                       Dim text = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                                       msgs.Add(If(text Is Nothing, f.Text, CStr(text.GetValue(f))))
+                                       Dim textField = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                       msgs.Add(If(textField Is Nothing, f.Text, CStr(textField.GetValue(f))))
                                        f.DialogResult = DialogResult.OK
                                    End If
                                Next

@@ -18,7 +18,7 @@ Public Class ProvidersTests
     Const Tckn As String = "10000000146"
     Const ProviderColumns As String = "SmsUserName,SmsPassword,SmsHeader,`118UserName`,`118Password`,TcknProviderId,TcknSmsUserName,TcknSmsPassword," &
         "TcknTurkcellHeader,TcknVodafoneHeader,TcknAveaHeader,TcknTurkcellCid,TcknTurkcellJid,TcknVodafoneCid,TcknVodafoneJid,TcknAveaCid,TcknAveaJid,GsmByTcUserName,GsmByTcPassword,ByPassDays"
-    Shared ReadOnly Pi As Type = GetType(SendSms).Assembly.GetType("Selviren.publicitems")
+    Shared ReadOnly PublicItemsModule As Type = GetType(SendSms).Assembly.GetType("Selviren.publicitems")
     Shared Main As frmMain
     ReadOnly Saved As DataTable
     ReadOnly RecId As Integer
@@ -38,9 +38,9 @@ Public Class ProvidersTests
         Q("Insert Into CrmUsers(UserId,Password,IsAdmin,AdminTabs,SmsLimit,TcknSmsLimit,QueryLimit,GsmByTcknLimit) Values(@p0,'x','True','2,3,9,11',10,10,10,10)", Agent)
         Q("Insert Into Customers(FileNo,FileAccount,Name0,Phone0,City,TcNo,Agent) Values('PRVT1','HSP1','Ayşe Yılmaz','05321234567','Ankara',@p0,@p1)", Tckn, Agent)
         RecId = Q("Select RecId From Customers Where FileNo='PRVT1'").Rows(0)(0)
-        Pi.GetField("AgentNumber").SetValue(Nothing, Agent)
-        Pi.GetField("AgentName").SetValue(Nothing, "Test Temsilci")
-        Pi.GetMethod("LoadSettings").Invoke(Nothing, Nothing)
+        PublicItemsModule.GetField("AgentNumber").SetValue(Nothing, Agent)
+        PublicItemsModule.GetField("AgentName").SetValue(Nothing, "Test Temsilci")
+        PublicItemsModule.GetMethod("LoadSettings").Invoke(Nothing, Nothing)
         WatchMessages()
     End Sub
 
@@ -50,7 +50,7 @@ Public Class ProvidersTests
         Dim values = cols.Select(Function(c, i) Saved.Rows(0)(i)).ToArray()
         Q("Update CrmSettings Set " & String.Join(",", cols.Select(Function(c, i) c & "=@p" & i)) & " Where RecId=1", values)
         Cleanup()
-        Pi.GetMethod("LoadSettings").Invoke(Nothing, Nothing)
+        PublicItemsModule.GetMethod("LoadSettings").Invoke(Nothing, Nothing)
     End Sub
 
     Private Shared Sub Cleanup()
@@ -162,7 +162,7 @@ Public Class ProvidersTests
         Ctl(f, "txtSmsHeader").Text = "FIRMA"
         Click(f, "btnOk_Click")
         Assert.Equal("selviren2|FIRMA", V("Select Concat(SmsUserName,'|',SmsHeader) From CrmSettings Where RecId=1"))
-        Assert.Equal("selviren2", Pi.GetField("SmsUserName").GetValue(Nothing))
+        Assert.Equal("selviren2", PublicItemsModule.GetField("SmsUserName").GetValue(Nothing))
     End Sub
 
     <Fact>
@@ -170,14 +170,14 @@ Public Class ProvidersTests
         Dim m = MainForm()
         Click(m, "btnGetSmsBalance_Click")
         Click(m, "btnGet118Balance_Click")
-        Dim sorgu = New SorguService.SorguService2SoapClient("SorguService2Soap", "http://api.callturk.com.tr/Service.asmx").GetBalance("selviren", "118-1234")
-        Assert.Equal({"Bilgi: Kalan Kredi : " & SmsBalance(), "Bilgi: Kalan Kredi : " & sorgu}, Messages.ToArray())
+        Dim bakiye118 = New SorguService.SorguService2SoapClient("SorguService2Soap", "http://api.callturk.com.tr/Service.asmx").GetBalance("selviren", "118-1234")
+        Assert.Equal({"Bilgi: Kalan Kredi : " & SmsBalance(), "Bilgi: Kalan Kredi : " & bakiye118}, Messages.ToArray())
     End Sub
 
     <Fact>
     Public Sub CardSms_SendsOne_WritesNoteAndCounter()
         ' Sent by the admin, within the limits of its seeded row (stubs/pbx-db/db.sql).
-        Pi.GetField("AgentNumber").SetValue(Nothing, "100")
+        PublicItemsModule.GetField("AgentNumber").SetValue(Nothing, "100")
         Dim sent = CInt(V("Select SmsCount From CrmUsers Where UserId=100"))
         Dim before = SmsBalance()
         Dim f = CardSms()
@@ -215,7 +215,7 @@ Public Class ProvidersTests
     <Fact>
     Public Sub CardSms_WrongPassword_ShowsProviderError()
         Q("Update CrmSettings Set SmsPassword='yanlis' Where RecId=1")
-        Pi.GetMethod("LoadSettings").Invoke(Nothing, Nothing)
+        PublicItemsModule.GetMethod("LoadSettings").Invoke(Nothing, Nothing)
         Dim f = CardSms()
         Ctl(f, "txtNumber").Text = "05321234567"
         Ctl(f, "txtHeader").Text = "PRVTEST"
@@ -272,7 +272,7 @@ Public Class ProvidersTests
             "<CREATECAMPAIGN><USR>selviren</USR><PWD>tckn-1234</PWD><CAMPAIGNTYPE>TCKNSMS</CAMPAIGNTYPE><MESSAGEFROMADDRESS>PRVTEST</MESSAGEFROMADDRESS></CREATECAMPAIGN>")
         Dim jid = XDocument.Parse(reply).Root.Element("MESSAGEJOBID").Value
         Q("Update CrmSettings Set TcknProviderId=2,TcknTurkcellJid=@p0 Where RecId=1", jid)
-        Pi.GetMethod("LoadSettings").Invoke(Nothing, Nothing)
+        PublicItemsModule.GetMethod("LoadSettings").Invoke(Nothing, Nothing)
         Dim g = CardSms()
         Ctl(g, "txtTcknNumber").Text = Tckn
         Ctl(g, "txtTcknMessage").Text = "Tckn mesajı"
@@ -336,7 +336,7 @@ Public Class ProvidersTests
     <Fact>
     Public Sub Lookup118_WrongPassword_ShowsProviderError()
         Q("Update CrmSettings Set `118Password`='yanlis' Where RecId=1")
-        Pi.GetMethod("LoadSettings").Invoke(Nothing, Nothing)
+        PublicItemsModule.GetMethod("LoadSettings").Invoke(Nothing, Nothing)
         Dim f As New SendSms
         f.Show()
         Ctl(f, "txtNumber3").Text = "05511032242"
@@ -419,6 +419,6 @@ Public Class ProvidersTests
         Ctl(f, "txtPassword").Text = "gizli"
         Click(f, "btnOk_Click")
         Assert.Equal("selviren3|gizli", V("Select Concat(GsmByTcUserName,'|',GsmByTcPassword) From CrmSettings Where RecId=1"))
-        Assert.Equal("selviren3", Pi.GetField("GsmByTcUserName").GetValue(Nothing))
+        Assert.Equal("selviren3", PublicItemsModule.GetField("GsmByTcUserName").GetValue(Nothing))
     End Sub
 End Class

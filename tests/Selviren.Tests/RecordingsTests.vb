@@ -41,8 +41,8 @@ Public Class RecordingsTests
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
                                    If f.GetType().Name = "MessageBoxForm" Then
-                                       Dim text = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                                       messages.Add(f.Text & ": " & If(text Is Nothing, "", CStr(text.GetValue(f))))
+                                       Dim textField = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                       messages.Add(f.Text & ": " & If(textField Is Nothing, "", CStr(textField.GetValue(f))))
                                        f.Close()
                                    End If
                                Next
