@@ -1,5 +1,5 @@
 -- Selviren phonebook database (MariaDB 10.11): the tables the VB SQL and the EF model (002_Model) use,
--- plus CrmSettings.AdminTabs (read by EditExtension.3.vb, absent from the EF model), and the seed a first
+-- plus CrmSettings.AdminTabs (read by EditExtension.Bind.vb, absent from the EF model), and the seed a first
 -- start needs. Column shapes follow 002_Model/src/Data/Migrations/PhonebookContextModelSnapshot.cs.
 -- Nothing runs EF migrations (InitialCreate has no Up/Down), so this file is the schema. Idempotent.
 -- The server must run with lower_case_table_names=1 (the VB code and the EF model spell table names in other
@@ -403,7 +403,7 @@ CREATE TABLE IF NOT EXISTS `tcknsmsmessages` (
 INSERT INTO crmsettings (RecId, CompanyName) VALUES (1, 'Anonim') ON DUPLICATE KEY UPDATE RecId = RecId;
 INSERT INTO `Groups` (GroupId, GroupName) VALUES (1, 'Genel') ON DUPLICATE KEY UPDATE GroupId = GroupId;
 
--- Accounts: every connection string uses user asistan (ImportCustomer.10.vb uses appuser) with one password.
+-- Accounts: every connection string uses user asistan (ImportCustomer.Akbank.vb uses appuser) with one password.
 CREATE USER IF NOT EXISTS 'asistan'@'%' IDENTIFIED BY 'YOUR_DB_PASSWORD';
 ALTER USER 'asistan'@'%' IDENTIFIED BY 'YOUR_DB_PASSWORD';
 GRANT ALL PRIVILEGES ON phonebook.* TO 'asistan'@'%';

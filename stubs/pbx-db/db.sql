@@ -85,8 +85,8 @@ CREATE TABLE IF NOT EXISTS cdr (
 
 
 -- The admin extension 100: its CRM user (Login.vb needs IsAdmin='True'; AdminTabs lists every tab,
--- frmMain.3.vb; the SMS and query limits EditExtension.3.vb gives a new extension), its PBX user and
--- both sip rows EditExtension.3.vb joins (secret, pickupgroup).
+-- frmMain.LoadAndClose.vb; the SMS and query limits EditExtension.Bind.vb gives a new extension), its PBX user and
+-- both sip rows EditExtension.Bind.vb joins (secret, pickupgroup).
 INSERT INTO phonebook.CrmUsers (UserId, Password, IsAdmin, IsEditor, IsPhoneActive, AdminTabs, FormVersion, SmsLimit, TcknSmsLimit, QueryLimit, GsmByTcknLimit)
   VALUES (100, 'CHANGE_ME_ADMIN', 'True', 'True', 'True', '0,1,2,3,4,5,6,7,8,9,10,11', 1, 1000, 1000, 1000, 10)
   ON DUPLICATE KEY UPDATE UserId = UserId;

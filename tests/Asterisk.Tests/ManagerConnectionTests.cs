@@ -1,5 +1,5 @@
 // The Asterisk.NET client against the PBX stand-in (stubs/Pbx, started by stubs/Pbx/service.sh): the way
-// frmMain.4.vb InitAsteriskManager and oDialer use it.
+// frmMain.GridExportAsterisk.vb InitAsteriskManager and oDialer use it.
 using System;
 using System.Threading;
 using Asterisk.NET.Manager;
