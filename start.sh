@@ -4,8 +4,8 @@
 set -euo pipefail
 cd "$(dirname "$0")"
 bash stubs/services.sh
-exe=003_Selviren/src/bin/Release/Selviren.exe
-[ -e "$exe" ] || dotnet build 003_Selviren/src/Selviren.vbproj -c Release
+exe=Selviren/src/bin/Release/Selviren.exe
+[ -e "$exe" ] || dotnet build Selviren/src/Selviren.vbproj -c Release
 x=()
 [ -n "${DISPLAY:-}" ] || x=(xvfb-run -a)
 cd "$(dirname "$exe")"

@@ -1,6 +1,6 @@
--- Selviren phonebook database (MariaDB 10.11): the tables the VB SQL and the EF model (002_Model) use,
+-- Selviren phonebook database (MariaDB 10.11): the tables the VB SQL and the EF model (Model) use,
 -- plus CrmSettings.AdminTabs (read by EditExtension.Bind.vb, absent from the EF model), and the seed a first
--- start needs. Column shapes follow 002_Model/src/Data/Migrations/PhonebookContextModelSnapshot.cs.
+-- start needs. Column shapes follow Model/src/Data/Migrations/PhonebookContextModelSnapshot.cs.
 -- Nothing runs EF migrations (InitialCreate has no Up/Down), so this file is the schema. Idempotent.
 -- The server must run with lower_case_table_names=1 (the VB code and the EF model spell table names in other
 -- letter cases) and sql_mode=NO_ENGINE_SUBSTITUTION (the code relies on non-strict casts and truncation);
