@@ -29,6 +29,7 @@ Public Class EditCrmSettings
         Dim str As String = "Select * from CrmSettings Where RecId=1"
         Dim cmd As New MySqlCommand(str, cnn)
         cnn.Open()
+        Try
         Dim dr As MySqlDataReader = cmd.ExecuteReader()
         If dr.Read() Then
             txtCompanyName.Text = publicitems.ChkNullString(dr("CompanyName"), "")
@@ -91,7 +92,9 @@ Public Class EditCrmSettings
                 chkCrmOutgoingCanceledEvent.Checked = True
             End If
         End If
-        cnn.Close()
+        Finally
+            cnn.Close()
+        End Try
     End Sub
 
     Private Sub btnOk_Click(sender As Object, e As EventArgs) Handles btnOk.Click
