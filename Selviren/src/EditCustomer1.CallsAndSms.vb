@@ -195,7 +195,7 @@ Partial Public Class EditCustomer1
             ' Splits the full name into name and surname. With three or more words, the first two
             ' go to name and the rest to surname, e.g. "A B C D" gives "A B" and "C D". Two words
             ' give one each, and one word goes wholly to name.
-            Dim nArray = txtName0.Text.Trim.Split(" "c)
+            Dim nArray = txtName0.Text.Trim.Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
             Dim counter As Integer = 0
             If nArray.Length > 2 Then
                 For Each s In nArray
