@@ -51,11 +51,14 @@ Partial Public Class EditCustomer1
                 Cmd.Parameters.AddWithValue("@Operator", GsmOperator)
                 Cmd.Parameters.AddWithValue("@Agent", AgentName)
                 Cmd.Parameters.AddWithValue("@AgentNumber", AgentNumber)
-                Con.Open()
-                If Cmd.ExecuteNonQuery > 0 Then
-                    Count += 1
-                End If
-                Con.Close()
+                Try
+                    Con.Open()
+                    If Cmd.ExecuteNonQuery > 0 Then
+                        Count += 1
+                    End If
+                Finally
+                    Con.Close()
+                End Try
             Next
 
         End If
@@ -78,9 +81,12 @@ Partial Public Class EditCustomer1
                 Dim Sql As String = "Delete from CustomersGsmByTc Where RecId=@RecId"
                 Dim Cmd As New MySqlCommand(Sql, Con)
                 Cmd.Parameters.AddWithValue("@RecId", RecId)
-                Con.Open()
-                Cmd.ExecuteNonQuery()
-                Con.Close()
+                Try
+                    Con.Open()
+                    Cmd.ExecuteNonQuery()
+                Finally
+                    Con.Close()
+                End Try
                 ' This must run before BindGsmByTc, which replaces the grid data the phone is read
                 ' from.
                 LogDb("Kayıt Silme", "Tckn'den Gsm Kaydı Silindi Föy No : " & txtFileNo.Text & " Telefon :" & dgvGsmByTc.GetRowCellValue(HandleId, "Phone"))
