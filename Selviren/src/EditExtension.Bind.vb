@@ -21,21 +21,21 @@ Partial Public Class EditExtension
             If extension > 0 Then
 
                 Dim cfg = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-                Dim connection As New MySqlConnection("server=" & cfg.ServerIp & ";" & _
+                Using connection As New MySqlConnection("server=" & cfg.ServerIp & ";" & _
                                                     "user=asistan;" & _
                                                     "database=asterisk;" &
                                                     "port=" & cfg.SqlServerPort & ";" &
                                                     "Connection Timeout=60;" &
                                                     "password=YOUR_DB_PASSWORD;Character Set=latin5")
-                ' sip is joined twice, once per keyword, so each alias supplies one value. Because
-                ' the WHERE filters on both keywords, an extension missing either sip row returns
-                ' no row at all. CRM columns such as Password and the limits come from cu.*.
+                ' sip is joined twice, once per keyword, so each alias supplies one value. The
+                ' keywords are filtered in the joins, so a missing sip row only leaves that value
+                ' NULL. CRM columns such as Password and the limits come from cu.*.
                 Dim sql = "SELECT extension,name,recording,sp.data as secret,pg.data as pickupgroup,ff.postdest as postdest,cu.*" &
                     " FROM users left join phonebook.CrmUsers cu on users.extension=cu.UserId" &
-                    " left join sip sp on users.extension=sp.id" &
-                    " left join sip pg on users.extension=pg.id" &
+                    " left join sip sp on users.extension=sp.id and sp.keyword='secret'" &
+                    " left join sip pg on users.extension=pg.id and pg.keyword='pickupgroup'" &
                     " left join findmefollow ff on users.extension=ff.grpnum" &
-                    " Where sp.keyword='secret' and pg.keyword='pickupgroup' and extension=@extension"
+                    " Where extension=@extension"
 
                 Dim cmd = New MySqlCommand(sql, connection)
                 cmd.Parameters.AddWithValue("@extension", extension)
@@ -191,6 +191,7 @@ Partial Public Class EditExtension
                 End If
 
                 connection.Close()
+                End Using
 
                 ' Once an existing extension is loaded, its number cannot be edited because it
                 ' identifies the record.
@@ -221,7 +222,7 @@ Partial Public Class EditExtension
                     ' This connection targets the phonebook database because CrmSettings is
                     ' unqualified. The edit path instead uses asterisk and qualifies
                     ' phonebook.CrmUsers.
-                    Dim connection As New MySqlConnection("server=" & cfg.ServerIp & ";" & _
+                    Using connection As New MySqlConnection("server=" & cfg.ServerIp & ";" & _
                                                         "user=asistan;" & _
                                                         "database=phonebook;" &
                                                         "port=" & cfg.SqlServerPort & ";" &
@@ -314,6 +315,7 @@ Partial Public Class EditExtension
                     End If
 
                     connection.Close()
+                    End Using
                 Catch ex As Exception
 
                 End Try

@@ -56,6 +56,14 @@ Public Class PhoneSystemTests
         End Using
         Assert.Equal("Yeni Ad|out=Adhoc|in=Adhoc", Sql("SELECT CONCAT(name,'|',recording) FROM asterisk.users WHERE extension='7851'"))
         Assert.Equal("from-did-direct,7852,1", Sql("SELECT postdest FROM asterisk.findmefollow WHERE grpnum='7851'"))
+
+        ' sip'te pickupgroup satırı olmayan dahili de yüklenir.
+        Sql("DELETE FROM asterisk.sip WHERE id='7851' AND keyword='pickupgroup'")
+        Using frm As New EditExtension()
+            frm.extension = "7851"
+            frm.Show()
+            Assert.Equal("Yeni Ad", Ctl(frm, "txtName").Text)
+        End Using
     End Sub
 
     <Fact>
