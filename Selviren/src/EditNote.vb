@@ -25,7 +25,7 @@ Public Class EditNote
             Try
                 Dim config = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
                 Dim constr As String = "server=" & config.ServerIp & ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5"
-                Dim con As New MySqlConnection(constr)
+                Using con As New MySqlConnection(constr)
                 Dim sqlQuery As String = "Select * from CustomerNotes Where RecId=@RecId"
                 Dim cmd As New MySqlCommand(sqlQuery, con)
                 cmd.Parameters.AddWithValue("@RecId", RecId)
@@ -68,6 +68,7 @@ Public Class EditNote
                     End If
                 End If
                 con.Close()
+                End Using
             Catch ex As Exception
                 ' Only a failed connection is detected, by its message text, and shown with the
                 ' server address. Every other error shows the full exception.
@@ -87,7 +88,7 @@ Public Class EditNote
             Application.DoEvents()
             Dim config = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
             Dim constr As String = "server=" & config.ServerIp & ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5"
-            Dim con As New MySqlConnection(constr)
+            Using con As New MySqlConnection(constr)
             Dim SqlQuery As String = "Update CustomerNotes Set Note=@Note Where RecId=@RecId; "
             Dim cmd As New MySqlCommand(SqlQuery, con)
             cmd.Parameters.AddWithValue("@Note", txtNotes.Text)
@@ -98,6 +99,7 @@ Public Class EditNote
             con.Open()
             cmd.ExecuteNonQuery()
             con.Close()
+            End Using
             Log.Information("Not güncellendi. RecId : {RecId} Not : {Not}", RecId, txtNotes.Text)
             ' OK is returned only after the update ran without an exception.
             Me.DialogResult = DialogResult.OK
