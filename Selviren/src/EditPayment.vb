@@ -29,6 +29,7 @@ Public Class EditPayment
                 Dim sqlCmd As New MySql.Data.MySqlClient.MySqlCommand(sqlQuery, sqlConn)
                 sqlCmd.Parameters.AddWithValue("@RecId", PaymentId)
                 sqlConn.Open()
+                Try
                 Dim dr As MySql.Data.MySqlClient.MySqlDataReader = sqlCmd.ExecuteReader
                 If dr.Read Then
                     chkPayed.Checked = ChkNullBoolean(dr("IsPayed"), False)
@@ -57,10 +58,15 @@ Public Class EditPayment
                         txtPromiseDate.Enabled = True
                     End If
                 End If
-                sqlConn.Close()
+                Finally
+                    sqlConn.Close()
+                End Try
 
 
             Catch ex As Exception
+                chkPayed.Enabled = False
+                txtPaymentTotal.Enabled = False
+                txtPromiseDate.Enabled = False
                 ' Matching on the message text separates a server that cannot be reached from
                 ' other errors.
                 If ex.Message.Contains("Unable to connect") Then
@@ -101,8 +107,11 @@ Public Class EditPayment
                 sqlCmd.Parameters.AddWithValue("@PromiseDate", ConvertDate(txtPromiseDate.Text))
                 sqlCmd.Parameters.AddWithValue("@RecId", PaymentId)
                 sqlConn.Open()
-                sqlCmd.ExecuteNonQuery()
-                sqlConn.Close()
+                Try
+                    sqlCmd.ExecuteNonQuery()
+                Finally
+                    sqlConn.Close()
+                End Try
 
                 ' The caller sees OK only after the update has run.
                 Me.DialogResult = DialogResult.OK
