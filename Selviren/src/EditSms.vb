@@ -36,6 +36,7 @@ Public Class EditSms
         Dim StrSql As String = "Select * from CrmSettings Where RecId=1"
 
         Dim myCmd As New MySqlCommand(StrSql, myConn)
+        Try
         myConn.Open()
 
         Dim myReader As MySqlDataReader = myCmd.ExecuteReader()
@@ -57,7 +58,9 @@ Public Class EditSms
 
 
         End If
+        Finally
         myConn.Close()
+        End Try
     End Sub
 
     Private Sub bind()
@@ -68,6 +71,7 @@ Public Class EditSms
             Dim StrSql As String = "Select * from SmsMessages Where RecId=@RecId"
             Dim myCmd As New MySqlCommand(StrSql, myConn)
             myCmd.Parameters.AddWithValue("@RecId", Id)
+            Try
             myConn.Open()
 
             Dim myReader As MySqlDataReader = myCmd.ExecuteReader()
@@ -86,10 +90,12 @@ Public Class EditSms
                     End If
                 Next
 
-                ddlHeaders.SelectedItem = publicitems.ChkNullString(myReader.Item("header"), ddlHeaders.Properties.Items(0))
+                ddlHeaders.SelectedItem = publicitems.ChkNullString(myReader.Item("header"), If(ddlHeaders.Properties.Items.Count > 0, ddlHeaders.Properties.Items(0), ""))
 
             End If
+            Finally
             myConn.Close()
+            End Try
         Else
             ' A new template starts with the first configured header.
             ddlHeaders.SelectedIndex = 0
@@ -112,11 +118,14 @@ Public Class EditSms
             ' The header is stored as the selected item's text.
             myCmd.Parameters.AddWithValue("@header", ddlHeaders.SelectedItem)
             myCmd.Parameters.AddWithValue("@RecId", Id)
+            Try
             myConn.Open()
 
             myCmd.ExecuteNonQuery()
 
+            Finally
             myConn.Close()
+            End Try
             Me.DialogResult = Windows.Forms.DialogResult.OK
             Me.Close()
 
@@ -130,9 +139,12 @@ Public Class EditSms
             myCmd.Parameters.AddWithValue("@name", txtName.Text)
             myCmd.Parameters.AddWithValue("@message", txtMessage.Text)
             myCmd.Parameters.AddWithValue("@header", ddlHeaders.SelectedItem)
+            Try
             myConn.Open()
             myCmd.ExecuteNonQuery()
+            Finally
             myConn.Close()
+            End Try
             Me.DialogResult = Windows.Forms.DialogResult.OK
             Me.Close()
         End If
