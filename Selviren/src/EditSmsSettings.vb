@@ -24,6 +24,7 @@ Public Class EditSmsSettings
         Dim strSQL As String = "Select * from CrmSettings Where RecId=1"
         Dim komut As New MySqlCommand(strSQL, dbConnection)
         dbConnection.Open()
+        Try
 
         Dim dr3 As MySqlDataReader = komut.ExecuteReader()
         ' Only the RecId=1 row is read. If it is missing, the fields keep their empty designer
@@ -44,7 +45,9 @@ Public Class EditSmsSettings
                 End If
             Next
         End If
-        dbConnection.Close()
+        Finally
+            dbConnection.Close()
+        End Try
     End Sub
 
     Private Sub btnOk_Click(sender As Object, e As EventArgs) Handles btnOk.Click
@@ -61,8 +64,11 @@ Public Class EditSmsSettings
         komut.Parameters.AddWithValue("@SmsEncoding", ddlEncoding.SelectedItem.Value)
 
         dbConnection.Open()
-        komut.ExecuteNonQuery()
-        dbConnection.Close()
+        Try
+            komut.ExecuteNonQuery()
+        Finally
+            dbConnection.Close()
+        End Try
 
         ' The application reloads its settings after the write so it uses the new values.
         LoadSettings()
