@@ -64,13 +64,14 @@ Public Class EditStatuss
             Dim question = MessageBox.Show("Bu kaydı silmek istediğinizden eminmisiniz.?", "Silme Onayı", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
             If question = DialogResult.Yes Then
                 Dim uygulamaconfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku
-                Dim baglan = New MySqlConnection("server=" & uygulamaconfig.ServerIp & ";user=asistan;database=phonebook;port=" & uygulamaconfig.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
+                Using baglan = New MySqlConnection("server=" & uygulamaconfig.ServerIp & ";user=asistan;database=phonebook;port=" & uygulamaconfig.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
                 Dim sorgu As String = "Delete from StatusMessages Where RecId=@RecId"
                 Dim cmd = New MySqlCommand(sorgu, baglan)
                 cmd.Parameters.AddWithValue("@RecId", Id)
                 baglan.Open()
                 cmd.ExecuteNonQuery()
                 baglan.Close()
+                End Using
                 ' Reads the name from the focused row, so this must run before FillStatus rebinds
                 ' the grid. It runs only if the delete did not throw.
                 publicitems.LogDb("Kayıt Silme", "Gelişme Sonucu Silindi : " & dgvMessages.GetRowCellValue(dgvMessages.FocusedRowHandle, "StatusName"))
