@@ -18,8 +18,9 @@ Public Class EditTcknSmsSettings
 
             Dim Sql As String = "Select * from CrmSettings Where RecId=1"
             Dim cmd As New MySqlCommand(Sql, cnx)
-            Dim reader As MySqlDataReader
+            Dim reader As MySqlDataReader = Nothing
 
+            Try
             cnx.Open()
             reader = cmd.ExecuteReader()
             If reader.Read Then
@@ -45,7 +46,12 @@ Public Class EditTcknSmsSettings
                 Next
                 CheckDisplay()
             End If
-            cnx.Close()
+            Catch ex As Exception
+                MessageBox.Show(ex.ToString, "Hata")
+            Finally
+                If reader IsNot Nothing Then reader.Close()
+                cnx.Close()
+            End Try
 
         End With
 
@@ -111,11 +117,17 @@ Public Class EditTcknSmsSettings
             cmd.Parameters.AddWithValue("@TcknTurkcellHeader", txtTurkcellHeader.Text)
             cmd.Parameters.AddWithValue("@TcknVodafoneHeader", txtVodafoneHeader.Text)
             cmd.Parameters.AddWithValue("@TcknAveaHeader", txtAveaHeader.Text)
-            cnx.Open()
-            cmd.ExecuteNonQuery()
-            cnx.Close()
-            publicitems.LoadSettings()
-            MessageBox.Show("Bilgiler Kaydedildi", "Bilgi", MessageBoxButtons.OK)
+            Try
+                cnx.Open()
+                cmd.ExecuteNonQuery()
+                cnx.Close()
+                publicitems.LoadSettings()
+                MessageBox.Show("Bilgiler Kaydedildi", "Bilgi", MessageBoxButtons.OK)
+            Catch ex As Exception
+                MessageBox.Show(ex.ToString, "Hata")
+            Finally
+                cnx.Close()
+            End Try
 
         End With
     End Sub
@@ -160,15 +172,19 @@ Public Class EditTcknSmsSettings
                 With _ayar
                     Dim cnx As New MySqlConnection("server=" & _ayar.ServerIp & ";user=asistan;database=phonebook;port=" & _ayar.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
 
-                    Dim Sql = "Update CrmSettings set TcknTurkcellCid=@TcknTurkcellCid,TcknTurkcellJid=@TcknTurkcellJid  Where RecId=1 "
+                    Dim Sql = "Update CrmSettings set TcknTurkcellCid=@TcknTurkcellCid,TcknTurkcellJid=@TcknTurkcellJid,TcknTurkcellHeader=@TcknTurkcellHeader  Where RecId=1 "
                     Dim cmd As New MySqlCommand(Sql, cnx)
 
                     cmd.Parameters.AddWithValue("@TcknTurkcellCid", campaignId)
                     cmd.Parameters.AddWithValue("@TcknTurkcellJid", messageJobId)
+                    cmd.Parameters.AddWithValue("@TcknTurkcellHeader", txtTurkcellHeader.Text)
 
-                    cnx.Open()
-                    cmd.ExecuteNonQuery()
-                    cnx.Close()
+                    Try
+                        cnx.Open()
+                        cmd.ExecuteNonQuery()
+                    Finally
+                        cnx.Close()
+                    End Try
                     publicitems.LoadSettings()
                     MessageBox.Show("Kampanya Oluşturuldu.", "Bilgi")
                     bind()
@@ -228,15 +244,19 @@ Public Class EditTcknSmsSettings
                 With _ayar
                     Dim cnx As New MySqlConnection("server=" & _ayar.ServerIp & ";user=asistan;database=phonebook;port=" & _ayar.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
 
-                    Dim Sql = "Update CrmSettings set TcknVodafoneCid=@TcknVodafoneCid,TcknVodafoneJid=@TcknVodafoneJid  Where RecId=1 "
+                    Dim Sql = "Update CrmSettings set TcknVodafoneCid=@TcknVodafoneCid,TcknVodafoneJid=@TcknVodafoneJid,TcknVodafoneHeader=@TcknVodafoneHeader  Where RecId=1 "
                     Dim cmd As New MySqlCommand(Sql, cnx)
 
                     cmd.Parameters.AddWithValue("@TcknVodafoneCid", campaignId)
                     cmd.Parameters.AddWithValue("@TcknVodafoneJid", messageJobId)
+                    cmd.Parameters.AddWithValue("@TcknVodafoneHeader", txtVodafoneHeader.Text)
 
-                    cnx.Open()
-                    cmd.ExecuteNonQuery()
-                    cnx.Close()
+                    Try
+                        cnx.Open()
+                        cmd.ExecuteNonQuery()
+                    Finally
+                        cnx.Close()
+                    End Try
                     publicitems.LoadSettings()
                     MessageBox.Show("Kampanya Oluşturuldu.", "Bilgi")
                     bind()
@@ -296,15 +316,19 @@ Public Class EditTcknSmsSettings
                 With _ayar
                     Dim cnx As New MySqlConnection("server=" & _ayar.ServerIp & ";user=asistan;database=phonebook;port=" & _ayar.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
 
-                    Dim Sql = "Update CrmSettings set TcknAveaCid=@TcknAveaCid,TcknAveaJid=@TcknAveaJid  Where RecId=1 "
+                    Dim Sql = "Update CrmSettings set TcknAveaCid=@TcknAveaCid,TcknAveaJid=@TcknAveaJid,TcknAveaHeader=@TcknAveaHeader  Where RecId=1 "
                     Dim cmd As New MySqlCommand(Sql, cnx)
 
                     cmd.Parameters.AddWithValue("@TcknAveaCid", campaignId)
                     cmd.Parameters.AddWithValue("@TcknAveaJid", messageJobId)
+                    cmd.Parameters.AddWithValue("@TcknAveaHeader", txtAveaHeader.Text)
 
-                    cnx.Open()
-                    cmd.ExecuteNonQuery()
-                    cnx.Close()
+                    Try
+                        cnx.Open()
+                        cmd.ExecuteNonQuery()
+                    Finally
+                        cnx.Close()
+                    End Try
                     publicitems.LoadSettings()
                     MessageBox.Show("Kampanya Oluşturuldu.", "Bilgi")
                     bind()
