@@ -23,7 +23,7 @@ Partial Public Class ImportCustomer
             Exit Sub
         End If
         Try
-            ' The buttons are re-enabled only on the normal end of the Try or in its Catch.
+            ' The buttons are re-enabled in the Finally, on every way out of the Try.
             btnOkYts2.Enabled = False
             btnCancel.Enabled = False
             Dim DosyaReaderYts1 As DataSet = ReadBigExcel(txtFilePath1Yts2.Text, 1, "", "")
@@ -134,9 +134,12 @@ Partial Public Class ImportCustomer
                         cmd.Parameters.AddWithValue("@IcraDairesi", ChkNothing(row("İcra Dairesi"), "").ToString.Replace(".", ""))
                         cmd.Parameters.AddWithValue("@EsasNo", ChkNothing(row("İcra Dosya No"), ""))
                         cmd.Parameters.AddWithValue("@RecId", RecordId)
-                        sqlConnection1.Open()
-                        cmd.ExecuteNonQuery()
-                        sqlConnection1.Close()
+                        Try
+                            sqlConnection1.Open()
+                            cmd.ExecuteNonQuery()
+                        Finally
+                            sqlConnection1.Close()
+                        End Try
                         ' The note insert runs on its own after the update has executed, with no
                         ' transaction. If it fails, the balance and status change stays in place,
                         ' but the row is still written to the error workbook and counted as an
@@ -154,9 +157,12 @@ Partial Public Class ImportCustomer
                         ' The note is logged both before and after the insert, so a missing second
                         ' entry marks a note insert that failed.
                         Log.Information("btnOkYts2_Click not ekleniyor CustomerId : {CustomerId} Agent : {Agent} AgentNumber : {AgentNumber} Note : {Note} NoteType : {NoteType}", RecordId, AgentName, AgentNumber, "Güncelleme : Excel Toplu Güncelleme", 2)
-                        sqlConnection1.Open()
-                        cmd2.ExecuteNonQuery()
-                        sqlConnection1.Close()
+                        Try
+                            sqlConnection1.Open()
+                            cmd2.ExecuteNonQuery()
+                        Finally
+                            sqlConnection1.Close()
+                        End Try
                         Log.Information("btnOkYts2_Click not eklendi CustomerId : {CustomerId} Agent : {Agent} AgentNumber : {AgentNumber} Note : {Note} NoteType : {NoteType}", RecordId, AgentName, AgentNumber, "Güncelleme : Excel Toplu Güncelleme", 2)
                         updateCustomer += 1
                     Else
@@ -236,9 +242,12 @@ Partial Public Class ImportCustomer
                         cmd.Parameters.AddWithValue("@City", ChkNothing(row("İl"), DBNull.Value))
                         cmd.Parameters.AddWithValue("@Note", Note0)
                         cmd.Parameters.AddWithValue("@Agent", "0")
-                        sqlConnection1.Open()
-                        cmd.ExecuteNonQuery()
-                        sqlConnection1.Close()
+                        Try
+                            sqlConnection1.Open()
+                            cmd.ExecuteNonQuery()
+                        Finally
+                            sqlConnection1.Close()
+                        End Try
 
                         addCustomer += 1
                     End If
@@ -262,6 +271,8 @@ Partial Public Class ImportCustomer
             btnCancel.Enabled = True
         Catch ex As Exception
             MessageBox.Show(ex.ToString, "Hata", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            btnOkYts2.Enabled = True
+        Finally
             btnOkYts2.Enabled = True
             btnCancel.Enabled = True
         End Try
