@@ -41,6 +41,8 @@ Partial Public Class ImportCustomer
             Next
             ' If either workbook produced no table, nothing is imported.
             If ds.Tables.Count = 0 Or ds2.Tables.Count = 0 Then
+                btnOkYts3.Enabled = True
+                btnCancel.Enabled = True
                 Exit Sub
             Else
                 ' The selected institution's value is converted to Integer here. Every row in this
@@ -172,8 +174,11 @@ Partial Public Class ImportCustomer
                                     ' The update runs before the note is inserted, so a note is
                                     ' written only if the update did not throw.
                                     Con.Open()
-                                    Command.ExecuteNonQuery()
-                                    Con.Close()
+                                    Try
+                                        Command.ExecuteNonQuery()
+                                    Finally
+                                        Con.Close()
+                                    End Try
 
                                     'Not ekleniyor
                                     Dim cmdTextNote As String = "INSERT INTO CustomerNotes(CustomerId,Agent,AgentNumber,Note,NoteType) Values(@CustomerId,@Agent,@AgentNumber,@Note,@NoteType);"
@@ -188,8 +193,11 @@ Partial Public Class ImportCustomer
                                     cmdNote.Parameters.AddWithValue("@NoteType", 2)
                                     Serilog.Log.Information("btnOkYts3_Click not ekleniyor CustomerId : {CustomerId} Agent : {Agent} AgentNumber : {AgentNumber} Note : {Note} NoteType : {NoteType}", recid, AgentName, AgentNumber, "Güncelleme : Excel Toplu Güncelleme", 2)
                                     Con.Open()
-                                    cmdNote.ExecuteNonQuery()
-                                    Con.Close()
+                                    Try
+                                        cmdNote.ExecuteNonQuery()
+                                    Finally
+                                        Con.Close()
+                                    End Try
                                     Serilog.Log.Information("btnOkYts3_Click not eklendi CustomerId : {CustomerId} Agent : {Agent} AgentNumber : {AgentNumber} Note : {Note} NoteType : {NoteType}", recid, AgentName, AgentNumber, "Güncelleme : Excel Toplu Güncelleme", 2)
 
                                     ' This counter holds updated records and is shown as
@@ -291,8 +299,11 @@ Partial Public Class ImportCustomer
                                     ' New records are inserted with Agent "0".
                                     Command.Parameters.AddWithValue("@Agent", "0")
                                     Con.Open()
-                                    Command.ExecuteNonQuery()
-                                    Con.Close()
+                                    Try
+                                        Command.ExecuteNonQuery()
+                                    Finally
+                                        Con.Close()
+                                    End Try
 
 
                                     eklenen += 1
@@ -333,6 +344,8 @@ devam:
                 End If
 
             End If
+            btnOkYts3.Enabled = True
+            btnCancel.Enabled = True
 
         Catch ex As Exception
             ' Any failure outside a single row shows the full exception and ends the run. Rows
