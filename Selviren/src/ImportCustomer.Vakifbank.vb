@@ -159,7 +159,7 @@ Partial Public Class ImportCustomer
                             ' address rows, Total stays an empty string.
                             Total = ChkNothing(dsAdress.Tables(0).DefaultView(0)("Bakiye Toplamı"), 0)
                         End If
-                        Dim conn As New MySqlConnection($"server={_ayar.ServerIp};user=asistan;database=phonebook;port={_ayar.SqlServerPort};Connection Timeout=60;password=YOUR_DB_PASSWORD;")
+                        Using conn As New MySqlConnection($"server={_ayar.ServerIp};user=asistan;database=phonebook;port={_ayar.SqlServerPort};Connection Timeout=60;password=YOUR_DB_PASSWORD;")
 
                         Dim sqlupdate As String = "Update Customers set Total=@Total,IcraDairesi=@IcraDairesi,EsasNo=@EsasNo,FileStatus=@FileStatus,FileCloseDate=@FileCloseDate"
                         sqlupdate &= " Where RecId=@RecId "
@@ -194,12 +194,13 @@ Partial Public Class ImportCustomer
                         sqlcmdNote.ExecuteNonQuery()
                         conn.Close()
                         Serilog.Log.Information("btnOkYts8_Click log eklendi CustomerId : {CustomerId} Agent : {Agent} AgentNumber : {AgentNumber} Note : {Note} NoteType : {NoteType}", CustomerId, AgentName, AgentNumber, "Güncelleme : Excel Toplu Güncelleme", 2)
+                        End Using
 
                         updatedCount += 1
                     Else
                         'INSERT
 
-                        Dim conn As New MySqlConnection($"server={_ayar.ServerIp};user=asistan;database=phonebook;port={_ayar.SqlServerPort};Connection Timeout=60;password=YOUR_DB_PASSWORD;")
+                        Using conn As New MySqlConnection($"server={_ayar.ServerIp};user=asistan;database=phonebook;port={_ayar.SqlServerPort};Connection Timeout=60;password=YOUR_DB_PASSWORD;")
 
                         ' Every placeholder must have a parameter before ExecuteNonQuery. The
                         ' phone, Total and FileAccount parameters are only added further down, and
@@ -278,6 +279,7 @@ Partial Public Class ImportCustomer
                         conn.Open()
                         sqlcmdinsert.ExecuteNonQuery()
                         conn.Close()
+                        End Using
 
                         addedCount += 1
                     End If
