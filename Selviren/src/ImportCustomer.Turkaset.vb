@@ -180,9 +180,12 @@ Partial Public Class ImportCustomer
                         ' The status update and the note insert run as two separate statements on
                         ' one connection, opened and closed for each. If the note insert fails,
                         ' the status change stays and the row is still written to the error file.
-                        MySQLConnecst3.Open()
-                        MySQLCmd3.ExecuteNonQuery()
-                        MySQLConnecst3.Close()
+                        Try
+                            MySQLConnecst3.Open()
+                            MySQLCmd3.ExecuteNonQuery()
+                        Finally
+                            MySQLConnecst3.Close()
+                        End Try
                         Dim SqlQuery4 As String
                         SqlQuery4 = "INSERT INTO CustomerNotes(CustomerId,Agent,AgentNumber,Note,NoteType) Values(@CustomerId,@Agent,@AgentNumber,@Note,@NoteType);"
                         Dim MySQLCmd4 As New MySqlCommand(SqlQuery4, MySQLConnecst3)
@@ -192,9 +195,12 @@ Partial Public Class ImportCustomer
                         MySQLCmd4.Parameters.AddWithValue("@Note", "Güncelleme : Excel Toplu Güncelleme")
                         MySQLCmd4.Parameters.AddWithValue("@NoteType", 2)
                         Serilog.Log.Information("btnOkBravifen_Click log ekleniyor CustomerId : {CustomerId} Agent : {Agent} AgentNumber : {AgentNumber} Note : {Note} NoteType : {NoteType}", recId1, publicitems.AgentName, publicitems.AgentNumber, "Güncelleme : Excel Toplu Güncelleme", 2)
-                        MySQLConnecst3.Open()
-                        MySQLCmd4.ExecuteNonQuery()
-                        MySQLConnecst3.Close()
+                        Try
+                            MySQLConnecst3.Open()
+                            MySQLCmd4.ExecuteNonQuery()
+                        Finally
+                            MySQLConnecst3.Close()
+                        End Try
                         Serilog.Log.Information("btnOkBravifen_Click log eklendi CustomerId : {CustomerId} Agent : {Agent} AgentNumber : {AgentNumber} Note : {Note} NoteType : {NoteType}", recId1, publicitems.AgentName, publicitems.AgentNumber, "Güncelleme : Excel Toplu Güncelleme", 2)
 
 
@@ -277,10 +283,13 @@ Partial Public Class ImportCustomer
                         MySQLCmd2.Parameters.AddWithValue("@Note", Note)
                         MySQLCmd2.Parameters.AddWithValue("@Agent", "0")
 
-                        MySQLConnecst2.Open()
+                        Try
+                            MySQLConnecst2.Open()
 
-                        MySQLCmd2.ExecuteNonQuery()
-                        MySQLConnecst2.Close()
+                            MySQLCmd2.ExecuteNonQuery()
+                        Finally
+                            MySQLConnecst2.Close()
+                        End Try
 
                         numAdded = numAdded + 1
 
