@@ -204,8 +204,11 @@ Partial Public Class ImportCustomer
                         ' customer row is already changed, but the row is still counted as an
                         ' error.
                         sqlConnect.Open()
-                        sqlComm.ExecuteNonQuery()
-                        sqlConnect.Close()
+                        Try
+                            sqlComm.ExecuteNonQuery()
+                        Finally
+                            sqlConnect.Close()
+                        End Try
 
                         'Not ekleniyor
                         Dim SqlNote As String = "INSERT INTO CustomerNotes(CustomerId,Agent,AgentNumber,Note,NoteType) Values(@CustomerId,@Agent,@AgentNumber,@Note,@NoteType);"
@@ -217,8 +220,11 @@ Partial Public Class ImportCustomer
                         sqlCommNote.Parameters.AddWithValue("@NoteType", 2)
                         Serilog.Log.Information("btnOkRalmeriaBank_Click log ekleniyor CustomerId : {CustomerId} Agent : {Agent} AgentNumber : {AgentNumber} Note : {Note} NoteType : {NoteType}", intRecordId, PublicItems.AgentName, PublicItems.AgentNumber, "Güncelleme : " & "Excel Toplu Güncelleme", 2)
                         sqlConnect.Open()
-                        sqlCommNote.ExecuteNonQuery()
-                        sqlConnect.Close()
+                        Try
+                            sqlCommNote.ExecuteNonQuery()
+                        Finally
+                            sqlConnect.Close()
+                        End Try
                         Serilog.Log.Information("btnOkRalmeriaBank_Click log eklendi CustomerId : {CustomerId} Agent : {Agent} AgentNumber : {AgentNumber} Note : {Note} NoteType : {NoteType}", intRecordId, PublicItems.AgentName, PublicItems.AgentNumber, "Güncelleme : " & "Excel Toplu Güncelleme", 2)
                         Updated = Updated + 1
                     Else
@@ -284,8 +290,11 @@ Partial Public Class ImportCustomer
                         sqlComm.Parameters.AddWithValue("@Agent", "0")
 
                         sqlConnect.Open()
-                        sqlComm.ExecuteNonQuery()
-                        sqlConnect.Close()
+                        Try
+                            sqlComm.ExecuteNonQuery()
+                        Finally
+                            sqlConnect.Close()
+                        End Try
                         Added = Added + 1
 
                     End If
