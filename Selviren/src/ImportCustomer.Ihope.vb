@@ -145,8 +145,11 @@ Partial Public Class ImportCustomer
                         cmd.Parameters.AddWithValue("@RecId", RecordId)
 
                         con.Open()
-                        cmd.ExecuteNonQuery()
-                        con.Close()
+                        Try
+                            cmd.ExecuteNonQuery()
+                        Finally
+                            con.Close()
+                        End Try
 
                         Dim comm As New MySql.Data.MySqlClient.MySqlCommand("INSERT INTO CustomerNotes(CustomerId,Agent,AgentNumber,Note,NoteType) Values(@CustomerId,@Agent,@AgentNumber,@Note,@NoteType);", con)
                         comm.Parameters.AddWithValue("@CustomerId", RecordId)
@@ -160,8 +163,11 @@ Partial Public Class ImportCustomer
                         ' already committed by this point, so a failing note insert still leaves
                         ' the new balance in place.
                         con.Open()
-                        comm.ExecuteNonQuery()
-                        con.Close()
+                        Try
+                            comm.ExecuteNonQuery()
+                        Finally
+                            con.Close()
+                        End Try
                         Serilog.Log.Information("btnOkTaltenex_Click log eklendi CustomerId : {CustomerId} Agent : {Agent} AgentNumber : {AgentNumber} Note : {Note} NoteType : {NoteType}", RecordId, AgentName, AgentNumber, "Güncelleme : Excel Toplu Güncelleme", 2)
 
                         RecordUpdated += 1
@@ -254,8 +260,11 @@ Partial Public Class ImportCustomer
                         cmd.Parameters.AddWithValue("@Note", Notes)
                         cmd.Parameters.AddWithValue("@Agent", "0")
                         con.Open()
-                        cmd.ExecuteNonQuery()
-                        con.Close()
+                        Try
+                            cmd.ExecuteNonQuery()
+                        Finally
+                            con.Close()
+                        End Try
 
                         RecordAdded += 1
 
