@@ -54,11 +54,11 @@ Partial Public Class ImportCustomer
                         If HeaderFound Then Exit For
                     Next
                 End If
-                Dim ct As Integer = 1
-                ' Column positions here and in the row loop count from sheet column A: sheet
-                ' column n maps to table column n - 1, and ct addresses the sheet column for the
-                ' date format.
-                For Each firstRowCell In ws.Cells(StartRow, ws.Dimension.Start.Column, 1, ws.Dimension.[End].Column)
+                Dim ct As Integer = ws.Dimension.Start.Column
+                ' Column positions here and in the row loop count from the first used sheet
+                ' column: that column maps to table column 0, and ct addresses the sheet column
+                ' for the date format.
+                For Each firstRowCell In ws.Cells(StartRow, ws.Dimension.Start.Column, StartRow, ws.Dimension.[End].Column)
                     Try
                         If firstRowCell.Text.ToLowerInvariant().Contains("tarih") Or firstRowCell.Text.ToUpperInvariant().Contains("TARİH") Then
                             ws.Column(ct).Style.Numberformat.Format = "dd/mm/yyyy"
@@ -73,7 +73,13 @@ Partial Public Class ImportCustomer
                     Catch ex As System.Data.DuplicateNameException
                         ' A repeated header gets "A1" appended, so a second "Not" becomes "NotA1"
                         ' and the first keeps the name the format check looks for.
-                        dt.Columns.Add(firstRowCell.Text + "A1")
+                        Dim dupName As String = firstRowCell.Text + "A1"
+                        Dim dupNo As Integer = 1
+                        While dt.Columns.Contains(dupName)
+                            dupNo = dupNo + 1
+                            dupName = firstRowCell.Text + "A" & dupNo
+                        End While
+                        dt.Columns.Add(dupName)
                     Catch ex As Exception
                         dt.Columns.Add(firstRowCell.Text)
                     End Try
@@ -87,19 +93,19 @@ Partial Public Class ImportCustomer
                     Wait.lblmsg.Text = "Kayıtlar Okunuyor..." & rowNumber
                     ' Keeps the wait form repainting during long reads.
                     Application.DoEvents()
-                    Dim wsRow As ExcelRange = ws.Cells(rowNumber, 1, rowNumber, ws.Dimension.[End].Column)
+                    Dim wsRow As ExcelRange = ws.Cells(rowNumber, ws.Dimension.Start.Column, rowNumber, ws.Dimension.[End].Column)
                     ' A row is added for every sheet row, including empty ones.
                     Dim newRow As DataRow = dt.Rows.Add()
                     For Each cell In wsRow
                         If cell.Text IsNot Nothing Then
-                            If dt.Columns.Item(cell.Start.Column - 1).datatype.fullname = GetType(Decimal).FullName Then
+                            If dt.Columns.Item(cell.Start.Column - ws.Dimension.Start.Column).datatype.fullname = GetType(Decimal).FullName Then
                                 ' Decimal columns take the raw Value, because Text is the
                                 ' formatted display string.
-                                newRow.Item(cell.Start.Column - 1) = ChkNullToDecimal(cell.value, 0)
+                                newRow.Item(cell.Start.Column - ws.Dimension.Start.Column) = ChkNullToDecimal(cell.value, 0)
                             Else
                                 ' Text is the displayed string, so date columns come out as
                                 ' dd/mm/yyyy after the format set above.
-                                newRow.Item(cell.Start.Column - 1) = cell.Text
+                                newRow.Item(cell.Start.Column - ws.Dimension.Start.Column) = cell.Text
                             End If
                         End If
                     Next
@@ -119,7 +125,7 @@ Partial Public Class ImportCustomer
                     ' FirstRowCellColumn, DecimalColumns, the date format and the extra column do
                     ' not apply on this path. The Jet 4.0 provider exists only for 32-bit
                     ' processes.
-                    Dim MyConnection = New OleDbConnection(String.Format("Provider=Microsoft.Jet.OLEDB.4.0;data source={0};Extended Properties='Excel 8.0;HDR=Yes;'", fileName))
+                    Using MyConnection = New OleDbConnection(String.Format("Provider=Microsoft.Jet.OLEDB.4.0;data source={0};Extended Properties='Excel 8.0;HDR=Yes;'", fileName))
                     MyConnection.Open()
                     ' Used only when the schema lists no tables; otherwise the first listed table
                     ' is read.
@@ -131,6 +137,7 @@ Partial Public Class ImportCustomer
                     Dim oleAdapter As OleDbDataAdapter = New OleDbDataAdapter(String.Concat("select * from [", SheetName, "]"), MyConnection)
                     oleAdapter.Fill(ds)
                     MyConnection.Close()
+                    End Using
                 Catch ex1 As Exception
                     MessageBox.Show(ex1.ToString)
                 End Try
