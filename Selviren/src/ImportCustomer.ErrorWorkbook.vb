@@ -14,9 +14,9 @@ Partial Public Class ImportCustomer
     ''' </summary>
     Private Sub WriteExcelHeader(dt As DataTable)
         Dim filePath As String = Application.StartupPath + "\data\Hatalı Kayıtlar.xlsx"
-        If File.Exists(filePath) Then File.Delete(filePath)
 
         Try
+            If File.Exists(filePath) Then File.Delete(filePath)
             Using fs As New FileStream(filePath, FileMode.Create)
                 Dim workbook As IWorkbook
                 Dim row2 As IRow
