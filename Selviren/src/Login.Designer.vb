@@ -31,7 +31,7 @@ Partial Class Login
         '
         'btnOk
         '
-        Me.btnOk.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnOk.DialogResult = System.Windows.Forms.DialogResult.None
         Me.btnOk.Location = New System.Drawing.Point(156, 81)
         Me.btnOk.Name = "btnOk"
         Me.btnOk.Size = New System.Drawing.Size(63, 23)

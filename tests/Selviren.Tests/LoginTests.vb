@@ -35,7 +35,8 @@ Public Class LoginTests
     <Fact>
     Sub YanlisParolaIleGirisReddedilir()
         Dim mesajlar As New List(Of String)
-        Assert.NotEqual(DialogResult.OK, GirisYap("7801", "yanlis", mesajlar))
+        ' Sonuç None: pencere açık kalır, kullanıcı yeniden dener.
+        Assert.Equal(DialogResult.None, GirisYap("7801", "yanlis", mesajlar))
         Assert.Equal({"Kullanıcı adı yada parola hatalı."}, mesajlar)
         Assert.Equal(0, Sql("SELECT COUNT(*) FROM phonebook.Log WHERE LogUser='7801'"))
     End Sub
