@@ -137,7 +137,7 @@ Partial Class PlayRecord
         '
         'btnSave
         '
-        Me.btnSave.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnSave.DialogResult = System.Windows.Forms.DialogResult.None
         Me.btnSave.Location = New System.Drawing.Point(260, 61)
         Me.btnSave.Name = "btnSave"
         Me.btnSave.Size = New System.Drawing.Size(75, 23)
