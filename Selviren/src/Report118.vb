@@ -32,7 +32,7 @@ Public Class Report118
             dg118.DataSource = dts.Tables(0)
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
