@@ -44,6 +44,7 @@ Public Class ReportTcByGsm
             da.Fill(ds)
             dgTc.DataSource = ds.Tables(0)
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
