@@ -132,20 +132,23 @@ Public Class SendSms
     Public Sub ReadData()
         Try
             Dim siteConfig As Model.Dto.Config.UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-            Dim cn5 As New MySqlConnection("server=" & siteConfig.ServerIp & ";user=asistan;database=phonebook;port=" & siteConfig.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
+            Using cn5 As New MySqlConnection("server=" & siteConfig.ServerIp & ";user=asistan;database=phonebook;port=" & siteConfig.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
             Dim sql As String = "Select * FROM SmsMessages Order By name "
             Dim cmd As New MySqlCommand(sql, cn5)
             cn5.Open()
-            Dim rd As MySqlDataReader = cmd.ExecuteReader()
+            Using rd As MySqlDataReader = cmd.ExecuteReader()
             While rd.Read()
                 ddlSms.Items.Add(New CmbSmsItem(CType(rd.Item("RecId"), Integer), CStr(rd.Item("name")), CStr(rd.Item("fixed")), CStr(rd.Item("header")), CStr(rd.Item("message"))))
             End While
+            End Using
             cn5.Close()
+            End Using
 
             If ddlSms.Items.Count > 0 Then
                 ddlSms.SelectedIndex = 0
             End If
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Hata")
         End Try
 
     End Sub
@@ -153,20 +156,23 @@ Public Class SendSms
     Public Sub ReadTcknData()
         Try
             Dim siteConfig As Model.Dto.Config.UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
-            Dim cn5 As New MySqlConnection("server=" & siteConfig.ServerIp & ";user=asistan;database=phonebook;port=" & siteConfig.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
+            Using cn5 As New MySqlConnection("server=" & siteConfig.ServerIp & ";user=asistan;database=phonebook;port=" & siteConfig.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
             Dim sql As String = "Select * FROM TcknSmsMessages Order By name "
             Dim cmd As New MySqlCommand(sql, cn5)
             cn5.Open()
-            Dim rd As MySqlDataReader = cmd.ExecuteReader()
+            Using rd As MySqlDataReader = cmd.ExecuteReader()
             While rd.Read()
                 ddlTcknSms.Items.Add(New CmbTcSmsItem(CType(rd.Item("RecId"), Integer), CStr(rd.Item("name")), CStr(rd.Item("fixed")), CStr(rd.Item("message"))))
             End While
+            End Using
             cn5.Close()
+            End Using
 
             If ddlTcknSms.Items.Count > 0 Then
                 ddlTcknSms.SelectedIndex = 0
             End If
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Hata")
         End Try
 
     End Sub
@@ -188,6 +194,12 @@ Public Class SendSms
                     Dim client As SmsService.SmsService2SoapClient = New SmsService.SmsService2SoapClient("SmsService2Soap", "http://api.sms-gateway.example/SmsService2.asmx")
 
                     txtNumber.Text = CleanInput(Replace(txtNumber.Text, vbLf & vbCr, "").Trim)
+
+                    If txtNumber.Lines.Count() > RemainingSmsLimit Then
+                        MessageBox.Show("Günük Gönderim Limitini Aştınız.", "Hata")
+                        btnOk.Enabled = True
+                        Return
+                    End If
 
                     Dim MsgResult As String = ""
 
@@ -248,6 +260,7 @@ Public Class SendSms
             End If
             Application.DoEvents()
         Catch ex As Exception
+            btnOk.Enabled = True
             If ex.Message.Contains("Unable to connect") Then
                 Dim siteConfig As Model.Dto.Config.UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
                 MessageBox.Show("Sunucuya ile bağlantı kurulamadı. Sunucu Ip Adresi : " + siteConfig.ServerIp, "Bağlantı Başarısız")
@@ -308,8 +321,11 @@ Public Class SendSms
                                 c.Write(InputXml)
                                 c.Flush()
                                 c.Close()
-                                Dim result = CType(request.GetResponse(), System.Net.HttpWebResponse)
-                                response = New IO.StreamReader(result.GetResponseStream).ReadToEnd()
+                                Using result = CType(request.GetResponse(), System.Net.HttpWebResponse)
+                                    Using sr As New IO.StreamReader(result.GetResponseStream)
+                                        response = sr.ReadToEnd()
+                                    End Using
+                                End Using
                                 response = response.Replace(" xmlns:i=""http://www.w3.org/2001/XMLSchema-instance"" xmlns=""TckApi""", "")
 
                                 Dim d = New System.Xml.XmlDocument With {
@@ -349,8 +365,11 @@ Public Class SendSms
                                 c.Write(InputXml)
                                 c.Flush()
                                 c.Close()
-                                Dim result = CType(request.GetResponse(), System.Net.HttpWebResponse)
-                                response = New IO.StreamReader(result.GetResponseStream).ReadToEnd()
+                                Using result = CType(request.GetResponse(), System.Net.HttpWebResponse)
+                                    Using sr As New IO.StreamReader(result.GetResponseStream)
+                                        response = sr.ReadToEnd()
+                                    End Using
+                                End Using
                                 response = response.Replace(" xmlns:i=""http://www.w3.org/2001/XMLSchema-instance"" xmlns=""TckApi""", "")
 
                                 Dim d = New System.Xml.XmlDocument With {
@@ -389,8 +408,11 @@ Public Class SendSms
                                 c.Write(InputXml)
                                 c.Flush()
                                 c.Close()
-                                Dim result = CType(request.GetResponse(), System.Net.HttpWebResponse)
-                                response = New IO.StreamReader(result.GetResponseStream).ReadToEnd()
+                                Using result = CType(request.GetResponse(), System.Net.HttpWebResponse)
+                                    Using sr As New IO.StreamReader(result.GetResponseStream)
+                                        response = sr.ReadToEnd()
+                                    End Using
+                                End Using
                                 response = response.Replace(" xmlns:i=""http://www.w3.org/2001/XMLSchema-instance"" xmlns=""TckApi""", "")
 
                                 Dim d = New System.Xml.XmlDocument With {
@@ -522,6 +544,7 @@ Public Class SendSms
             End If
             Application.DoEvents()
         Catch ex As Exception
+            btnOkTckn.Enabled = True
             If ex.Message.Contains("Unable to connect") Then
                 Dim siteConfig As Model.Dto.Config.UygulamaConfig = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
                 MessageBox.Show("Sunucuya ile bağlantı kurulamadı. Sunucu Ip Adresi : " + siteConfig.ServerIp, "Bağlantı Başarısız")

@@ -210,6 +210,11 @@ Public Class ProvidersTests
         Click(f, "btnOk_Click")
         Assert.Equal({"Hata: Günük Gönderim Limitini Aştınız."}, Messages.ToArray())
         Assert.Equal(before, SmsBalance())
+        ' One message left: the two numbers are refused as a whole.
+        Q("Update CrmUsers Set SmsLimit=3 Where UserId=@p0", Agent)
+        Click(f, "btnOk_Click")
+        Assert.Equal(before, SmsBalance())
+        Assert.Equal("2", V("Select SmsCount From CrmUsers Where UserId=@p0", Agent))
     End Sub
 
     <Fact>
