@@ -4,6 +4,7 @@ Imports System.Threading
 Imports System.Net
 Imports System.IO
 Imports System.Xml
+Imports System.Security
 Imports DevExpress.Data.Filtering
 Imports DevExpress.XtraEditors.Controls
 Imports MySql.Data.MySqlClient
@@ -14,6 +15,7 @@ Partial Public Class frmMain
     Friend WithEvents lblGsmByTcStatus As Label
 #Region "GsmByTc"
     Private dGsmByTc As DataTable
+    Private gsmByTcThread As Threading.Thread
     ''' <summary>
     ''' DoGsmByTc calls this from its worker thread. Controls may only be touched on the UI thread,
     ''' so the call is marshalled with Invoke, which blocks the worker until the label is set.
@@ -35,6 +37,10 @@ Partial Public Class frmMain
     ''' are queried.
     ''' </summary>
     Private Sub btnDoGsmByTc_Click(sender As Object, e As EventArgs) Handles btnDoGsmByTc.Click
+        If gsmByTcThread IsNot Nothing AndAlso gsmByTcThread.IsAlive Then
+            MessageBox.Show("Sorgulama devam ediyor.", "Tckn Sorgulama", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+            Exit Sub
+        End If
         If dgvGsmByTc.RowCount > 0 Then
             Dim frm As New SendGsmByTc
             frm.lblMsg.Text = "Toplam : " & dgvGsmByTc.RowCount & " Tckn Sorgusu yapılacak."
@@ -63,6 +69,7 @@ Partial Public Class frmMain
                     ' dGsmByTc is a field read by the worker, so it must not be rebuilt while a
                     ' run is still going through it.
                     Dim th As New Threading.Thread(AddressOf DoGsmByTc)
+                    gsmByTcThread = th
                     th.Start()
                 Else
                     MessageBox.Show("Sorgulanacak kayıt bulunamadı.", "Tckn Sorgulama", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
@@ -92,11 +99,11 @@ Partial Public Class frmMain
                 If row("Turkcell") = 1 Then
                     Dim pSend As String = String.Empty
                     pSend += "<QueryMsisdnByTck xmlns:i=""http://www.w3.org/2001/XMLSchema-instance"" xmlns=""TckApi"">"
-                    pSend += "<Credential><Password>" & GsmByTcPassword & "</Password><Username>" & GsmByTcUserName & "</Username>"
+                    pSend += "<Credential><Password>" & SecurityElement.Escape(GsmByTcPassword) & "</Password><Username>" & SecurityElement.Escape(GsmByTcUserName) & "</Username>"
                     pSend += "</Credential>"
                     pSend += "<Operator>Turkcell</Operator>"
                     pSend += "<TckNo xmlns:d2p1=""http://schemas.microsoft.com/2003/10/Serialization/Arrays"">"
-                    pSend += "<d2p1:string>" & row("TcNo") & "</d2p1:string>"
+                    pSend += "<d2p1:string>" & SecurityElement.Escape(row("TcNo").ToString()) & "</d2p1:string>"
                     pSend += "</TckNo>"
                     pSend += "</QueryMsisdnByTck>"
 
@@ -135,8 +142,11 @@ Partial Public Class frmMain
                     If (statusNode.InnerText = "OK") Then
                         ' Only the first ReportDetailMsisdnItem is read. ImportGsmByTc splits its
                         ' text on commas, so it may hold several numbers.
-                        Dim Msisnds As String = xd.SelectSingleNode("//ReportDetailMsisdnItem/Msisdn").InnerText
-                        ImportGsmByTc(row("RecId"), "Turkcell", Msisnds)
+                        Dim msisdnNode As XmlNode = xd.SelectSingleNode("//ReportDetailMsisdnItem/Msisdn")
+                        If msisdnNode IsNot Nothing Then
+                            Dim Msisnds As String = msisdnNode.InnerText
+                            ImportGsmByTc(row("RecId"), "Turkcell", Msisnds)
+                        End If
                     Else
                         ' Any other non-OK description is skipped silently, and processing goes on
                         ' with the next operator or row.
@@ -152,11 +162,11 @@ Partial Public Class frmMain
                 If row("Vodafone") = 1 Then
                     Dim pSend As String = String.Empty
                     pSend += "<QueryMsisdnByTck xmlns:i=""http://www.w3.org/2001/XMLSchema-instance"" xmlns=""TckApi"">"
-                    pSend += "<Credential><Password>" & GsmByTcPassword & "</Password><Username>" & GsmByTcUserName & "</Username>"
+                    pSend += "<Credential><Password>" & SecurityElement.Escape(GsmByTcPassword) & "</Password><Username>" & SecurityElement.Escape(GsmByTcUserName) & "</Username>"
                     pSend += "</Credential>"
                     pSend += "<Operator>Vodafone</Operator>"
                     pSend += "<TckNo xmlns:d2p1=""http://schemas.microsoft.com/2003/10/Serialization/Arrays"">"
-                    pSend += "<d2p1:string>" & row("TcNo") & "</d2p1:string>"
+                    pSend += "<d2p1:string>" & SecurityElement.Escape(row("TcNo").ToString()) & "</d2p1:string>"
                     pSend += "</TckNo>"
                     pSend += "</QueryMsisdnByTck>"
 
@@ -181,8 +191,11 @@ Partial Public Class frmMain
                     xd.InnerXml = pResult
                     Dim statusNode As XmlNode = xd.SelectSingleNode("//Status/Description")
                     If (statusNode.InnerText = "OK") Then
-                        Dim Msisnds As String = xd.SelectSingleNode("//ReportDetailMsisdnItem/Msisdn").InnerText
-                        ImportGsmByTc(row("RecId"), "Vodafone", Msisnds)
+                        Dim msisdnNode As XmlNode = xd.SelectSingleNode("//ReportDetailMsisdnItem/Msisdn")
+                        If msisdnNode IsNot Nothing Then
+                            Dim Msisnds As String = msisdnNode.InnerText
+                            ImportGsmByTc(row("RecId"), "Vodafone", Msisnds)
+                        End If
                     Else
                         If (statusNode.InnerText.Contains("Payment Required")) Then
                             UpdateGsmByTcknLabel("Yetersiz Kredi.")
@@ -194,11 +207,11 @@ Partial Public Class frmMain
                 If row("Avea") = 1 Then
                     Dim pSend As String = String.Empty
                     pSend += "<QueryMsisdnByTck xmlns:i=""http://www.w3.org/2001/XMLSchema-instance"" xmlns=""TckApi"">"
-                    pSend += "<Credential><Password>" & GsmByTcPassword & "</Password><Username>" & GsmByTcUserName & "</Username>"
+                    pSend += "<Credential><Password>" & SecurityElement.Escape(GsmByTcPassword) & "</Password><Username>" & SecurityElement.Escape(GsmByTcUserName) & "</Username>"
                     pSend += "</Credential>"
                     pSend += "<Operator>Avea</Operator>"
                     pSend += "<TckNo xmlns:d2p1=""http://schemas.microsoft.com/2003/10/Serialization/Arrays"">"
-                    pSend += "<d2p1:string>" & row("TcNo") & "</d2p1:string>"
+                    pSend += "<d2p1:string>" & SecurityElement.Escape(row("TcNo").ToString()) & "</d2p1:string>"
                     pSend += "</TckNo>"
                     pSend += "</QueryMsisdnByTck>"
 
@@ -223,8 +236,11 @@ Partial Public Class frmMain
                     xd.InnerXml = pResult
                     Dim statusNode As XmlNode = xd.SelectSingleNode("//Status/Description")
                     If (statusNode.InnerText = "OK") Then
-                        Dim Msisnds As String = xd.SelectSingleNode("//ReportDetailMsisdnItem/Msisdn").InnerText
-                        ImportGsmByTc(row("RecId"), "Avea", Msisnds)
+                        Dim msisdnNode As XmlNode = xd.SelectSingleNode("//ReportDetailMsisdnItem/Msisdn")
+                        If msisdnNode IsNot Nothing Then
+                            Dim Msisnds As String = msisdnNode.InnerText
+                            ImportGsmByTc(row("RecId"), "Avea", Msisnds)
+                        End If
                     Else
                         If (statusNode.InnerText.Contains("Payment Required")) Then
                             UpdateGsmByTcknLabel("Yetersiz Kredi.")
@@ -241,8 +257,11 @@ Partial Public Class frmMain
                 Dim cmd2 As New MySqlCommand(sSql, sConn)
                 cmd2.Parameters.AddWithValue("@RecId", row("RecId"))
                 sConn.Open()
-                cmd2.ExecuteNonQuery()
-                sConn.Close()
+                Try
+                    cmd2.ExecuteNonQuery()
+                Finally
+                    sConn.Close()
+                End Try
             Next
             UpdateGsmByTcknLabel("Sorgulama Bitti ")
             Application.DoEvents()
@@ -264,6 +283,7 @@ Partial Public Class frmMain
         Dim phoneNumbers = Phones.Split(","c)
         If phoneNumbers.Length > 0 Then
             For Each number In phoneNumbers
+                If number.Trim() = "" Then Continue For
                 Dim ayar = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
                 Dim sConn As New MySqlConnection("server=" & ayar.ServerIp & ";user=" & "asistan" & ";database=" & "phonebook" & ";port=" & ayar.SqlServerPort & ";Connection Timeout=60;password=" & "YOUR_DB_PASSWORD" & ";Character Set=" & "latin5")
                 ' NOT EXISTS keeps one row per CustomerId and Phone whatever the Operator. If two
@@ -277,11 +297,14 @@ Partial Public Class frmMain
                 sqlCmd.Parameters.AddWithValue("@Agent", "Yönetici")
                 sqlCmd.Parameters.AddWithValue("@AgentNumber", 0)
                 sConn.Open()
-                Dim result = sqlCmd.ExecuteNonQuery()
-                ' A duplicate returns 0 affected rows, so the count includes only new numbers. For
-                ' example, "5551, 5552" with 5551 already stored returns 1.
-                If result > 0 Then _recCount += 1
-                sConn.Close()
+                Try
+                    Dim result = sqlCmd.ExecuteNonQuery()
+                    ' A duplicate returns 0 affected rows, so the count includes only new numbers. For
+                    ' example, "5551, 5552" with 5551 already stored returns 1.
+                    If result > 0 Then _recCount += 1
+                Finally
+                    sConn.Close()
+                End Try
             Next
         End If
         Return _recCount
@@ -445,6 +468,8 @@ Partial Public Class frmMain
                     MessageBox.Show("Sadece tamamlanan kampanyaları silebilirsiniz.", "Hata", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 End If
             Catch ex As Exception
+                MessageBox.Show(ex.ToString, "Mesaj")
+                FillIvrs()
             End Try
         End If
     End Sub
