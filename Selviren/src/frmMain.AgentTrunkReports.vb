@@ -149,7 +149,7 @@ Partial Public Class frmMain
                                             "(IFNULL(incounttotal,0) + IFNULL(outcounttotal,0)) callcounttotal," &
                                             "promisecount," &
                                             "promisesum," &
-                                            "SEC_TO_TIME((IFNULL(inavg,0)+IFNULL(outavg,0))/2) inouttotalavg," &
+                                            "SEC_TO_TIME((IFNULL(inavg,0)+IFNULL(outavg,0))/GREATEST((inavg IS NOT NULL)+(outavg IS NOT NULL),1)) inouttotalavg," &
                                             "SEC_TO_TIME(IFNULL(insum,0)+IFNULL(outsum,0)) inouttotalsum " &
                                             "from asterisk.users usr " &
                                             "left join (select count(*) connectcount,count(DISTINCT FileAccount) customercount,AgentNumber from CustomerNotes Where NoteType<>2 and CreatedDate >= @StartDate and CreatedDate <= @EndDate Group By AgentNumber) Notes on usr.extension = Notes.AgentNumber " &
@@ -270,6 +270,7 @@ Partial Public Class frmMain
                     cmd.Parameters.AddWithValue("@EndDate", frmfl.txtEndDate.DateTime.ToString("yyyy-MM-dd 23:59:59"))
 
                     sqlConnection1.Open()
+                    Try
                     Dim rd As MySqlDataReader = cmd.ExecuteReader()
                     Do While rd.Read()
                         Dim inttmp As Integer
@@ -296,6 +297,7 @@ Partial Public Class frmMain
                         cmdin.Parameters.AddWithValue("@Trunk", rd("Trunk"))
 
                         sqlConnectionin.Open()
+                        Try
                         Dim rdin As MySqlDataReader = cmdin.ExecuteReader()
                         If rdin.Read() Then
                             inttmp = ChkNullToNumber(rdin("incount"), 0)
@@ -309,7 +311,9 @@ Partial Public Class frmMain
                             Dim hrsa As Integer = tsa.Hours + tsa.Days * 24
                             inavg = String.Format("{0}:{1}:{2}", hrsa.ToString("000"), tsa.Minutes.ToString("00"), tsa.Seconds.ToString("00"))
                         End If
+                        Finally
                         sqlConnectionin.Close()
+                        End Try
                         Dim outtmp As Integer
                         Dim outsum As String = ""
                         Dim outavg As String = ""
@@ -326,6 +330,7 @@ Partial Public Class frmMain
                         cmdout.Parameters.AddWithValue("@Trunk", rd("Trunk"))
 
                         sqlConnectionout.Open()
+                        Try
                         Dim rdout As MySqlDataReader = cmdout.ExecuteReader()
                         If rdout.Read() Then
                             outtmp = ChkNullToNumber(rdout("outcount"), 0)
@@ -337,13 +342,17 @@ Partial Public Class frmMain
                             Dim hrsa As Integer = tsa.Hours + tsa.Days * 24
                             outavg = String.Format("{0}:{1}:{2}", hrsa.ToString("000"), tsa.Minutes.ToString("00"), tsa.Seconds.ToString("00"))
                         End If
+                        Finally
                         sqlConnectionout.Close()
+                        End Try
                         ' Trunks with no calls in either direction are left out.
                         If inttmp > 0 Or outtmp > 0 Then
                             dtc.Rows.Add(rd("Trunk"), inttmp, insum, inavg, outtmp, outsum, outavg)
                         End If
                     Loop
+                    Finally
                     sqlConnection1.Close()
+                    End Try
 
                     dtc.Columns("Trunk").ColumnName = "Çıkış Hattı"
                     dtc.Columns("incount").ColumnName = "Gelen Arama Toplamı"
@@ -356,6 +365,7 @@ Partial Public Class frmMain
                     dgvReport.Columns.Clear()
                     dgReport.DataSource = dtc
                 Catch ex As Exception
+                    log.WriteLog("TrunkReport", "", ex.ToString())
                 End Try
                 wForm.Close()
             End If
