@@ -26,6 +26,7 @@ Partial Public Class frmMain
                 objwait3.Show()
                 Application.DoEvents()
 
+                Dim conn As MySql.Data.MySqlClient.MySqlConnection = Nothing
                 Try
                     'grid içini doluruyoruz.
                     Dim dt As New DataTable
@@ -46,7 +47,7 @@ Partial Public Class frmMain
                     Dim uygulamaConfig As UygulamaConfig = AyarServis.SelvirenAyarlarınıOku()
 
                     ' Character Set=latin5 applies only to this report's connection.
-                    Dim conn As New MySql.Data.MySqlClient.MySqlConnection("server=" & uygulamaConfig.ServerIp & ";user=asistan;database=phonebook;port=" & CStr(uygulamaConfig.SqlServerPort) & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
+                    conn = New MySql.Data.MySqlClient.MySqlConnection("server=" & uygulamaConfig.ServerIp & ";user=asistan;database=phonebook;port=" & CStr(uygulamaConfig.SqlServerPort) & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
 
                     ' All six subqueries use the same date range and call filter within each
                     ' direction, so the averages match the sums and counts beside them. Incoming
@@ -123,8 +124,10 @@ Partial Public Class frmMain
                     dgReport.DataSource = dt
 
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
 
-
+                Finally
+                    If conn IsNot Nothing Then conn.Close()
                 End Try
 
                 ' The wait form is closed after the Try block, so it closes whether the query
@@ -182,6 +185,7 @@ Partial Public Class frmMain
                     dgvReport.RefreshData()
 
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
 
                 End Try
 
@@ -249,6 +253,7 @@ Partial Public Class frmMain
                     dgvReport.RefreshData()
 
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
 
                 End Try
 
@@ -313,6 +318,7 @@ Partial Public Class frmMain
                     dgvReport.RefreshData()
 
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
 
                 End Try
 
@@ -444,6 +450,7 @@ Partial Public Class frmMain
                     dgvReport.RefreshData()
 
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
 
                 End Try
 
