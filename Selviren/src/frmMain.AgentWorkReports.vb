@@ -61,6 +61,7 @@ Partial Public Class frmMain
                 cmd.Parameters.AddWithValue("@EndDate", frm.txtEndDate.DateTime.ToString("yyyy-MM-dd 23:59:59"))
 
                 conn.Open()
+                Try
                 Dim reader As MySqlDataReader = cmd.ExecuteReader()
 
                 ' Data is accessible through the DataReader object here.
@@ -103,7 +104,9 @@ Partial Public Class frmMain
                     dt.Rows.Add(New Object() {agent, StartTime, FirstCall, Active, OnPhone, Dnd0, Dnd1, Dnd2, Dnd3, LastCall, EndTime, Rejected, Missed, SentSms, TcknSentSms, Query118, QueryByTckn})
 
                 End While
-                conn.Close()
+                Finally
+                    conn.Close()
+                End Try
 
                 ' Columns are renamed to display headers only after all rows are added. The reader
                 ' loop and the Rows.Add call still rely on the English names.
@@ -181,8 +184,11 @@ Partial Public Class frmMain
                 adap.SelectCommand.Parameters.AddWithValue("@EndDate", frm.txtEndDate.DateTime.ToString("yyyy-MM-dd 23:59:59"))
                 Dim dt As New DataTable
                 conn.Open()
-                adap.Fill(dt)
-                conn.Close()
+                Try
+                    adap.Fill(dt)
+                Finally
+                    conn.Close()
+                End Try
                 dgvReport.Columns.Clear()
                 ' The grid is bound to the table's DefaultView.
                 dgReport.DataSource = dt.DefaultView
