@@ -88,11 +88,11 @@ Partial Public Class frmMain
                         Application.DoEvents()
                         Dim insum As String = ""
                         Dim inavg As String = ""
-                        Dim conin = New MySqlConnection("server=" + config.ServerIp + ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=3000;password=YOUR_DB_PASSWORD;Character Set=latin5")
+                        Using conin = New MySqlConnection("server=" + config.ServerIp + ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=3000;password=YOUR_DB_PASSWORD;Character Set=latin5")
                         Dim runin As String = "select count(*) incount,sum(duration) insum,avg(duration) inavg  from asteriskcdrdb.cdr "
                         ' Incoming means an external caller (src longer than 6 characters) whose
-                        ' destination channel name starts with "SIP/" followed by the extension.
-                        runin += " where calldate >= @StartDate and calldate <= @EndDate and duration>0 and lastapp = 'Dial' and length(src)>6 and dstchannel like CONCAT('SIP/' , @id , '%')"
+                        ' destination channel name starts with "SIP/", the extension and "-".
+                        runin += " where calldate >= @StartDate and calldate <= @EndDate and duration>0 and lastapp = 'Dial' and length(src)>6 and dstchannel like CONCAT('SIP/' , @id , '-%')"
                         Dim cmdin As New MySqlCommand(runin, conin)
                         cmdin.Parameters.AddWithValue("@StartDate", frmFilter.txtStartDate.DateTime.ToString("yyyy-MM-dd 00:00:00"))
                         cmdin.Parameters.AddWithValue("@EndDate", frmFilter.txtEndDate.DateTime.ToString("yyyy-MM-dd 23:59:59"))
@@ -113,21 +113,21 @@ Partial Public Class frmMain
                             Dim ts1 = New TimeSpan(0, 0, publicitems.ChkNullToNumber(drin("inavg"), 0))
                             inavg = String.Format("{0}:{1}:{2}", (ts1.Hours + (ts1.Days * 24)).ToString("##0"), ts1.Minutes.ToString("00"), ts1.Seconds.ToString("00"))
                         End If
-                        conin.Close()
+                        End Using
 
                         Dim outsum As String = ""
                         Dim outavg As String = ""
-                        Dim conout = New MySqlConnection("server=" + config.ServerIp + ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=3000;password=YOUR_DB_PASSWORD;Character Set=latin5")
+                        Dim outcount As Integer
+                        Using conout = New MySqlConnection("server=" + config.ServerIp + ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=3000;password=YOUR_DB_PASSWORD;Character Set=latin5")
                         Dim runout As String = "select count(*) outcount,sum(duration) outsum,avg(duration) outavg from asteriskcdrdb.cdr"
                         ' Outgoing means an external number (dst longer than 6 characters) dialled
-                        ' from a channel whose name starts with "SIP/" followed by the extension.
-                        runout += " where calldate >= @StartDate and calldate <= @EndDate and duration>0 and lastapp = 'Dial' and length(dst)>6 and channel like CONCAT('SIP/' , @id , '%')"
+                        ' from a channel whose name starts with "SIP/", the extension and "-".
+                        runout += " where calldate >= @StartDate and calldate <= @EndDate and duration>0 and lastapp = 'Dial' and length(dst)>6 and channel like CONCAT('SIP/' , @id , '-%')"
                         Dim cmdout As New MySqlCommand(runout, conout)
                         cmdout.Parameters.AddWithValue("@StartDate", frmFilter.txtStartDate.DateTime.ToString("yyyy-MM-dd 00:00:00"))
                         cmdout.Parameters.AddWithValue("@EndDate", frmFilter.txtEndDate.DateTime.ToString("yyyy-MM-dd 23:59:59"))
                         cmdout.Parameters.AddWithValue("@id", dtr("extension"))
                         conout.Open()
-                        Dim outcount As Integer
                         Dim drout As MySqlDataReader = cmdout.ExecuteReader()
                         If drout.Read() Then
                             outcount = publicitems.ChkNullToNumber(drout("outcount"), 0)
@@ -138,7 +138,7 @@ Partial Public Class frmMain
                             Dim ts3 As New TimeSpan(0, 0, publicitems.ChkNullToNumber(drout("outavg"), 0))
                             outavg = String.Format("{0}:{1}:{2}", (ts3.Hours + (ts3.Days * 24)).ToString("##0"), ts3.Minutes.ToString("00"), ts3.Seconds.ToString("00"))
                         End If
-                        conout.Close()
+                        End Using
 
                         Dim inoutcount As Integer = 0
                         ' These start as "0" rather than "". That text stays in the row if the
@@ -146,12 +146,12 @@ Partial Public Class frmMain
                         Dim inoutsum As String = 0
                         Dim inoutavg As String = 0
 
-                        Dim conInOut = New MySqlConnection("server=" + config.ServerIp + ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=3000;password=YOUR_DB_PASSWORD;Character Set=latin5")
+                        Using conInOut = New MySqlConnection("server=" + config.ServerIp + ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=3000;password=YOUR_DB_PASSWORD;Character Set=latin5")
                         Dim runInOut As String = "select count(*) incount,sum(billsec) insum,avg(billsec) inavg  from asteriskcdrdb.cdr "
                         ' This total counts billsec (answered seconds) where the incoming and
                         ' outgoing queries count duration, and its outgoing branch has no
                         ' length(dst) filter. So the total need not equal incoming plus outgoing.
-                        runInOut += " where calldate >= @StartDate and calldate <= @EndDate and  billsec>0 and lastapp = 'Dial' and ((length(src)>6 and dstchannel like CONCAT('SIP/' , @id , '%')) or (channel like CONCAT('SIP/' , @id , '%'))) "
+                        runInOut += " where calldate >= @StartDate and calldate <= @EndDate and  billsec>0 and lastapp = 'Dial' and ((length(src)>6 and dstchannel like CONCAT('SIP/' , @id , '-%')) or (channel like CONCAT('SIP/' , @id , '-%'))) "
                         Dim cmdInOut As New MySqlCommand(runInOut, conInOut)
                         cmdInOut.Parameters.AddWithValue("@StartDate", frmFilter.txtStartDate.DateTime.ToString("yyyy-MM-dd 00:00:00"))
                         cmdInOut.Parameters.AddWithValue("@EndDate", frmFilter.txtEndDate.DateTime.ToString("yyyy-MM-dd 23:59:59"))
@@ -166,7 +166,7 @@ Partial Public Class frmMain
                             Dim ts1 = New TimeSpan(0, 0, publicitems.ChkNullToNumber(drInOut("inavg"), 0))
                             inoutavg = String.Format("{0}:{1}:{2}", (ts1.Hours + (ts1.Days * 24)).ToString("##0"), ts1.Minutes.ToString("00"), ts1.Seconds.ToString("00"))
                         End If
-                        conInOut.Close()
+                        End Using
                         ' Only agents with at least one incoming or outgoing call get a row. A
                         ' non-zero combined count alone does not add one.
                         If (incount > 0 Or outcount > 0) Then
@@ -242,8 +242,11 @@ Partial Public Class frmMain
                     ' Fill leaves an already open connection open, so this Close is what releases
                     ' it.
                     conn.Open()
-                    da.Fill(dt)
-                    conn.Close()
+                    Try
+                        da.Fill(dt)
+                    Finally
+                        conn.Close()
+                    End Try
                     dgvReport.Columns.Clear()
                     dgReport.DataSource = dt
                 Catch ex As Exception
