@@ -168,21 +168,22 @@ Partial Public Class frmMain
                         ' If Connect fails, the row is skipped without an index entry or message.
                         ' A new SSH session is opened for every row.
                         If ssh.Connect() Then
-                            If File.Exists(FolderName & "\records\" & userfield) Then
-                                File.Delete(FolderName & "\records\" & userfield)
+                            If File.Exists(FolderName & "\records\" & userfield.Replace("/", "-")) Then
+                                File.Delete(FolderName & "\records\" & userfield.Replace("/", "-"))
                             End If
                             Try
                                 ' Replacing "/" with "-" puts nested paths into one folder, e.g.
                                 ' "a/b/c.gsm" is saved as "a-b-c.gsm". The index row is written
                                 ' only after the download returns. A failed download writes no row
-                                ' and shows no message.
+                                ' and shows an error message.
                                 ssh.DownloadFile("/data/monitor/" & userfield, FolderName & "\records\" & userfield.Replace("/", "-"))
                                 ' The index links to the .wav name while the downloaded file keeps
                                 ' its .gsm name. The link points at the converted file produced by
                                 ' the later convert.bat step.
                                 WriteVoiceExcelRow(FolderName & "\Kayıtlar.xlsx", calldate, src, dst, billsec, userfield.Replace("/", "-").Replace(".gsm", ".wav"))
                             Catch ex1 As Exception
-
+                                Serilog.Log.Error(ex1, "Ses kaydı indirilirken hata oluştu")
+                                MessageBox.Show("Ses kaydı indirilemedi: " & userfield, "Hata", MessageBoxButtons.OK, MessageBoxIcon.Error)
                             Finally
                                 ssh.DisconnectScp()
                             End Try
@@ -290,10 +291,11 @@ Partial Public Class frmMain
                 Dim ds As New DataSet()
                 adapter.Fill(ds)
 
-                ' Errors are swallowed, so after a failed query the grid keeps its previous rows.
+                ' After a failed query an error is shown and the grid keeps its previous rows.
                 dgLogs.DataSource = ds.Tables(0)
             Catch ex As Exception
-
+                Serilog.Log.Error(ex, "Loglar yüklenirken hata oluştu")
+                MessageBox.Show("Loglar yüklenirken hata oluştu", "Hata", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
         End If
@@ -458,7 +460,8 @@ Partial Public Class frmMain
             Try
                 Process.Start(Application.StartupPath & "\OnlineDestek.exe", "SUPPORT_GROUP SUPPORT_ID SUPPORT_PASSWORD " & publicitems.CrmCompanyName & "-" & publicitems.AgentNumber)
             Catch ex As Exception
-
+                Serilog.Log.Error(ex, "Online destek programı başlatılırken hata oluştu")
+                MessageBox.Show("Online destek programı başlatılamadı", "Online Destek", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
     End Sub
