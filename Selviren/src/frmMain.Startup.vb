@@ -83,7 +83,7 @@ Partial Public Class frmMain
     Private Sub UpdateDb()
         Try
             Dim ayarlar = AyarServis.SelvirenAyarlarınıOku()
-            Dim conn As New MySqlConnection("server=" & ayarlar.ServerIp & ";user=asistan;database=phonebook;port=" & ayarlar.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
+            Using conn As New MySqlConnection("server=" & ayarlar.ServerIp & ";user=asistan;database=phonebook;port=" & ayarlar.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
             Dim cmd As New MySqlCommand("SELECT character_maximum_length FROM information_schema.columns WHERE table_name = 'Customers' AND column_name = 'FileNo'", conn)
             conn.Open()
             Dim len As Integer = publicitems.ChkNullToNumber(cmd.ExecuteScalar, 0)
@@ -97,6 +97,7 @@ Partial Public Class frmMain
                 cmd2.ExecuteNonQuery()
                 conn.Close()
             End If
+            End Using
         Catch ex As Exception
             publicitems.LogDb("Update db hata verdi", ex.ToString)
         End Try
@@ -107,14 +108,16 @@ Partial Public Class frmMain
             ' give "A,B,". An error stops reading silently, which can leave a partial list.
             publicitems.FileStatusDb = ""
             Dim ayarlar = AyarServis.SelvirenAyarlarınıOku()
-            Dim conn As New MySqlConnection("server=" & ayarlar.ServerIp & ";user=asistan;database=phonebook;port=" & ayarlar.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
+            Using conn As New MySqlConnection("server=" & ayarlar.ServerIp & ";user=asistan;database=phonebook;port=" & ayarlar.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
             Dim cmd As New MySqlCommand("SELECT * FROM StatusMessages order by StatusName", conn)
             conn.Open()
-            Dim myreader As MySqlDataReader = cmd.ExecuteReader()
+            Using myreader As MySqlDataReader = cmd.ExecuteReader()
             While myreader.Read
                 publicitems.FileStatusDb &= myreader("StatusName") & ","
             End While
+            End Using
             conn.Close()
+            End Using
         Catch ex As Exception
 
         End Try
@@ -134,7 +137,8 @@ Partial Public Class frmMain
             End If
             conn.Close()
         Catch ex As Exception
-
+            publicitems.LogDb("Kullanıcı yetkileri okunamadı", ex.ToString)
+            MessageBox.Show("Kullanıcı yetkileri okunamadı.", "Hata", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     Private Sub frmMain_UIThreadException(ByVal sender As Object, ByVal e As ThreadExceptionEventArgs)
@@ -143,7 +147,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub CurrentDomain_UnhandledException(ByVal sender As Object, ByVal e As UnhandledExceptionEventArgs)
-        log.WriteLog("CrashDM", "", e.ToString)
+        log.WriteLog("CrashDM", "", Convert.ToString(e.ExceptionObject))
         Application.Exit()
     End Sub
 
