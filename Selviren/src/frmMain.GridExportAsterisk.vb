@@ -77,9 +77,12 @@ Partial Public Class frmMain
 
                 ' SaveFileDialog asks before overwriting by default, so an existing file at this
                 ' path has already been confirmed for replacement.
-                dgvExtensions.ExportToXlsx(dosya.FileName)
-                colEditExtension.Visible = True
-                colDeleteExtension.Visible = True
+                Try
+                    dgvExtensions.ExportToXlsx(dosya.FileName)
+                Finally
+                    colEditExtension.Visible = True
+                    colDeleteExtension.Visible = True
+                End Try
             End If
 
 
@@ -103,9 +106,12 @@ Partial Public Class frmMain
                     ExportSettings.DefaultExportType = DevExpress.Export.ExportType.WYSIWYG
                 End If
 
-                dgvGroups.ExportToXlsx(dosya.FileName)
-                colEditGroup.Visible = True
-                colDeleteGroup.Visible = True
+                Try
+                    dgvGroups.ExportToXlsx(dosya.FileName)
+                Finally
+                    colEditGroup.Visible = True
+                    colDeleteGroup.Visible = True
+                End Try
             End If
 
         ElseIf sender.sourcecontrol.focusedview.Name = "dgvCustomers" Then
@@ -128,9 +134,12 @@ Partial Public Class frmMain
                     ExportSettings.DefaultExportType = DevExpress.Export.ExportType.WYSIWYG
                 End If
 
-                dgvCustomers.ExportToXlsx(dosya.FileName)
-                colCustomerEdit.Visible = True
-                colCustomerDelete.Visible = True
+                Try
+                    dgvCustomers.ExportToXlsx(dosya.FileName)
+                Finally
+                    colCustomerEdit.Visible = True
+                    colCustomerDelete.Visible = True
+                End Try
             End If
 
         ElseIf sender.sourcecontrol.focusedview.Name = "dgvSms" Then
@@ -237,11 +246,13 @@ Partial Public Class frmMain
                     ExportSettings.DefaultExportType = DevExpress.Export.ExportType.WYSIWYG
                 End If
 
-                dgvIvr.ExportToXlsx(dosya.FileName)
-
-                colIvrEdit.Visible = True
-                colIvrReport.Visible = True
-                colDeleteIvr.Visible = True
+                Try
+                    dgvIvr.ExportToXlsx(dosya.FileName)
+                Finally
+                    colIvrEdit.Visible = True
+                    colIvrReport.Visible = True
+                    colDeleteIvr.Visible = True
+                End Try
             End If
 
         ElseIf sender.sourcecontrol.focusedview.Name = "dgvOto" Then
@@ -265,11 +276,13 @@ Partial Public Class frmMain
                     ExportSettings.DefaultExportType = DevExpress.Export.ExportType.WYSIWYG
                 End If
 
-                dgvOto.ExportToXlsx(dosya.FileName)
-
-                colOtoEdit.Visible = True
-                colOtoReport.Visible = True
-                colDeleteOto.Visible = True
+                Try
+                    dgvOto.ExportToXlsx(dosya.FileName)
+                Finally
+                    colOtoEdit.Visible = True
+                    colOtoReport.Visible = True
+                    colDeleteOto.Visible = True
+                End Try
             End If
 
         ElseIf sender.sourcecontrol.focusedview.Name = "dgvReport" Then
