@@ -168,9 +168,9 @@ Partial Public Class frmMain
             MessageBox.Show("Tckn Sms gönderimi yapmak için önce kampanya oluşturmanız gerekir.", "Tckn Sms Gönder", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If
-        ' For provider 1, sending is blocked only when both the user name and the password are
+        ' For provider 1, sending is blocked when either the user name or the password is
         ' empty.
-        If TcknProviderId = 1 And TcknSmsUserName = "" And TcknSmsPassword = "" Then
+        If TcknProviderId = 1 And (TcknSmsUserName = "" Or TcknSmsPassword = "") Then
             MessageBox.Show("Tckn Sms gönderimi yapmak için önce hasap tanımlamanız gerekiyor.", "Tckn Sms Gönder", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If
