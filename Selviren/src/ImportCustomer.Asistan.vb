@@ -450,6 +450,7 @@ Devam:
             btnCancel.Enabled = True
         Catch ex As Exception
             MessageBox.Show(ex.ToString, "Hata", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        Finally
             btnOk.Enabled = True
             btnCancel.Enabled = True
 

@@ -220,6 +220,7 @@ Sonra:
             btnCancel.Enabled = True
         Catch ex As Exception
             MessageBox.Show(ex.ToString, "Hata", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        Finally
             btnOkYts5.Enabled = True
             btnCancel.Enabled = True
         End Try

@@ -362,6 +362,7 @@ NextRecord:
         Catch ex As Exception
             MessageBox.Show(ex.ToString,
                             "Hata", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        Finally
             btnOkHsbc.Enabled = True
             btnCancel.Enabled = True
         End Try

@@ -249,6 +249,7 @@ NextRecord:
             btnCancel.Enabled = True
         Catch ex As Exception
             MessageBox.Show(ex.ToString(), "Hata", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        Finally
             btnOkYts6.Enabled = True
             btnCancel.Enabled = True
         End Try

@@ -269,6 +269,7 @@ Partial Public Class ImportCustomer
 			btnCancel.Enabled = True
 		Catch ex As Exception
 			MessageBox.Show(ex.ToString, "Hata", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+		Finally
 			btnOkTurkcell.Enabled = True
 			btnCancel.Enabled = True
 		End Try

@@ -261,6 +261,7 @@ Partial Public Class ImportCustomer
             End If
         Catch ex As Exception
             MessageBox.Show(ex.ToString, "Hata", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        Finally
             btnOkYts7.Enabled = True
             btnCancel.Enabled = True
         End Try

@@ -253,6 +253,7 @@ Partial Public Class ImportCustomer
 
         Catch ex As Exception
             MessageBox.Show(ex.ToString, "Hata", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        Finally
             btnOkYts4.Enabled = True
             btnCancel.Enabled = True
         End Try
