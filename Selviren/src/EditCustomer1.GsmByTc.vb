@@ -40,6 +40,7 @@ Partial Public Class EditCustomer1
 
         If Phones1.Length > 0 Then
             For Each item In Phones1
+                If item.Trim() = "" Then Continue For
                 Dim config = Model.Servis.AyarServis.SelvirenAyarlarınıOku()
                 Dim con As New MySqlConnection("server=" & config.ServerIp & ";user=asistan;database=phonebook;port=" & config.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5")
                 ' NOT EXISTS skips a phone this customer already has, so the row count is 0 and

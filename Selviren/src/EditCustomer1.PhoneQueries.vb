@@ -271,7 +271,7 @@ Tekrar:
                         Dim path As String = "http://gsm-query.example/xml/syncreply/QueryMsisdnByTck"
                         Dim xmloutput As String = String.Empty
                         xmloutput += "<QueryMsisdnByTck xmlns:i=""http://www.w3.org/2001/XMLSchema-instance"" xmlns=""TckApi"">"
-                        xmloutput += "<Credential><Password>" & GsmByTcPassword & "</Password><Username>" & GsmByTcUserName & "</Username>"
+                        xmloutput += "<Credential><Password>" & System.Security.SecurityElement.Escape(GsmByTcPassword) & "</Password><Username>" & System.Security.SecurityElement.Escape(GsmByTcUserName) & "</Username>"
                         xmloutput += "</Credential>"
                         xmloutput += "<Operator>Turkcell</Operator>"
                         xmloutput += "<TckNo xmlns:d2p1=""http://schemas.microsoft.com/2003/10/Serialization/Arrays"">"
@@ -309,7 +309,7 @@ Tekrar:
                         Dim path As String = "http://gsm-query.example/xml/syncreply/QueryMsisdnByTck"
                         Dim xmloutput As String = String.Empty
                         xmloutput += "<QueryMsisdnByTck xmlns:i=""http://www.w3.org/2001/XMLSchema-instance"" xmlns=""TckApi"">"
-                        xmloutput += "<Credential><Password>" & GsmByTcPassword & "</Password><Username>" & GsmByTcUserName & "</Username>"
+                        xmloutput += "<Credential><Password>" & System.Security.SecurityElement.Escape(GsmByTcPassword) & "</Password><Username>" & System.Security.SecurityElement.Escape(GsmByTcUserName) & "</Username>"
                         xmloutput += "</Credential>"
                         xmloutput += "<Operator>Vodafone</Operator>"
                         xmloutput += "<TckNo xmlns:d2p1=""http://schemas.microsoft.com/2003/10/Serialization/Arrays"">"
@@ -345,7 +345,7 @@ Tekrar:
                         Dim path As String = "http://gsm-query.example/xml/syncreply/QueryMsisdnByTck"
                         Dim xmloutput As String = String.Empty
                         xmloutput += "<QueryMsisdnByTck xmlns:i=""http://www.w3.org/2001/XMLSchema-instance"" xmlns=""TckApi"">"
-                        xmloutput += "<Credential><Password>" & GsmByTcPassword & "</Password><Username>" & GsmByTcUserName & "</Username>"
+                        xmloutput += "<Credential><Password>" & System.Security.SecurityElement.Escape(GsmByTcPassword) & "</Password><Username>" & System.Security.SecurityElement.Escape(GsmByTcUserName) & "</Username>"
                         xmloutput += "</Credential>"
                         xmloutput += "<Operator>Avea</Operator>"
                         xmloutput += "<TckNo xmlns:d2p1=""http://schemas.microsoft.com/2003/10/Serialization/Arrays"">"
