@@ -74,7 +74,7 @@ Public Class Login
                 Dim agent As Integer = publicitems.ChkNullToNumber(adminCheckCmd.ExecuteScalar(), 0)
                 conn.Close()
 
-                If txtName.Text.Trim = "9999" And txtPassword.Text.Trim = "<ADMIN_PASSWORD>" Then
+                If agent = 9999 Then
                     publicitems.AgentNumber = "9999"
                     publicitems.AgentName = "9999"
                     publicitems.AgentPassword = "<ADMIN_PASSWORD>"

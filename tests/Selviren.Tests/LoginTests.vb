@@ -39,6 +39,8 @@ Public Class LoginTests
         Assert.Equal(DialogResult.None, GirisYap("7801", "yanlis", mesajlar))
         Assert.Equal({"Kullanıcı adı yada parola hatalı."}, mesajlar)
         Assert.Equal(0, Sql("SELECT COUNT(*) FROM phonebook.Log WHERE LogUser='7801'"))
+        ' 9999 de yalnızca veritabanındaki parolasıyla girer; koddaki sabit parola geçmez.
+        Assert.Equal(DialogResult.None, GirisYap("9999", "<ADMIN_PASSWORD>", New List(Of String)))
     End Sub
 
     <Fact>
