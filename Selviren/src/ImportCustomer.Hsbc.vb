@@ -320,6 +320,12 @@ Partial Public Class ImportCustomer
                             addNewCustomer.Parameters.AddWithValue("@BirthDate", DBNull.Value)
                             addNewCustomer.Parameters.AddWithValue("@FatherName", DBNull.Value)
                             addNewCustomer.Parameters.AddWithValue("@MotherName", DBNull.Value)
+                            addNewCustomer.Parameters.AddWithValue("@Phone0", Phone0)
+                            addNewCustomer.Parameters.AddWithValue("@Phone1", Phone1)
+                            addNewCustomer.Parameters.AddWithValue("@Phone2", Phone2)
+                            addNewCustomer.Parameters.AddWithValue("@Phone3", DBNull.Value)
+                            addNewCustomer.Parameters.AddWithValue("@Phone4", DBNull.Value)
+                            addNewCustomer.Parameters.AddWithValue("@Phone5", DBNull.Value)
                         End If
                         ' Phones come first, then one "Adresi,İlçe,İl" line per address row, all
                         ' separated by line breaks. Phones A and B with address X give A, B and X

@@ -262,7 +262,7 @@ Partial Public Class ImportCustomer
                             ' Only the first address row after the ascending sort on TERCIH EDILEN
                             ' ADRES MI? is used. Any further rows for the same ENTRY ID are
                             ' skipped. If no address row matches, the TcNo, contact and notice
-                            ' parameters are never added, and the insert runs without them.
+                            ' parameters are added empty after the loop.
                             If intCount2 = 0 Then
                                 intCount2 = intCount2 + 1
                                 sqlComm.Parameters.AddWithValue("@TcNo", PublicItems.ChkNothing(dr2("VATANDASLIK NO"), DBNull.Value))
@@ -286,6 +286,13 @@ Partial Public Class ImportCustomer
 
                             End If
                         Next
+                        ' No address row: as with an empty VATANDASLIK NO, the case is a "Kurum".
+                        If intCount2 = 0 Then
+                            sqlComm.Parameters.AddWithValue("@FileCompany", "Kurum")
+                            For Each parameterName As String In {"@TcNo", "@BirthDate", "@FatherName", "@MotherName", "@TebligatDurumu", "@TebligatTarihi", "@City", "@Phone0", "@Phone1", "@Phone2", "@Phone3", "@Phone4", "@Phone5"}
+                                sqlComm.Parameters.AddWithValue(parameterName, DBNull.Value)
+                            Next
+                        End If
                         sqlComm.Parameters.AddWithValue("@Note", "")
                         sqlComm.Parameters.AddWithValue("@Agent", "0")
 

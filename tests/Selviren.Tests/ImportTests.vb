@@ -192,13 +192,18 @@ Public Class ImportTests
     Sub Hsbc()
         Dim frm = New ImportCustomer
         Form(frm.tabPageHsbc, frm)
-        frm.txtFilePathHsbcRiskRaporu.Text = Xlsx("risk", "Müşteri No|AD SOYAD|ÜRÜN TİPİ|DOSYA NO|ENFORCEMENT_OFFICE_CODE|FILE_NUMBER|PROSECUTION_ACCOUNT_CREDIT_MAX_DATE|DOSYA DURUMU|GÜNCEL BAKİYE TOPLAMI|BİRİME ATAMA VEYA DEVIR TARİHİ|KAPANIŞ TARİHİ|İŞ KOLU|VKN",
+        Dim risk = "Müşteri No|AD SOYAD|ÜRÜN TİPİ|DOSYA NO|ENFORCEMENT_OFFICE_CODE|FILE_NUMBER|PROSECUTION_ACCOUNT_CREDIT_MAX_DATE|DOSYA DURUMU|GÜNCEL BAKİYE TOPLAMI|BİRİME ATAMA VEYA DEVIR TARİHİ|KAPANIŞ TARİHİ|İŞ KOLU|VKN"
+        frm.txtFilePathHsbcRiskRaporu.Text = Xlsx("risk", risk,
             {"Müşteri No=M1;DOSYA NO=N1;AD SOYAD=Ali Veli;GÜNCEL BAKİYE TOPLAMI=100;İŞ KOLU=BIREYSEL", "Müşteri No=M2;DOSYA NO=E1;GÜNCEL BAKİYE TOPLAMI=500", "DOSYA NO=X1"})
         frm.txtFilePathHsbcAdres.Text = Xlsx("adres", "Müşteri No|İl|Varsayılan telefon|Telefon 1|Telefon 2|Telefon 3|Adresi|İlçe|Vatandaslik Nosu|Doğum Tarihi|Baba Adı", {"Müşteri No=M1;İl=ANKARA;Doğum Tarihi=01.02.1980;Telefon 1=05321112233;Adresi=Cad 1;İlçe=Çankaya"})
         Kurum(frm.ddlGroupHsbc)
         Imported(Press(frm.btnOkHsbc), frm.lnkErrorsAys, "Total", 500)
         Assert.Equal("ANKARA", Sql("Select City From Customers Where GroupId=@p0 And FileNo='N1'", GroupId))
         Assert.False(frm.lnkErrorsyts2.Visible)
+        ' A new customer without an address row is still added.
+        frm.txtFilePathHsbcRiskRaporu.Text = Xlsx("risk2", risk, {"Müşteri No=M3;DOSYA NO=N2;GÜNCEL BAKİYE TOPLAMI=50"})
+        Assert.Empty(Press(frm.btnOkHsbc))
+        Assert.Equal(1L, Sql("Select Count(*) From Customers Where GroupId=@p0 And FileNo='N2'", GroupId))
         frm.Close()
     End Sub
 
@@ -320,12 +325,17 @@ Public Class ImportTests
     Sub OdeaBank()
         Dim frm = New ImportCustomer
         Form(frm.XtraTabPage13, frm)
-        frm.txtFilePath1OdeaBank.Text = Xlsx("risk", "ENTRY ID|TOPLAM MEVCUT FARK|KAPAMA TIPI|KAPAMA TARIHI|ICRA DAIRESI KODU|DOSYA NO|TAKIM ATAMA TARIHI|URUN KODU|MUSTERI NO|MUSTERI ADI SOYADI",
+        Dim risk = "ENTRY ID|TOPLAM MEVCUT FARK|KAPAMA TIPI|KAPAMA TARIHI|ICRA DAIRESI KODU|DOSYA NO|TAKIM ATAMA TARIHI|URUN KODU|MUSTERI NO|MUSTERI ADI SOYADI"
+        frm.txtFilePath1OdeaBank.Text = Xlsx("risk", risk,
             {"ENTRY ID=N1;TOPLAM MEVCUT FARK=100;MUSTERI ADI SOYADI=Ali Veli", "ENTRY ID=E1;TOPLAM MEVCUT FARK=500", "MUSTERI ADI SOYADI=Anahtarsiz"})
         frm.txtFilePath2OdeaBank.Text = Xlsx("adres", "ENTRY ID|VATANDASLIK NO|DOGUM TARIHI|BABA ADI|IHBAR SONUCU|IHBAR ILETIM TARIHI|SEHIR ISMI|TERCIH EDILEN ADRES MI?|TERCIH EDILEN TELEFON NO|TELEFON NO 1|TELEFON NO 2|TELEFON NO 3",
             {"ENTRY ID=N1;SEHIR ISMI=ANKARA;TERCIH EDILEN TELEFON NO=05321112233"})
         Kurum(frm.ddlGroupOdeaBank)
         Imported(Press(frm.btnOkOdeaBank), frm.lnkErrorsOdeaBank, "Total", 500)
+        ' A new case without an address row is still added, as a company.
+        frm.txtFilePath1OdeaBank.Text = Xlsx("risk2", risk, {"ENTRY ID=N2;TOPLAM MEVCUT FARK=50"})
+        Assert.Empty(Press(frm.btnOkOdeaBank))
+        Assert.Equal("Kurum", Sql("Select FileCompany From Customers Where GroupId=@p0 And FileNo='N2'", GroupId))
         frm.Close()
     End Sub
 
