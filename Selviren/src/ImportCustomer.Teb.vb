@@ -297,6 +297,7 @@ Partial Public Class ImportCustomer
             btnCancel.Enabled = True
         Catch ex As Exception
             MessageBox.Show(ex.ToString, "Hata", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        Finally
             btnOkTeb.Enabled = True
             btnCancel.Enabled = True
 

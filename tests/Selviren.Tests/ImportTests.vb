@@ -349,6 +349,10 @@ Public Class ImportTests
             {"Servis Dosya ID=N1;Adres Tipi=GSM;Adresi=05321112233;Bakiye Toplamı=100;İli=ANKARA", "Servis Dosya ID=E1;Adres Tipi=Ev;Adresi=Cad 2;Bakiye Toplamı=500"})
         Kurum(frm.ddlGroupTeb)
         Imported(Press(frm.btnOkTeb), frm.lnkErrorsTeb, "Total", 500)
+        ' A workbook in the wrong format gives its message and leaves both buttons usable.
+        frm.txtFilePathTebDerdest.Text = Xlsx("bos", "Servis Dosya ID", {"Servis Dosya ID=N3"})
+        Assert.Single(Press(frm.btnOkTeb))
+        Assert.True(frm.btnOkTeb.Enabled AndAlso frm.btnCancel.Enabled)
         frm.Close()
     End Sub
 
