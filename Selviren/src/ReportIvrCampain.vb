@@ -192,9 +192,9 @@ Public Class ReportIvrCampain
                     Dim msg As String
 
 
-                    dosyano = CStr(dgvIvr.GetRowCellValue(i, "FileNo"))
-                    tel = CStr(dgvIvr.GetRowCellValue(i, "Phone0"))
-                    name = CStr(dgvIvr.GetRowCellValue(i, "Name0"))
+                    dosyano = ChkNullString(dgvIvr.GetRowCellValue(i, "FileNo"), "")
+                    tel = ChkNullString(dgvIvr.GetRowCellValue(i, "Phone0"), "")
+                    name = ChkNullString(dgvIvr.GetRowCellValue(i, "Name0"), "")
                     ' The placeholders match without regard to case and every occurrence is
                     ' replaced. For example, "[name] icin [FileNo]" with Name0 "A" and FileNo "12"
                     ' becomes "A icin 12".
@@ -207,7 +207,7 @@ Public Class ReportIvrCampain
 
                 Next
 
-                Dim smsServisSoapClient As New SmsService.SmsService2SoapClient("SmsService2Soap", "http://sms.example/SmsService2.asmx")
+                Dim smsServisSoapClient As New SmsService.SmsService2SoapClient("SmsService2Soap", "https://sms.example/SmsService2.asmx")
                 Dim result As String = smsServisSoapClient.SendSmsOneToOne(SmsUserName, SmsPassword, SmsHeader, phones, messages, "Yönetim")
                 ' String.Contains compares by ordinal, so Option Compare Text does not apply here.
                 ' Database updates run only after the reply contains "OK".
@@ -242,9 +242,9 @@ Public Class ReportIvrCampain
                             Dim tel As String
                             Dim msg As String
 
-                            dosyano = CStr(dgvIvr.GetRowCellValue(i, "FileNo"))
-                            name = CStr(dgvIvr.GetRowCellValue(i, "Name0"))
-                            tel = CStr(dgvIvr.GetRowCellValue(i, "Phone0"))
+                            dosyano = ChkNullString(dgvIvr.GetRowCellValue(i, "FileNo"), "")
+                            name = ChkNullString(dgvIvr.GetRowCellValue(i, "Name0"), "")
+                            tel = ChkNullString(dgvIvr.GetRowCellValue(i, "Phone0"), "")
                             msg = Replace(Replace(fm.txtMessage.Text, "[FileNo]", dosyano, 1, -1, CompareMethod.Text), "[Name]", name, 1, -1, CompareMethod.Text)
 
                             Dim cnnstr6 As String = "server=" + _conf.ServerIp + ";user=asistan;database=phonebook;port=" & _conf.SqlServerPort & ";Connection Timeout=60;password=YOUR_DB_PASSWORD;Character Set=latin5"

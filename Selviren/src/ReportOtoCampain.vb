@@ -177,9 +177,9 @@ Public Class ReportOtoCampain
                 Dim NumberList As New SmsService.ArrayOfString
                 Dim MsgList As New SmsService.ArrayOfString
                 For i As Integer = 0 To dgvOto.RowCount - 1
-                    Dim Fileno As String = dgvOto.GetRowCellValue(i, "FileNo")
-                    Dim phone As String = dgvOto.GetRowCellValue(i, "Phone0")
-                    Dim name As String = dgvOto.GetRowCellValue(i, "Name0")
+                    Dim Fileno As String = publicitems.ChkNullString(dgvOto.GetRowCellValue(i, "FileNo"), "")
+                    Dim phone As String = publicitems.ChkNullString(dgvOto.GetRowCellValue(i, "Phone0"), "")
+                    Dim name As String = publicitems.ChkNullString(dgvOto.GetRowCellValue(i, "Name0"), "")
                     ' Example: template "[Name] - [FileNo]" with FileNo 1234 becomes "<Name0> -
                     ' 1234".
                     Dim newmsg = Replace(Replace(sms.txtMessage.Text, "[FileNo]", Fileno), "[Name]", name)
@@ -214,9 +214,9 @@ Public Class ReportOtoCampain
 
                             ' Always empty, so FileAccount is stored as an empty string.
                             Dim fileAccount As String = ""
-                            Dim _FileNo As String = dgvOto.GetRowCellValue(i, "FileNo")
-                            Dim _Name As String = dgvOto.GetRowCellValue(i, "Name0")
-                            Dim _Phone As String = dgvOto.GetRowCellValue(i, "Phone0")
+                            Dim _FileNo As String = publicitems.ChkNullString(dgvOto.GetRowCellValue(i, "FileNo"), "")
+                            Dim _Name As String = publicitems.ChkNullString(dgvOto.GetRowCellValue(i, "Name0"), "")
+                            Dim _Phone As String = publicitems.ChkNullString(dgvOto.GetRowCellValue(i, "Phone0"), "")
                             ' Rebuilt exactly as in the send loop, so the note holds the text that
                             ' was sent.
                             Dim newmsg = Replace(Replace(sms.txtMessage.Text, "[FileNo]", _FileNo), "[Name]", _Name)
