@@ -179,7 +179,7 @@ List:
                                 Catch ex As Exception
                                     Dim Log As New Logger
                                     Dials(j).DialStatus = "Hazır"
-                                    ErrorRecordM("M", 0, Dials(j).TrackId, "Bağlantı Hatası", 0, 0)
+                                    ErrorRecordM("M", CallLists, Dials(j).TrackId, "Bağlantı Hatası", 0, 0)
                                     Try
                                         If manager.IsConnected = False Then manager.Login()
                                     Catch

@@ -260,6 +260,24 @@ Public Class CampaignTests
     End Sub
 
     <Fact>
+    Public Sub IvrDialer_CallNotSent_CountsOnTheDialledColumn()
+        ' Only the work phones (column 1), through a manager that cannot connect.
+        Q("Insert Into MCampains(UserId,CampainName) Values(@p0,'Bağlantısız Ivr')", Agent)
+        Dim id As Integer = Q("Select MCampainId From MCampains Where UserId=@p0", Agent).Rows(0)(0)
+        Q("Insert Into MCampainItems(MCampainId,FileNo,Name0,Phone1) Values(@p0,'CMPT1','Test Borçlu 1','2120001')", id)
+        Dim dialer As New iDialer With {.CampainId = id, .EndDate = Today, .EndTime = 2400, .Trunk = "Otomatik", .Queue = "100", .MaxChannel = 1, .MaxRetry = 1,
+                                        .CallOwnList = 1, .manager = New Asterisk.NET.Manager.ManagerConnection("127.0.0.1", 1, "x", "x")}
+        Dim worker As New Threading.Thread(AddressOf dialer.Start) With {.IsBackground = True}
+        worker.Start()
+        Dim until = Now.AddSeconds(20)
+        Do While Now < until AndAlso Q("Select Result From MCampainItems Where MCampainId=@p0 And Result Is Not Null", id).Rows.Count = 0
+            Threading.Thread.Sleep(200)
+        Loop
+        dialer.DialerStatus = "Durdu"
+        Assert.Equal("Bağlantı Hatası|0|1", Vals(Q("Select Result,CallCount0,CallCount1 From MCampainItems Where MCampainId=@p0", id), "Result", "CallCount0", "CallCount1"))
+    End Sub
+
+    <Fact>
     Public Sub DeleteFromMainTabs_OnlyFinishedCampaignGoesWithItsItems()
         ' A finished (2) and an active (1) campaign of each kind, each with one item.
         For Each t In {"M", "O"}
