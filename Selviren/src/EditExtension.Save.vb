@@ -72,7 +72,7 @@ Partial Public Class EditExtension
                 LogDb("Kayıt Düzenleme", "Dahili Düzenlendi : " & extension)
                 Dim rec As String = "Always"
                 If ddlRecord.SelectedItem.ToString = "Pasif" Then rec = "Adhoc"
-                Dim urladdress As String = "https://" & cnf.ServerIp & "/editextention.php?tech=sip&extension=" & extension & "&name=" & Turkce(txtName.Text.Trim) & "&devinfo_secret=" & txtSecret.Text.Trim & "&record=" & rec & "&callgroup=" & txtGroup.Text.Trim & IIf(txtFollowme.Text.Trim <> "", "&followme=" & followmeDest, "")
+                Dim urladdress As String = "https://" & cnf.ServerIp & "/editextention.php?tech=sip&extension=" & extension & "&name=" & Uri.EscapeDataString(Turkce(txtName.Text.Trim)) & "&devinfo_secret=" & Uri.EscapeDataString(txtSecret.Text.Trim) & "&record=" & rec & "&callgroup=" & Uri.EscapeDataString(txtGroup.Text.Trim) & IIf(txtFollowme.Text.Trim <> "", "&followme=" & Uri.EscapeDataString(followmeDest), "")
                 Dim reloadurl As String = "https://" & cnf.ServerIp & "/admin/config.php?handler=reload"
                 Dim pbxReply As String = ReadWebPage(urladdress, "admin", "YOUR_ADMIN_PASSWORD")
                 ReadWebPage(reloadurl, "admin", "YOUR_ADMIN_PASSWORD")
@@ -140,7 +140,7 @@ Partial Public Class EditExtension
                 LogDb("Kayıt Ekleme", "Dahili Eklendi : " & txtExtension.Text.Trim)
                 Dim rec As String = "Always"
                 If ddlRecord.SelectedItem.ToString = "Pasif" Then rec = "Adhoc"
-                Dim urladdress As String = "https://" & cnf.ServerIp & "/addextention.php?tech=sip&extension=" & txtExtension.Text.Trim & "&name=" & Turkce(txtName.Text.Trim) & "&devinfo_secret=" & txtSecret.Text.Trim & "&record=" & rec & "&callgroup=" & txtGroup.Text.Trim & "&followme=" & followmeDest
+                Dim urladdress As String = "https://" & cnf.ServerIp & "/addextention.php?tech=sip&extension=" & txtExtension.Text.Trim & "&name=" & Uri.EscapeDataString(Turkce(txtName.Text.Trim)) & "&devinfo_secret=" & Uri.EscapeDataString(txtSecret.Text.Trim) & "&record=" & rec & "&callgroup=" & Uri.EscapeDataString(txtGroup.Text.Trim) & "&followme=" & Uri.EscapeDataString(followmeDest)
                 Dim reloadurl As String = "https://" & cnf.ServerIp & "/admin/config.php?handler=reload"
                 Dim pbxReply As String = ReadWebPage(urladdress, "admin", "YOUR_ADMIN_PASSWORD")
                 ReadWebPage(reloadurl, "admin", "YOUR_ADMIN_PASSWORD")

@@ -51,10 +51,12 @@ Public Class PhoneSystemTests
             Ctl(frm, "txtName").Text = "Yeni Ad"
             Ctl(frm, "ddlRecord").SelectedIndex = 1
             Ctl(frm, "txtFollowme").Text = "7852"
+            Ctl(frm, "txtSecret").Text = "yeni&gizli=1"
             Click(frm, "btnOk_Click")
             Assert.Equal(DialogResult.OK, frm.DialogResult)
         End Using
         Assert.Equal("Yeni Ad|out=Adhoc|in=Adhoc", Sql("SELECT CONCAT(name,'|',recording) FROM asterisk.users WHERE extension='7851'"))
+        Assert.Equal("yeni&gizli=1", Sql("SELECT data FROM asterisk.sip WHERE id='7851' AND keyword='secret'"))
         Assert.Equal("from-did-direct,7852,1", Sql("SELECT postdest FROM asterisk.findmefollow WHERE grpnum='7851'"))
 
         ' sip'te pickupgroup satırı olmayan dahili de yüklenir.
