@@ -147,8 +147,11 @@ Partial Public Class ImportCustomer
                         cmd.Parameters.AddWithValue("@EsasNo", ChkNothing(row(5), ""))
                         cmd.Parameters.AddWithValue("@RecId", c)
                         conn.Open()
-                        cmd.ExecuteNonQuery()
-                        conn.Close()
+                        Try
+                            cmd.ExecuteNonQuery()
+                        Finally
+                            conn.Close()
+                        End Try
 
                         ' The note goes through a second open of the same connection, after the
                         ' update has finished. The two are separate statements, so if the note
@@ -163,8 +166,11 @@ Partial Public Class ImportCustomer
                         NewMysqlCommandNote.Parameters.AddWithValue("@NoteType", 2)
                         Serilog.Log.Information("btnOkYts_Click not ekleniyor CustomerId : {CustomerId} Agent : {Agent} AgentNumber : {AgentNumber} Note : {Note} NoteType : {NoteType}", c, AgentName, AgentNumber, "Güncelleme : Excel Toplu Güncelleme", 2)
                         conn.Open()
-                        NewMysqlCommandNote.ExecuteNonQuery()
-                        conn.Close()
+                        Try
+                            NewMysqlCommandNote.ExecuteNonQuery()
+                        Finally
+                            conn.Close()
+                        End Try
                         Serilog.Log.Information("btnOkYts_Click not eklendi CustomerId : {CustomerId} Agent : {Agent} AgentNumber : {AgentNumber} Note : {Note} NoteType : {NoteType}", c, AgentName, AgentNumber, "Güncelleme : Excel Toplu Güncelleme", 2)
 
                         Updatecount += 1
@@ -212,8 +218,11 @@ Partial Public Class ImportCustomer
                         cmd.Parameters.AddWithValue("@Agent", ChkNullToNumber(row(29), 0))
 
                         conn.Open()
-                        cmd.ExecuteNonQuery()
-                        conn.Close()
+                        Try
+                            cmd.ExecuteNonQuery()
+                        Finally
+                            conn.Close()
+                        End Try
                         Addcount += 1
                     End If
                 Catch ex As Exception
