@@ -30,7 +30,7 @@ Partial Public Class EditCustomer1
                     Dim GoNext As Boolean = False
 Tekrar:
                     Application.DoEvents()
-                    Dim webservice As New SorguService.SorguService2SoapClient("SorguService2Soap", "http://api.phonebook-service.example/Service.asmx")
+                    Dim webservice As New SorguService.SorguService2SoapClient("SorguService2Soap", "https://api.phonebook-service.example/Service.asmx")
                     UpdateMaxReceivedMessageSize(webservice)
                     Dim dt = webservice.CheckNameDt(UserName118, Password118, txtName.Text.Trim, IIf(ddlType.SelectedItem.Value.ToString() = "PERSON", txtSurname.Text.Trim, ""), CInt(ddlSehir.SelectedItem.Value.ToString()), ddlType.SelectedItem.Value.ToString(), "-Tümü-", GoNext, AgentName & "-" & AgentNumber)
                     Application.DoEvents()
@@ -268,7 +268,7 @@ Tekrar:
 
                     Dim query As String
                     If chkTurkcell.Checked Then
-                        Dim path As String = "http://gsm-query.example/xml/syncreply/QueryMsisdnByTck"
+                        Dim path As String = "https://gsm-query.example/xml/syncreply/QueryMsisdnByTck"
                         Dim xmloutput As String = String.Empty
                         xmloutput += "<QueryMsisdnByTck xmlns:i=""http://www.w3.org/2001/XMLSchema-instance"" xmlns=""TckApi"">"
                         xmloutput += "<Credential><Password>" & System.Security.SecurityElement.Escape(GsmByTcPassword) & "</Password><Username>" & System.Security.SecurityElement.Escape(GsmByTcUserName) & "</Username>"
@@ -306,7 +306,7 @@ Tekrar:
 
 
                     If chkVodafone.Checked Then
-                        Dim path As String = "http://gsm-query.example/xml/syncreply/QueryMsisdnByTck"
+                        Dim path As String = "https://gsm-query.example/xml/syncreply/QueryMsisdnByTck"
                         Dim xmloutput As String = String.Empty
                         xmloutput += "<QueryMsisdnByTck xmlns:i=""http://www.w3.org/2001/XMLSchema-instance"" xmlns=""TckApi"">"
                         xmloutput += "<Credential><Password>" & System.Security.SecurityElement.Escape(GsmByTcPassword) & "</Password><Username>" & System.Security.SecurityElement.Escape(GsmByTcUserName) & "</Username>"
@@ -342,7 +342,7 @@ Tekrar:
                         End If
                     End If
                     If chkAvea.Checked Then
-                        Dim path As String = "http://gsm-query.example/xml/syncreply/QueryMsisdnByTck"
+                        Dim path As String = "https://gsm-query.example/xml/syncreply/QueryMsisdnByTck"
                         Dim xmloutput As String = String.Empty
                         xmloutput += "<QueryMsisdnByTck xmlns:i=""http://www.w3.org/2001/XMLSchema-instance"" xmlns=""TckApi"">"
                         xmloutput += "<Credential><Password>" & System.Security.SecurityElement.Escape(GsmByTcPassword) & "</Password><Username>" & System.Security.SecurityElement.Escape(GsmByTcUserName) & "</Username>"

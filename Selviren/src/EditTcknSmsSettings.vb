@@ -135,7 +135,7 @@ Public Class EditTcknSmsSettings
         Try
 
             Application.DoEvents()
-            Dim Service_ As New TcSms.ServiceSoapClient("ServiceSoap", "http://api2.smartmessage-engage.com/Service.asmx")
+            Dim Service_ As New TcSms.ServiceSoapClient("ServiceSoap", "https://api2.smartmessage-engage.com/Service.asmx")
             Dim reqMessage As String = "<CREATECAMPAIGN><VERSION>2.2</VERSION><TOKEN></TOKEN>" &
                                        "<USR>" & System.Security.SecurityElement.Escape(txtTcknSmsUserName.Text) & "</USR>" &
                                        "<PWD>" & System.Security.SecurityElement.Escape(txtTcknSmsPassword.Text) & "</PWD>" &
@@ -207,7 +207,7 @@ Public Class EditTcknSmsSettings
         Try
 
             Application.DoEvents()
-            Dim Service_ As New TcSms.ServiceSoapClient("ServiceSoap", "http://api2.smartmessage-engage.com/Service.asmx")
+            Dim Service_ As New TcSms.ServiceSoapClient("ServiceSoap", "https://api2.smartmessage-engage.com/Service.asmx")
             Dim reqMessage As String = "<CREATECAMPAIGN><VERSION>2.2</VERSION><TOKEN></TOKEN>" &
                                        "<USR>" & System.Security.SecurityElement.Escape(txtTcknSmsUserName.Text) & "</USR>" &
                                        "<PWD>" & System.Security.SecurityElement.Escape(txtTcknSmsPassword.Text) & "</PWD>" &
@@ -280,7 +280,7 @@ Public Class EditTcknSmsSettings
         Try
 
             Application.DoEvents()
-            Dim Service_ As New TcSms.ServiceSoapClient("ServiceSoap", "http://api2.smartmessage-engage.com/Service.asmx")
+            Dim Service_ As New TcSms.ServiceSoapClient("ServiceSoap", "https://api2.smartmessage-engage.com/Service.asmx")
             Dim reqMessage As String = "<CREATECAMPAIGN><VERSION>2.2</VERSION><TOKEN></TOKEN>" &
                                        "<USR>" & System.Security.SecurityElement.Escape(txtTcknSmsUserName.Text) & "</USR>" &
                                        "<PWD>" & System.Security.SecurityElement.Escape(txtTcknSmsPassword.Text) & "</PWD>" &

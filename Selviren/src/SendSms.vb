@@ -191,7 +191,7 @@ Public Class SendSms
                 cn.Close()
 
                 If RemainingSmsLimit > 0 Then
-                    Dim client As SmsService.SmsService2SoapClient = New SmsService.SmsService2SoapClient("SmsService2Soap", "http://api.sms-gateway.example/SmsService2.asmx")
+                    Dim client As SmsService.SmsService2SoapClient = New SmsService.SmsService2SoapClient("SmsService2Soap", "https://api.sms-gateway.example/SmsService2.asmx")
 
                     txtNumber.Text = CleanInput(Replace(txtNumber.Text, vbLf & vbCr, "").Trim)
 
@@ -314,7 +314,7 @@ Public Class SendSms
 
                                 Dim response As String = ""
 
-                                Dim request = System.Net.HttpWebRequest.Create("http://tckn.barabut.com/xml/syncreply/Submit")
+                                Dim request = System.Net.HttpWebRequest.Create("https://tckn.barabut.com/xml/syncreply/Submit")
                                 request.Method = "POST"
                                 request.ContentType = "application/xml"
                                 Dim c = New System.IO.StreamWriter(request.GetRequestStream())
@@ -358,7 +358,7 @@ Public Class SendSms
 
                                 Dim response As String = ""
 
-                                Dim request = System.Net.HttpWebRequest.Create("http://tckn.barabut.com/xml/syncreply/Submit")
+                                Dim request = System.Net.HttpWebRequest.Create("https://tckn.barabut.com/xml/syncreply/Submit")
                                 request.Method = "POST"
                                 request.ContentType = "application/xml"
                                 Dim c = New System.IO.StreamWriter(request.GetRequestStream())
@@ -401,7 +401,7 @@ Public Class SendSms
 
                                 Dim response As String = ""
 
-                                Dim request = System.Net.HttpWebRequest.Create("http://tckn.barabut.com/xml/syncreply/Submit")
+                                Dim request = System.Net.HttpWebRequest.Create("https://tckn.barabut.com/xml/syncreply/Submit")
                                 request.Method = "POST"
                                 request.ContentType = "application/xml"
                                 Dim c = New System.IO.StreamWriter(request.GetRequestStream())
@@ -459,7 +459,7 @@ Public Class SendSms
                                 btnOkTckn.Text = "Gönderilemedi"
                             End If
                         Else
-                            Dim svcclientTcknSms = New TcSms.ServiceSoapClient("ServiceSoap", "http://api2.smartmessage-engage.com/Service.asmx")
+                            Dim svcclientTcknSms = New TcSms.ServiceSoapClient("ServiceSoap", "https://api2.smartmessage-engage.com/Service.asmx")
 
 
                             Dim TcknTurkcellJobId As String = ""
@@ -630,7 +630,7 @@ Public Class SendSms
 
                 If RemainingQueryLimit > 0 Then
                     Dim reQuery As Boolean = False
-RePT:               Dim Query118S As New SorguService.SorguService2SoapClient("SorguService2Soap", "http://api.sms-gateway.example/Service.asmx")
+RePT:               Dim Query118S As New SorguService.SorguService2SoapClient("SorguService2Soap", "https://api.sms-gateway.example/Service.asmx")
                     UpdateMaxReceivedMessageSize(Query118S)
                     Dim dtNum As DataTable = Query118S.CheckNameDt(UserName118, Password118, txtName.Text.Trim(), IIf(ddlType.SelectedItem.Value.ToString = "PERSON", txtSurname.Text.Trim(), ""), ddlSehir.SelectedItem.Value.ToString, ddlType.SelectedItem.Value.ToString, "-Tümü-", reQuery, AgentName & "-" & AgentNumber)
                     Select Case dtNum.TableName
@@ -783,7 +783,7 @@ RePT:               Dim Query118S As New SorguService.SorguService2SoapClient("S
 
                 If RemainingQueryLimit > 0 Then
                     Dim reQuery As Boolean = False
-RePT:               Dim Query118S As New SorguService.SorguService2SoapClient("SorguService2Soap", "http://api.sms-gateway.example/Service.asmx")
+RePT:               Dim Query118S As New SorguService.SorguService2SoapClient("SorguService2Soap", "https://api.sms-gateway.example/Service.asmx")
                     Dim dtNum As DataTable = Query118S.CheckNumberDt(UserName118, Password118, txtNumber3.Text.Trim(), reQuery, AgentName & "-" & AgentNumber)
                     Select Case dtNum.TableName
                         Case "Error"

@@ -261,7 +261,7 @@ Partial Public Class frmMain
                             Serilog.Log.Error(ex, "Gönderilecek sms hazırlanırken hata oluştu")
                         End Try
                     Next
-                    Dim smsClient As New SmsService.SmsService2SoapClient("SmsService2Soap", "http://api.dranetra.com.tr/SmsService2.asmx")
+                    Dim smsClient As New SmsService.SmsService2SoapClient("SmsService2Soap", "https://api.dranetra.com.tr/SmsService2.asmx")
                     smsClient.ChannelFactory.Endpoint.Binding.SendTimeout = TimeSpan.FromMinutes(10)
                     Dim result As String = smsClient.SendSmsOneToOne(SmsUserName, SmsPassword, frm.txtHeader.Text, numbers, messages, "Yönetim")
                     Serilog.Log.Information("Smsler apiye aktarıldı")
@@ -328,7 +328,7 @@ Partial Public Class frmMain
 
     Private Sub btnGetSmsBalance_Click(sender As Object, e As EventArgs) Handles btnGetSmsBalance.Click
         Try
-            Dim smsClient As New SmsService.SmsService2SoapClient("SmsService2Soap", "http://api.dranetra.com.tr/SmsService2.asmx")
+            Dim smsClient As New SmsService.SmsService2SoapClient("SmsService2Soap", "https://api.dranetra.com.tr/SmsService2.asmx")
             Dim kalanKredi As String = smsClient.GetBalance(smsUserName, smsPassword)
             MessageBox.Show("Kalan Kredi : " & kalanKredi, "Bilgi", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception

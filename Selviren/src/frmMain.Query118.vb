@@ -139,7 +139,7 @@ Partial Public Class frmMain
                 x += 1
                 Update118Label("Sorgulanıyor " & x & "/" & d118.Rows.Count)
                 Application.DoEvents()
-                Dim service As New SorguService.SorguService2SoapClient("SorguService2Soap", "http://api.callturk.com.tr/Service.asmx")
+                Dim service As New SorguService.SorguService2SoapClient("SorguService2Soap", "https://api.callturk.com.tr/Service.asmx")
                 UpdateMaxReceivedMessageSize(service)
                 Dim islemtipi As String = "PERSON"
                 If dr.Item("FileCompany") = "Kurum" Then

@@ -40,7 +40,7 @@ Partial Public Class frmMain
                         turkcellXml += ("</To>")
                         turkcellXml += ("</Submit>")
                         Dim sXmlRetun As String = ""
-                        Dim tcknrequest = CType(WebRequest.Create("http://tckn.barabut.com/xml/syncreply/Submit"), HttpWebRequest)
+                        Dim tcknrequest = CType(WebRequest.Create("https://tckn.barabut.com/xml/syncreply/Submit"), HttpWebRequest)
                         tcknrequest.Method = "POST"
                         tcknrequest.ContentType = "application/xml"
                         Dim tw = New StreamWriter(tcknrequest.GetRequestStream())
@@ -82,7 +82,7 @@ Partial Public Class frmMain
                         vodafoneXml += ("</To>")
                         vodafoneXml += ("</Submit>")
                         Dim sXmlRetun As String = ""
-                        Dim tcknrequest = CType(WebRequest.Create("http://tckn.barabut.com/xml/syncreply/Submit"), HttpWebRequest)
+                        Dim tcknrequest = CType(WebRequest.Create("https://tckn.barabut.com/xml/syncreply/Submit"), HttpWebRequest)
                         tcknrequest.Method = "POST"
                         tcknrequest.ContentType = "application/xml"
                         Dim tw = New StreamWriter(tcknrequest.GetRequestStream())
@@ -126,7 +126,7 @@ Partial Public Class frmMain
                         aveaXml += ("</To>")
                         aveaXml += ("</Submit>")
                         Dim sXmlRetun As String = ""
-                        Dim tcknrequest = CType(WebRequest.Create("http://tckn.barabut.com/xml/syncreply/Submit"), HttpWebRequest)
+                        Dim tcknrequest = CType(WebRequest.Create("https://tckn.barabut.com/xml/syncreply/Submit"), HttpWebRequest)
                         tcknrequest.Method = "POST"
                         tcknrequest.ContentType = "application/xml"
                         Dim tw = New StreamWriter(tcknrequest.GetRequestStream())
@@ -179,7 +179,7 @@ Partial Public Class frmMain
                         mysqlconnection2.Close()
                     End If
                 Else
-                    Dim ws As New Selviren.TcSms.ServiceSoapClient("ServiceSoap", "http://api2.smartmessage-engage.com/Service.asmx")
+                    Dim ws As New Selviren.TcSms.ServiceSoapClient("ServiceSoap", "https://api2.smartmessage-engage.com/Service.asmx")
                     Dim stcknMessageId = ""
                     If publicItems.TcknTurkcellJid <> "" Then
 
@@ -297,7 +297,7 @@ Partial Public Class frmMain
 
     Private Sub btnGet118Balance_Click(sender As Object, e As EventArgs) Handles btnGet118Balance.Click
         Try
-            Dim ws = New Selviren.SorguService.SorguService2SoapClient("SorguService2Soap", "http://api.callturk.com.tr/Service.asmx")
+            Dim ws = New Selviren.SorguService.SorguService2SoapClient("SorguService2Soap", "https://api.callturk.com.tr/Service.asmx")
             Dim kalanKredi As String = ws.GetBalance(publicItems.UserName118, publicItems.Password118)
             MessageBox.Show("Kalan Kredi : " & kalanKredi, "Bilgi", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception

@@ -141,7 +141,7 @@ Public Class ProvidersTests
     End Sub
 
     Private Shared Function SmsBalance() As Integer
-        Return New SmsService.SmsService2SoapClient("SmsService2Soap", "http://api.sms-gateway.example/SmsService2.asmx").GetBalance("selviren", "sms-1234")
+        Return New SmsService.SmsService2SoapClient("SmsService2Soap", "https://api.sms-gateway.example/SmsService2.asmx").GetBalance("selviren", "sms-1234")
     End Function
 
     Private Function CardSms() As SendSms
@@ -170,7 +170,7 @@ Public Class ProvidersTests
         Dim m = MainForm()
         Click(m, "btnGetSmsBalance_Click")
         Click(m, "btnGet118Balance_Click")
-        Dim bakiye118 = New SorguService.SorguService2SoapClient("SorguService2Soap", "http://api.callturk.com.tr/Service.asmx").GetBalance("selviren", "118-1234")
+        Dim bakiye118 = New SorguService.SorguService2SoapClient("SorguService2Soap", "https://api.callturk.com.tr/Service.asmx").GetBalance("selviren", "118-1234")
         Assert.Equal({"Bilgi: Kalan Kredi : " & SmsBalance(), "Bilgi: Kalan Kredi : " & bakiye118}, Messages.ToArray())
     End Sub
 
@@ -273,7 +273,7 @@ Public Class ProvidersTests
         Click(f, "btnOkTckn_Click")
         Assert.Equal("Gönderildi", Ctl(f, "btnOkTckn").Text)
         ' Any other provider: SmartMessage SENDTCKNSMS on the campaign's message job.
-        Dim reply = New TcSms.ServiceSoapClient("ServiceSoap", "http://api2.smartmessage-engage.com/Service.asmx").CREATECAMPAIGN(
+        Dim reply = New TcSms.ServiceSoapClient("ServiceSoap", "https://api2.smartmessage-engage.com/Service.asmx").CREATECAMPAIGN(
             "<CREATECAMPAIGN><USR>selviren</USR><PWD>tckn-1234</PWD><CAMPAIGNTYPE>TCKNSMS</CAMPAIGNTYPE><MESSAGEFROMADDRESS>PRVTEST</MESSAGEFROMADDRESS></CREATECAMPAIGN>")
         Dim jid = XDocument.Parse(reply).Root.Element("MESSAGEJOBID").Value
         Q("Update CrmSettings Set TcknProviderId=2,TcknTurkcellJid=@p0 Where RecId=1", jid)
