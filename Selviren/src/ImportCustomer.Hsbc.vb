@@ -308,25 +308,18 @@ Partial Public Class ImportCustomer
                             ' MotherName is always NULL on insert, even when an address row
                             ' matches.
                             addNewCustomer.Parameters.AddWithValue("@MotherName", DBNull.Value)
-
-                            addNewCustomer.Parameters.AddWithValue("@Phone0", Phone0)
-                            addNewCustomer.Parameters.AddWithValue("@Phone1", Phone1)
-                            addNewCustomer.Parameters.AddWithValue("@Phone2", Phone2)
-                            addNewCustomer.Parameters.AddWithValue("@Phone3", DBNull.Value)
-                            addNewCustomer.Parameters.AddWithValue("@Phone4", DBNull.Value)
-                            addNewCustomer.Parameters.AddWithValue("@Phone5", DBNull.Value)
                         Else
                             addNewCustomer.Parameters.AddWithValue("@TcNo", DBNull.Value)
                             addNewCustomer.Parameters.AddWithValue("@BirthDate", DBNull.Value)
                             addNewCustomer.Parameters.AddWithValue("@FatherName", DBNull.Value)
                             addNewCustomer.Parameters.AddWithValue("@MotherName", DBNull.Value)
-                            addNewCustomer.Parameters.AddWithValue("@Phone0", Phone0)
-                            addNewCustomer.Parameters.AddWithValue("@Phone1", Phone1)
-                            addNewCustomer.Parameters.AddWithValue("@Phone2", Phone2)
-                            addNewCustomer.Parameters.AddWithValue("@Phone3", DBNull.Value)
-                            addNewCustomer.Parameters.AddWithValue("@Phone4", DBNull.Value)
-                            addNewCustomer.Parameters.AddWithValue("@Phone5", DBNull.Value)
                         End If
+                        addNewCustomer.Parameters.AddWithValue("@Phone0", Phone0)
+                        addNewCustomer.Parameters.AddWithValue("@Phone1", Phone1)
+                        addNewCustomer.Parameters.AddWithValue("@Phone2", Phone2)
+                        addNewCustomer.Parameters.AddWithValue("@Phone3", DBNull.Value)
+                        addNewCustomer.Parameters.AddWithValue("@Phone4", DBNull.Value)
+                        addNewCustomer.Parameters.AddWithValue("@Phone5", DBNull.Value)
                         ' Phones come first, then one "Adresi,İlçe,İl" line per address row, all
                         ' separated by line breaks. Phones A and B with address X give A, B and X
                         ' on three lines. With no address rows and no phones, the note is a single
