@@ -122,6 +122,7 @@ Partial Public Class frmMain
                     Dim response As HttpWebResponse = request.GetResponse()
                     Dim reader As New StreamReader(response.GetResponseStream())
                     pResult = reader.ReadToEnd()
+                    response.Close()
 
                     ' The default and i namespace declarations are removed so the unqualified
                     ' XPath below can match. Without this, //Status/Description finds nothing.
@@ -182,6 +183,7 @@ Partial Public Class frmMain
                     Dim response As HttpWebResponse = request.GetResponse()
                     Dim reader As New StreamReader(response.GetResponseStream())
                     pResult = reader.ReadToEnd()
+                    response.Close()
 
                     pResult = pResult.Replace(" xmlns:i=""http://www.w3.org/2001/XMLSchema-instance"" xmlns=""TckApi""", "")
                     pResult = pResult.Replace("i:", "")
@@ -227,6 +229,7 @@ Partial Public Class frmMain
                     Dim response As HttpWebResponse = request.GetResponse()
                     Dim reader As New StreamReader(response.GetResponseStream())
                     pResult = reader.ReadToEnd()
+                    response.Close()
 
                     pResult = pResult.Replace(" xmlns:i=""http://www.w3.org/2001/XMLSchema-instance"" xmlns=""TckApi""", "")
                     pResult = pResult.Replace("i:", "")

@@ -22,6 +22,8 @@ Partial Public Class frmMain
                 If publicItems.TcknProviderId = 1 Then
                     ' BARABUT OLAN YENİİİİ SERVİSİİİİİ.
                     Dim stcknMessageTurkcell = ""
+                    ' A later operator out of credit still lets the note below record what was sent.
+                    Dim krediBitti As Boolean = False
                     If publicItems.TcknTurkcellHeader <> "" Then
 
                         Dim turkcellXml As String = String.Empty
@@ -50,6 +52,7 @@ Partial Public Class frmMain
                         Dim tresponse As HttpWebResponse = CType(tcknrequest.GetResponse(), HttpWebResponse)
                         Dim tr = New StreamReader(tresponse.GetResponseStream())
                         sXmlRetun += tr.ReadToEnd()
+                        tresponse.Close()
                         sXmlRetun = sXmlRetun.Replace(" xmlns:i=""http://www.w3.org/2001/XMLSchema-instance"" xmlns=""TckApi""", "")
                         Dim TXmlRetunXmlDocument As New XmlDocument()
                         TXmlRetunXmlDocument.InnerXml = sXmlRetun
@@ -92,6 +95,7 @@ Partial Public Class frmMain
                         Dim tresponse As HttpWebResponse = CType(tcknrequest.GetResponse(), HttpWebResponse)
                         Dim tr = New StreamReader(tresponse.GetResponseStream())
                         sXmlRetun += tr.ReadToEnd()
+                        tresponse.Close()
                         sXmlRetun = sXmlRetun.Replace(" xmlns:i=""http://www.w3.org/2001/XMLSchema-instance"" xmlns=""TckApi""", "")
                         Dim TXmlRetunXmlDocument As New XmlDocument()
                         TXmlRetunXmlDocument.InnerXml = sXmlRetun
@@ -102,13 +106,13 @@ Partial Public Class frmMain
 
                             If tXmlRetunStatusNode.InnerText.Contains("Payment Required") Then
                                 UpdateTcknLabel("Yetersiz Kredi.")
-                                Exit Sub
+                                krediBitti = True
                             End If
                         End If
                     End If
 
                     Dim stcknMessageAvea = ""
-                    If publicItems.TcknAveaHeader <> "" Then
+                    If publicItems.TcknAveaHeader <> "" AndAlso Not krediBitti Then
 
                         Dim aveaXml As String = String.Empty
                         aveaXml += ("<Submit xmlns:i=""http://www.w3.org/2001/XMLSchema-instance"" xmlns=""TckApi"">")
@@ -136,6 +140,7 @@ Partial Public Class frmMain
                         Dim tresponse As HttpWebResponse = CType(tcknrequest.GetResponse(), HttpWebResponse)
                         Dim tr = New StreamReader(tresponse.GetResponseStream())
                         sXmlRetun += tr.ReadToEnd()
+                        tresponse.Close()
                         sXmlRetun = sXmlRetun.Replace(" xmlns:i=""http://www.w3.org/2001/XMLSchema-instance"" xmlns=""TckApi""", "")
                         Dim TXmlRetunXmlDocument As New XmlDocument()
                         TXmlRetunXmlDocument.InnerXml = sXmlRetun
@@ -146,7 +151,7 @@ Partial Public Class frmMain
 
                             If tXmlRetunStatusNode.InnerText.Contains("Payment Required") Then
                                 UpdateTcknLabel("Yetersiz Kredi.")
-                                Exit Sub
+                                krediBitti = True
                             End If
                         End If
                     End If
@@ -178,6 +183,7 @@ Partial Public Class frmMain
                         updateDateCmd.ExecuteNonQuery()
                         mysqlconnection2.Close()
                     End If
+                    If krediBitti Then Exit Sub
                 Else
                     Dim ws As New Selviren.TcSms.ServiceSoapClient("ServiceSoap", "https://api2.smartmessage-engage.com/Service.asmx")
                     Dim stcknMessageId = ""
