@@ -126,6 +126,8 @@ Tekrar:
             Else
                 MessageBox.Show(ex.ToString(), "Hata")
             End If
+        Finally
+            btnOkIsimden118Sorgula.Enabled = True
         End Try
     End Sub
 
@@ -289,6 +291,7 @@ Tekrar:
                         Dim response As System.Net.HttpWebResponse = request.GetResponse()
                         Dim sr As New StreamReader(response.GetResponseStream())
                         resp = sr.ReadToEnd()
+                        response.Close()
                         resp = resp.Replace(" xmlns:i=""http://www.w3.org/2001/XMLSchema-instance"" xmlns=""TckApi""", "").Replace("i:", "")
                         Dim xmlDoc As Xml.XmlDocument = New Xml.XmlDocument With {
                             .InnerXml = resp
@@ -327,6 +330,7 @@ Tekrar:
                         Dim response As System.Net.HttpWebResponse = request.GetResponse()
                         Dim sr As New StreamReader(response.GetResponseStream())
                         resp = sr.ReadToEnd()
+                        response.Close()
                         resp = resp.Replace(" xmlns:i=""http://www.w3.org/2001/XMLSchema-instance"" xmlns=""TckApi""", "").Replace("i:", "")
                         Dim xmlDoc As Xml.XmlDocument = New Xml.XmlDocument With {
                             .InnerXml = resp
@@ -363,6 +367,7 @@ Tekrar:
                         Dim response As System.Net.HttpWebResponse = request.GetResponse()
                         Dim sr As New StreamReader(response.GetResponseStream())
                         resp = sr.ReadToEnd()
+                        response.Close()
                         resp = resp.Replace(" xmlns:i=""http://www.w3.org/2001/XMLSchema-instance"" xmlns=""TckApi""", "").Replace("i:", "")
                         Dim xmlDoc As Xml.XmlDocument = New Xml.XmlDocument With {
                             .InnerXml = resp
@@ -419,6 +424,8 @@ Tekrar:
             Else
                 MessageBox.Show(ex.ToString(), "Hata")
             End If
+        Finally
+            btnOkTcKndenGsmSorgula.Enabled = True
         End Try
     End Sub
 

@@ -372,6 +372,14 @@ Public Class ProvidersTests
         Assert.Equal("3 Sonuç Bulundu 3 Kayıt Eklendi", Ctl(f, "lblResult3").Text)
         Assert.Equal("Turkcell,Vodafone,Vodafone", V("Select Group_Concat(Operator Order By Operator) From CustomersGsmByTc Where CustomerId=@p0", RecId))
         Assert.Equal("1", V("Select GsmByTcknCount From CrmUsers Where UserId=@p0", Agent))
+
+        ' With the daily limits used up both queries are refused, and their buttons stay usable.
+        Q("Update CrmUsers Set QueryLimit=QueryCount,GsmByTcknLimit=GsmByTcknCount Where UserId=@p0", Agent)
+        Messages.Clear()
+        Click(f, "btnOk2_Click")
+        Click(f, "btnOk3_Click")
+        Assert.Equal({"Hata: Günük Sorgulama Limitini Aştınız.", "Hata: Günük Sorgulama Limitini Aştınız."}, Messages.ToArray())
+        Assert.True(Ctl(f, "btnOkIsimden118Sorgula").Enabled And Ctl(f, "btnOkTcKndenGsmSorgula").Enabled)
     End Sub
 
     <Fact>
