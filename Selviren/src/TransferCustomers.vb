@@ -97,10 +97,11 @@ Public Class TransferCustomers
                     ' opened again.
                     btnOk.Enabled = False
                     btnCancel.Enabled = False
+                    Dim hataliKayit As Integer = 0
                     ' Row handles 0 to RowCount-1 are only the rows the active filter leaves on
                     ' screen, so files hidden by the filter keep their institution.
                     For index = 0 To dgvCustomers.RowCount - 1
-                        ' A failing update for one row is swallowed and the loop goes on. The
+                        ' A failing update for one row is counted and the loop goes on. The
                         ' progress counter still advances for that row.
                         Try
 
@@ -113,11 +114,12 @@ Public Class TransferCustomers
                             cmd.ExecuteNonQuery()
                             cmd.Connection.Close()
                         Catch ex As Exception
-
+                            hataliKayit += 1
                         End Try
                         ' For example "Transfer Ediliyor : 3/120" after the third row.
                         lblInfo.Text = "Transfer Ediliyor : " & index + 1 & "/" & dgvCustomers.RowCount
                     Next
+                    If hataliKayit > 0 Then MessageBox.Show("Transfer edilemeyen kayıt : " & hataliKayit, "Hata", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     btnCancel.Enabled = True
                 End If
 

@@ -503,18 +503,29 @@ Public Class CustomerTests
         Dim target = GroupName & "-b"
         Dim targetId = Sql("Insert Into `Groups`(GroupName) Values(@p0); Select LAST_INSERT_ID()", target)
         Dim frm = Main("Tab10")
+        Dim failed As Func(Of String) = Nothing
         OnNextDialog(Sub(f)
                          Dim t = CType(f, TransferCustomers)
                          t.dgvCustomers.ActiveFilterString = "[GroupName] = '" & GroupName & "' And [FileNo] <> 'CT3'"
                          t.ddlGroup.SelectedItem = t.ddlGroup.Properties.Items.Cast(Of Object).Single(Function(i) i.ToString = target)
-                         OnNextMessage(DialogResult.Yes)
+                         OnNextDialog(Sub(box)
+                                          box.DialogResult = DialogResult.Yes
+                                          failed = OnNextMessage(DialogResult.OK)
+                                      End Sub)
                          t.btnOk.PerformClick()
                          Assert.Equal("Transfer Ediliyor : 2/2", t.lblInfo.Text)
                          t.btnCancel.PerformClick()
                      End Sub)
-        frm.btnTransferGroup.PerformClick()
-        Assert.Equal(targetId & "," & targetId & "," & GroupId, Sql("Select Group_Concat(GroupId Order By FileNo) From Customers Where RecId In (@p0,@p1,@p2)", C1, C2, C3))
-        Assert.Equal(2L, Rows(Grid(frm, "dgGroups")).Single(Function(r) r("GroupName").ToString = target)("GroupCount"))
+        ' The second file's update fails (as on a dropped connection); it keeps its group and is reported.
+        Sql("Create Trigger TransferFails Before Update On Customers For Each Row Begin If NEW.RecId = " & C2 & " Then Signal SqlState '45000'; End If; End")
+        Try
+            frm.btnTransferGroup.PerformClick()
+        Finally
+            Sql("Drop Trigger TransferFails")
+        End Try
+        Assert.Equal("Transfer edilemeyen kayıt : 1", failed())
+        Assert.Equal(targetId & "," & GroupId & "," & GroupId, Sql("Select Group_Concat(GroupId Order By FileNo) From Customers Where RecId In (@p0,@p1,@p2)", C1, C2, C3))
+        Assert.Equal(1L, Rows(Grid(frm, "dgGroups")).Single(Function(r) r("GroupName").ToString = target)("GroupCount"))
         frm.Hide()
     End Sub
 
