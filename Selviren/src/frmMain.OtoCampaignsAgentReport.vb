@@ -67,7 +67,8 @@ Partial Public Class frmMain
                     MessageBox.Show("Sadece tamamlanan kampanyaları silebilirsiniz.", "Hata", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 End If
             Catch ex As Exception
-
+                MessageBox.Show(ex.ToString, "Mesaj")
+                FillOtoCalls()
             End Try
         End If
     End Sub

@@ -299,5 +299,14 @@ Public Class CampaignTests
         Next
         Dim ask = "Onay: Bu kaydı silmek istediğinize eminmisiniz ?", refuse = "Hata: Sadece tamamlanan kampanyaları silebilirsiniz."
         Assert.Equal({ask, ask, refuse, ask, ask, refuse}, Messages.ToArray())
+        ' A delete the database refuses is reported, not dropped.
+        Q("Insert Into OCampains(UserId,Status,CampainName,StartDate,EndDate) Values(@p0,2,'Silinecek',CURDATE(),CURDATE())", Agent)
+        Sql("Create Trigger CampaignDeleteFails Before Delete On OCampains For Each Row Signal SqlState '45000' Set Message_Text = 'silinemez'")
+        Try
+            GridButton(main, "btnDeleteOto_ButtonClick", Sql("Select Max(OCampainId) From OCampains Where UserId=@p0", Agent))
+        Finally
+            Sql("Drop Trigger CampaignDeleteFails")
+        End Try
+        Assert.Contains("silinemez", Messages.Last())
     End Sub
 End Class
