@@ -133,6 +133,9 @@ Partial Public Class EditExtension
                     Dim newid As Integer = cmd.ExecuteScalar
                     cs.Close()
                     Log.Information("Dahili düzenlendi : " & txtExtension.Text.Trim & newid)
+                Else
+                    MessageBox.Show("Dahili santrale kaydedilemedi : " & pbxReply, "Hata", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Exit Sub
                 End If
                 DialogResult = DialogResult.OK
                 Me.Close()
@@ -202,6 +205,9 @@ Partial Public Class EditExtension
                     Dim newid As Integer = cmd.ExecuteScalar
                     cs.Close()
                     Log.Information("Dahili Eklendi : " & txtExtension.Text.Trim & newid)
+                Else
+                    MessageBox.Show("Dahili santrale kaydedilemedi : " & pbxReply, "Hata", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Exit Sub
                 End If
                 DialogResult = DialogResult.OK
                 Me.Close()

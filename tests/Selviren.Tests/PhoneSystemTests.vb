@@ -43,6 +43,16 @@ Public Class PhoneSystemTests
             Assert.Equal(parola & "|0,", Sql("SELECT CONCAT(Password,'|',AdminTabs) FROM phonebook.CrmUsers WHERE UserId=7851"))
         End Using
 
+        ' Santralde zaten olan numara orada reddedilir: form bunu söyler ve açık kalır.
+        Using frm As New EditExtension()
+            frm.Show()
+            Ctl(frm, "txtExtension").Text = "7851"
+            Dim mesaj = OnNextMessage(DialogResult.OK)
+            Click(frm, "btnOk_Click")
+            Assert.Equal("Dahili santrale kaydedilemedi : error: extension 7851 already exists", mesaj())
+            Assert.NotEqual(DialogResult.OK, frm.DialogResult)
+        End Using
+
         ' Düzenleme: form kaydı yükler; ad, kayıt ayarı ve yönlendirme değişir.
         Using frm As New EditExtension()
             frm.extension = "7851"
