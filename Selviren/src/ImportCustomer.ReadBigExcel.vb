@@ -38,7 +38,7 @@ Partial Public Class ImportCustomer
                 If FirstRowCellColumn <> "" Then
                     Dim HeaderFound As Boolean = False
                     For i = 1 To 99
-                        For Each cell In ws.Cells(i, ws.Dimension.Start.Column, 1, ws.Dimension.[End].Column)
+                        For Each cell In ws.Cells(i, ws.Dimension.Start.Column, i, ws.Dimension.[End].Column)
                             Try
                                 ' Option Compare Text makes this comparison case-insensitive. The
                                 ' search stops at the first matching cell; if no row up to 99

@@ -122,10 +122,9 @@ Partial Public Class ImportPayment
                 Dim sheet As ExcelWorksheet = p.Workbook.Worksheets.First
                 wf.lblmsg.Text = "Kolonlar Okunuyor..."
 
-                ' Header names come from this range; with the default StartRow of 1 it is row 1
-                ' from column 1 to the last used column. A blank header cell gets a generated
-                ' column name.
-                For Each headerCell As ExcelRangeBase In sheet.Cells(StartRow, StartRow, 1, sheet.Dimension.End.Column)
+                ' Header names come from row StartRow, from column 1 to the last used column. A
+                ' blank header cell gets a generated column name.
+                For Each headerCell As ExcelRangeBase In sheet.Cells(StartRow, 1, StartRow, sheet.Dimension.End.Column)
                     Try
                         ' The match is a substring test on the whole DecimalColumns string, so
                         ' with "Tutar,Faiz" a header "Tut" is also typed Decimal.
