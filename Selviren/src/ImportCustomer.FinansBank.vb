@@ -235,12 +235,12 @@ Sonra:
 
     Private Sub txtFilePath1Yts6_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtFilePath1Tfs.ButtonClick, txtFilePath1Yts6.ButtonClick
         If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            txtFilePath1Tfs.Text = OpenFileDialog1.FileName
+            sender.Text = OpenFileDialog1.FileName
         End If
     End Sub
     Private Sub txtFilePath2Yts6_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtFilePath2Tfs.ButtonClick, txtFilePath2Yts6.ButtonClick
         If OpenFileDialog2.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            txtFilePath2Tfs.Text = OpenFileDialog2.FileName
+            sender.Text = OpenFileDialog2.FileName
         End If
     End Sub
 
