@@ -144,8 +144,11 @@ Partial Public Class ImportPayment
                                     BCommand.Parameters.AddWithValue("@RecId", PromiseId)
                                     BCommand.Parameters.AddWithValue("@PayedValue", ChkNullToNumber(rw("Tahsilat Tutarı"), 0))
                                     BConn.Open()
-                                    BCommand.ExecuteScalar()
-                                    BConn.Close()
+                                    Try
+                                        BCommand.ExecuteScalar()
+                                    Finally
+                                        BConn.Close()
+                                    End Try
                                     Updated += 1
                                     ' Jumping here skips the insert below, so a row that matched
                                     ' an open promise never adds another promise.
@@ -177,8 +180,11 @@ Partial Public Class ImportPayment
 								BCommand.Parameters.AddWithValue("@PayedValue", ChkNullToNumber(rw("Tahsilat Tutarı"), 0))
 								BCommand.Parameters.AddWithValue("@AgentNumber", customerAgent)
 								BConn.Open()
-								BCommand.ExecuteScalar()
-								BConn.Close()
+								Try
+									BCommand.ExecuteScalar()
+								Finally
+									BConn.Close()
+								End Try
 								Added += 1
 								GoTo NextRow
                             Catch exb As Exception
