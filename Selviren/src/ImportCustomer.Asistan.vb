@@ -129,8 +129,11 @@ Partial Public Class ImportCustomer
                             sqlCommand.Parameters.AddWithValue("@RecId", recordId)
                             Log.Information("Not Siliniyor içeri aktarırken {CustomerId} : ", recordId)
                             sqlConnection.Open()
-                            sqlCommand.ExecuteNonQuery()
-                            sqlConnection.Close()
+                            Try
+                                sqlCommand.ExecuteNonQuery()
+                            Finally
+                                sqlConnection.Close()
+                            End Try
                             Log.Information("Not Silindi içeri aktarırken {CustomerId} : ", recordId)
                             DeletedRow += 1
                         End If
@@ -320,8 +323,11 @@ Partial Public Class ImportCustomer
 
                         sqlCommand.Parameters.AddWithValue("@RecId", recordId)
                         sqlConnection.Open()
-                        sqlCommand.ExecuteNonQuery()
-                        sqlConnection.Close()
+                        Try
+                            sqlCommand.ExecuteNonQuery()
+                        Finally
+                            sqlConnection.Close()
+                        End Try
                         ' insert note
                         commandText = "INSERT INTO CustomerNotes(CustomerId,Agent,AgentNumber,Note,NoteType) Values(@CustomerId,@Agent,@AgentNumber,@Note,@NoteType);"
                         ' Only updated records get this note, with NoteType 2; inserts and deletes
@@ -336,8 +342,11 @@ Partial Public Class ImportCustomer
                         sqlCommand.Parameters.AddWithValue("@NoteType", 2)
                         Log.Information("Not Ekleniyor içeri aktarırken {CustomerId} : {Agent} : {AgentNumber} : {Note} : {NoteType}", recordId, publicitems.AgentName, publicitems.AgentNumber, "Güncelleme : Excel Toplu Güncelleme", 2)
                         sqlConnection.Open()
-                        sqlCommand.ExecuteNonQuery()
-                        sqlConnection.Close()
+                        Try
+                            sqlCommand.ExecuteNonQuery()
+                        Finally
+                            sqlConnection.Close()
+                        End Try
                         Log.Information("Not Eklendi içeri aktarırken {CustomerId} : {Agent} : {AgentNumber} : {Note} : {NoteType}", recordId, publicitems.AgentName, publicitems.AgentNumber, "Güncelleme : Excel Toplu Güncelleme", 2)
                         UpdatedRow += 1
                     Else
@@ -407,8 +416,11 @@ Partial Public Class ImportCustomer
                         sqlCommand.Parameters.AddWithValue("@Note", publicitems.ChkNothingString(rw("Not"), DBNull.Value))
 
                         sqlConnection.Open()
-                        sqlCommand.ExecuteNonQuery()
-                        sqlConnection.Close()
+                        Try
+                            sqlCommand.ExecuteNonQuery()
+                        Finally
+                            sqlConnection.Close()
+                        End Try
                         InsertedRow += 1
                     End If
 ' GoTo Devam jumps here to finish a row early, and the summary label below still updates for that

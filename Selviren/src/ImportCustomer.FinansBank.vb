@@ -119,8 +119,11 @@ Partial Public Class ImportCustomer
                         cmd.Parameters.AddWithValue("@EsasNo", ChkNothing(dr("icra_dosya_nosu"), ""))
                         cmd.Parameters.AddWithValue("@RecId", kyt_recid)
                         con.Open()
-                        cmd.ExecuteNonQuery()
-                        con.Close()
+                        Try
+                            cmd.ExecuteNonQuery()
+                        Finally
+                            con.Close()
+                        End Try
                         ' Every update leaves a type-2 note on the customer, so re-importing the
                         ' same sheet adds one note per known file each time.
                         Dim notequery As String = "INSERT INTO CustomerNotes(CustomerId,Agent,AgentNumber,Note,NoteType) Values(@CustomerId,@Agent,@AgentNumber,@Note,@NoteType);"
@@ -132,8 +135,11 @@ Partial Public Class ImportCustomer
                         notecmd.Parameters.AddWithValue("@NoteType", 2)
                         Log.Information("btnOkYts5_Click not ekleniyor CustomerId : {CustomerId} Agent : {Agent} AgentNumber : {AgentNumber} Note : {Note} NoteType : {NoteType}", kyt_recid, AgentName, AgentNumber, "Güncelleme : Excel Toplu Güncelleme", 2)
                         con.Open()
-                        notecmd.ExecuteNonQuery()
-                        con.Close()
+                        Try
+                            notecmd.ExecuteNonQuery()
+                        Finally
+                            con.Close()
+                        End Try
                         Log.Information("btnOkYts5_Click not eklendi CustomerId : {CustomerId} Agent : {Agent} AgentNumber : {AgentNumber} Note : {Note} NoteType : {NoteType}", kyt_recid, AgentName, AgentNumber, "Güncelleme : Excel Toplu Güncelleme", 2)
                         record_updated = record_updated + 1
                     Else
@@ -196,8 +202,11 @@ Partial Public Class ImportCustomer
                         ' New files start with agent "0".
                         cmd.Parameters.AddWithValue("@Agent", "0")
                         con.Open()
-                        cmd.ExecuteNonQuery()
-                        con.Close()
+                        Try
+                            cmd.ExecuteNonQuery()
+                        Finally
+                            con.Close()
+                        End Try
                         record = record + 1
                     End If
                 Catch ex As Exception
