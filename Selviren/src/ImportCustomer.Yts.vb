@@ -9,8 +9,8 @@ Partial Public Class ImportCustomer
     Inherits DevExpress.XtraEditors.XtraForm
 
     ''' <summary>
-    ''' Checks only that every expected column name exists, not its position. It stops at the first
-    ''' missing column and shows its name.
+    ''' Checks that every expected column name stands at its position in the list, as the rows are
+    ''' read by position. It stops at the first missing or misplaced column and shows its name.
     ''' </summary>
     Private Function IsExcelFormatOkYts(dt As DataTable) As Boolean
         Try
@@ -26,8 +26,8 @@ Partial Public Class ImportCustomer
             }
 
             For Each colName In requiredColumns
-                If dt.Columns(colName) Is Nothing Then
-                    MessageBox.Show($"Dosya formatı geçersiz. '{colName}' kolonu bulunamadı. Lütfen dosya formatını kontrol ediniz.",
+                If dt.Columns(colName) Is Nothing OrElse dt.Columns(colName).Ordinal <> requiredColumns.IndexOf(colName) Then
+                    MessageBox.Show($"Dosya formatı geçersiz. '{colName}' kolonu yerinde bulunamadı. Lütfen dosya formatını kontrol ediniz.",
                                   "Hata",
                                   MessageBoxButtons.OK,
                                   MessageBoxIcon.Error)

@@ -211,9 +211,16 @@ Public Class ImportTests
     Sub YtsAgis()
         Dim frm = New ImportCustomer
         Form(frm.XtraTabPage2, frm)
-        frm.txtFilePathYts.Text = Xlsx("yts", "servis_dosya_id|kurum_id|bakiye_toplam_alacak|uyap_icra_dairesi_kodu|uyap_icra_dairesi_adi|icra_dosya_nosu|takip_talebi_id|idari_takip_id|dosya_atama_tarihi|dayanak_referans_listesi|dayanak_tip_listesi|dosya_kapama_tarihi|dosya_kapama_tipi|borclu_yts_id|borclu_tckn_no|borclu_kurum_musteri_nosu|borclu_adi_veya_unvani|borclu_soyadi|borclu_dogum_yeri|borclu_dogum_tarihi|borclu_baba_adi|borclu_ana_adi|borclu_telefon_listesi|borclu_adresi|borclu_il_adi|borclu_ilce_adi|muteselsil_borclu_bilgileri|islem_birim_adi|islem_birim_atama_tarihi|islem_aktor_adi|islem_notu",
+        Dim headers = "servis_dosya_id|kurum_id|bakiye_toplam_alacak|uyap_icra_dairesi_kodu|uyap_icra_dairesi_adi|icra_dosya_nosu|takip_talebi_id|idari_takip_id|dosya_atama_tarihi|dayanak_referans_listesi|dayanak_tip_listesi|dosya_kapama_tarihi|dosya_kapama_tipi|borclu_yts_id|borclu_tckn_no|borclu_kurum_musteri_nosu|borclu_adi_veya_unvani|borclu_soyadi|borclu_dogum_yeri|borclu_dogum_tarihi|borclu_baba_adi|borclu_ana_adi|borclu_telefon_listesi|borclu_adresi|borclu_il_adi|borclu_ilce_adi|muteselsil_borclu_bilgileri|islem_birim_adi|islem_birim_atama_tarihi|islem_aktor_adi|islem_notu"
+        frm.txtFilePathYts.Text = Xlsx("yts", headers,
             {"servis_dosya_id=N1;kurum_id=7;bakiye_toplam_alacak=100;borclu_adi_veya_unvani=Ali;borclu_soyadi=Veli;borclu_telefon_listesi=05321112233,05331112233", "servis_dosya_id=E1;kurum_id=7;bakiye_toplam_alacak=500", "kurum_id=7"})
         Kurum(frm.ddlGroupYts)
+        ' The rows are read by position, so the same columns in another order are refused before any row.
+        Dim yts = frm.txtFilePathYts.Text
+        frm.txtFilePathYts.Text = Xlsx("yts-order", headers.Replace("kurum_id|bakiye_toplam_alacak", "bakiye_toplam_alacak|kurum_id"), {"servis_dosya_id=N1;kurum_id=7;bakiye_toplam_alacak=100"})
+        Assert.Equal({"Dosya formatı geçersiz. 'kurum_id' kolonu yerinde bulunamadı. Lütfen dosya formatını kontrol ediniz."}, Press(frm.btnOkYts))
+        Assert.Equal(1L, Sql("Select Count(*) From Customers Where GroupId=@p0", GroupId))
+        frm.txtFilePathYts.Text = yts
         Imported(Press(frm.btnOkYts), frm.lnkErrorsyts, "Total", 500)
         Assert.Equal("05331112233", Sql("Select Phone1 From Customers Where GroupId=@p0 And FileNo='N1'", GroupId))
         frm.Close()
