@@ -154,12 +154,17 @@ Partial Public Class frmMain
                                     Select Case e.Disposition
                                         Case "ANSWERED"
                                             If e.Destination.Length < 5 Then
-                                                Dim callerId As String = ""
-                                                callerId = e.DestinationChannel.Split("@")(0).Replace("Local/", "")
-                                                If Not IsNumeric(callerId) Then
-                                                    callerId = e.DestinationChannel.Split("-")(0).Replace("SIP/", "")
+                                                Dim callerId As String = e.Destination
+                                                ' As on the automatic trunk, an answer without a destination channel is stored as failed.
+                                                If Not e.DestinationChannel Is Nothing Then
+                                                    callerId = e.DestinationChannel.Split("@")(0).Replace("Local/", "")
+                                                    If Not IsNumeric(callerId) Then
+                                                        callerId = e.DestinationChannel.Split("-")(0).Replace("SIP/", "")
+                                                    End If
+                                                    UpdateOtoRecord(dialerType, CInt(campainList), CInt(recId), "Başarılı", e.BillableSeconds, callerId)
+                                                Else
+                                                    UpdateOtoRecord(dialerType, CInt(campainList), CInt(recId), "Başarısız", e.BillableSeconds, callerId)
                                                 End If
-                                                UpdateOtoRecord(dialerType, CInt(campainList), CInt(recId), "Başarılı", e.BillableSeconds, callerId)
                                                 ResetODialer(campainId, recId)
                                             End If
                                         Case "NO ANSWER"

@@ -260,6 +260,29 @@ Public Class CampaignTests
     End Sub
 
     <Fact>
+    Public Sub OtoCdr_OtherTrunk_AnswerWithoutDestinationChannelIsStoredAndFreesTheDial()
+        ' Another trunk than "Otomatik" takes each CDR as it comes; an answer that names no destination
+        ' channel is stored as failed with its seconds, as on the automatic trunk, and its dial is free again.
+        Q("Insert Into OCampains(UserId,Status,CampainName,Trunk,StartDate,EndDate) Values(@p0,1,'Cdr Oto','SIP/hat',CURDATE(),CURDATE())", Agent)
+        Dim id As Integer = Q("Select OCampainId From OCampains Where UserId=@p0", Agent).Rows(0)(0)
+        Q("Insert Into OCampainItems(OCampainId,FileNo) Values(@p0,'CMPT1')", id)
+        Dim item As Integer = Q("Select OCampainItemId From OCampainItems Where OCampainId=@p0", id).Rows(0)(0)
+        Dim dialer As New oDialer With {.CampainId = id, .Trunk = "SIP/hat"}
+        dialer.Dials.Add(New oDial With {.TrackId = item, .DialStatus = "Aranıyor"})
+        Dim main As Object = Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(frmMain))
+        GC.SuppressFinalize(main)
+        main.iDialers = New List(Of iDialer)
+        main.oDialers = New List(Of oDialer) From {dialer}
+        GetType(frmMain).GetField("log", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(main, New Logger)
+        Dim fields As New Dictionary(Of String, String) From {{"AccountCode", "O|" & id & "|0|" & item}, {"Source", "5550001"}, {"Destination", "100"},
+                                                              {"LastApplication", "Dial"}, {"Disposition", "ANSWERED"}, {"BillableSeconds", "7"}}
+        Dim cdr = Activator.CreateInstance(GetType(Asterisk.NET.Manager.Event.CdrEvent), BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {fields}, Nothing)
+        GetType(frmMain).GetMethod("cdr_Event", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main, {Nothing, cdr})
+        Assert.Equal("Başarısız|7|1", Vals(Q("Select Result,Duration,CallCount0 From OCampainItems Where OCampainItemId=@p0", item), "Result", "Duration", "CallCount0"))
+        Assert.Equal("Hazır", dialer.Dials(0).DialStatus)
+    End Sub
+
+    <Fact>
     Public Sub IvrDialer_CallNotSent_CountsOnTheDialledColumn()
         ' Only the work phones (column 1), through a manager that cannot connect.
         Q("Insert Into MCampains(UserId,CampainName) Values(@p0,'Bağlantısız Ivr')", Agent)
