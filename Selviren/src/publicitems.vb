@@ -716,9 +716,10 @@ Module publicitems
 
     ''' <summary>
     ''' Counts occurrences only for a one-character delim, e.g. "aşş" with "ş" gives 3 - 1 = 2.
+    ''' The match is exact, so under Option Compare Text a plain i or I is not taken for İ or ı.
     ''' </summary>
     Private Function CountChars(ByVal value As String, ByVal delim As String) As Integer
-        Return Len(value) - Len(Replace(value, delim, ""))
+        Return Len(value) - Len(Replace(value, delim, "", Compare:=CompareMethod.Binary))
     End Function
 
 End Module

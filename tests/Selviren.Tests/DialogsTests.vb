@@ -200,6 +200,12 @@ Public Class DialogsTests
             ddl.SelectedItem = ddl.Properties.Items.Cast(Of Object).Single(Function(i) i.ToString = "dlgtest-toplu")
             Assert.Equal("Sayin [Name] [FileNo]", C(Of MemoEdit)(frm, "txtMessage").Text)
             Assert.Equal("DLGHDR", C(Of ComboBoxEdit)(frm, "txtHeader").Text)
+            ' Plain i and I count once; a case-insensitive match would take them for İ (en-US here) or ı.
+            Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+            C(Of MemoEdit)(frm, "txtMessage").Text = "Sayin [FileNo]"
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+            Assert.Equal("Mesaj Uzunluğu : 14 + 5", C(Of Label)(frm, "lblLenInfo").Text)
             Assert.False(C(Of MemoEdit)(frm, "txtMessage").Enabled)
             Click(frm, "btnOk")
             Assert.Equal(DialogResult.OK, frm.DialogResult)
