@@ -719,7 +719,7 @@ Module publicitems
     ''' The match is exact, so under Option Compare Text a plain i or I is not taken for İ or ı.
     ''' </summary>
     Private Function CountChars(ByVal value As String, ByVal delim As String) As Integer
-        Return Len(value) - Len(Replace(value, delim, "", Compare:=CompareMethod.Binary))
+        Return Len(value) - Len(Replace(value, delim, "", 1, -1, CompareMethod.Binary))
     End Function
 
 End Module
